@@ -1,0 +1,3 @@
+Partial Class ChamgoAdd
+
+End Class

@@ -1,0 +1,52 @@
+Partial Class JdIbForm
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents 수납취소_we As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 처방바코드출력 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 마약향정출력 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents sep바코드Jinryoib As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 보호자바코드출력jinryoib As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 방문자바코드출력jinryoib As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents sep바코드_병동 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 보호자바코드출력_병동 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 방문자바코드출력_병동 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tss문자전송_병동 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 엑셀저장 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 격리강박등록 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 격리강박등록JinryoIb As ToolStripMenuItem
+    Friend WithEvents 특정기간등록 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 타과선택jinryoIb As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 환자바코드출력jinryoib As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 환자바코드출력_병동 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Consultation_we As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Report_we As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Tab_Item8 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents sprList_Sheet7 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents 진료대기로전송_we As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 엑셀저장JinryoIB As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 엑셀저장JinryoWe As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tab_item9 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents sprList_Sheet8 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents 안검사항목변경JinryoWe As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ctms_optometry As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ctms_optometry_안검사항목변경 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tss네임밴드출력 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 네임밴드출력JinryoWe As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ctmsSpreadColumnSetting As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents 열위치설정ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents sprList_Sheet9 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents 처방전출력JinryoWe As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 열람요청sep_병동 As ToolStripSeparator
+    Friend WithEvents 열람요청_병동 As ToolStripMenuItem
+    Friend WithEvents 열람요청sep_진료입원 As ToolStripSeparator
+    Friend WithEvents 열람요청_진료입원 As ToolStripMenuItem
+    Friend WithEvents 열람요청sep_진료외래 As ToolStripSeparator
+    Friend WithEvents 열람요청_진료외래 As ToolStripMenuItem
+    Friend WithEvents 문자전송_병동 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 문자전송_진료입원 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tss문자전송_진료입원 As System.Windows.Forms.ToolStripSeparator
+End Class

@@ -1,0 +1,53 @@
+Partial Class JdIbForm
+      Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents ctms_BDList As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents Transfer As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Consultation As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 외출외박등록 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 오더일자등록 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 환자별Pickup As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 환자별Acting As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 환자별물리치료스케줄 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents sep처방바코드 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 일괄간호기록입력 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 네임밴드출력 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ctms_Tewon As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents 퇴원등록 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 퇴원등록취소 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents Tab_Main As DevComponents.DotNetBar.TabStrip
+    Friend WithEvents Tab_Item0 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents Tab_Item1 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents Tab_Item2 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents Tab_Item3 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents Tab_Item4 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents Tab_Item5 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents Tab_Item6 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents Tab_Item7 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents sprList As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprList_List As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprList_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprList_Sheet2 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprList_Sheet3 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprList_Sheet4 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprList_Sheet5 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprList_Sheet6 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents TreatmentContextMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents 병실변경Jinryoib As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TransferJinryoib As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConsultationJinryoib As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 외출외박등록Jinryoib As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 특정기간등록Jinryoib As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 오더일자등록Jinryoib As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents sepNameBand As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 네임밴드출력JinryoIb As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ctms_Consult As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ReportConsult As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ReceptionContextMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents 접수취소_we As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 퇴원등록Jinryo As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,56 @@
+Partial Class frmCheopData
+    Inherits DevComponents.DotNetBar.OfficeForm
+
+    Friend WithEvents pnlTop As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents btnOk As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btnExit As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents PanelEx4 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents Label18 As Label
+    Friend WithEvents txtOrderChamgo As DevComponents.DotNetBar.Controls.RichTextBoxEx
+    Friend WithEvents txtKumak As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents lblKumak As System.Windows.Forms.Label
+    Friend WithEvents iiCC As DevComponents.Editors.IntegerInput
+    Friend WithEvents iiPack As DevComponents.Editors.IntegerInput
+    Friend WithEvents iiChongto As DevComponents.Editors.IntegerInput
+    Friend WithEvents iiHaesu As DevComponents.Editors.IntegerInput
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents btnPrint As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents PanelEx2 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents spr As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents spr_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents pnlRightTop As System.Windows.Forms.Panel
+    Friend WithEvents btnBaseYsCode As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtbYsCode As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents lbljYsCode As System.Windows.Forms.Label
+    Friend WithEvents txtjYsCode As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txtBunryu1 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txtGubun As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents Label10 As Label
+    Friend WithEvents Label4 As Label
+    Friend WithEvents txtHanja As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents Label9 As Label
+    Friend WithEvents txtChMyung As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txtChamgo As DevComponents.DotNetBar.Controls.RichTextBoxEx
+    Friend WithEvents Label8 As Label
+    Friend WithEvents Label7 As Label
+    Friend WithEvents txtChCode As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents btnClear As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents sprOrder As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprOrder_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents Splitter1 As Splitter
+    Friend WithEvents tabList As DevComponents.DotNetBar.SuperTabControl
+    Friend WithEvents spnlHistory As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents pnlUser As Panel
+    Friend WithEvents sprListUser As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprListUser_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents Panel4 As Panel
+    Friend WithEvents Label19 As Label
+    Friend WithEvents cmbSearchUser As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents txtSearchUser As DevComponents.DotNetBar.Controls.TextBoxX
+End Class

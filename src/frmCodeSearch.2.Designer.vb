@@ -1,0 +1,54 @@
+Partial Class frmCodeSearch
+    Inherits DevComponents.DotNetBar.OfficeForm
+
+    Friend WithEvents pnlTop As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents opt_jSang2 As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents opt_jSang1 As DevComponents.DotNetBar.Controls.CheckBoxX
+    Public WithEvents chk_Detail As DevComponents.DotNetBar.Controls.CheckBoxX
+    Public WithEvents chk_Engmyung As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents PanelEx1 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents pnlSeek2 As DevComponents.DotNetBar.PanelEx
+    Public WithEvents txtSeek2 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents sprSeek2 As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprSeek2_분류별 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents cmbSeek2 As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents sprSeek2_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprSeek2_Sheet2 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents tvwCode As DevComponents.AdvTree.AdvTree
+    Friend WithEvents Node1 As DevComponents.AdvTree.Node
+    Friend WithEvents NodeConnector2 As DevComponents.AdvTree.NodeConnector
+    Friend WithEvents ElementStyle1 As DevComponents.DotNetBar.ElementStyle
+    Friend WithEvents sprSeek1 As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprSeek1_분류별 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprSeek1_상병별 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprSeek1_묶음별 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents pnlSeek1 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents cmbSeek1 As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Public WithEvents txtSeek1 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents ctmsSeek2Sk As ContextMenuStrip
+    Friend WithEvents 진료실상병으로저장 As ToolStripMenuItem
+    Friend WithEvents 진료실상병삭제 As ToolStripMenuItem
+    Friend WithEvents ctmsSeek1Mc As ContextMenuStrip
+    Friend WithEvents 진료실묶음으로저장 As ToolStripMenuItem
+    Friend WithEvents 진료실묶음삭제 As ToolStripMenuItem
+    Friend WithEvents ctmsSeek2McBlocked As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents 묶음블럭추가 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents pnlSeek2AndOr As System.Windows.Forms.Panel
+    Public WithEvents txtSeek2_2 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents btnAndOR As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents 묶음색상설정전체ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 묶음색상설정아이디별ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents popMc As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents bBtn진료실묶음저장 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bBtn진료실묶음삭제 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bEdit묶음색상전체 As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents RepositoryItemColorEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemColorEdit
+    Friend WithEvents bEdit묶음색상ID As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents RepositoryItemColorEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemColorEdit
+    Friend WithEvents BarManager1 As DevExpress.XtraBars.BarManager
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+End Class

@@ -1,0 +1,52 @@
+Partial Class frmDoctorRecords
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents pnlTop As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents chkAll As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents dtiTime As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents dtiYmd As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents btnCode As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btnSymp As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btnSave As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btnDelete As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btnCancel As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents mnuRightClick As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuCancel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuCut As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCopy As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPaste As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnFont As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents chkNode As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents mnuImportant As ContextMenuStrip
+    Friend WithEvents 중요기록체크 As ToolStripMenuItem
+    Friend WithEvents 중요기록체크취소 As ToolStripMenuItem
+    Friend WithEvents pnlHisSet As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents PnlText As DevComponents.DotNetBar.PanelEx
+    Public WithEvents txtProgress As DevComponents.DotNetBar.Controls.RichTextBoxEx
+    Friend WithEvents lblSelected As DevComponents.DotNetBar.LabelX
+    Friend WithEvents PanelEx2 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents cmbFontStyle As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents chkImportant As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents ItemPanel1 As DevComponents.DotNetBar.ItemPanel
+    Friend WithEvents btnBold As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnItalic As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnUnderline As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnStrike As DevComponents.DotNetBar.ButtonItem
+    Private WithEvents btnTextColor As DevComponents.DotNetBar.ColorPickerDropDown
+    Friend WithEvents iiFontSize As DevComponents.Editors.IntegerInput
+    Friend WithEvents Splitter1 As Splitter
+    Friend WithEvents pnlList As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents tabMain As DevComponents.DotNetBar.TabStrip
+    Friend WithEvents tab_History As DevComponents.DotNetBar.TabItem
+    Friend WithEvents tab_CodeList As DevComponents.DotNetBar.TabItem
+    Friend WithEvents tab_JinchalList As DevComponents.DotNetBar.TabItem
+    Friend WithEvents sprHis As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprHis_과거내역 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprHis_약속조회 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprHis_진료실약속조회 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents pnlPastYmd As Panel
+    Friend WithEvents sprHisYmd1 As FarPoint.Win.Spread.FpSpread
+End Class

@@ -1,0 +1,53 @@
+Partial Class frmFirstChart_
+Inherits DevComponents.DotNetBar.OfficeForm
+
+    Friend WithEvents pnlTop As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents pnl_Top As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents txtChart As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txtSuname As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents dtpFirstYmd As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents txtYuhyung As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txtWeibgu As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents sprHistory As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprHistory_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents chkIb As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents chkWe As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents chkAll As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents txtROS As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txtFHx As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txtSHx As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txtPHx As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txtPI As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txtCC As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents pnlSearch As System.Windows.Forms.Panel
+    Friend WithEvents pnlJoTitle As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents sprJo As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprJo_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents btnEnd As System.Windows.Forms.Button
+    Friend WithEvents txtPlan As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents dtpTime As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX3 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX4 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX2 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX21 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents Splitter1 As System.Windows.Forms.Splitter
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents LabelX5 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents pnlPlan As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents pnlROS As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents pnlFHx As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents pnlSHx As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents pnlPHx As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents pnlPI As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents pnlCC As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents txtJinchal As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX6 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ctms As ContextMenuStrip
+    Friend WithEvents 삭제 As ToolStripMenuItem
+    Friend WithEvents ctmsHangmok As ContextMenuStrip
+    Friend WithEvents 약속등록 As ToolStripMenuItem
+    Friend WithEvents 약속조회ToolStripMenuItem As ToolStripMenuItem
+End Class

@@ -1,0 +1,49 @@
+Partial Class frmNurseRecords
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents pnlSetting1 As System.Windows.Forms.Panel
+    Friend WithEvents mnubNurseMenu As DevComponents.DotNetBar.ContextMenuBar
+    Friend WithEvents mnuNurseMenu As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuDelete As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuAllDelete As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuCodeAdd As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuCheck As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuDisCheck As DevComponents.DotNetBar.ButtonItem
+    Public WithEvents sprNurseRecord As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprNurseRecord_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprNurseRecord_Sheet2 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents tabiDay As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents pnlSetting2 As System.Windows.Forms.Panel
+    Friend WithEvents pnlDataSet1 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents btnCancel1 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btnSave1 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ctms1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents 선택시간삭제1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 삭제1sep As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 선택반복1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 중요기록체크1sep As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 중요기록체크1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 중요기록체크취소1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Splitter1 As System.Windows.Forms.Splitter
+    Friend WithEvents btnCC As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents btnDelete1 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents sprNurseRecord1 As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprNurseRecord1_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents Splitter2 As System.Windows.Forms.Splitter
+    Friend WithEvents pnlPastYmd As System.Windows.Forms.Panel
+    Friend WithEvents sprHisYmd1_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents 선택일삭제1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dtiTime1 As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents chkImportant1 As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents optRepeat2 As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents optRepeat1 As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents GroupPanel1 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents Splitter3 As System.Windows.Forms.Splitter
+    Friend WithEvents sprNeyong1 As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprNeyong1_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents txtInfo1Ymd As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents btnWeHistory1 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btnWeHistory As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ctms As System.Windows.Forms.ContextMenuStrip
+End Class

@@ -1,0 +1,52 @@
+Partial Class frmPrescriptions
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents 처방sep7 As ToolStripSeparator
+    Friend WithEvents ctmsALL As ContextMenuStrip
+    Friend WithEvents 전체내역처방으로전송 As ToolStripMenuItem
+    Friend WithEvents PRN종료일자변경 As ToolStripMenuItem
+    Friend WithEvents pnlTop As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents btn1Month As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btn7Day As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btn1Day As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btnSearch As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents EndDateInput As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents dtiSymd As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
+    Public WithEvents PrescriptionSpread As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprCb_진료내역 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprCb_처치및수술 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprCb_검사 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprCb_방사선 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprCb_PRN As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprCb_인슐린처방 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprCb_Acting As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprCb_한방투약처방 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprCb_한방시술료 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprCb_한방검사료 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents SheetView3 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents SheetView1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprCb_OrderDay As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprCb_타과오더 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprCb_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents optActing As RadioButton
+    Friend WithEvents optPickup As RadioButton
+    Friend WithEvents pnlOk As Panel
+    Friend WithEvents optPAll As RadioButton
+    Friend WithEvents optPNo As RadioButton
+    Friend WithEvents optPOk As RadioButton
+    Friend WithEvents chkNurseShow As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents chkAllTime As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents 처방준용명칭등록 As ToolStripMenuItem
+    Friend WithEvents 선택 As ToolStripMenuItem
+    Friend WithEvents 취소 As ToolStripMenuItem
+    Friend WithEvents 시간수정 As ToolStripMenuItem
+    Friend WithEvents 처방sep전일오더변경확인 As ToolStripSeparator
+    Friend WithEvents 처방전일오더변경확인 As ToolStripMenuItem
+    Friend WithEvents ctms타과오더 As ContextMenuStrip
+    Friend WithEvents 타과의약품정보조회 As ToolStripMenuItem
+    Friend WithEvents 처방수술실입력 As ToolStripMenuItem
+    Friend WithEvents 처방수술실or투석실입력취소 As ToolStripMenuItem
+    Friend WithEvents 처방sep수술실입력 As ToolStripSeparator
+    Friend WithEvents 처방투석실입력 As ToolStripMenuItem
+End Class
