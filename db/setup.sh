@@ -1,0 +1,32 @@
+# Sourced by test.sh and start.sh: installs what is missing, starts MariaDB on 127.0.0.1 and loads
+# db/schema.sql into a fresh database named $DB_NAME.
+set -e
+ROOT="$(cd "$(dirname "${BASH_SOURCE[0]}")/.." && pwd)"
+export DB_PORT="${DB_PORT:-3306}" DB_USER="${DB_USER:-compublic}" MONO_IOMAP=all
+need=""
+command -v mono >/dev/null || need="$need mono-complete"
+command -v xvfb-run >/dev/null || need="$need xvfb xauth"
+command -v mariadbd >/dev/null || need="$need mariadb-server"
+fc-list 2>/dev/null | grep -qi nanum || need="$need fonts-nanum"
+if [ -n "$need" ]; then
+  apt-get update -qq && DEBIAN_FRONTEND=noninteractive apt-get install -y -qq $need >/dev/null
+fi
+DATA="${DB_DATA:-$ROOT/.db}"
+SOCK="$DATA/mysqld.sock"
+if ! mariadb-admin --socket="$SOCK" -uroot ping >/dev/null 2>&1; then
+  if [ ! -d "$DATA/mysql" ]; then
+    mkdir -p "$DATA"
+    mariadb-install-db --user=root --datadir="$DATA" --auth-root-authentication-method=socket >/dev/null
+  fi
+  (mariadbd --user=root --datadir="$DATA" --socket="$SOCK" --port="$DB_PORT" --bind-address=127.0.0.1 \
+     --character-set-server=utf8mb4 --collation-server=utf8mb4_general_ci --lower-case-table-names=1 \
+     --log-error="$DATA/error.log" >/dev/null 2>&1 &)
+  for i in $(seq 1 60); do mariadb-admin --socket="$SOCK" -uroot ping >/dev/null 2>&1 && break; sleep 1; done
+fi
+sql() { mariadb --socket="$SOCK" -uroot "$@"; }
+sql -e "CREATE USER IF NOT EXISTS '$DB_USER'@'%'; CREATE USER IF NOT EXISTS '$DB_USER'@'localhost';
+        GRANT ALL ON *.* TO '$DB_USER'@'%'; GRANT ALL ON *.* TO '$DB_USER'@'localhost';"
+load_db() {
+  sql -e "DROP DATABASE IF EXISTS \`$1\`; CREATE DATABASE \`$1\` CHARACTER SET utf8mb4;"
+  sql "$1" < "$ROOT/db/schema.sql"
+}

@@ -1,0 +1,21 @@
+#!/usr/bin/env bash
+# Installs what is missing, starts MariaDB, builds and runs every test; ends with "N passed, N failed".
+set -e
+cd "$(dirname "$0")"
+export DB_NAME="${DB_NAME:-compublic_test}"
+source db/setup.sh
+load_db "$DB_NAME"
+dotnet build tests/Tests.vbproj -c Release -nologo -v q -clp:ErrorsOnly
+RUNNER="$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48)/xunit.console.exe"
+set +e
+xvfb-run -a mono "$RUNNER" tests/bin/Release/ComPublic.Tests.dll -noshadow -xml tests/bin/results.xml
+code=$?
+set -e
+python3 - <<'PY' || exit 1
+import xml.etree.ElementTree as ET
+a = ET.parse('tests/bin/results.xml').getroot().find('assembly')
+passed, failed = int(a.get('passed')), int(a.get('failed')) + int(a.get('errors', 0))
+print(f"{passed} passed, {failed} failed")
+raise SystemExit(1 if failed or passed == 0 else 0)
+PY
+exit $code
