@@ -1,9 +1,134 @@
-' Stand-in for the maker's cspVarSetup.clsVarSetup: the records of the host's settings and users.
+' Stand-in for the maker's cspVarSetup.clsVarSetup: the records of the host's settings (WSREC), its users and the
+' tables to create. The host fills them; the screens read them.
 Namespace cspVarSetup
-    Public Class clsVarSetup
-        ''' <summary>The host's settings record (modCommon.WSREC).</summary>
+    Partial Public Class clsVarSetup
+        ''' <summary>The host's settings record (modCommon.WSREC): folders, the database name, site options.</summary>
         Public Structure WsRecord
             Public DBDir As String
+            Public ARinterlockP As String
+            Public AutoRegist As Boolean
+            Public ByEntryAlwaysShowDC As Boolean
+            Public ChartImgDir As String
+            Public ChungDir As String
+            Public cs20_2_중복체크 As Boolean
+            Public DDDispYN As Boolean
+            Public DrugBogoGubun As String
+            Public GanhoDESC As String
+            Public GanhoGubun As String
+            Public GumsaSebuLock As Boolean
+            Public GumsasilYn As Boolean
+            Public HanbangYn As Boolean
+            Public IhakYn As Boolean
+            Public Jaboyn As Boolean
+            Public JDaegi As String
+            Public JinChalImage As String
+            Public Jinmc As Boolean
+            Public JinryoDir As String
+            Public Jinsk As Boolean
+            Public JisiPickup As String
+            Public JungmyungPrt As String
+            Public JusasilYn As Boolean
+            Public JuyoKwamok As String
+            Public KichoGum0 As String
+            Public KichoGum1 As String
+            Public KichoGum2 As String
+            Public KichoGum3 As String
+            Public KichoGum4 As String
+            Public KichoGum5 As String
+            Public KichoGum6 As String
+            Public KichoGum7 As String
+            Public KichoGum8 As String
+            Public KichoGum9 As String
+            Public KumakRound As String
+            Public Local As String
+            Public MisDir As String
+            Public nameBand_use As Boolean
+            Public nameBand_useWere As Boolean
+            Public NewByEntry As String
+            Public NewJinchal As String
+            Public NonYn As Boolean
+            Public PandokYn As Boolean
+            Public PassYn As Boolean
+            Public PBarcodeMsg As Boolean
+            Public RollOnlyHCodeExists As Boolean
+            Public RollPrt As String
+            Public RollprtSet As String
+            Public SanjaeYn As Boolean
+            Public Setup102 As String
+            Public Setup103 As String
+            Public Setup104 As String
+            Public Setup108 As String
+            Public Setup111 As String
+            Public Setup115 As String
+            Public Setup116 As String
+            Public Setup122 As String
+            Public Setup123 As String
+            Public Setup124 As String
+            Public Setup125 As String
+            Public Setup129 As String
+            Public Setup134 As String
+            Public Setup153 As String
+            Public Setup166 As String
+            Public Setup168 As String
+            Public Setup176 As String
+            Public Setup177 As String
+            Public Setup183 As String
+            Public Setup189 As String
+            Public Setup19 As String
+            Public Setup190 As String
+            Public Setup191 As String
+            Public Setup2 As String
+            Public Setup202 As String
+            Public Setup203 As String
+            Public Setup204 As String
+            Public Setup206 As String
+            Public Setup22 As String
+            Public Setup229 As String
+            Public Setup231 As String
+            Public Setup237 As String
+            Public Setup238 As String
+            Public Setup240 As String
+            Public Setup250 As String
+            Public Setup30 As String
+            Public Setup34 As String
+            Public Setup4 As String
+            Public Setup40 As String
+            Public Setup41 As String
+            Public Setup42 As String
+            Public Setup43 As String
+            Public Setup44 As String
+            Public Setup45 As String
+            Public Setup46 As String
+            Public Setup47 As String
+            Public Setup48 As String
+            Public Setup49 As String
+            Public Setup53 As String
+            Public Setup55 As String
+            Public Setup60 As String
+            Public Setup64 As String
+            Public Setup65 As String
+            Public Setup7 As String
+            Public Setup72 As String
+            Public Setup81 As String
+            Public Setup83 As String
+            Public Setup84 As String
+            Public Setup85 As String
+            Public Setup86 As String
+            Public Setup94 As String
+            Public UnLock_ActingData As Boolean
+            Public UseChuna As String
+            Public UseCommonForm As Boolean
+            Public UseInfectReport As Boolean
+            Public UseJojeBogo As Boolean
+            Public UsePatientBarcodePrint As Boolean
+            Public UseReading As Boolean
+            Public UseSmsItinT As Boolean
+            Public UseVideoComputer As Boolean
+            Public WeekChurbang As String
+            Public XrayYn As Boolean
+            Public YakukYn As Boolean
+            Public YoungsuPrtProg As String
+            Public 지원데이타체크_향정마약만 As Boolean
         End Structure
     End Class
 End Namespace

@@ -1,0 +1,75 @@
+' Stand-in for the maker's cspCalculateStructure.clsCalculateStructure.jrRecord: a record that holds the fields its callers read and write.
+Namespace cspCalculateStructure
+    Partial Public Class clsCalculateStructure
+        Public Structure jrRecord
+            Public Ymd As String
+            Public Saup As String
+            Public Chart As String
+            Public Weibgu As String
+            Public Yuhyung As String
+            Public Jinchal As String
+            Public Auto As Long
+            Public Suname As String
+            Public Age As Integer
+            Public Chojae As String
+            Public Sex As String
+            Public Jumin As String
+            Public bohunGubun As String
+            Public Dd As String
+            Public Jr12 As String
+            Public Jr3 As String
+            Public Time As String
+            Public Gongje As String
+            Public Jr4 As String
+            Public birthDay As String
+            Public Gongsang As String
+            Public Kwamok As String
+            Public Pulv As String
+            Public Gyobu As String
+            Public Jr5 As String
+            Public Jr6 As String
+            Public Np As String
+            Public docDate As String
+            Public docUser As String
+            Public jrEtc1 As String
+            Public jrEtc10 As String
+            Public jrEtc2 As String
+            Public Bigub As String
+            Public Bon As String
+            Public ChkTime As String
+            Public Chong As String
+            Public Chung As String
+            Public Etc12 As String
+            Public Etc14 As Integer
+            Public Jongbl As String
+            Public Jr1 As String
+            Public Stat As String
+            Public Username As String
+            Public Yewe As String
+            Public docCert As String
+            Public Cherbang As String
+            Public Chongto As String
+            Public Etc6 As String
+            Public Gaewol As String
+            Public Gigan As String
+            Public Gongdong As String
+            Public Jr10 As String
+            Public Jr7 As String
+            Public Jungno As String
+            Public Piboname As String
+            Public SaupKiho As String
+            Public Simsa As String
+            Public SisulKiho As String
+            Public Toyak As String
+            Public Vcode As String
+            Public disNumber As String
+            Public examIndex As String
+            Public inCert As String
+            Public signFile As String
+            Public sjGubun As String
+            Public sjHuhyu As String
+            Public teChongto As String
+            Public upCert As String
+        End Structure
+    End Class
+End Namespace
