@@ -8,5 +8,14 @@ Namespace cspAI.Contracts
         Public Sub New(programName As Func(Of String), hanbang As Func(Of Boolean))
             _programName = programName : _hanbang = hanbang
         End Sub
+        ''' <summary>Whether recommendations are offered: never, with no service here.</summary>
+        Public ReadOnly Property Use As Boolean = False
+        ''' <summary>Asks for diseases that fit the given codes; with no service, nothing matches and nothing is sent.</summary>
+        Public Function Recommand(codes As List(Of String), send As PredictDisease.SendEventHandler) As Task(Of RecommandResult)
+            Return Task.FromResult(RecommandResult.NoMatching)
+        End Function
+        ''' <summary>Closes the recommendation window; none is shown here.</summary>
+        Public Sub HideForm()
+        End Sub
     End Class
 End Namespace
