@@ -13,8 +13,8 @@ Namespace DevComponents.DotNetBar.Schedule
             Controls.Add(period)
             Controls.Add(prevButton)
             Controls.Add(nextButton)
-            AddHandler prevButton.Click, Sub() Move(-1)
-            AddHandler nextButton.Click, Sub() Move(1)
+            AddHandler prevButton.Click, Sub() Shift(-1)
+            AddHandler nextButton.Click, Sub() Shift(1)
         End Sub
 
         Public Property CanvasColor As Color
@@ -34,7 +34,7 @@ Namespace DevComponents.DotNetBar.Schedule
             End Set
         End Property
 
-        Private Overloads Sub Move(steps As Integer)
+        Private Sub Shift(steps As Integer)
             If mView Is Nothing Then Return
             Dim d = mView.ShownDate
             Select Case mView.SelectedView

@@ -20,6 +20,7 @@ Namespace DevComponents.Editors.DateTimeAdv
         Public Sub New()
             MonthCalendar.Changed = Sub() MyBase.ShowUpDown = Not MonthCalendar.Visible
             AddButton(ButtonCustom, Sub() RaiseEvent ButtonCustomClick(Me, EventArgs.Empty))
+            ButtonClear.Text = "×"
             AddButton(ButtonClear, Sub() Value = Date.MinValue)
             mReady = True
         End Sub
