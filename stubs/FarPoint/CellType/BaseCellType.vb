@@ -38,6 +38,12 @@ Namespace FarPoint.Win.Spread.CellType
             Return text
         End Function
 
+        ''' <summary>A control of the cell type's own to edit a cell with, filled for this type; Nothing lets the
+        ''' grid use its usual editor for EditKind.</summary>
+        Public Overridable Function CreateEditingControl() As System.Windows.Forms.Control
+            Return Nothing
+        End Function
+
         Public Overridable Function Clone() As Object Implements ICloneable.Clone
             Return MemberwiseClone()
         End Function
