@@ -1,0 +1,54 @@
+' Stand-in for FarPoint.Win.Spread.Columns: the columns of a sheet or header, by index or by label, with the
+' default column.
+Namespace FarPoint.Win.Spread
+    Public Class Columns
+        Private ReadOnly _g As CellGrid
+
+        Friend Sub New(grid As CellGrid)
+            _g = grid
+        End Sub
+
+        Public Function [Get](index As Integer) As Column
+            Return _g.ColList(index)
+        End Function
+
+        Default Public ReadOnly Property Item(index As Integer) As Column
+            Get
+                Return _g.ColList(index)
+            End Get
+        End Property
+
+        ''' <summary>The column whose label is the name (else whose tag is); Nothing when none.</summary>
+        Default Public ReadOnly Property Item(label As String) As Column
+            Get
+                For Each c In _g.ColList
+                    If c.Label = label Then Return c
+                Next
+                For Each c In _g.ColList
+                    If c.Tag IsNot Nothing AndAlso c.Tag.ToString() = label Then Return c
+                Next
+                Return Nothing
+            End Get
+        End Property
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Return _g.ColumnCount
+            End Get
+        End Property
+
+        Public ReadOnly Property [Default] As Column
+            Get
+                Return _g.ColumnsDefault
+            End Get
+        End Property
+
+        Public Sub Add(index As Integer, count As Integer)
+            _g.InsertColumns(index, count)
+        End Sub
+
+        Public Sub Remove(index As Integer, count As Integer)
+            _g.RemoveColumns(index, count)
+        End Sub
+    End Class
+End Namespace

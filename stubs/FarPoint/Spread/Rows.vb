@@ -1,0 +1,40 @@
+' Stand-in for FarPoint.Win.Spread.Rows: the rows of a sheet or header, with the default row.
+Namespace FarPoint.Win.Spread
+    Public Class Rows
+        Private ReadOnly _g As CellGrid
+
+        Friend Sub New(grid As CellGrid)
+            _g = grid
+        End Sub
+
+        Public Function [Get](index As Integer) As Row
+            Return _g.RowList(index)
+        End Function
+
+        Default Public ReadOnly Property Item(index As Integer) As Row
+            Get
+                Return _g.RowList(index)
+            End Get
+        End Property
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Return _g.RowCount
+            End Get
+        End Property
+
+        Public ReadOnly Property [Default] As Row
+            Get
+                Return _g.RowsDefault
+            End Get
+        End Property
+
+        Public Sub Add(index As Integer, count As Integer)
+            _g.InsertRows(index, count)
+        End Sub
+
+        Public Sub Remove(index As Integer, count As Integer)
+            _g.RemoveRows(index, count)
+        End Sub
+    End Class
+End Namespace
