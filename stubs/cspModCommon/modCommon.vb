@@ -1,9 +1,11 @@
 ' Stand-in for the maker's cspModCommon.modCommon module: the shared database helpers and the
-' settings record that the host fills. It runs the given SQL on MariaDB through MySql.Data.
+' settings record that the host fills. It runs the given SQL on MariaDB through MySql.Data
+' (parameter objects and column-to-property mapping through Dapper).
+Imports Dapper
 Imports MySql.Data.MySqlClient
 
 Namespace cspModCommon
-    Public Module modCommon
+    Partial Public Module modCommon
         ''' <summary>The host's connection; its ConnectionString names the server, the helpers open their own.</summary>
         Public DbConnection As MySqlConnection
         ''' <summary>The settings record; DBDir names the shared database.</summary>
@@ -16,7 +18,7 @@ Namespace cspModCommon
             Return c
         End Function
 
-        Public Function My_SELECT(conn As MySqlConnection, sql As String, db As String) As DataTable
+        Public Function My_SELECT(conn As MySqlConnection, sql As String, Optional db As String = "") As DataTable
             Using c = Open(conn, db), da As New MySqlDataAdapter(sql, c)
                 Dim dt As New DataTable
                 da.Fill(dt)
@@ -24,7 +26,7 @@ Namespace cspModCommon
             End Using
         End Function
 
-        Public Sub My_EXECUTE(conn As MySqlConnection, sql As String, db As String, Optional ByRef newId As Long = 0)
+        Public Sub My_EXECUTE(conn As MySqlConnection, sql As String, Optional db As String = "", Optional ByRef newId As Long = 0)
             Using c = Open(conn, db), cmd As New MySqlCommand(sql, c)
                 cmd.ExecuteNonQuery()
                 newId = cmd.LastInsertedId
@@ -32,11 +34,83 @@ Namespace cspModCommon
         End Sub
 
         ''' <summary>A reader on its own connection, closed with the reader.</summary>
-        Public Function MyReader(conn As MySqlConnection, sql As String, db As String) As MySqlDataReader
+        Public Function MyReader(conn As MySqlConnection, sql As String, Optional db As String = "") As MySqlDataReader
             Dim c = Open(conn, db)
             Using cmd As New MySqlCommand(sql, c)
                 Return cmd.ExecuteReader(CommandBehavior.CloseConnection)
             End Using
         End Function
+
+        ''' <summary>The older spelling of MyReader.</summary>
+        Public Function My_Reader(conn As MySqlConnection, sql As String, Optional db As String = "") As MySqlDataReader
+            Return MyReader(conn, sql, db)
+        End Function
+
+        ''' <summary>Runs a query and maps each row's columns to T's properties/fields by name.</summary>
+        Public Function DpQuery(Of T)(conn As MySqlConnection, sql As String, Optional param As Object = Nothing, Optional db As String = "") As IEnumerable(Of T)
+            Using c = Open(conn, db)
+                Return c.Query(Of T)(sql, param).ToList()
+            End Using
+        End Function
+
+        Public Function DpQueryFirst(Of T)(conn As MySqlConnection, sql As String, Optional param As Object = Nothing, Optional db As String = "") As T
+            Using c = Open(conn, db)
+                Return c.QueryFirstOrDefault(Of T)(sql, param)
+            End Using
+        End Function
+
+        Public Function DpExecute(conn As MySqlConnection, sql As String, Optional param As Object = Nothing, Optional db As String = "") As Integer
+            Using c = Open(conn, db)
+                Return c.Execute(sql, param)
+            End Using
+        End Function
+
+        ''' <summary>Runs a unit of work; True when it ends without an error (the error is shown).</summary>
+        Public Function Transaction(conn As MySqlConnection, work As Func(Of Boolean)) As Boolean
+            Try
+                Return work()
+            Catch ex As Exception
+                Msg(ex.Message, MessageBoxButtons.OK, 2, "")
+                Return False
+            End Try
+        End Function
+
+        Public Function Transaction(conn As MySqlConnection, work As Action) As Boolean
+            Return Transaction(conn, Function()
+                                         work()
+                                         Return True
+                                     End Function)
+        End Function
+
+        Public Function TableExist(conn As MySqlConnection, template As String, db As String, table As String, Optional create As Boolean = False) As Boolean
+            Using c = Open(conn, ""), cmd As New MySqlCommand("SELECT COUNT(*) FROM information_schema.TABLES WHERE TABLE_SCHEMA = @db AND TABLE_NAME = @tb", c)
+                cmd.Parameters.AddWithValue("@db", db)
+                cmd.Parameters.AddWithValue("@tb", table)
+                If CInt(cmd.ExecuteScalar()) > 0 Then Return True
+            End Using
+            If create Then TableCreate(conn, template, db, table)
+            Return create
+        End Function
+
+        ''' <summary>Creates table in db when missing, shaped like the template table (the table's own name when the template is empty)
+        ''' found in db or in the shared database.</summary>
+        Public Sub TableCreate(conn As MySqlConnection, template As String, db As String, table As String)
+            If template = "" Then template = table
+            If TableExist(conn, "", db, table) Then TableManagement.Instance.Add(db, table) : Return
+            Dim src As String = Nothing
+            For Each d In {db, WSREC.DBDir}
+                If d <> "" AndAlso template <> table AndAlso TableExist(conn, "", d, template) Then src = d : Exit For
+            Next
+            If src Is Nothing Then Throw New InvalidOperationException($"No table {template} to create {db}.{table} from.")
+            My_EXECUTE(conn, $"CREATE TABLE IF NOT EXISTS `{db}`.`{table}` LIKE `{src}`.`{template}`", "")
+            TableManagement.Instance.Add(db, table)
+        End Sub
+
+        ''' <summary>Creates each table of the list (table from template in its database).</summary>
+        Public Sub TableCreate(conn As MySqlConnection, list As IEnumerable(Of Object))
+            For Each r In list
+                TableCreate(conn, r.TemplateName, r.DBName, r.TableName)
+            Next
+        End Sub
     End Module
 End Namespace
