@@ -1,0 +1,13 @@
+' Stand-in for the maker's cspModCommon.DoctorModel: a data model holding the columns its callers read and write.
+Namespace cspModCommon
+    Public Class DoctorModel
+        Public code As String = ""
+        Public myung As String = ""
+        Public drugKey As String = ""
+        Public drugEncKey As String = ""
+        Public ymd As String = ""
+        Public etc9 As String = ""
+        Public saup As String = ""
+        Public jinchal As String = ""
+    End Class
+End Namespace

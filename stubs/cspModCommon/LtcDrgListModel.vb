@@ -1,0 +1,32 @@
+' Stand-in for the maker's cspModCommon.LtcDrgListModel: a data model holding the columns its callers read and write.
+Namespace cspModCommon
+    Public Class LtcDrgListModel
+        Public Chart As String = ""
+        Public C5_a As String = ""
+        Public C5_b As String = ""
+        Public C5_c As String = ""
+        Public C5_d As String = ""
+        Public C5_e As String = ""
+        Public C5_f As String = ""
+        Public C5_g As String = ""
+        Public C5_h As String = ""
+        Public C5_i As String = ""
+        Public C5_j As String = ""
+        Public C5_k As String = ""
+        Public C5_l As String = ""
+        Public C5_m As String = ""
+        Public C5_n As String = ""
+        Public D1 As String = ""
+        Public D2 As String = ""
+        Public D3 As String = ""
+        Public D4 As String = ""
+        Public D5 As String = ""
+        Public D6 As String = ""
+        Public D7 As String = ""
+        Public D8 As String = ""
+        Public D9 As String = ""
+        Public D10 As String = ""
+        Public E1 As String = ""
+        Public E2 As String = ""
+    End Class
+End Namespace
