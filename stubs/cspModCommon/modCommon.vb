@@ -99,17 +99,17 @@ Namespace cspModCommon
             If TableExist(conn, "", db, table) Then TableManagement.Instance.Add(db, table) : Return
             Dim src As String = Nothing
             For Each d In {db, WSREC.DBDir}
-                If d <> "" AndAlso template <> table AndAlso TableExist(conn, "", d, template) Then src = d : Exit For
+                If d <> "" AndAlso Not (d = db AndAlso template = table) AndAlso TableExist(conn, "", d, template) Then src = d : Exit For
             Next
             If src Is Nothing Then Throw New InvalidOperationException($"No table {template} to create {db}.{table} from.")
             My_EXECUTE(conn, $"CREATE TABLE IF NOT EXISTS `{db}`.`{table}` LIKE `{src}`.`{template}`", "")
             TableManagement.Instance.Add(db, table)
         End Sub
 
-        ''' <summary>Creates each table of the list (table from template in its database).</summary>
-        Public Sub TableCreate(conn As MySqlConnection, list As IEnumerable(Of Object))
-            For Each r In list
-                TableCreate(conn, r.TemplateName, r.DBName, r.TableName)
+        ''' <summary>Creates each table of the list (CreateTableRecord: TableName in Database) when missing.</summary>
+        Public Sub TableCreate(conn As MySqlConnection, list As IEnumerable)
+            For Each r As Object In list
+                TableCreate(conn, "", r.Database, r.TableName)
             Next
         End Sub
     End Module

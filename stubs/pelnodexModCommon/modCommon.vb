@@ -1,0 +1,69 @@
+' Stand-in for the maker's pelnodexModCommon.modCommon, the twin of cspModCommon.modCommon under another
+' name: each member hands over to cspModCommon.modCommon, so both share one connection and settings.
+Imports MySql.Data.MySqlClient
+Imports C = cspModCommon.modCommon
+
+Namespace pelnodexModCommon
+    Public Module modCommon
+        Public ReadOnly Property DbConnection As MySqlConnection
+            Get
+                Return C.DbConnection
+            End Get
+        End Property
+        Public ReadOnly Property WSREC As cspVarSetup.clsVarSetup.WsRecord
+            Get
+                Return C.WSREC
+            End Get
+        End Property
+        Public Property USERNAME As String
+            Get
+                Return C.USERNAME
+            End Get
+            Set(value As String)
+                C.USERNAME = value
+            End Set
+        End Property
+        Public Function My_SELECT(conn As MySqlConnection, sql As String, Optional db As String = "") As DataTable
+            Return C.My_SELECT(conn, sql, db)
+        End Function
+        Public Sub My_EXECUTE(conn As MySqlConnection, sql As String, Optional db As String = "", Optional ByRef newId As Long = 0)
+            C.My_EXECUTE(conn, sql, db, newId)
+        End Sub
+        Public Function MyReader(conn As MySqlConnection, sql As String, Optional db As String = "") As MySqlDataReader
+            Return C.MyReader(conn, sql, db)
+        End Function
+        Public Sub TableCreate(conn As MySqlConnection, template As String, db As String, table As String)
+            C.TableCreate(conn, template, db, table)
+        End Sub
+        Public Sub TableCreate(conn As MySqlConnection, list As IEnumerable)
+            C.TableCreate(conn, list)
+        End Sub
+        Public Function Msg(text As Object, Optional buttons As MessageBoxButtons = MessageBoxButtons.OK, Optional icon As Integer = 1, Optional caption As String = "") As DialogResult
+            Return C.Msg(text, buttons, icon, caption)
+        End Function
+        Public Sub HanOn(ctl As Object)
+            C.HanOn(ctl)
+        End Sub
+        Public Sub HanOff(ctl As Object)
+            C.HanOff(ctl)
+        End Sub
+        Public Function SqlString(value As Object) As String
+            Return C.SqlString(value)
+        End Function
+        Public Function Clamp(Of T As IComparable(Of T))(value As T, min As T, max As T) As T
+            Return C.Clamp(value, min, max)
+        End Function
+        Public Function sFormat(value As Object, mask As String) As String
+            Return C.sFormat(value, mask)
+        End Function
+        Public Function Bstrim(code As Object, Optional mode As Integer = 0) As String
+            Return C.Bstrim(code, mode)
+        End Function
+        Public Function Dtrim(value As Object) As String
+            Return C.Dtrim(value)
+        End Function
+        Public Function ServerTimeSeek() As String
+            Return C.ServerTimeSeek()
+        End Function
+    End Module
+End Namespace
