@@ -57,7 +57,7 @@ Namespace AxXtremeSuiteControls
             MyBase.OnKeyPress(e)
             If e.Handled OrElse slots.Count = 0 OrElse Char.IsControl(e.KeyChar) Then Return
             e.Handled = True
-            If ReadOnly Then Return
+            If Me.ReadOnly Then Return
             Dim pos = SelectionStart
             Dim t = Text.Remove(pos, SelectionLength)
             ' put in the separators that come before the next input slot
