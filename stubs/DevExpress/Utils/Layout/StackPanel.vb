@@ -23,7 +23,12 @@ Namespace DevExpress.Utils.Layout
             End Get
             Set(value As StackPanelLayoutDirection)
                 dir = value
-                FlowDirection = CType(value, FlowDirection)
+                Select Case value
+                    Case StackPanelLayoutDirection.RightToLeft : FlowDirection = FlowDirection.RightToLeft
+                    Case StackPanelLayoutDirection.TopDown : FlowDirection = FlowDirection.TopDown
+                    Case StackPanelLayoutDirection.BottomUp : FlowDirection = FlowDirection.BottomUp
+                    Case Else : FlowDirection = FlowDirection.LeftToRight
+                End Select
             End Set
         End Property
 

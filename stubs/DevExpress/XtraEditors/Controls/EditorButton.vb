@@ -24,7 +24,7 @@ Namespace DevExpress.XtraEditors.Controls
                     Case ButtonPredefines.Plus : Return "+"
                     Case ButtonPredefines.Minus : Return "-"
                     Case ButtonPredefines.OK : Return "OK"
-                    Case Else : Return "…"
+                    Case Else : Return "..."
                 End Select
             End Get
         End Property
