@@ -1,5 +1,5 @@
 ' Stand-in for DevExpress.XtraEditors.ComboBoxEdit: a ComboBox whose EditValue is the chosen item (or the
-' typed text) and whose Properties hold its items and edit style.
+' typed text, Nothing when empty) and whose Properties hold its items and edit style.
 Imports DevExpress.XtraEditors.Repository
 
 Namespace DevExpress.XtraEditors
@@ -18,7 +18,7 @@ Namespace DevExpress.XtraEditors
         Public Property EditValue As Object
             Get
                 If SelectedIndex >= 0 Then Return SelectedItem
-                Return Text
+                Return If(Text = "", Nothing, Text)
             End Get
             Set(value As Object)
                 Dim i = If(value Is Nothing, -1, Items.IndexOf(value))
