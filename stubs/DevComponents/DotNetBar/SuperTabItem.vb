@@ -1,0 +1,17 @@
+' Stand-in for DevComponents.DotNetBar.SuperTabItem: a tab of a SuperTabStrip or SuperTabControl; its
+' AttachedControl is the page shown while it is selected.
+Namespace DevComponents.DotNetBar
+    Public Class SuperTabItem
+        Inherits BaseItem
+
+        Public Property AttachedControl As Control
+        Public Property TextAlignment As Nullable(Of eItemAlignment)
+        Friend Property Strip As TabItemStrip
+
+        Public ReadOnly Property IsSelected As Boolean
+            Get
+                Return Strip IsNot Nothing AndAlso Strip.SelectedTab Is Me
+            End Get
+        End Property
+    End Class
+End Namespace
