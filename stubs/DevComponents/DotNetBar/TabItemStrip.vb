@@ -6,6 +6,7 @@ Namespace DevComponents.DotNetBar
 
         Private mSelected As SuperTabItem
         Private pendingIndex As Integer = -1
+        Private pending As Boolean
 
         Public ReadOnly Tabs As New BaseItemCollection
         Public Event TabChanged(oldTab As SuperTabItem, newTab As SuperTabItem)
@@ -61,10 +62,8 @@ Namespace DevComponents.DotNetBar
             If mSelected?.AttachedControl IsNot Nothing Then mSelected.AttachedControl.BringToFront()
         End Sub
 
+        ' A change made inside a tab's click is applied after the click has finished.
         Private Sub Rebuild()
-            For Each t In TabItems
-                t.Strip = Me
-            Next
             If mSelected IsNot Nothing AndAlso Not Tabs.Contains(mSelected) Then mSelected = Nothing
             If mSelected Is Nothing Then
                 Dim t = TabItems
@@ -73,6 +72,21 @@ Namespace DevComponents.DotNetBar
                     ShowPages()
                 End If
             End If
+            If Not IsHandleCreated Then
+                DoRebuild()
+            ElseIf Not pending Then
+                pending = True
+                BeginInvoke(New MethodInvoker(Sub()
+                                                  pending = False
+                                                  DoRebuild()
+                                              End Sub))
+            End If
+        End Sub
+
+        Private Sub DoRebuild()
+            For Each t In TabItems
+                t.Strip = Me
+            Next
             SuspendLayout()
             Items.Clear()
             For Each it In Tabs
