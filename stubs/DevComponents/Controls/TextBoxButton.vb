@@ -2,13 +2,27 @@
 ' shown at the box's right edge while Visible is set.
 Namespace DevComponents.DotNetBar.Controls
     Public Class TextBoxButton
-        Friend ReadOnly Button As New System.Windows.Forms.Button With {.Dock = DockStyle.Right, .Width = 20,
+        Friend ReadOnly Button As New System.Windows.Forms.Button With {.Width = 20,
+            .Anchor = AnchorStyles.Top Or AnchorStyles.Right Or AnchorStyles.Bottom,
             .Visible = False, .TabStop = False, .FlatStyle = FlatStyle.Flat, .Cursor = Cursors.Default}
         Private mSymbol As String
 
         Friend Sub New(owner As Control)
             Button.FlatAppearance.BorderSize = 0
             owner.Controls.Add(Button)
+            AddHandler owner.Resize, Sub(s, e) Place()
+            Place()
+        End Sub
+
+        ' Sits at the right edge of the box; a second visible button goes to the left of the first.
+        Private Sub Place()
+            Dim o = Button.Parent
+            If o Is Nothing Then Return
+            Dim x = o.ClientSize.Width
+            For Each c As Control In o.Controls
+                If TypeOf c Is System.Windows.Forms.Button AndAlso c.Visible AndAlso o.Controls.IndexOf(c) < o.Controls.IndexOf(Button) Then x -= c.Width
+            Next
+            Button.SetBounds(x - Button.Width, 0, Button.Width, o.ClientSize.Height)
         End Sub
 
         Public Property Visible As Boolean
@@ -17,6 +31,7 @@ Namespace DevComponents.DotNetBar.Controls
             End Get
             Set(v As Boolean)
                 Button.Visible = v
+                Place()
             End Set
         End Property
 
@@ -27,6 +42,7 @@ Namespace DevComponents.DotNetBar.Controls
             Set(v As String)
                 Button.Text = v
                 If Not String.IsNullOrEmpty(v) Then Button.Width = Math.Max(20, TextRenderer.MeasureText(v, Button.Font).Width + 6)
+                Place()
             End Set
         End Property
 

@@ -13,6 +13,12 @@ Namespace DevComponents.DotNetBar
 
         Public ReadOnly Property Items As New BaseItemCollection
 
+        Protected Overrides ReadOnly Property DefaultSize As Size
+            Get
+                Return New Size(200, 28)
+            End Get
+        End Property
+
         ' A change made inside an item's click is applied after the click has finished.
         Private Sub RequestRebuild()
             If Not IsHandleCreated Then

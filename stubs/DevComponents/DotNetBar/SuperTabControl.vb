@@ -8,8 +8,8 @@ Namespace DevComponents.DotNetBar
 
         Public Sub New()
             SetStyle(ControlStyles.SupportsTransparentBackColor, True)
+            strip.Dock = DockStyle.Top
             Controls.Add(strip)
-            Padding = New Padding(0, strip.Height, 0, 0)
         End Sub
 
         Public Event SelectedTabChanged(sender As Object, e As SuperTabStripSelectedTabChangedEventArgs)
@@ -62,11 +62,17 @@ Namespace DevComponents.DotNetBar
             End Set
         End Property
 
-        Protected Overrides Sub OnLayout(e As LayoutEventArgs)
-            strip.SetBounds(0, 0, Width, strip.Height)
-            If Padding.Top <> strip.Height Then Padding = New Padding(0, strip.Height, 0, 0)
-            MyBase.OnLayout(e)
+        ' The strip stays last in Controls, so it is docked first and the pages fill the room below it.
+        Protected Overrides Sub OnControlAdded(e As ControlEventArgs)
+            MyBase.OnControlAdded(e)
+            If e.Control IsNot strip Then strip.SendToBack()
         End Sub
+
+        Protected Overrides ReadOnly Property DefaultSize As Size
+            Get
+                Return New Size(300, 200)
+            End Get
+        End Property
 
         Private Sub strip_TabChanged(oldTab As SuperTabItem, newTab As SuperTabItem) Handles strip.TabChanged
             RaiseEvent SelectedTabChanged(Me, New SuperTabStripSelectedTabChangedEventArgs(oldTab, newTab))

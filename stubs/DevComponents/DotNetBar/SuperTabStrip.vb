@@ -16,6 +16,12 @@ Namespace DevComponents.DotNetBar
         Public Event ItemClick As EventHandler
 
         Public ReadOnly Property BackgroundStyle As New ElementStyle
+
+        Protected Overrides ReadOnly Property DefaultSize As Size
+            Get
+                Return New Size(200, 28)
+            End Get
+        End Property
         Public ReadOnly Property ControlBox As New SuperTabControlBox
         Public Property ContainerControlProcessDialogKey As Boolean
         Public Property AutoSelectAttachedControl As Boolean

@@ -17,6 +17,12 @@ Namespace DevComponents.DotNetBar
         Public Event SelectedTabChanging(sender As Object, e As TabStripTabChangingEventArgs)
 
         Public ReadOnly Property Tabs As New TabItemCollection
+
+        Protected Overrides ReadOnly Property DefaultSize As Size
+            Get
+                Return New Size(200, 25)
+            End Get
+        End Property
         Public Property AutoHideSystemBox As Boolean
         Public Property AutoSelectAttachedControl As Boolean
         Public Property CanReorderTabs As Boolean
