@@ -26,7 +26,10 @@ fi
 sql() { mariadb --socket="$SOCK" -uroot "$@"; }
 sql -e "CREATE USER IF NOT EXISTS '$DB_USER'@'%'; CREATE USER IF NOT EXISTS '$DB_USER'@'localhost';
         GRANT ALL ON *.* TO '$DB_USER'@'%'; GRANT ALL ON *.* TO '$DB_USER'@'localhost';"
+# The shared database $1 (WSREC.DBDir) and the site database ${1}01 (WSREC.JinryoDir & saup "01") get the same tables.
 load_db() {
-  sql -e "DROP DATABASE IF EXISTS \`$1\`; CREATE DATABASE \`$1\` CHARACTER SET utf8mb4;"
-  sql "$1" < "$ROOT/db/schema.sql"
+  for d in "$1" "${1}01"; do
+    sql -e "DROP DATABASE IF EXISTS \`$d\`; CREATE DATABASE \`$d\` CHARACTER SET utf8mb4;"
+    sql "$d" < "$ROOT/db/schema.sql"
+  done
 }

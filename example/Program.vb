@@ -25,6 +25,8 @@ Public Module Program
             .CharacterSet = "utf8mb4", .AllowUserVariables = True, .ConvertZeroDateTime = True}
         DbConnection = New MySqlConnection(cs.ConnectionString)
         WSREC.DBDir = cs.Database
+        WSREC.JinryoDir = cs.Database
+        WSREC.MisDir = cs.Database
     End Sub
 
     <STAThread>

@@ -11,6 +11,8 @@ Public Module Db
             .CharacterSet = "utf8mb4", .AllowUserVariables = True, .ConvertZeroDateTime = True}
         DbConnection = New MySqlConnection(cs.ConnectionString)
         WSREC.DBDir = cs.Database
+        WSREC.JinryoDir = cs.Database
+        WSREC.MisDir = cs.Database
     End Sub
 
     ''' <summary>Runs SQL that sets up a test's own rows.</summary>
