@@ -103,4 +103,18 @@ AND cl_jinchal = @jinchal "
     Public Function DeleteMonth(saup As String, weibgu As String, yuhyung As String, jinchal As String)
         Return DeleteBase(DeleteKind.Month, New DelDto With {.Saup = saup, .Weibgu = weibgu, .Yuhyung = yuhyung, .Jinchal = jinchal})
     End Function
+
+    ''' <summary>True when the chuna order (visit jrAuto, order jyAuto) has already been submitted.</summary>
+    Public Shared Function IsSubmit(jrAuto As Long, jyAuto As Long, saup As String, ymd As String) As Boolean
+        If UCase(modCommon.WSREC.UseChuna) <> "Y" Or BaseListData.연동관련.한방추나요법 = False Then Return False
+        Dim query As String = "
+SELECT 1 FROM chunalist 
+WHERE cl_jrauto = @jrAuto 
+AND cl_jyauto = @jyAuto 
+AND cl_saup = @saup 
+AND cl_ymd = @ymd 
+AND cl_status = '1' 
+AND cl_dc <> '1' "
+        Return modCommon.DpQuery(Of Integer)(DbConnection, query, New With {jrAuto, jyAuto, saup, ymd}, WSREC.DBDir).Any()
+    End Function
 End Class

@@ -131,7 +131,7 @@ Public Class DoctorOrderPrint
 
         ' Basic and PRN orders are included only for the All print type, and always come before
         ' the prescription groups.
-        If PrintType = DoctorOrderPrintType.All Then
+        If PrintType = DoctorOrderPrintType.전체출력 Then
             Dim jisiOrders As List(Of String) = jyRepo.GetJisiOrders(JR.Saup, JR.Chart, Ymd, JR.Weibgu, JR.Yuhyung)
             If jisiOrders.Count > 0 Then
                 Dim Gubun As String = "KIBON"

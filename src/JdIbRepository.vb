@@ -143,8 +143,8 @@ LEFT OUTER JOIN ich ON it_chart = ch_chart and it_ibymd = ch_ibymd and  it_auto 
 
         ' These conditions are appended before WHERE, so they become part of the ich ON
         ' clause. The saup and kwamok limits are dropped only when the all-patients option is
-        ' on, the page counts as IsJinryo, and the state is not 진료중.
-        If (BaseListR.진료실.입원전체탭전체환자조회 = False OrElse IsJinryo = False OrElse state = JinryoState.진료중) Then
+        ' on, the page counts as IsJinryo, and the state is not 진료.
+        If (BaseListR.진료실.입원전체탭전체환자조회 = False OrElse IsJinryo = False OrElse state = JinryoState.진료) Then
             result &= String.Format(vbCrLf & "AND ch_saup = '{0}' 
 AND ch_kwamok {1}'80' ", EscapeSql(_saup), If(_hanbang, ">=", "<"))
         End If
@@ -167,9 +167,9 @@ AND ch_endymd LIKE '{0}%'", Microsoft.VisualBasic.Left(ymd, 6))
       OR ( it_gubun = '2' AND it_ibymd <= '{3}' AND ch_startymd <= '{4}' AND  ch_endymd >= '{5}' )) ", ymd, ymd, ymd, ymd, ymd, ymd)
         End If
 
-        ' Narrows 진료중 to the attending code held in characters 10-11 of BscodeJinchal. An
+        ' Narrows 진료 to the attending code held in characters 10-11 of BscodeJinchal. An
         ' empty _jinchal leaves the list unfiltered.
-        If state = JinryoState.진료중 AndAlso _jinchal <> "" Then
+        If state = JinryoState.진료 AndAlso _jinchal <> "" Then
             result &= String.Format("  
 HAVING SUBSTRING(BscodeJinchal, 10, 2) = '{0}' ", EscapeSql(_jinchal))
         End If
