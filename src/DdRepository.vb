@@ -204,6 +204,10 @@ AND dd_jinchal = '{SqlStr(JC.Jinchal, 0)}' "
     End Class
 
 
+    Public Interface ICommit
+        Sub Commit()
+    End Interface
+
     Public Interface IExecutor
         Inherits ICommit
         Sub AddValues(dd As DdModel)

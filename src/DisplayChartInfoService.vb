@@ -282,7 +282,7 @@ Public Class DisplayChartInfoService
         ' the end.
         _view.SetSpreadSuspendLayout(True)
         ' Weibgu "1" runs the chart steps; any other value shows only tablet registration.
-        If _view.Weibgu = "1" Then
+        If _view.ClinicDistrict = "1" Then
             FixedForm()
             ' The CONSULT sheet gets fixed forms and patient states only.
             If _view.ActiveSheetName <> "CONSULT" Then

@@ -249,4 +249,33 @@ WHERE jy_auto = {jyAuto} "
             Return Nothing
         End Using
     End Function
+
+    ''' <summary>True when someone other than the user wrote a live order of the visit on the day.</summary>
+    Public Shared Function IsDifferentIdExistsOnDay(user As cspVarSetup.clsVarSetup.userRecord, saup As String, ymd As String, chart As String,
+                                                    weibgu As String, yuhyung As String, jinchal As String) As Boolean
+        Dim tableName As String = $"jy{Left(ymd, 6)}"
+        Dim database As String = WSREC.JinryoDir & saup
+        If TableManagement.Instance.Exists(database, tableName) = False Then Return False
+        Dim sql = $"
+SELECT 1 FROM {tableName}
+WHERE jy_saup = @saup AND jy_chart = @chart AND jy_weibgu = @weibgu AND jy_yuhyung = @yuhyung
+AND jy_jinchal = @jinchal AND jy_ymd = @ymd AND jy_username <> @id AND jy_dc <> '1' "
+        Return DpQuery(Of Integer)(DbConnection, sql, New With {saup, chart, weibgu, yuhyung, jinchal, ymd, .id = user.ID}, database).Any()
+    End Function
+
+    ''' <summary>True when an order of the visit on the day is already reported to the narcotics (NIMS) system.</summary>
+    Public Shared Function IsNimsReportCompletedOnDay(saup As String, ymd As String, chart As String, weibgu As String,
+                                                      yuhyung As String, jinchal As String) As Boolean
+        Dim sql = "
+SELECT 1 FROM nimsreport
+WHERE nr_saup = @saup AND nr_chart = @chart AND nr_weibgu = @weibgu AND nr_yuhyung = @yuhyung
+AND nr_jinchal = @jinchal AND nr_ymd = @ymd AND nr_status = '1' "
+        Return DpQuery(Of Integer)(DbConnection, sql, New With {saup, chart, weibgu, yuhyung, jinchal, ymd}, WSREC.DBDir).Any()
+    End Function
+
+    ''' <summary>True when the order jyAuto is already reported to the narcotics (NIMS) system.</summary>
+    Public Shared Function IsNimsReportCompleted(saup As String, ymd As String, jyAuto As Double) As Boolean
+        Dim sql = "SELECT 1 FROM nimsreport WHERE nr_saup = @saup AND nr_ymd = @ymd AND nr_jyauto = @jyAuto AND nr_status = '1' "
+        Return DpQuery(Of Integer)(DbConnection, sql, New With {saup, ymd, jyAuto}, WSREC.DBDir).Any()
+    End Function
 End Class

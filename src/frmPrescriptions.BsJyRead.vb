@@ -177,9 +177,9 @@ Partial Public Class frmPrescriptions
                             Dim itemJyContext As New OrderIndexSetter(Nothing)
 
                             itemJyContext.RowState = itemContext
-                            Dim itemJr = row.Item.Jr
-                            Dim itemJy = row.Item.Jy
-                            Dim itemYs = row.Item.Ys
+                            Dim itemJr = row.Item.TreatmentRecord
+                            Dim itemJy = row.Item.TreatmentItem
+                            Dim itemYs = row.Item.ClaimRecord
                             Dim itemReduced = row.Item.JyReduce
 
                             ' The Etc-based assignments below run after mapping, so they win over
