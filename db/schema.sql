@@ -8,3 +8,43 @@ CREATE TABLE yb (
   yb_mcode VARCHAR(20),
   yb_chasu VARCHAR(10)
 );
+
+-- modDataSeek / modEMRWardRecord (and the note, chuna and order checks of the repositories)
+CREATE TABLE IF NOT EXISTS it (
+  it_auto INT AUTO_INCREMENT PRIMARY KEY, it_chart VARCHAR(20), it_ibymd VARCHAR(8), it_teymd VARCHAR(8) DEFAULT '',
+  it_bscode VARCHAR(10), it_jinchal VARCHAR(10), it_dc VARCHAR(1) DEFAULT '0'
+);
+CREATE TABLE IF NOT EXISTS gd09 (
+  gd_auto INT AUTO_INCREMENT PRIMARY KEY, gd_jrauto DOUBLE, gd_saup VARCHAR(4), gd_weibgu VARCHAR(1), gd_chart VARCHAR(20),
+  gd_yuhyung VARCHAR(4), gd_jinchal VARCHAR(10), gd_ymd VARCHAR(8), gd_time VARCHAR(6), gd_gubun VARCHAR(2),
+  gd_sebugubun VARCHAR(4), gd_chk VARCHAR(1), gd_suname VARCHAR(40), gd_birthday VARCHAR(8), gd_sex VARCHAR(1),
+  gd_nai VARCHAR(4), gd_bscode VARCHAR(10), gd_okchk VARCHAR(1), gd_username VARCHAR(20), gd_dc VARCHAR(1) DEFAULT '0',
+  gd_indate VARCHAR(14)
+);
+CREATE TABLE IF NOT EXISTS breport (bre_auto INT AUTO_INCREMENT PRIMARY KEY, bre_ymd VARCHAR(8), bre_num VARCHAR(20) DEFAULT '');
+CREATE TABLE IF NOT EXISTS kgs (
+  gs_code VARCHAR(20), gs_subcode VARCHAR(20), gs_malehigh VARCHAR(10), gs_malelow VARCHAR(10),
+  gs_femalehigh VARCHAR(10), gs_femalelow VARCHAR(10), gs_childhigh VARCHAR(10), gs_childlow VARCHAR(10)
+);
+CREATE TABLE IF NOT EXISTS hhy (hy_code VARCHAR(20), hy_myung VARCHAR(100), hy_index VARCHAR(4));
+CREATE TABLE IF NOT EXISTS kt (kt_code VARCHAR(10), kt_myung VARCHAR(100), kt_kita VARCHAR(40), kt_username VARCHAR(20));
+CREATE TABLE IF NOT EXISTS ns (
+  ns_auto INT AUTO_INCREMENT PRIMARY KEY, ns_saup VARCHAR(4), ns_chart VARCHAR(20), ns_ibymd VARCHAR(8), ns_ymd VARCHAR(8),
+  ns_dup INT DEFAULT 0, ns_time VARCHAR(6), ns_teymd VARCHAR(8), ns_weymd VARCHAR(8), ns_yuhyung VARCHAR(4),
+  ns_bscode VARCHAR(10), ns_jinchal VARCHAR(10), ns_suname VARCHAR(40), ns_nurse VARCHAR(40), ns_neyong1 TEXT,
+  ns_neyong2 TEXT, ns_username VARCHAR(20), ns_ntpsauto DOUBLE DEFAULT 0, ns_etc4 VARCHAR(10), ns_dc VARCHAR(1) DEFAULT '0',
+  ns_shift VARCHAR(2)
+);
+CREATE TABLE IF NOT EXISTS emrsign (
+  es_auto INT AUTO_INCREMENT PRIMARY KEY, es_userid VARCHAR(20), es_program VARCHAR(40), es_ymd VARCHAR(8),
+  es_jinchal VARCHAR(10), es_signtext VARCHAR(200), es_indate VARCHAR(14)
+);
+CREATE TABLE IF NOT EXISTS nimsreport (
+  nr_saup VARCHAR(4), nr_chart VARCHAR(20), nr_weibgu VARCHAR(1), nr_yuhyung VARCHAR(4), nr_jinchal VARCHAR(10),
+  nr_ymd VARCHAR(8), nr_jyauto DOUBLE, nr_status VARCHAR(1)
+);
+CREATE TABLE IF NOT EXISTS chunalist (
+  cl_jrauto DOUBLE, cl_jyauto DOUBLE, cl_saup VARCHAR(4), cl_weibgu VARCHAR(1), cl_chart VARCHAR(20), cl_yuhyung VARCHAR(4),
+  cl_jinchal VARCHAR(10), cl_ymd VARCHAR(8), cl_status VARCHAR(1), cl_dc VARCHAR(1) DEFAULT '0', cl_dcuser VARCHAR(20),
+  cl_dcdate VARCHAR(14)
+);
