@@ -2,6 +2,6 @@
 Namespace cspModCommon
 
     Public Interface IKichoGumsaListener
-        Sub LoadData(tJR As Object) ' the caller passes a cspCalculateStructure jrRecord: to be typed so once that record is in
+        Sub LoadData(tJR As cspCalculateStructure.clsCalculateStructure.jrRecord)
     End Interface
 End Namespace

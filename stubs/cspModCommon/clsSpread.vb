@@ -1,0 +1,78 @@
+' Stand-in for the maker's cspModCommon.clsSpread: helpers for FarPoint sheets: a combo cell built from columns and rows, keeping the active row over a refresh, and marking patients who share a name.
+Imports FarPoint.Win.Spread
+Namespace cspModCommon
+    Public Class clsSpread
+        ''' <summary>A drop-down cell listing rows of one or more columns (each row shown as its texts joined).</summary>
+        Public Class GcComboCellController
+            Private ReadOnly _columns As New List(Of (Header As String, Width As Integer))
+            Private ReadOnly _rows As New List(Of Object())
+            Public ReadOnly Property DropDownWidth As Integer
+            Public ReadOnly Property DropDownHeight As Integer
+            Public Sub New(dropDownWidth As Integer, dropDownHeight As Integer, x As Integer, y As Integer)
+                Me.DropDownWidth = dropDownWidth
+                Me.DropDownHeight = dropDownHeight
+            End Sub
+            Public Sub ColumnAdd(header As String, width As Integer)
+                _columns.Add((header, width))
+            End Sub
+            ''' <summary>Puts a one-text row at index.</summary>
+            Public Sub ColumnInsert(index As Integer, text As String)
+                _rows.Insert(Math.Max(0, Math.Min(index, _rows.Count)), New Object() {text})
+            End Sub
+            Public Sub ItemsAdd(values As Object())
+                _rows.Add(values)
+            End Sub
+            ''' <summary>The cell type to give a cell; its items are the rows.</summary>
+            Public ReadOnly Property gcComboCellType As CellType.ComboBoxCellType
+                Get
+                    Return New CellType.ComboBoxCellType With {
+                        .Items = _rows.Select(Function(r) String.Join("   ", r.Select(Function(v) CStr(If(v, ""))))).ToArray()}
+                End Get
+            End Property
+        End Class
+
+        ''' <summary>Keeps a sheet's active row (found again by the text of a key column) over a reload.</summary>
+        Public Class Remember
+            Private ReadOnly _sheet As SheetView
+            Private ReadOnly _keyColumn As Integer
+            Private ReadOnly _keepColumn As Boolean
+            Private _key As String
+            Private _row, _col As Integer
+            Public Sub New(sheet As SheetView, keyColumn As Integer, keepColumn As Boolean)
+                _sheet = sheet : _keyColumn = keyColumn : _keepColumn = keepColumn
+            End Sub
+            ''' <summary>True notes the active row; False makes the row with the noted key (or the same index) active again.</summary>
+            Public Sub FixRows(save As Boolean)
+                If _sheet Is Nothing Then Return
+                If save Then
+                    _row = _sheet.ActiveRowIndex : _col = _sheet.ActiveColumnIndex
+                    _key = If(_row >= 0 AndAlso _row < _sheet.RowCount, _sheet.Cells(_row, _keyColumn).Text, Nothing)
+                    Return
+                End If
+                If _sheet.RowCount = 0 OrElse _key Is Nothing Then Return
+                Dim found = Enumerable.Range(0, _sheet.RowCount).Where(Function(r) _sheet.Cells(r, _keyColumn).Text = _key).DefaultIfEmpty(-1).First()
+                If found < 0 Then found = Math.Min(_row, _sheet.RowCount - 1)
+                _sheet.SetActiveCell(found, If(_keepColumn, _col, 0))
+            End Sub
+        End Class
+
+        ''' <summary>Marks the names of a sheet's name column that more than one row shares (동명이인).</summary>
+        Public Class 동명이인
+            Public Const Mark As String = "*"
+            Private ReadOnly _sheet As SheetView
+            Private ReadOnly _column As Integer
+            Public Sub New(sheet As SheetView, nameColumn As Integer)
+                _sheet = sheet : _column = nameColumn
+            End Sub
+            Public Sub SetText()
+                If _sheet Is Nothing OrElse _column < 0 Then Return
+                Dim names = Enumerable.Range(0, _sheet.RowCount).Select(Function(r) (Row:=r, Name:=Trim(_sheet.Cells(r, _column).Text).TrimEnd(Mark(0)))).ToList()
+                For Each g In names.Where(Function(n) n.Name <> "").GroupBy(Function(n) n.Name).Where(Function(x) x.Count() > 1)
+                    For Each n In g
+                        _sheet.Cells(n.Row, _column).Value = n.Name & Mark
+                    Next
+                Next
+            End Sub
+        End Class
+    End Class
+End Namespace
