@@ -78,3 +78,13 @@ CREATE TABLE IF NOT EXISTS chunalist (
 -- P12 order side panels and dialogs ----------------------------------------------------------------------------
 
 -- clsComPublic -------------------------------------------------------------------------------------------------
+
+-- cspModCommon stand-in: settings
+CREATE TABLE IF NOT EXISTS baselist (
+  bl_auto INT AUTO_INCREMENT PRIMARY KEY,
+  bl_gubun VARCHAR(50) NOT NULL DEFAULT '',
+  bl_code VARCHAR(100) NOT NULL DEFAULT '',
+  bl_myung TEXT,
+  bl_etc1 VARCHAR(255) NOT NULL DEFAULT '',
+  bl_etc2 VARCHAR(255) NOT NULL DEFAULT ''
+);

@@ -1,0 +1,10 @@
+' Stand-in for the maker's cspModCommon.SettingsInt: named number settings of the baselist table (group Settings; 0 when no row).
+Namespace cspModCommon
+    Public Class SettingsInt
+        Public Shared ReadOnly Property OutNursingStation As Integer
+            Get
+                Return CInt(Val(SettingsText.Read(NameOf(OutNursingStation))))
+            End Get
+        End Property
+    End Class
+End Namespace
