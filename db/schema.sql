@@ -11,6 +11,20 @@
 CREATE TABLE IF NOT EXISTS yb (yb_chart VARCHAR(20));
 ALTER TABLE yb ADD COLUMN IF NOT EXISTS yb_ymd VARCHAR(8), ADD COLUMN IF NOT EXISTS yb_mcode VARCHAR(20),
   ADD COLUMN IF NOT EXISTS yb_chasu VARCHAR(10);
+-- users, patients and the visit template (jr + yyyyMM in the site database) that the host reads
+CREATE TABLE IF NOT EXISTS member (user_id VARCHAR(20));
+ALTER TABLE member ADD COLUMN IF NOT EXISTS user_name VARCHAR(40), ADD COLUMN IF NOT EXISTS user_bu VARCHAR(4),
+  ADD COLUMN IF NOT EXISTS user_jinchal VARCHAR(10), ADD COLUMN IF NOT EXISTS user_jungji VARCHAR(8) DEFAULT '';
+CREATE TABLE IF NOT EXISTS wj (wj_chart VARCHAR(20));
+ALTER TABLE wj ADD COLUMN IF NOT EXISTS wj_suname VARCHAR(40), ADD COLUMN IF NOT EXISTS wj_jumin VARCHAR(14),
+  ADD COLUMN IF NOT EXISTS wj_birthday VARCHAR(8), ADD COLUMN IF NOT EXISTS wj_sex VARCHAR(1),
+  ADD COLUMN IF NOT EXISTS wj_tel VARCHAR(20), ADD COLUMN IF NOT EXISTS wj_hptel VARCHAR(20);
+CREATE TABLE IF NOT EXISTS jr (jr_auto INT AUTO_INCREMENT PRIMARY KEY);
+ALTER TABLE jr ADD COLUMN IF NOT EXISTS jr_saup VARCHAR(4), ADD COLUMN IF NOT EXISTS jr_chart VARCHAR(20),
+  ADD COLUMN IF NOT EXISTS jr_ymd VARCHAR(8), ADD COLUMN IF NOT EXISTS jr_weibgu VARCHAR(1),
+  ADD COLUMN IF NOT EXISTS jr_yuhyung VARCHAR(4), ADD COLUMN IF NOT EXISTS jr_jinchal VARCHAR(10),
+  ADD COLUMN IF NOT EXISTS jr_suname VARCHAR(40), ADD COLUMN IF NOT EXISTS jr_chojae VARCHAR(2),
+  ADD COLUMN IF NOT EXISTS jr_dc VARCHAR(1) DEFAULT '0';
 
 -- shared code (modDataSeek, modEMRWardRecord, stand-ins) -------------------------------------------------------
 -- modDataSeek / modEMRWardRecord (and the note, chuna and order checks of the repositories)

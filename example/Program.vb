@@ -7,10 +7,49 @@ Imports cspModCommon
 ''' named on the command line (SCREEN [CHART] [DATE]). With no argument it lists the screens it can open.
 ''' </summary>
 Public Module Program
-    ''' <summary>The screens this start opens, one line a screen.</summary>
-    Private ReadOnly Screens As New SortedDictionary(Of String, Func(Of Form))(StringComparer.OrdinalIgnoreCase) From {
-        {"FrmSplash", Function() New ComPublic.FrmSplash With {.Public_Main = MainWindow}}
-    }
+    ''' <summary>The screens this start opens: each makes its window the way the host opens it.</summary>
+    Private ReadOnly Screens As New SortedDictionary(Of String, Func(Of Form))(StringComparer.OrdinalIgnoreCase)
+
+    ''' <summary>One line a screen, in the block of its part.</summary>
+    Private Sub RegisterScreens()
+        ' common
+        Screens("FrmSplash") = Function() New ComPublic.FrmSplash With {.Public_Main = MainWindow}
+
+        ' P1 prescription entry
+
+        ' P2 diagnoses and claim notes
+
+        ' P3 patient list and visit calendar
+
+        ' P4 herbal decoction and auto-insurance herbal
+
+        ' P5 code search and pickers
+
+        ' P6 doctor notes and charts
+
+        ' P7 nursing notes
+
+        ' P8 vitals and nursing flowsheets
+
+        ' P9 treatment, medication and meals
+
+        ' P10 support-department results and radiology reading
+
+        ' P11 duty log and other tools
+
+        ' P12 order side panels and dialogs
+
+        ' clsComPublic calls
+
+    End Sub
+
+    ''' <summary>Shows a user control docked in a plain Form, as the host's tab would hold it.</summary>
+    Public Function Docked(control As Control, Optional title As String = Nothing) As Form
+        Dim f As New Form With {.Text = If(title, control.GetType().Name), .Size = New Size(1300, 850)}
+        control.Dock = DockStyle.Fill
+        f.Controls.Add(control)
+        Return f
+    End Function
 
     Public MainWindow As MainForm
     Public Chart As String = ""
@@ -32,6 +71,7 @@ Public Module Program
     <STAThread>
     Public Sub Main(args As String())
         Application.EnableVisualStyles()
+        RegisterScreens()
         If args.Length = 0 OrElse Not Screens.ContainsKey(args(0)) Then
             Console.WriteLine("usage: start.sh SCREEN [CHART] [DATE]" & vbLf & "screens:")
             For Each k In Screens.Keys
@@ -43,9 +83,10 @@ Public Module Program
         If args.Length > 2 Then Ymd = args(2)
         Connect()
         MainWindow = New MainForm
+        MainWindow.LoadPatient(ConfigurationManager.AppSettings("userid"), Chart, Ymd)
         MainWindow.Show()
         Dim screen = Screens(args(0))()
-        If TypeOf screen Is Form Then screen.Show(MainWindow)
+        If screen IsNot Nothing AndAlso Not screen.IsDisposed AndAlso Not screen.Visible Then screen.Show(MainWindow)
         Application.Run(MainWindow)
     End Sub
 End Module
