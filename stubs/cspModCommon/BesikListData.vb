@@ -7,10 +7,14 @@ Namespace cspModCommon
             Return GetList(fields, where).FirstOrDefault()
         End Function
         Public Shared Function GetList(fields As String, where As String) As List(Of BesikListModel)
-            Dim result As New List(Of BesikListModel)
+            Return GetList(Of BesikListModel)(fields, where)
+        End Function
+        ''' <summary>The rows as models of type T.</summary>
+        Public Shared Function GetList(Of T As {BesikListModel, New})(fields As String, where As String) As List(Of T)
+            Dim result As New List(Of T)
             Using r = modCommon.MyReader(modCommon.DbConnection, $"SELECT {fields} FROM besiklist WHERE 1=1 {where}", modCommon.WSREC.DBDir)
                 While r.Read()
-                    Dim m As New BesikListModel
+                    Dim m As New T
                     m.Fill(r)
                     result.Add(m)
                 End While

@@ -1,5 +1,6 @@
-' Stand-in for the maker's cspModCommon.inputModel: a row of the input (입력 항목) table: a header or body row with its var1..varN values.
+' Stand-in for the maker's cspModCommon.modCommon.inputModel (reached through Imports cspModCommon or cspModCommon.modCommon): a row of the input (입력 항목) table: a header or body row with its var1..varN values.
 Namespace cspModCommon
+    Partial Public Module modCommon
     Public Class inputModel
         Inherits ModelBase
         Public Const VarCount As Integer = 30
@@ -26,4 +27,5 @@ Namespace cspModCommon
             Next
         End Sub
     End Class
+    End Module
 End Namespace
