@@ -65,5 +65,36 @@ Namespace pelnodexModCommon
         Public Function ServerTimeSeek() As String
             Return C.ServerTimeSeek()
         End Function
+        Public Function SqlStr(value As Object, Optional mode As Integer = 0) As String
+            Return C.SqlStr(value, mode)
+        End Function
+        Public Function GetStr(value As Object, Optional mode As Integer = 0) As String
+            Return C.GetStr(value, mode)
+        End Function
+        Public Function GetStrNew(value As Object, Optional mode As Integer = 0) As String
+            Return C.GetStrNew(value, mode)
+        End Function
+        Public Function getDate(value As Object, Optional fallback As Date = Nothing) As Date
+            Return C.getDate(value, fallback)
+        End Function
+        Public Function RoundD(value As Double, digits As Integer, Optional roundUp As Boolean = False, Optional mode As String = "") As Double
+            Return C.RoundD(value, digits, roundUp, mode)
+        End Function
+        Public Function NumFormat(value As Object) As String
+            Return C.NumFormat(value)
+        End Function
+        Public Function DpExecute(conn As MySqlConnection, sql As String, Optional param As Object = Nothing, Optional db As String = "") As Integer
+            Return C.DpExecute(conn, sql, param, db)
+        End Function
+        Public Function Transaction(conn As MySqlConnection, work As Func(Of Boolean)) As Boolean
+            Return C.Transaction(conn, work)
+        End Function
+        Public Function Transaction(conn As MySqlConnection, work As Action) As Boolean
+            Return C.Transaction(conn, work)
+        End Function
+        Public Sub SetGrid(panel As DevComponents.DotNetBar.SuperGrid.GridPanel, index As Integer, width As Integer, header As String,
+                           alignment As DevComponents.DotNetBar.SuperGrid.Style.Alignment, editorKind As String, format As String, [readOnly] As Boolean)
+            C.SetGrid(panel, index, width, header, alignment, editorKind, format, [readOnly])
+        End Sub
     End Module
 End Namespace

@@ -1,0 +1,54 @@
+' Stand-ins for the maker's pelnodexModCommon enums: the twins of cspModCommon.SaveLogKind and RequestKind (the same values).
+Namespace pelnodexModCommon
+    Public Enum SaveLogKind
+        None = cspModCommon.SaveLogKind.None
+        DefaultValue = cspModCommon.SaveLogKind.DefaultValue
+        Insert = cspModCommon.SaveLogKind.Insert
+        Save = cspModCommon.SaveLogKind.Save
+        저장 = cspModCommon.SaveLogKind.저장
+        신규 = cspModCommon.SaveLogKind.신규
+        입력 = cspModCommon.SaveLogKind.입력
+        Update = cspModCommon.SaveLogKind.Update
+        Modify = cspModCommon.SaveLogKind.Modify
+        수정 = cspModCommon.SaveLogKind.수정
+        변경 = cspModCommon.SaveLogKind.변경
+        U = cspModCommon.SaveLogKind.U
+        Delete = cspModCommon.SaveLogKind.Delete
+        삭제 = cspModCommon.SaveLogKind.삭제
+        D = cspModCommon.SaveLogKind.D
+        ActingSave = cspModCommon.SaveLogKind.ActingSave
+        CertTimeModify = cspModCommon.SaveLogKind.CertTimeModify
+        CertNSSave = cspModCommon.SaveLogKind.CertNSSave
+        CertNSModify = cspModCommon.SaveLogKind.CertNSModify
+        v4 = cspModCommon.SaveLogKind.v4
+        v5 = cspModCommon.SaveLogKind.v5
+        One = cspModCommon.SaveLogKind.One
+        Trim = cspModCommon.SaveLogKind.Trim
+        TorT = cspModCommon.SaveLogKind.TorT
+        plan = cspModCommon.SaveLogKind.plan
+        간호관리기록 = cspModCommon.SaveLogKind.간호관리기록
+        간호관리기록U = cspModCommon.SaveLogKind.간호관리기록U
+        간호관리기록D = cspModCommon.SaveLogKind.간호관리기록D
+        BesikList_Insert = cspModCommon.SaveLogKind.BesikList_Insert
+        BesikList_Update = cspModCommon.SaveLogKind.BesikList_Update
+        BesikList_Delete = cspModCommon.SaveLogKind.BesikList_Delete
+        WJCHAMGO_SAVE = cspModCommon.SaveLogKind.WJCHAMGO_SAVE
+        SLK_ONLY = cspModCommon.SaveLogKind.SLK_ONLY
+        SLK_SIGN = cspModCommon.SaveLogKind.SLK_SIGN
+        SLK_AFTER = cspModCommon.SaveLogKind.SLK_AFTER
+        SLK_CERT = cspModCommon.SaveLogKind.SLK_CERT
+    End Enum
+    Public Enum RequestKind
+        RQK_n = cspModCommon.RequestKind.RQK_n
+        Chart = cspModCommon.RequestKind.Chart
+        처방 = cspModCommon.RequestKind.처방
+        경과기록 = cspModCommon.RequestKind.경과기록
+        간호기록지 = cspModCommon.RequestKind.간호기록지
+        FirstChart = cspModCommon.RequestKind.FirstChart
+        EmrV4 = cspModCommon.RequestKind.EmrV4
+        OTC = cspModCommon.RequestKind.OTC
+        수정 = cspModCommon.RequestKind.수정
+        판독전송 = cspModCommon.RequestKind.판독전송
+        vs = cspModCommon.RequestKind.vs
+    End Enum
+End Namespace
