@@ -131,3 +131,4 @@ CREATE TABLE IF NOT EXISTS jrinfo (
   jri_jrtable VARCHAR(20), jri_jytable VARCHAR(20), jri_time DATETIME,
   PRIMARY KEY (jri_saup, jri_weibgu, jri_chart, jri_yuhyung, jri_jinchal, jri_ymd)
 );
+CREATE TABLE IF NOT EXISTS yeolram (yr_auto INT AUTO_INCREMENT PRIMARY KEY, yr_user VARCHAR(20), yr_chart VARCHAR(20), yr_time DATETIME, yr_ok VARCHAR(1) DEFAULT '0');

@@ -15,7 +15,7 @@ Namespace cspModCommon
         End Function
 
         ''' <summary>bl_myung of the baselist row of group/code ("" when none).</summary>
-        Private Function BaseListValue(group As String, code As String) As String
+        Friend Function BaseListValue(group As String, code As String) As String
             Return SeekScalar("SELECT bl_myung FROM baselist WHERE bl_gubun = @g AND bl_code = @c LIMIT 1", New With {.g = group, .c = code})
         End Function
 
