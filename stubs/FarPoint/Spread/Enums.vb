@@ -78,6 +78,7 @@ Namespace FarPoint.Win.Spread
     End Enum
 
     Public Enum PrintHeader
+        UseDefault
         Inherit
         Show
         Hide
