@@ -4,7 +4,7 @@
 Imports System.IO
 
 Namespace cspModComSpread
-    Public Module modComSpread
+    Partial Public Module modComSpread
         ''' <summary>The cell of a row in the column whose label is given.</summary>
         Public Function CellX(sheet As Object, row As Integer, label As String) As Object
             Return sheet.Cells(row, sheet.Columns(label).Index)

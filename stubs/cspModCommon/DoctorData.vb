@@ -35,6 +35,16 @@ Namespace cspModCommon
             Private _fields As String = "*"
             Private _where As String = ""
             Private _rows As New List(Of (Row As DataRow, Model As DoctorModel))
+            Public Sub New()
+            End Sub
+            ''' <summary>Reads the doctors at once: those in office today, or all of them (PresentNParent).</summary>
+            Public Sub New(kind As DoctorFindType)
+                SetList(If(kind = DoctorFindType.Present, GetWhereSql_Present(), ""))
+            End Sub
+            Private Shared Function GetWhereSql_Present() As String
+                Dim y = Date.Today.ToString("yyyyMMdd")
+                Return $" AND doctor_ymd <= '{y}' AND (doctor_jungji = '' OR doctor_jungji >= '{y}') "
+            End Function
             Public Sub SetFromQuery(fields As String)
                 _fields = fields
             End Sub

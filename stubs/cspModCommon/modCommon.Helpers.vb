@@ -105,6 +105,7 @@ Namespace cspModCommon
             Return ReadString(value)
         End Function
         ''' <summary>The element at index, or the type's default when the array is short.</summary>
+        <Runtime.CompilerServices.Extension>
         Public Function [Get](Of T)(items As IList(Of T), index As Integer) As T
             If items Is Nothing OrElse index < 0 OrElse index >= items.Count Then Return Nothing
             Return items(index)

@@ -14,5 +14,9 @@ Namespace FarPoint.Win.Spread.CellType
         Public Overrides Function FormatValue(value As Object) As String
             Return ""
         End Function
+
+        ''' <summary>It holds nothing to release.</summary>
+        Public Sub Dispose()
+        End Sub
     End Class
 End Namespace

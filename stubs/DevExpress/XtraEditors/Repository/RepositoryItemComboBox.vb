@@ -7,7 +7,7 @@ Namespace DevExpress.XtraEditors.Repository
         Inherits RepositoryItemButtonEdit
 
         Private style As TextEditStyles
-        Private ReadOnly ownItems As ComboBox.ObjectCollection
+        Private ReadOnly ownItems As ComboBoxItemCollection
 
         Public Sub New()
             Me.New(New ComboBox)
@@ -15,10 +15,10 @@ Namespace DevExpress.XtraEditors.Repository
 
         Public Sub New(owner As ComboBox)
             MyBase.New(owner)
-            ownItems = owner.Items
+            ownItems = New ComboBoxItemCollection(owner)
         End Sub
 
-        Public ReadOnly Property Items As ComboBox.ObjectCollection
+        Public ReadOnly Property Items As ComboBoxItemCollection
             Get
                 Return ownItems
             End Get
