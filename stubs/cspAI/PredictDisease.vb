@@ -1,6 +1,6 @@
 ' Stand-in for the maker's cspAI.PredictDisease: names the handler that receives recommended disease codes.
 Namespace cspAI
     Public Class PredictDisease
-        Public Delegate Sub SendEventHandler(items As List(Of SendItem))
+        Public Delegate Sub SendEventHandler(items As List(Of Models.SendItem))
     End Class
 End Namespace
