@@ -70,6 +70,18 @@ CREATE TABLE IF NOT EXISTS chunalist (
 -- P1 prescription entry ----------------------------------------------------------------------------------------
 
 -- P2 diagnoses and claim notes ---------------------------------------------------------------------------------
+-- claim-statement notes (jc + yyyyMM in the site database, made from jc)
+CREATE TABLE IF NOT EXISTS jc (jc_saup VARCHAR(4));
+ALTER TABLE jc ADD COLUMN IF NOT EXISTS jc_jrauto DOUBLE DEFAULT 0, ADD COLUMN IF NOT EXISTS jc_weibgu VARCHAR(1),
+  ADD COLUMN IF NOT EXISTS jc_chart VARCHAR(20), ADD COLUMN IF NOT EXISTS jc_yuhyung VARCHAR(4),
+  ADD COLUMN IF NOT EXISTS jc_jinchal VARCHAR(10), ADD COLUMN IF NOT EXISTS jc_ymd VARCHAR(8), ADD COLUMN IF NOT EXISTS jc_dd VARCHAR(2),
+  ADD COLUMN IF NOT EXISTS jc_dup INT DEFAULT 1, ADD COLUMN IF NOT EXISTS jc_chgubun VARCHAR(1), ADD COLUMN IF NOT EXISTS jc_spgubun VARCHAR(1),
+  ADD COLUMN IF NOT EXISTS jc_spcode VARCHAR(20), ADD COLUMN IF NOT EXISTS jc_yscode VARCHAR(20), ADD COLUMN IF NOT EXISTS jc_jydup INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS jc_chamgo TEXT, ADD COLUMN IF NOT EXISTS jc_etc1 VARCHAR(20), ADD COLUMN IF NOT EXISTS jc_username VARCHAR(20),
+  ADD COLUMN IF NOT EXISTS jc_indate VARCHAR(14);
+-- remark codes of the claim statement (br_code 70 + code)
+CREATE TABLE IF NOT EXISTS br (br_code VARCHAR(20));
+ALTER TABLE br ADD COLUMN IF NOT EXISTS br_myung VARCHAR(200);
 
 -- P3 patient list and visit calendar ---------------------------------------------------------------------------
 
