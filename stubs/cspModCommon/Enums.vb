@@ -40,19 +40,38 @@ Namespace cspModCommon
         SLK_CERT = 2048
     End Enum
 
-    Public Enum RequestKind
-        RQK_n = 0
-        Chart = 1
-        처방 = 2
-        경과기록 = 3
-        간호기록지 = 4
-        FirstChart = 5
-        EmrV4 = 6
-        OTC = 7
-        수정 = 8
-        판독전송 = 9
-        vs = 10
-    End Enum
+    ''' <summary>The kind of record a signature request is for; a class of named values (not an Enum), so that a
+    ''' file importing its members keeps Format and the like of Microsoft.VisualBasic.</summary>
+    Public NotInheritable Class RequestKind
+        Public ReadOnly Value As Integer
+        Private ReadOnly _name As String
+        Private Sub New(value As Integer, name As String)
+            Me.Value = value : _name = name
+        End Sub
+        Public Shared ReadOnly RQK_n As New RequestKind(0, "RQK_n")
+        Public Shared ReadOnly Chart As New RequestKind(1, "Chart")
+        Public Shared ReadOnly 처방 As New RequestKind(2, "처방")
+        Public Shared ReadOnly 경과기록 As New RequestKind(3, "경과기록")
+        Public Shared ReadOnly 간호기록지 As New RequestKind(4, "간호기록지")
+        Public Shared ReadOnly FirstChart As New RequestKind(5, "FirstChart")
+        Public Shared ReadOnly EmrV4 As New RequestKind(6, "EmrV4")
+        Public Shared ReadOnly OTC As New RequestKind(7, "OTC")
+        Public Shared ReadOnly 수정 As New RequestKind(8, "수정")
+        Public Shared ReadOnly 판독전송 As New RequestKind(9, "판독전송")
+        Public Shared ReadOnly vs As New RequestKind(10, "vs")
+        Public Overrides Function ToString() As String
+            Return _name
+        End Function
+        Public Shared Widening Operator CType(k As RequestKind) As Integer
+            Return If(k Is Nothing, 0, k.Value)
+        End Operator
+        Public Shared Operator =(a As RequestKind, b As RequestKind) As Boolean
+            Return CInt(a) = CInt(b)
+        End Operator
+        Public Shared Operator <>(a As RequestKind, b As RequestKind) As Boolean
+            Return CInt(a) <> CInt(b)
+        End Operator
+    End Class
 
     Public Enum ProgressState
         Begin

@@ -7,5 +7,8 @@ Namespace FarPoint.Win.Spread.CellType
         Public Property FalsePressed As System.Drawing.Image
         Public Property TrueDisabled As System.Drawing.Image
         Public Property FalseDisabled As System.Drawing.Image
+        Public Property Indeterminate As System.Drawing.Image
+        Public Property IndeterminatePressed As System.Drawing.Image
+        Public Property IndeterminateDisabled As System.Drawing.Image
     End Class
 End Namespace

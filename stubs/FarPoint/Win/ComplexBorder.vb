@@ -16,6 +16,12 @@ Namespace FarPoint.Win
             Me.Left = left : Me.Top = top : Me.Right = right : Me.Bottom = bottom
         End Sub
 
+        ''' <summary>The four sides; the diagonal side and its two flags (up, down) draw nothing here.</summary>
+        Public Sub New(left As ComplexBorderSide, top As ComplexBorderSide, right As ComplexBorderSide, bottom As ComplexBorderSide,
+                       diagonal As ComplexBorderSide, diagonalUp As Boolean, diagonalDown As Boolean)
+            Me.New(left, top, right, bottom)
+        End Sub
+
         Public Sub New(left As ComplexBorderSide, top As ComplexBorderSide, right As ComplexBorderSide, bottom As ComplexBorderSide,
                        insideHorizontal As ComplexBorderSide, insideVertical As ComplexBorderSide)
             Me.New(left, top, right, bottom)
