@@ -32,6 +32,10 @@ Public Module Program
         ' P8 vitals and nursing flowsheets
 
         ' P9 treatment, medication and meals
+        Screens("frmTreatment") = Function() MainWindow.OpenP9("frmTreatment")
+        Screens("frmHTreatment") = Function() MainWindow.OpenP9("frmHTreatment")
+        Screens("frmMedication") = Function() MainWindow.OpenP9("frmMedication")
+        Screens("frmHMedication") = Function() MainWindow.OpenP9("frmHMedication")
 
         ' P10 support-department results and radiology reading
 
