@@ -26,7 +26,6 @@ Partial Public Class MainForm
         End Using
         Using r = Query(WSREC.DBDir, "SELECT wj_sex FROM wj WHERE wj_chart = @p0", JR.Chart)
             If r.Read() Then Gan.Sex = r("wj_sex") & ""
-            End If
         End Using
         Using r = Query(WSREC.DBDir, "SELECT bsh_bscode FROM bsh WHERE bsh_chart = @p0 AND bsh_ibymd = @p1 AND bsh_ymd <= @p2 ORDER BY bsh_ymd DESC LIMIT 1", JR.Chart, Gan.Ibymd, JR.Ymd)
             If r.Read() Then Gan.bsCode = r("bsh_bscode") & ""
