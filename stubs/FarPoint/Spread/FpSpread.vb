@@ -416,7 +416,7 @@ Namespace FarPoint.Win.Spread
                     Dim m = s.Columns(c), col = _grid.Columns(c)
                     Dim w = CInt(m.Width)
                     col.Visible = m.Visible AndAlso w > 0
-                    If w > 0 Then col.Width = Math.Max(2, w)
+                    If w > 0 Then col.Width = Math.Max(col.MinimumWidth, w)
                     col.Frozen = c < s.FrozenColumnCount
                     Dim texts = Enumerable.Range(0, ch.RowCount).Select(Function(r) ch.Grid.TextAt(r, c)).Where(Function(t) t <> "").ToList()
                     col.HeaderText = If(texts.Count = 0 AndAlso ch.AutoText = HeaderAutoText.Letters, ColumnLetters(c), String.Join(vbLf, texts))
