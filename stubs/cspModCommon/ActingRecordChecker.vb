@@ -61,8 +61,8 @@ Namespace cspModCommon
             mdAuto = CInt(r("md_auto")) : mdDup = CInt(Val(r("md_dup") & "")) : mdUser = r("md_username") & ""
             mdDup1 = mdDup : mdUser1 = mdUser
             For i = 1 To Math.Min(6, UBound(tStamp))
-                Dim t = Replace(Trim(r("md_time" & i) & ""), ":", "")
-                If t.Length = 4 Then tStamp(i).tTime = Left(t, 2) & ":" & Mid(t, 3, 2)
+                Dim t = Trim(r("md_time" & i) & "").Replace(":", "")
+                If t.Length >= 4 AndAlso IsNumeric(t) Then tStamp(i).tTime = Left(t, 2) & ":" & Mid(t, 3, 2)
                 tStamp(i).Chk = Trim(r("md_chk" & i) & "")
                 tStamp(i).User = Trim(r("md_user" & i) & "")
                 If Val(tStamp(i).Chk) >= 1 Then tActing = True
@@ -87,7 +87,18 @@ Namespace cspModCommon
 
         ''' <summary>The first row of a parameterised query by column name; Nothing when none.</summary>
         Friend Shared Function Row(sql As String, param As Object, db As String) As IDictionary(Of String, Object)
-            Return DpQuery(Of Object)(DbConnection, sql, param, db).Cast(Of IDictionary(Of String, Object)).FirstOrDefault()
+            Using c As New MySqlConnection(DbConnection.ConnectionString)
+                c.Open() : c.ChangeDatabase(db)
+                Using cmd As New MySqlCommand(sql, c)
+                    For Each p In param.GetType().GetProperties()
+                        cmd.Parameters.AddWithValue("@" & p.Name, p.GetValue(param))
+                    Next
+                    Using r = cmd.ExecuteReader()
+                        If Not r.Read() Then Return Nothing
+                        Return Enumerable.Range(0, r.FieldCount).ToDictionary(Function(i) r.GetName(i), Function(i) If(r.IsDBNull(i), Nothing, r.GetValue(i)))
+                    End Using
+                End Using
+            End Using
         End Function
 
         Private Shared Sub Run(sql As String, d As Dictionary(Of String, Object))
