@@ -14,17 +14,6 @@ Namespace cspModCommon
             Return DateUtils.LoopMonthRange(first, last).Reverse()
         End Function
 
-        ''' <summary>The order history table (dd, or hdd for 한방) of the chart.</summary>
-        Public Function HistoryTableNameSeek(chart As String, hanbang As Boolean) As String
-            Return If(hanbang, "hdd", "dd")
-        End Function
-
-        ''' <summary>A colour from "RRGGBB".</summary>
-        Public Function ConvertToRbg(hex As String) As Color
-            Dim v = Convert.ToInt32(hex.TrimStart("#"c), 16)
-            Return Color.FromArgb((v >> 16) And 255, (v >> 8) And 255, v And 255)
-        End Function
-
         ''' <summary>Full years at ymd of one born on birth (yyyyMMdd); 0 when the birth day is unknown.</summary>
         Public Function AgeCalculate2(ymd As Object, birth As Object) As Integer
             Dim d = getDate(ymd, Date.Today), b = getDate(birth, Date.MinValue)
