@@ -334,16 +334,12 @@ CREATE TABLE IF NOT EXISTS baselist (
   bl_etc1 VARCHAR(255) NOT NULL DEFAULT '',
   bl_etc2 VARCHAR(255) NOT NULL DEFAULT ''
 );
--- cspModCommon stand-in: name look-ups, order history (dd; hdd for 한방) and the changed-visit notes (jrinfo)
+-- cspModCommon stand-in: name look-ups, order history (dd; hdd for 한방) and viewing requests (yeolram)
 CREATE TABLE IF NOT EXISTS doctor (doctor_code VARCHAR(10));
 ALTER TABLE doctor ADD COLUMN IF NOT EXISTS doctor_ymd VARCHAR(8) DEFAULT '', ADD COLUMN IF NOT EXISTS doctor_jungji VARCHAR(8) DEFAULT '',
   ADD COLUMN IF NOT EXISTS doctor_myung VARCHAR(40) DEFAULT '', ADD COLUMN IF NOT EXISTS doctor_name VARCHAR(40) DEFAULT '',
   ADD COLUMN IF NOT EXISTS doctor_saup VARCHAR(4) DEFAULT '', ADD COLUMN IF NOT EXISTS doctor_kwamok VARCHAR(4) DEFAULT '',
   ADD COLUMN IF NOT EXISTS doctor_kind VARCHAR(2) DEFAULT '', ADD COLUMN IF NOT EXISTS doctor_meonheo VARCHAR(20) DEFAULT '';
-CREATE TABLE IF NOT EXISTS br (br_code VARCHAR(20));
-ALTER TABLE br ADD COLUMN IF NOT EXISTS br_myung VARCHAR(200) DEFAULT '';
-CREATE TABLE IF NOT EXISTS hbr (br_code VARCHAR(20));
-ALTER TABLE hbr ADD COLUMN IF NOT EXISTS br_myung VARCHAR(200) DEFAULT '';
 CREATE TABLE IF NOT EXISTS dd (dd_saup VARCHAR(4));
 ALTER TABLE dd ADD COLUMN IF NOT EXISTS dd_weibgu VARCHAR(1), ADD COLUMN IF NOT EXISTS dd_chart VARCHAR(20), ADD COLUMN IF NOT EXISTS dd_yuhyung VARCHAR(4),
   ADD COLUMN IF NOT EXISTS dd_jinchal VARCHAR(10), ADD COLUMN IF NOT EXISTS dd_ymd VARCHAR(8), ADD COLUMN IF NOT EXISTS dd_ibymd VARCHAR(8),
@@ -358,9 +354,4 @@ ALTER TABLE dd ADD COLUMN IF NOT EXISTS dd_weibgu VARCHAR(1), ADD COLUMN IF NOT 
 CREATE TABLE IF NOT EXISTS hdd LIKE dd;
 ALTER TABLE hdd ADD COLUMN IF NOT EXISTS dd_basis VARCHAR(100), ADD COLUMN IF NOT EXISTS dd_secode VARCHAR(20), ADD COLUMN IF NOT EXISTS dd_chim VARCHAR(100),
   ADD COLUMN IF NOT EXISTS dd_hyul1 VARCHAR(100), ADD COLUMN IF NOT EXISTS dd_hyul2 VARCHAR(100), ADD COLUMN IF NOT EXISTS dd_hyul3 VARCHAR(100);
-CREATE TABLE IF NOT EXISTS jrinfo (
-  jri_saup VARCHAR(4), jri_weibgu VARCHAR(1), jri_chart VARCHAR(20), jri_yuhyung VARCHAR(4), jri_jinchal VARCHAR(10), jri_ymd VARCHAR(8),
-  jri_jrtable VARCHAR(20), jri_jytable VARCHAR(20), jri_time DATETIME,
-  PRIMARY KEY (jri_saup, jri_weibgu, jri_chart, jri_yuhyung, jri_jinchal, jri_ymd)
-);
 CREATE TABLE IF NOT EXISTS yeolram (yr_auto INT AUTO_INCREMENT PRIMARY KEY, yr_user VARCHAR(20), yr_chart VARCHAR(20), yr_time DATETIME, yr_ok VARCHAR(1) DEFAULT '0');

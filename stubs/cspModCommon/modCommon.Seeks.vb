@@ -1,5 +1,5 @@
 ' Stand-in for the maker's cspModCommon.modCommon module (third part): the name look-ups over the code
-' tables (kt, br, doctor), the order-history table name, the client and site settings (rows of the
+' tables (kt, doctor), the client and site settings (rows of the
 ' baselist table), the site and doctor combo fillers, SuperGrid column set-up and saved window layouts.
 Imports Dapper
 Imports MySql.Data.MySqlClient
@@ -19,18 +19,7 @@ Namespace cspModCommon
             Return SeekScalar("SELECT bl_myung FROM baselist WHERE bl_gubun = @g AND bl_code = @c LIMIT 1", New With {.g = group, .c = code})
         End Function
 
-        ''' <summary>The order-history table of a patient: dd, or hdd for 한방 (the h prefix of the 한방 tables).</summary>
-        Public Function HistoryTableNameSeek(chart As String, hanbang As Boolean) As String
-            Return If(hanbang, "hdd", "dd")
-        End Function
 
-        ''' <summary>The name of a code of a kind (유형, 산재, ...): the baselist row bl_gubun = kind, bl_code = code.</summary>
-        Public Function CodeMyungSeek(kind As String, code As Object, Optional withCode As Boolean = False, Optional db As String = "", Optional hanbang As Boolean = False) As String
-            Dim c = Trim(ReadString(code))
-            If c = "" Then Return ""
-            Dim name = BaseListValue(kind, c)
-            Return If(withCode, c & " " & name, name)
-        End Function
 
         ''' <summary>The name of the doctor/room jinchal in office on ymd.</summary>
         Public Function jinchalMyungSeek(jinchal As Object, Optional ymd As Object = "", Optional db As String = "") As String
@@ -39,12 +28,6 @@ Namespace cspModCommon
             Return Trim(DoctorData.GetModel("doctor_code, doctor_myung, doctor_ymd", DoctorData.GetWhereSql_InDoctor(Trim(ReadString(ymd)), j)).myung)
         End Function
 
-        ''' <summary>The name of a dosage (용법) of an order kind: br_myung of br (hbr for 한방) where br_code = hCode + yongbup.</summary>
-        Public Function YongbupNameSeek(conn As MySqlConnection, hCode As Object, yongbup As Object, Optional wecode As Object = "", Optional hanbang As Boolean = False) As String
-            Dim y = Trim(ReadString(yongbup))
-            If y = "" Then Return ""
-            Return SeekScalar($"SELECT br_myung FROM {If(hanbang, "hbr", "br")} WHERE br_code = @code LIMIT 1", New With {.code = Trim(ReadString(hCode)) & y})
-        End Function
 
         ''' <summary>kt_myung of the kt code (group two digits + item two digits).</summary>
         Public Function ktMyungSeek(code As Object) As String
@@ -53,7 +36,7 @@ Namespace cspModCommon
 
         ''' <summary>The name of a 초재진 code: the baselist row of group 초재진.</summary>
         Public Function chojaeNameSeek(weibgu As Object, chojae As Object, Optional ymd As Object = "") As String
-            Return CodeMyungSeek("초재진", chojae)
+            Return BaseListValue("초재진", Trim(ReadString(chojae)))
         End Function
 
         ''' <summary>A client setting: the baselist row bl_gubun = "client" + group, bl_code = number.</summary>
@@ -84,16 +67,6 @@ Namespace cspModCommon
             End With
         End Function
 
-        ''' <summary>Notes that a visit's jr/jy rows of the month tables changed (the jrinfo table of the site database).</summary>
-        Public Sub jrInfoAdd(db As Object, jrTable As Object, jyTable As Object, saup As Object, weibgu As Object, chart As Object, yuhyung As Object, jinchal As Object, ymd As Object)
-            TableCreate(DbConnection, "jrinfo", CStr(db), "jrinfo")
-            Using c = Open(DbConnection, CStr(db))
-                c.Execute("REPLACE INTO jrinfo (jri_saup, jri_weibgu, jri_chart, jri_yuhyung, jri_jinchal, jri_ymd, jri_jrtable, jri_jytable, jri_time) " &
-                          "VALUES (@saup, @weibgu, @chart, @yuhyung, @jinchal, @ymd, @jr, @jy, NOW())",
-                          New With {.saup = ReadString(saup), .weibgu = ReadString(weibgu), .chart = ReadString(chart), .yuhyung = ReadString(yuhyung),
-                                    .jinchal = ReadString(jinchal), .ymd = ReadString(ymd), .jr = ReadString(jrTable), .jy = ReadString(jyTable)})
-            End Using
-        End Sub
 
         ''' <summary>The sites (two-digit 사업장 numbers) that have doctors, 한방 ones (kSetup11 = "Y") or the others.</summary>
         Public Function GetSaups(hanbang As Boolean) As List(Of String)

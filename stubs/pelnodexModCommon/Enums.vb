@@ -1,4 +1,4 @@
-' Stand-ins for the maker's pelnodexModCommon enums: the twins of cspModCommon.SaveLogKind and RequestKind (the same values).
+' Stand-in for the maker's pelnodexModCommon.SaveLogKind: the twin of cspModCommon.SaveLogKind (the same values).
 Namespace pelnodexModCommon
     Public Enum SaveLogKind
         None = cspModCommon.SaveLogKind.None
@@ -37,18 +37,5 @@ Namespace pelnodexModCommon
         SLK_SIGN = cspModCommon.SaveLogKind.SLK_SIGN
         SLK_AFTER = cspModCommon.SaveLogKind.SLK_AFTER
         SLK_CERT = cspModCommon.SaveLogKind.SLK_CERT
-    End Enum
-    Public Enum RequestKind
-        RQK_n = cspModCommon.RequestKind.RQK_n
-        Chart = cspModCommon.RequestKind.Chart
-        처방 = cspModCommon.RequestKind.처방
-        경과기록 = cspModCommon.RequestKind.경과기록
-        간호기록지 = cspModCommon.RequestKind.간호기록지
-        FirstChart = cspModCommon.RequestKind.FirstChart
-        EmrV4 = cspModCommon.RequestKind.EmrV4
-        OTC = cspModCommon.RequestKind.OTC
-        수정 = cspModCommon.RequestKind.수정
-        판독전송 = cspModCommon.RequestKind.판독전송
-        vs = cspModCommon.RequestKind.vs
     End Enum
 End Namespace
