@@ -284,11 +284,10 @@ Namespace cspModCommon
                 End Try
             End If
             asms.AddRange(AppDomain.CurrentDomain.GetAssemblies())
-            For Each a In asms
-                Dim found = SafeTypes(a).FirstOrDefault(Function(x) x.Name = className OrElse x.FullName = className)
-                If found IsNot Nothing Then Return found
-            Next
-            Return Nothing
+            ' A class of the file's own namespace (cspSeek, pelnodexSeek...) comes first, then any class of that name.
+            Dim ns = Path.GetFileNameWithoutExtension(fileName)
+            Dim found = asms.SelectMany(AddressOf SafeTypes).Where(Function(x) x.Name = className OrElse x.FullName = className).ToList()
+            Return If(found.FirstOrDefault(Function(x) x.Namespace = ns), found.FirstOrDefault())
         End Function
         Private Function SafeTypes(a As Assembly) As IEnumerable(Of Type)
             Try

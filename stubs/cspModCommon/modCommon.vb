@@ -48,12 +48,14 @@ Namespace cspModCommon
 
         ''' <summary>Runs a query and maps each row's columns to T's properties/fields by name.</summary>
         Public Function DpQuery(Of T)(conn As MySqlConnection, sql As String, Optional param As Object = Nothing, Optional db As String = "") As IEnumerable(Of T)
+            cspModels.ColumnMap.Use()
             Using c = Open(conn, db)
                 Return c.Query(Of T)(sql, param).ToList()
             End Using
         End Function
 
         Public Function DpQueryFirst(Of T)(conn As MySqlConnection, sql As String, Optional param As Object = Nothing, Optional db As String = "") As T
+            cspModels.ColumnMap.Use()
             Using c = Open(conn, db)
                 Return c.QueryFirstOrDefault(Of T)(sql, param)
             End Using

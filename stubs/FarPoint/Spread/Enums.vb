@@ -81,6 +81,7 @@ Namespace FarPoint.Win.Spread
         Inherit
         Show
         Hide
+        UseDefault
     End Enum
 
     <Flags>
