@@ -40,6 +40,11 @@ Namespace Plugins
             Return Trim(If(v Is Nothing OrElse v Is DBNull.Value, "", v.ToString()))
         End Function
 
+        ''' <summary>The column's text of the row, "" when the table has no such column.</summary>
+        Friend Function Field(row As DataRow, name As String) As String
+            Return If(row.Table.Columns.Contains(name), Text(row(name)), "")
+        End Function
+
         ''' <summary>Shows the rows in a list with a filter box; returns the rows chosen (none when cancelled).</summary>
         Friend Function Pick(title As String, rows As DataTable, Optional multi As Boolean = False, Optional preselect As String = "") As List(Of DataRow)
             Dim chosen As New List(Of DataRow)
