@@ -16,9 +16,9 @@ Namespace cspEMRJiwon
                 .OrderChamgo = f("orderchamgo"), .Status = f("status"), .Reason = f("reason"), .notSubmit = f("notsubmit"), .acceptNO = f("acceptno"),
                 .cheopList = New List(Of clsCalculateStructure.hCheopDataListRecord)}
             If r.Auto <> 0 Then
-                For Each l As DataRow In Query(Nothing, Nothing, "SELECT * FROM hcheopdatalist WHERE cdl_cdauto = @cdAuto ORDER BY cdl_auto", New With {.cdAuto = r.Auto}).Rows
+                For Each l As DataRow In Query(Nothing, Nothing, "SELECT * FROM hcheopdatalist WHERE cdl_cdauto = @cdAuto ORDER BY cdl_dup", New With {.cdAuto = r.Auto}).Rows
                     r.cheopList.Add(New clsCalculateStructure.hCheopDataListRecord With {.Auto = CLng(Val(Field(l, "cdl_auto"))), .cdAuto = r.Auto,
-                        .Code = Field(l, "cdl_code"), .Yakjae = Field(l, "cdl_yakjae"), .Sungbun = Field(l, "cdl_sungbun"), .Volumn = Val(Field(l, "cdl_volumn")),
+                        .Code = Field(l, "cdl_code"), .Yakjae = Field(l, "cdl_yakje"), .Sungbun = Field(l, "cdl_sungbun"), .Volumn = Val(Field(l, "cdl_volumn")),
                         .Danwi = Field(l, "cdl_danwi"), .Status = Field(l, "cdl_status"), .Dup = Field(l, "cdl_dup")})
                 Next
             End If
