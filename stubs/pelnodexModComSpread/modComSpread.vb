@@ -39,5 +39,11 @@ Namespace pelnodexModComSpread
         Public Sub sNode_ButtonClickedEvent(sender As Object, e As EditorNotifyEventArgs)
             cspModComSpread.modComSpread.sNode_ButtonClickedEvent(sender, e)
         End Sub
+        Public Sub SprNode_ButtonClicked_Desc(sender As Object, e As EditorNotifyEventArgs)
+            cspModComSpread.modComSpread.SprNode_ButtonClicked_Desc(sender, e)
+        End Sub
+        Public Function IsBlockedSpread(spread As FpSpread, sheetIndex As Integer) As Boolean
+            Return cspModComSpread.modComSpread.IsBlockedSpread(spread, sheetIndex)
+        End Function
     End Module
 End Namespace
