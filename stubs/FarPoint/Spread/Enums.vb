@@ -82,7 +82,6 @@ Namespace FarPoint.Win.Spread
         Inherit
         Show
         Hide
-        UseDefault
     End Enum
 
     <Flags>
