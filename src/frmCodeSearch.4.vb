@@ -348,15 +348,6 @@ Partial Public Class frmCodeSearch
         BtnAndOrQuery = Str & " ) "
     End Function
 
-    ''' <summary>
-    ''' Returns Nothing unchanged. Otherwise escapes the value for a MySQL string literal. % and _
-    ''' are not escaped, so inside LIKE they still act as wildcards.
-    ''' </summary>
-    Private Function SqlText(ByVal Value As String) As String
-        If Value Is Nothing Then Return Value
-        Return MySql.Data.MySqlClient.MySqlHelper.EscapeString(Value)
-    End Function
-
     Private Sub SungBun_YsDisplay(ByVal SungCode As String, Optional ByVal SearchStr As String = "")
         Dim Sql As String
         Dim DtTempX As DataTable

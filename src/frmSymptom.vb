@@ -101,7 +101,7 @@ Public Class frmSymptom
     End Function
 
     Public Sub CreateNodes()
-        Dim ccList As List(Of CcModel) = CcRepository.GetCCNodes("01", Jinchal)
+        Dim ccList As List(Of CcModel) = CcModel.Groups(CcRepository.GetCCNodes("01", Jinchal))
         ' "전체" and the level-0 nodes have no ParentKey, so they are all roots side by side.
         Dim nodes As New List(Of NodeData) From {New NodeData() With {.Key = "전체", .Text = "전체"}}
 
