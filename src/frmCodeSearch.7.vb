@@ -81,7 +81,7 @@ Partial Public Class frmCodeSearch
 
         Else
             ' This matches both "명칭" and "영문명칭".
-            If Right(sGubun, 2) = "명칭" Then
+            If Strings.Right(sGubun, 2) = "명칭" Then
 
                 Dim addCodeArr As New List(Of String)
 

@@ -85,6 +85,23 @@ Public Class frmSymptom
         Return MySql.Data.MySqlClient.MySqlHelper.EscapeString(If(value, ""))
     End Function
 
+    ''' <summary>
+    ''' The tree's groups: each classification path of the cc rows once (분류, then 분류|etc2, then
+    ''' 분류|etc2|etc3), parents first, each holding only the levels up to its own.
+    ''' </summary>
+    Private Function CcGroups(rows As List(Of CcNode)) As List(Of CcModel)
+        Dim groups As New List(Of CcModel)
+        Dim seen As New HashSet(Of String)
+        For Each n In rows
+            If n.LBunryu <> "" AndAlso seen.Add(GetKey(n.LBunryu)) Then groups.Add(New CcModel With {.Bunryu = n.LBunryu})
+            If n.MBunryu <> "" AndAlso seen.Add(GetKey(n.LBunryu, n.MBunryu)) Then groups.Add(New CcModel With {.Bunryu = n.LBunryu, .Etc2 = n.MBunryu})
+            If n.MBunryu <> "" AndAlso n.SBunryu <> "" AndAlso seen.Add(GetKey(n.LBunryu, n.MBunryu, n.SBunryu)) Then
+                groups.Add(New CcModel With {.Bunryu = n.LBunryu, .Etc2 = n.MBunryu, .Etc3 = n.SBunryu})
+            End If
+        Next
+        Return groups
+    End Function
+
     Private Function GetGroupName(cc As CcModel, index As Integer) As String
         Dim returnValue As String = ""
 
@@ -101,7 +118,7 @@ Public Class frmSymptom
     End Function
 
     Public Sub CreateNodes()
-        Dim ccList As List(Of CcModel) = CcModel.Groups(CcRepository.GetCCNodes("01", Jinchal))
+        Dim ccList As List(Of CcModel) = CcGroups(CcRepository.GetCCNodes("01", Jinchal))
         ' "전체" and the level-0 nodes have no ParentKey, so they are all roots side by side.
         Dim nodes As New List(Of NodeData) From {New NodeData() With {.Key = "전체", .Text = "전체"}}
 

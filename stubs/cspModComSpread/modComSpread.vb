@@ -6,7 +6,7 @@ Imports FarPoint.Win
 Imports FarPoint.Win.Spread
 
 Namespace cspModComSpread
-    Public Module modComSpread
+    Partial Public Module modComSpread
         ''' <summary>The cell of a row in the column whose label is given.</summary>
         Public Function CellX(sheet As SheetView, row As Integer, label As String) As Cell
             Return sheet.Cells(row, sheet.Columns(label).Index)

@@ -8,10 +8,10 @@ Namespace cspModCommon
         Public Property Etc1 As String = ""
         Public Property Etc2 As String = ""
         Public Property Etc3 As String = ""
-        ''' <summary>The depth of the group: 1 when only bunryu is set, 2 with etc2, 3 with etc3.</summary>
+        ''' <summary>The level of the group (groupbase gb_index): 0 when only bunryu is set, 1 with etc2, 2 with etc3.</summary>
         Public ReadOnly Property GroupIndex As Integer
             Get
-                Return If(Etc3 <> "", 3, If(Etc2 <> "", 2, 1))
+                Return If(Etc3 <> "", 2, If(Etc2 <> "", 1, 0))
             End Get
         End Property
     End Class

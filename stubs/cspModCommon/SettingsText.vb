@@ -23,5 +23,18 @@ Namespace cspModCommon
                 End Using
             End Using
         End Function
+        ''' <summary>Stores value as the setting name (its baselist row replaced).</summary>
+        Friend Shared Sub Write(name As String, value As String)
+            Using c As New MySqlConnection(modCommon.DbConnection.ConnectionString)
+                c.Open()
+                c.ChangeDatabase(modCommon.WSREC.DBDir)
+                Using cmd As New MySqlCommand("DELETE FROM baselist WHERE bl_gubun = 'Settings' AND bl_code = @code;
+INSERT INTO baselist (bl_gubun, bl_code, bl_myung) VALUES ('Settings', @code, @value)", c)
+                    cmd.Parameters.AddWithValue("@code", name)
+                    cmd.Parameters.AddWithValue("@value", value)
+                    cmd.ExecuteNonQuery()
+                End Using
+            End Using
+        End Sub
     End Class
 End Namespace

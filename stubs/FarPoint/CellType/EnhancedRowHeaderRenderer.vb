@@ -1,6 +1,6 @@
-' Stand-in for FarPoint.Win.Spread.CellType.EnhancedRowHeaderRenderer: keeps the header drawing settings it is given.
+' Stand-in for FarPoint.Win.Spread.CellType.EnhancedRowHeaderRenderer: keeps the header drawing settings it is given. (a column-header renderer, as the designer casts it)
 Namespace FarPoint.Win.Spread.CellType
     Public Class EnhancedRowHeaderRenderer
-        Inherits HeaderRendererBase
+        Inherits ColumnHeaderRenderer
     End Class
 End Namespace

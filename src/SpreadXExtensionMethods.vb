@@ -1,0 +1,10 @@
+Imports System.Runtime.CompilerServices
+Imports FarPoint.Win.Spread
+
+''' <summary>Sheet helpers called as members of the sheet: a cell by its column's label.</summary>
+Public Module SpreadXExtensionMethods
+    <Extension()>
+    Public Function CellX(sheet As SheetView, row As Integer, label As String) As Cell
+        Return sheet.Cells(row, sheet.Columns(label).Index)
+    End Function
+End Module
