@@ -1,0 +1,31 @@
+Imports cspModCommon
+
+''' <summary>What the code search and picker screens read from the main window.</summary>
+Partial Public Class MainForm
+    ''' <summary>The doctor room chosen in the host (the visit's, else the user's), as its combo gives it.</summary>
+    Public ReadOnly com_Jinchal As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
+    ''' <summary>The date the screens work on (the visit's date).</summary>
+    Public ReadOnly Property Schedule As Date
+        Get
+            Return If(Date.TryParseExact(JR.Ymd & "", "yyyyMMdd", Nothing, Globalization.DateTimeStyles.None, Nothing), Date.ParseExact(JR.Ymd, "yyyyMMdd", Nothing), Today)
+        End Get
+    End Property
+    ''' <summary>진료 mode: the visit's own doctor room is the one the order screens use.</summary>
+    Public JINSU As Boolean = True
+    Public SETUP111 As String = ""
+    Public durClient As Object
+
+    Private Sub P5_Load(sender As Object, e As EventArgs) Handles Me.Load
+        Dim jinchal = If(Trim(JR.Jinchal & "") <> "", JR.Jinchal, mUsrR.Jinchal & "")
+        Dim rooms As New List(Of KeyValuePair(Of String, String))
+        Using r = Query(WSREC.DBDir, "SELECT doctor_code, doctor_myung FROM doctor GROUP BY doctor_code, doctor_myung ORDER BY doctor_code")
+            While r.Read()
+                rooms.Add(New KeyValuePair(Of String, String)(r(0) & "", r(0) & " " & r(1)))
+            End While
+        End Using
+        If Not rooms.Any(Function(k) k.Key = jinchal) Then rooms.Insert(0, New KeyValuePair(Of String, String)(jinchal, jinchal))
+        com_Jinchal.DisplayMember = "Value" : com_Jinchal.ValueMember = "Key"
+        com_Jinchal.DataSource = rooms
+        com_Jinchal.SelectedValue = jinchal
+    End Sub
+End Class
