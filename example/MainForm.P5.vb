@@ -15,6 +15,13 @@ Partial Public Class MainForm
     Public SETUP111 As String = ""
     Public durClient As Object
 
+    ''' <summary>The diagnosis search control as the host sets it up: Public_Main, then Environment_Setting.</summary>
+    Public Function SkCodeSearch() As Control
+        Dim c As New ComPublic.CodeSearch.UserSkCodeSearch With {.Public_Main = Me}
+        c.Environment_Setting()
+        Return c
+    End Function
+
     Private Sub P5_Load(sender As Object, e As EventArgs) Handles Me.Load
         Dim jinchal = If(Trim(JR.Jinchal & "") <> "", JR.Jinchal, mUsrR.Jinchal & "")
         Dim rooms As New List(Of KeyValuePair(Of String, String))

@@ -24,6 +24,9 @@ Public Module Program
         ' P4 herbal decoction and auto-insurance herbal
 
         ' P5 code search and pickers
+        Screens("frmYscode") = Function() New ComPublic.frmYscode With {.Public_Main = MainWindow}
+        Screens("frmYscodes") = Function() New ComPublic.frmYscodes With {.Public_Main = MainWindow}
+        Screens("UserSkCodeSearch") = Function() Docked(MainWindow.SkCodeSearch())
 
         ' P6 doctor notes and charts
 

@@ -29,7 +29,7 @@ Namespace cspModCommon
 
         ''' <summary>The name of a fee/drug code ("" when unknown).</summary>
         Public Function ysNameSeek(code As String, Optional hanbang As Boolean = False) As String
-            Return CodeScalar($"SELECT ys_myung FROM {HTable("ys", hanbang)} WHERE ys_code = @p0 ORDER BY ys_ymd DESC LIMIT 1", code)
+            Return CodeScalar($"SELECT ys_myung FROM {HTable("ys", hanbang)} WHERE ys_code = @p0 LIMIT 1", code)
         End Function
 
         ''' <summary>The Korean (mode "E": English) name of a diagnosis code in force on ymd; basis is its sk_imperfect mark.</summary>
