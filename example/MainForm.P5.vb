@@ -22,6 +22,13 @@ Partial Public Class MainForm
         Return c
     End Function
 
+    ''' <summary>The order-code search as the host opens it: Public_Main, then Environment_Setting with the tab (1 분류, 2 상병, 3 묶음).</summary>
+    Public Function CodeSearch(gubun As String) As Form
+        Dim f As New ComPublic.frmCodeSearch With {.Public_Main = Me}
+        f.Environment_Setting(gubun)
+        Return f
+    End Function
+
     Private Sub P5_Load(sender As Object, e As EventArgs) Handles Me.Load
         Dim jinchal = If(Trim(JR.Jinchal & "") <> "", JR.Jinchal, mUsrR.Jinchal & "")
         Dim rooms As New List(Of KeyValuePair(Of String, String))

@@ -27,6 +27,7 @@ Public Module Program
         Screens("frmYscode") = Function() New ComPublic.frmYscode With {.Public_Main = MainWindow}
         Screens("frmYscodes") = Function() New ComPublic.frmYscodes With {.Public_Main = MainWindow}
         Screens("UserSkCodeSearch") = Function() Docked(MainWindow.SkCodeSearch())
+        Screens("frmCodeSearch") = Function() MainWindow.CodeSearch("2")
 
         ' P6 doctor notes and charts
 

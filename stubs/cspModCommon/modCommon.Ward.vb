@@ -82,17 +82,6 @@ Namespace cspModCommon
             Return If(String.IsNullOrEmpty(n), yongbup, n)
         End Function
 
-        ''' <summary>The order history table of a chart.</summary>
-        Public Function HistoryTableNameSeek(chart As String, hanbang As Boolean) As String
-            Return If(hanbang, "hdd", "dd")
-        End Function
-
-        ''' <summary>A colour from "RRGGBB".</summary>
-        Public Function ConvertToRbg(hex As String) As Color
-            Dim v = Convert.ToInt32(hex.TrimStart("#"c), 16)
-            Return Color.FromArgb((v >> 16) And 255, (v >> 8) And 255, v And 255)
-        End Function
-
         ''' <summary>The check-box images by number (even unchecked, odd checked; 6/7 green).</summary>
         Public Function MakeImage(index As Integer) As Image
             Dim colors = {Color.Gray, Color.Gray, Color.Red, Color.Red, Color.Blue, Color.Blue, Color.Green, Color.Green}
