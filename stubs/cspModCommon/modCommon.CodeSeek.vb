@@ -1,8 +1,7 @@
 ' Stand-in for the maker's cspModCommon.modCommon module (code look-ups part): the names of fee/drug (ys), diagnosis
-' (sk), bundle (mc), class (kt), doctor-room and nursing-phrase (cc) codes, and the grid-column helper of the
-' code browsers. 한방 reads the h-tables (hys, hsk, hmc, hkt).
+' (sk), bundle (mc), class (kt), doctor-room and nursing-phrase (cc) codes.
+' 한방 reads the h-tables (hys, hsk, hmc, hkt).
 Imports MySql.Data.MySqlClient
-Imports DevComponents.DotNetBar.SuperGrid
 
 Namespace cspModCommon
     Partial Public Module modCommon
@@ -86,17 +85,6 @@ Namespace cspModCommon
         Public Function chekDBEogMedi() As String
             Return ""
         End Function
-
-        ''' <summary>Sets column index of a SuperGrid panel: width, header, alignment; the columns of the browsers are read-only.</summary>
-        Public Sub SetGrid(grid As GridPanel, index As Integer, width As Integer, header As String, align As Style.Alignment,
-                           name As String, format As String, [readOnly] As Boolean)
-            Dim col = grid.Columns(index)
-            col.Width = width
-            col.HeaderText = header
-            If name <> "" Then col.Name = name
-            col.CellStyles.Default.Alignment = align
-            col.ReadOnly = [readOnly]
-        End Sub
 
         ''' <summary>A reader over parameterised SQL on the shared database; closing it closes its connection.</summary>
         Friend Function MyReaderP(sql As String, ParamArray values As Object()) As MySqlDataReader
