@@ -24,6 +24,10 @@ Public Module Program
         ' P4 herbal decoction and auto-insurance herbal
 
         ' P5 code search and pickers
+        Screens("frmYscode") = Function() New ComPublic.frmYscode With {.Public_Main = MainWindow}
+        Screens("frmYscodes") = Function() New ComPublic.frmYscodes With {.Public_Main = MainWindow}
+        Screens("UserSkCodeSearch") = Function() Docked(MainWindow.SkCodeSearch())
+        Screens("frmCodeSearch") = Function() MainWindow.CodeSearch("2")
 
         ' P6 doctor notes and charts
 
