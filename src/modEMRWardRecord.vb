@@ -97,6 +97,23 @@ Public Module modEMRWardRecord
         Return Val(SeekValue(cspModCommon.modCommon.WSREC.DBDir, "SELECT MAX(ns_auto) FROM ns WHERE ns_chart = @p0 AND ns_ymd = @p1 AND ns_time = @p2 AND ns_dc <> '1'", Chart, Ymd, nsTime) & "")
     End Function
 
+    ''' <summary>
+    ''' nsd_auto of the patient's live check-record row (nsdrg) of the date for the code, within the nursing record
+    ''' nsAuto when it is given (0 when none). byItem matches the item of a valued code ("D-03-4" matches "D-03-...").
+    ''' </summary>
+    Public Function nsDRGAutoSeek(Chart As String, Ymd As String, nsAuto As Double, Code As String, byItem As Boolean) As Double
+        Dim sql = "SELECT MAX(nsd_auto) FROM nsdrg WHERE nsd_chart = @p0 AND nsd_ymd = @p1 AND nsd_dc <> '1'"
+        sql &= If(byItem, " AND nsd_code LIKE CONCAT(@p2, '%')", " AND nsd_code = @p2")
+        If nsAuto > 0 Then sql &= " AND nsd_nsauto = @p3"
+        Dim item = If(byItem AndAlso Code.Contains("-"), Left(Code, Code.LastIndexOf("-"c) + 1), Code)
+        Return Val(SeekValue(cspModCommon.modCommon.WSREC.DBDir, sql, Chart, Ymd, item, nsAuto) & "")
+    End Function
+
+    ''' <summary>nsd_auto of the check-record row just written for the nursing record, date and code (0 when none).</summary>
+    Public Function nsdAutoSeek(nsAuto As Double, Chart As String, Ymd As String, Code As String) As Double
+        Return Val(SeekValue(cspModCommon.modCommon.WSREC.DBDir, "SELECT MAX(nsd_auto) FROM nsdrg WHERE nsd_nsauto = @p0 AND nsd_chart = @p1 AND nsd_ymd = @p2 AND nsd_code = @p3 AND nsd_dc <> '1'", nsAuto, Chart, Ymd, Code) & "")
+    End Function
+
     ''' <summary>Reads the nursing record ns_auto = auto into rec; False when there is none.</summary>
     Public Function nsReadFromAuto(auto As Double, ByRef rec As NursingRecord) As Boolean
         Dim dt = SeekTable(cspModCommon.modCommon.WSREC.DBDir, "SELECT * FROM ns WHERE ns_auto = @p0", auto)
