@@ -80,6 +80,45 @@ CREATE TABLE IF NOT EXISTS chunalist (
 -- P6 doctor notes and charts -----------------------------------------------------------------------------------
 
 -- P7 nursing notes ---------------------------------------------------------------------------------------------
+-- nursing notes (ns) with the sign and change columns the screens write; check records (nsdrg) and the
+-- long-term-care classification list (ltcdrglist) of InspectionForm; admission (it) and nursing setup (gh)
+CREATE TABLE IF NOT EXISTS ns (ns_auto INT AUTO_INCREMENT PRIMARY KEY);
+ALTER TABLE ns ADD COLUMN IF NOT EXISTS ns_saup VARCHAR(4), ADD COLUMN IF NOT EXISTS ns_chart VARCHAR(20),
+  ADD COLUMN IF NOT EXISTS ns_ibymd VARCHAR(8), ADD COLUMN IF NOT EXISTS ns_ymd VARCHAR(8), ADD COLUMN IF NOT EXISTS ns_dup INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS ns_time VARCHAR(6), ADD COLUMN IF NOT EXISTS ns_teymd VARCHAR(8), ADD COLUMN IF NOT EXISTS ns_weymd VARCHAR(8),
+  ADD COLUMN IF NOT EXISTS ns_yuhyung VARCHAR(4), ADD COLUMN IF NOT EXISTS ns_bscode VARCHAR(10), ADD COLUMN IF NOT EXISTS ns_jinchal VARCHAR(10),
+  ADD COLUMN IF NOT EXISTS ns_suname VARCHAR(40), ADD COLUMN IF NOT EXISTS ns_jumin VARCHAR(14), ADD COLUMN IF NOT EXISTS ns_nurse VARCHAR(40),
+  ADD COLUMN IF NOT EXISTS ns_neyong1 TEXT, ADD COLUMN IF NOT EXISTS ns_neyong2 TEXT, ADD COLUMN IF NOT EXISTS ns_neyong1rtf TEXT,
+  ADD COLUMN IF NOT EXISTS ns_neyong2rtf TEXT, ADD COLUMN IF NOT EXISTS ns_username VARCHAR(20), ADD COLUMN IF NOT EXISTS ns_ntpsauto DOUBLE DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS ns_etc1 VARCHAR(40), ADD COLUMN IF NOT EXISTS ns_etc2 VARCHAR(40), ADD COLUMN IF NOT EXISTS ns_etc3 VARCHAR(40),
+  ADD COLUMN IF NOT EXISTS ns_etc4 VARCHAR(10), ADD COLUMN IF NOT EXISTS ns_etc5 VARCHAR(10), ADD COLUMN IF NOT EXISTS ns_etc6 VARCHAR(40),
+  ADD COLUMN IF NOT EXISTS ns_etc7 VARCHAR(40), ADD COLUMN IF NOT EXISTS ns_etc8 VARCHAR(40), ADD COLUMN IF NOT EXISTS ns_etc9 VARCHAR(40),
+  ADD COLUMN IF NOT EXISTS ns_etc10 VARCHAR(40), ADD COLUMN IF NOT EXISTS ns_dc VARCHAR(1) DEFAULT '0', ADD COLUMN IF NOT EXISTS ns_shift VARCHAR(2),
+  ADD COLUMN IF NOT EXISTS ns_indate VARCHAR(14), ADD COLUMN IF NOT EXISTS ns_update VARCHAR(14), ADD COLUMN IF NOT EXISTS ns_dcdate VARCHAR(14),
+  ADD COLUMN IF NOT EXISTS ns_upuser VARCHAR(20), ADD COLUMN IF NOT EXISTS ns_dcuser VARCHAR(20), ADD COLUMN IF NOT EXISTS ns_insign VARCHAR(20),
+  ADD COLUMN IF NOT EXISTS ns_upsign VARCHAR(20), ADD COLUMN IF NOT EXISTS ns_dcsign VARCHAR(20), ADD COLUMN IF NOT EXISTS ns_incert VARCHAR(20),
+  ADD COLUMN IF NOT EXISTS ns_upcert VARCHAR(20), ADD COLUMN IF NOT EXISTS ns_dccert VARCHAR(20);
+CREATE TABLE IF NOT EXISTS nsdrg (
+  nsd_auto INT AUTO_INCREMENT PRIMARY KEY, nsd_nsauto DOUBLE DEFAULT 0, nsd_ymd VARCHAR(8), nsd_chart VARCHAR(20), nsd_suname VARCHAR(40),
+  nsd_sex VARCHAR(1), nsd_nai VARCHAR(4), nsd_bscode VARCHAR(10), nsd_code VARCHAR(20), nsd_neyong TEXT, nsd_chk VARCHAR(1),
+  nsd_value TEXT, nsd_bigo VARCHAR(100), nsd_dc VARCHAR(1) DEFAULT '0', nsd_indate VARCHAR(14), nsd_update VARCHAR(14),
+  nsd_dcdate VARCHAR(14), nsd_inuser VARCHAR(20), nsd_upuser VARCHAR(20), nsd_dcuser VARCHAR(20), nsd_insign VARCHAR(20),
+  nsd_upsign VARCHAR(20), nsd_dcsign VARCHAR(20), nsd_incert VARCHAR(20), nsd_upcert VARCHAR(20), nsd_dccert VARCHAR(20),
+  nsd_comname VARCHAR(40), nsd_etc1 VARCHAR(40), nsd_etc2 VARCHAR(40), nsd_etc3 VARCHAR(40), nsd_etc4 VARCHAR(40), nsd_etc5 VARCHAR(40)
+);
+CREATE TABLE IF NOT EXISTS ltcdrglist (
+  ldl_auto INT AUTO_INCREMENT PRIMARY KEY, ldl_chart VARCHAR(20), ldl_c5_a VARCHAR(200) DEFAULT '', ldl_c5_b VARCHAR(200) DEFAULT '',
+  ldl_c5_c VARCHAR(200) DEFAULT '', ldl_c5_d VARCHAR(200) DEFAULT '', ldl_c5_e VARCHAR(200) DEFAULT '', ldl_c5_f VARCHAR(200) DEFAULT '',
+  ldl_c5_g VARCHAR(200) DEFAULT '', ldl_c5_h VARCHAR(200) DEFAULT '', ldl_c5_i VARCHAR(200) DEFAULT '', ldl_c5_j VARCHAR(200) DEFAULT '',
+  ldl_c5_k VARCHAR(200) DEFAULT '', ldl_c5_l VARCHAR(200) DEFAULT '', ldl_c5_m VARCHAR(200) DEFAULT '', ldl_c5_n VARCHAR(200) DEFAULT '',
+  ldl_d1 VARCHAR(10) DEFAULT '', ldl_d2 VARCHAR(10) DEFAULT '', ldl_d3 VARCHAR(10) DEFAULT '', ldl_d4 VARCHAR(10) DEFAULT '',
+  ldl_d5 VARCHAR(10) DEFAULT '', ldl_d6 VARCHAR(10) DEFAULT '', ldl_d7 VARCHAR(10) DEFAULT '', ldl_d8 VARCHAR(10) DEFAULT '',
+  ldl_d9 VARCHAR(10) DEFAULT '', ldl_d10 VARCHAR(10) DEFAULT '', ldl_e1 VARCHAR(10) DEFAULT '', ldl_e2 VARCHAR(10) DEFAULT ''
+);
+CREATE TABLE IF NOT EXISTS it (it_auto INT AUTO_INCREMENT PRIMARY KEY);
+ALTER TABLE it ADD COLUMN IF NOT EXISTS it_fymd VARCHAR(8);
+CREATE TABLE IF NOT EXISTS gh (gh_saup VARCHAR(4));
+ALTER TABLE gh ADD COLUMN IF NOT EXISTS gh_ymd VARCHAR(8);
 
 -- P8 vitals and nursing flowsheets -----------------------------------------------------------------------------
 

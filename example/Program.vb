@@ -28,6 +28,7 @@ Public Module Program
         ' P6 doctor notes and charts
 
         ' P7 nursing notes
+        Screens("InspectionForm") = Function() Docked(New ComPublic.InspectionForm(MainWindow.WardLoaded().cmbNShift) With {.Public_Main = MainWindow})
 
         ' P8 vitals and nursing flowsheets
 
