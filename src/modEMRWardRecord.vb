@@ -78,7 +78,7 @@ Public Module modEMRWardRecord
     ''' </summary>
     Public Sub nsLogsInsertFromAuto(auto As Double, gubun As String, table As String)
         Dim db = cspModCommon.modCommon.WSREC.DBDir
-        SeekExecute(db, $"CREATE TABLE IF NOT EXISTS {table}logs SELECT '' AS log_gubun, '' AS log_date, t.* FROM {table} t WHERE 1 = 0")
+        SeekExecute(db, $"CREATE TABLE IF NOT EXISTS {table}logs SELECT CAST('' AS CHAR(1)) AS log_gubun, CAST('' AS CHAR(14)) AS log_date, t.* FROM {table} t WHERE 1 = 0")
         SeekExecute(db, $"INSERT INTO {table}logs SELECT @p0, @p1, t.* FROM {table} t WHERE {table}_auto = @p2", gubun, Format(Now, "yyyyMMddHHmmss"), auto)
     End Sub
 
