@@ -830,7 +830,6 @@ Partial Class frmFirstChart
         Me.BarManager1.Form = Me
         Me.BarManager1.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.bBtn화면저장, Me.bBtn화면초기화})
         Me.BarManager1.MaxItemId = 2
-        Me.BarManager1.Name = "BarManager1"
         '
         'bBtn화면저장
         '

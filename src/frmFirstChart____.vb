@@ -140,7 +140,7 @@ Partial Public Class frmFirstChart_
         If dt.Rows.Count > 0 Then
             ' Field labels come from the current record's 진찰 value, not from each history row's
             ' own doctor.
-            Dim bhm As BaseListRecord.FirstChartHangMok = BaseListR.초진차트H(CalculationRecord.Jinchal)
+            Dim bhm As cspModCommon.BaseListRecord.FirstChartHangMok = BaseListR.초진차트H(CalculationRecord.Jinchal)
             Dim ii As Integer = -1
             With sprHistory.Sheets(0)
                 For Each x As DataRow In dt.Rows

@@ -38,6 +38,14 @@ Namespace cspModCommon
             Dim d = getDate(ymd, Date.MinValue)
             Return If(d = Date.MinValue, If(ymd, ""), d.ToString("yyyy-MM-dd"))
         End Function
+
+        ''' <summary>"HHmm[ss]" text as a short time ("HH:mm"); other text unchanged.</summary>
+        <Runtime.CompilerServices.Extension>
+        Public Function ToShortTimeString(hms As String) As String
+            Dim t = Trim(If(hms, ""))
+            If t.Length < 4 OrElse Not IsNumeric(t) OrElse Val(Left(t, 2)) > 23 OrElse Val(Mid(t, 3, 2)) > 59 Then Return t
+            Return Left(t, 2) & ":" & Mid(t, 3, 2)
+        End Function
     End Module
 
     ''' <summary>Which doctors a DoctorData.Find reads: those in office now, or those and the ones before them.</summary>

@@ -144,6 +144,32 @@ Namespace cspModCommon
             f.Bounds = New Rectangle(CInt(p(0)), CInt(p(1)), CInt(p(2)), CInt(p(3)))
         End Sub
 
+        ''' <summary>Writes the size of each named control under owner into sizes ("name|width|height" a line).</summary>
+        Public Sub ControlsSize_MakeCollection(owner As Control, ByRef sizes As Specialized.StringCollection)
+            If sizes Is Nothing Then sizes = New Specialized.StringCollection
+            sizes.Clear()
+            Dim list = sizes
+            Dim walk As Action(Of Control) = Sub(p)
+                                                 For Each c As Control In p.Controls
+                                                     If c.Name <> "" Then list.Add($"{c.Name}|{c.Width}|{c.Height}")
+                                                     walk(c)
+                                                 Next
+                                             End Sub
+            walk(owner)
+        End Sub
+
+        ''' <summary>Gives the named controls under owner the sizes ControlsSize_MakeCollection wrote (nothing when none).</summary>
+        Public Sub ControlsSize_Load(owner As Control, sizes As Specialized.StringCollection)
+            If sizes Is Nothing Then Return
+            For Each line In sizes
+                Dim p = If(line, "").Split("|"c)
+                If p.Length <> 3 OrElse Not IsNumeric(p(1)) OrElse Not IsNumeric(p(2)) Then Continue For
+                Dim found = owner.Controls.Find(p(0), True)
+                If found.Length = 0 OrElse found(0).Dock = DockStyle.Fill Then Continue For
+                found(0).Size = New Size(CInt(p(1)), CInt(p(2)))
+            Next
+        End Sub
+
         ''' <summary>Runs a query whose rows hold four objects one after another; splitOn names the first column of
         ''' the second, third and fourth; map joins them into one result.</summary>
         Public Function DpQuery(Of T1, T2, T3, T4, TResult)(conn As MySqlConnection, sql As String, map As Func(Of T1, T2, T3, T4, TResult),

@@ -211,6 +211,11 @@ Namespace FarPoint.Win.Spread
             Data.RemoveColumns(column, count)
         End Sub
 
+        ''' <summary>The last row that holds data; -1 when the sheet is empty.</summary>
+        Public Function GetLastNonEmptyRow() As Integer
+            Return GetLastNonEmptyRow(NonEmptyItemFlag.Data)
+        End Function
+
         ''' <summary>The last row that holds data (with Data); -1 when the sheet is empty.</summary>
         Public Function GetLastNonEmptyRow(flags As NonEmptyItemFlag) As Integer
             For r = Data.RowCount - 1 To 0 Step -1
