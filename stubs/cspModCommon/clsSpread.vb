@@ -12,6 +12,10 @@ Namespace cspModCommon
                 Me.DropDownWidth = dropDownWidth
                 Me.DropDownHeight = dropDownHeight
             End Sub
+            ''' <summary>The combo that edits the cell of a ComboCloseUp (Nothing for another editor).</summary>
+            Public Shared Function GetGcComboBoxEditingControl(e As EditorNotifyEventArgs) As GrapeCity.Win.Spread.InputMan.CellType.GcComboBoxEditingControl
+                Return TryCast(e.EditingControl, GrapeCity.Win.Spread.InputMan.CellType.GcComboBoxEditingControl)
+            End Function
             Public Sub ColumnAdd(header As String, width As Integer)
                 _columns.Add((header, width))
             End Sub
@@ -29,6 +33,30 @@ Namespace cspModCommon
                         .Items = _rows.Select(Function(r) String.Join("   ", r.Select(Function(v) CStr(If(v, ""))))).ToArray()}
                 End Get
             End Property
+        End Class
+
+        ''' <summary>Combo cells of code lists.</summary>
+        Public Class GcCombo
+            ''' <summary>The diets (besikcode) in use on ymd: the cell keeps the name, the combo's SelectedValue is the code
+            ''' (bc_gubun-bc_secode); the guardians' meals (bc_gubun 07) are listed only when allMenu.</summary>
+            Public Shared Function GetCellType_Food(ymd As String, yuhyung As String, allMenu As Boolean, hanbang As Boolean) As GrapeCity.Win.Spread.InputMan.CellType.GcComboBoxCellType
+                Dim ct As New GrapeCity.Win.Spread.InputMan.CellType.GcComboBoxCellType With {
+                    .TextSubItemIndex = 0, .ValueSubItemIndex = 1, .EditorValue = GrapeCity.Win.Spread.InputMan.CellType.EditorValue.Text, .DropDownMaxHeight = 600}
+                ct.ListColumns.Add("식이") : ct.ListColumns.Add("코드") : ct.ListColumns.Add("칼로리")
+                ct.Items.Add(New GrapeCity.Win.Spread.InputMan.CellType.ListItemInfo("", "", ""))
+                Using c As New MySql.Data.MySqlClient.MySqlConnection(modCommon.DbConnection.ConnectionString)
+                    c.Open() : c.ChangeDatabase(modCommon.WSREC.DBDir)
+                    Using cmd As New MySql.Data.MySqlClient.MySqlCommand("SELECT bc_gubun, bc_secode, bc_myung, bc_calory FROM besikcode WHERE bc_index = '1' AND bc_endymd > @ymd AND (@all OR bc_gubun <> '07') ORDER BY bc_gubun, bc_secode", c)
+                        cmd.Parameters.AddWithValue("@ymd", If(ymd, "")) : cmd.Parameters.AddWithValue("@all", allMenu)
+                        Using r = cmd.ExecuteReader()
+                            While r.Read()
+                                ct.Items.Add(New GrapeCity.Win.Spread.InputMan.CellType.ListItemInfo(Trim(r("bc_myung") & ""), Trim(r("bc_gubun") & "") & "-" & Trim(r("bc_secode") & ""), Trim(r("bc_calory") & "")))
+                            End While
+                        End Using
+                    End Using
+                End Using
+                Return ct
+            End Function
         End Class
 
         ''' <summary>Keeps a sheet's active row (found again by the text of a key column) over a reload.</summary>

@@ -14,6 +14,8 @@ Namespace cspModCommon
         Private Function Open(conn As MySqlConnection, db As String) As MySqlConnection
             Dim c As New MySqlConnection(conn.ConnectionString)
             c.Open()
+            ' The files name the shared database (WSREC.DBDir) by its site name cs2002.
+            If db = "cs2002" Then db = WSREC.DBDir
             If db <> "" Then c.ChangeDatabase(db)
             Return c
         End Function

@@ -12,6 +12,8 @@ Namespace GrapeCity.Win.Spread.InputMan.CellType
         Public Property DropDownMaxHeight As Integer
         Public Property TextSubItemIndex As Integer
         Public Property ValueSubItemIndex As Integer = -1
+        ''' <summary>What the cell keeps: the chosen item's value part, or its text.</summary>
+        Public Property EditorValue As EditorValue = EditorValue.Value
 
         Public Overrides ReadOnly Property EditKind As CellEditKind
             Get
@@ -41,7 +43,7 @@ Namespace GrapeCity.Win.Spread.InputMan.CellType
 
         Public Overrides Function ParseText(text As String) As Object
             Dim hit = Items.FirstOrDefault(Function(i) TextOf(i) = text)
-            Return If(hit Is Nothing, text, ValueOf(hit))
+            Return If(hit Is Nothing OrElse EditorValue = EditorValue.Text, text, ValueOf(hit))
         End Function
 
         Public Overrides Function CreateEditingControl() As System.Windows.Forms.Control
@@ -49,4 +51,9 @@ Namespace GrapeCity.Win.Spread.InputMan.CellType
         End Function
 
     End Class
+
+    Public Enum EditorValue
+        Text
+        Value
+    End Enum
 End Namespace
