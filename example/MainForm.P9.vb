@@ -10,6 +10,7 @@ Partial Public Class MainForm
     Public EMRSignFile As String = ""
     Public PJINCHAL As String = ""
     Public frmJd_ib As Object
+    Public IT As cspCalculateStructure.clsCalculateStructure.ittRecord
 
     ''' <summary>The admission of the chart covering the day (it, wj, bsh), as the ward host fills Gan on choosing a patient.</summary>
     Public Sub LoadWardPatient()
@@ -22,6 +23,7 @@ Partial Public Class MainForm
             If r.Read() Then
                 Gan.Ibymd = r("it_ibymd") & "" : Gan.Fymd = Gan.Ibymd : Gan.Teymd = r("it_teymd") & ""
                 Gan.Jinchal = r("it_jinchal") & "" : Gan.bsCode = r("it_bscode") & ""
+                IT = New cspCalculateStructure.clsCalculateStructure.ittRecord With {.Chart = JR.Chart, .Ibymd = Gan.Ibymd, .Teymd = Gan.Teymd, .Bscode = Gan.bsCode, .Saup = Gan.Saup}
             End If
         End Using
         Using r = Query(WSREC.DBDir, "SELECT wj_sex FROM wj WHERE wj_chart = @p0", JR.Chart)
@@ -55,6 +57,14 @@ Partial Public Class MainForm
                 h.Environment_Setting()
                 AddHandler h.Shown, Sub() h.mSearch()
                 Return h
+            Case "frmFoodHistory"
+                Dim fh As New ComPublic.frmFoodHistory
+                fh.foodList(JR.Chart, Gan.Ibymd, JR.Ymd, mUsrR, JR.Saup, Gan.Ibymd, JR.Suname, JR.Sex, Trim(JR.Age))
+                Return fh
+            Case "frmFoodChange"
+                Using r = Query(WSREC.DBDir, "SELECT bl_auto FROM besiklist WHERE bl_chart = @p0 AND bl_ymd = @p1", JR.Chart, JR.Ymd)
+                    If r.Read() Then Return CType(DllRef("ComPublic.dll", "frmFoodChange", mUsrR, CLng(r("bl_auto"))), Form)
+                End Using
         End Select
         Return Nothing
     End Function

@@ -41,6 +41,8 @@ Public Module Program
         Screens("frmHTreatment") = Function() MainWindow.OpenP9("frmHTreatment")
         Screens("frmMedication") = Function() MainWindow.OpenP9("frmMedication")
         Screens("frmHMedication") = Function() MainWindow.OpenP9("frmHMedication")
+        Screens("frmFoodHistory") = Function() MainWindow.OpenP9("frmFoodHistory")
+        Screens("frmFoodChange") = Function() MainWindow.OpenP9("frmFoodChange")
 
         ' P10 support-department results and radiology reading
 

@@ -36,7 +36,7 @@ Namespace cspModCommon
                         Return ""
                     End Function
             auto = CLng(Val(v("bl_auto"))) : chart = v("bl_chart") : ymd = v("bl_ymd") : yh = v("bl_yh")
-            ycheck = v("bl_ycheck") : ymemo = v("bl_ymemo") : yuser = v("bl_yuser")
+            ycheck = v("bl_ycheck") : ymemo = v("bl_ymemo") : yuser = v("bl_yuser") : hasData = True
             For Each k In Kinds
                 gubun(k) = v($"bl_{k}_gubun") : bgubun(k) = v($"bl_{k}_bgubun") : name(k) = v($"bl_{k}_name") : bname(k) = v($"bl_{k}_bname")
                 calory(k) = v($"bl_{k}_calory") : memo(k) = v($"bl_{k}_memo") : chk(k) = v($"bl_{k}_chk")

@@ -17,6 +17,19 @@ Namespace FarPoint.Win.Spread
             End Get
         End Property
 
+        ''' <summary>The row whose label, else tag, is the text given (Nothing when none).</summary>
+        Default Public ReadOnly Property Item(label As String) As Row
+            Get
+                For i = 0 To _g.RowCount - 1
+                    If _g.RowList(i).Label = label Then Return _g.RowList(i)
+                Next
+                For i = 0 To _g.RowCount - 1
+                    If _g.RowList(i).Tag IsNot Nothing AndAlso _g.RowList(i).Tag.ToString() = label Then Return _g.RowList(i)
+                Next
+                Return Nothing
+            End Get
+        End Property
+
         Public ReadOnly Property Count As Integer
             Get
                 Return _g.RowCount

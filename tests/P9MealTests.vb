@@ -1,0 +1,52 @@
+Imports Xunit
+Imports cspModCommon
+
+Public Class P9MealTests
+    ''' <summary>An admission of the chart with a day's meal order: breakfast and lunch diets, breakfast served.</summary>
+    Private Shared Function MealDay(chart As String) As Long
+        Db.Connect()
+        Exec($"DELETE FROM besiklist WHERE bl_chart = '{chart}'; DELETE FROM it WHERE it_chart = '{chart}'; DELETE FROM ich WHERE ch_chart = '{chart}';" &
+             "DELETE FROM kt WHERE kt_code IN ('2701', '2702', '2703', '2704'); INSERT INTO kt (kt_code, kt_myung) VALUES ('2701', '0730'), ('2702', '1200'), ('2703', '1730'), ('2704', '');" &
+             "DELETE FROM besikcode WHERE bc_gubun = '01'; INSERT INTO besikcode (bc_index, bc_gubun, bc_secode, bc_myung, bc_calory, bc_endymd) VALUES ('1', '01', '01', '일반식', '1800', '99991231'), ('1', '01', '02', '당뇨식', '1500', '99991231');" &
+             $"INSERT INTO it (it_chart, it_ibymd, it_teymd, it_dc) VALUES ('{chart}', '20261201', '', '0');" &
+             $"INSERT INTO ich (ch_chart, ch_itauto, ch_ibymd, ch_startymd, ch_endymd, ch_yuhyung) SELECT '{chart}', it_auto, '20261201', '20261201', '', '11' FROM it WHERE it_chart = '{chart}';" &
+             $"INSERT INTO besiklist (bl_yh, bl_saup, bl_chart, bl_ymd, bl_b_chk, bl_b_gubun, bl_b_name, bl_b_calory, bl_l_chk, bl_l_gubun, bl_l_name, bl_l_calory) " &
+             $"VALUES ('1', '01', '{chart}', '20261210', '1', '01-01', '일반식', '1800', '0', '01-02', '당뇨식', '1500')")
+        Return CLng(My_SELECT(DbConnection, $"SELECT bl_auto FROM besiklist WHERE bl_chart = '{chart}'", WSREC.DBDir).Rows(0)(0))
+    End Function
+
+    Private Shared Function History(chart As String) As FarPoint.Win.Spread.SheetView
+        Dim f As New ComPublic.frmFoodHistory
+        f.foodList(chart, "20261201", "20261231", New cspVarSetup.clsVarSetup.userRecord With {.ID = "d1", .Part = "9"}, "01", "20261201", "이환자", "F", "40")
+        Return CType(f.Controls.Find("sprFoodHistory", True)(0), FarPoint.Win.Spread.FpSpread).Sheets(0)
+    End Function
+
+    <Fact>
+    Public Sub FoodHistory_ShowsEachDaysMeals_WithTheServingTimeOfServedMealsOnly_AndTheDaysCalories()
+        MealDay("P9F001")
+        Dim s = History("P9F001")
+        Assert.Equal(1, s.RowCount)
+        Assert.Equal("2026-12-10", s.Cells(0, 0).Value & "")
+        Assert.Equal("일반식", s.Cells(0, s.Columns("아침식이").Index).Value & "")
+        Assert.Equal("07:30", s.Cells(0, s.Columns("아침시간").Index).Value & "")
+        Assert.Equal("", s.Cells(0, s.Columns("점심시간").Index).Value & "")
+        Assert.Equal(3300.0, CDbl(s.Cells(0, s.Columns("총칼로리").Index).Value))
+    End Sub
+
+    <Fact>
+    Public Sub FoodChange_OpenedByReflection_SavesAChangedLunchWithItsChangeMark_AndTheHistoryShowsIt()
+        Dim auto = MealDay("P9F002")
+        Dim user As New pelnodexVarSetup.clsVarSetup.userRecord With {.ID = "d1"}
+        Dim f = CType(DllRef("ComPublic.dll", "frmFoodChange", user, auto), Form)
+        Dim sv = CType(f.Controls.Find("spr", True)(0), FarPoint.Win.Spread.FpSpread).Sheets(0)
+        Assert.Equal("당뇨식", sv.Cells(sv.Rows("l").Index, sv.Columns("식이").Index).Value & "")
+        sv.Cells(sv.Rows("l").Index, sv.Columns("식이").Index).Value = "일반식"
+        sv.Cells(sv.Rows("l").Index, sv.Columns("식이").Index).Tag = "01-01"
+        f.Show()
+        CType(f.Controls.Find("btnUpdate", True)(0), Button).PerformClick()
+        Dim row = My_SELECT(DbConnection, "SELECT bl_l_gubun, bl_l_name, bl_etc1, bl_etc2, bl_etc6 FROM besiklist WHERE bl_chart = 'P9F002'", WSREC.DBDir).Rows(0)
+        Assert.Equal("01-01|일반식|0|1", $"{row(0)}|{row(1)}|{row(2)}|{row(3)}")
+        Assert.StartsWith("당뇨식", row(4) & "")
+        Assert.Equal("일반식", History("P9F002").Cells(0, History("P9F002").Columns("점심식이").Index).Value & "")
+    End Sub
+End Class
