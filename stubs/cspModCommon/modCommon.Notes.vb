@@ -1,0 +1,46 @@
+' Stand-in for the maker's cspModCommon.modCommon module (the doctor-note part): doctor names and business of a
+' doctor code on a day, and the phrase shortcuts (cc table) typed into the notes.
+Namespace cspModCommon
+    Partial Public Module modCommon
+        ''' <summary>The name of the user of that id ("" when none).</summary>
+        Public Function userNameSeek(id As String) As String
+            Return Trim(ReadString(DpQueryFirst(Of String)(DbConnection, "SELECT user_name FROM member WHERE user_id = @id",
+                                                            New With {.id = If(id, "")}, WSREC.DBDir)))
+        End Function
+
+        ''' <summary>The name of the doctor code in office on ymd (the latest start on or before it); realJinchal gets
+        ''' the code found ("" when none).</summary>
+        Public Function doctorNameSeek(jinchal As Object, Optional ymd As Object = "", Optional ByRef realJinchal As String = "") As String
+            Dim d = DoctorOnDay(jinchal, ymd)
+            realJinchal = If(d Is Nothing, "", Trim(ReadString(d("doctor_code"))))
+            Return If(d Is Nothing, "", Trim(ReadString(d("doctor_myung"))))
+        End Function
+
+        ''' <summary>The business (doctor_saup) of the doctor code in office on ymd; jcode gets its department
+        ''' (doctor_kwamok, "80" and up for oriental medicine).</summary>
+        Public Function DoctorSaupSeek3(jinchal As Object, Optional ymd As Object = "", Optional ByRef jcode As String = Nothing) As String
+            Dim d = DoctorOnDay(jinchal, ymd)
+            jcode = If(d Is Nothing, Nothing, Trim(ReadString(d("doctor_kwamok"))))
+            Return If(d Is Nothing, "", Trim(ReadString(d("doctor_saup"))))
+        End Function
+
+        Private Function DoctorOnDay(jinchal As Object, ymd As Object) As IDictionary(Of String, Object)
+            Dim code = Trim(ReadString(jinchal))
+            If code = "" OrElse DbConnection Is Nothing Then Return Nothing
+            Dim day = Trim(ReadString(ymd))
+            If day = "" Then day = Now.ToString("yyyyMMdd")
+            Return DpQueryFirst(Of Object)(DbConnection, "SELECT doctor_code, doctor_myung, doctor_saup, doctor_kwamok FROM doctor " &
+                "WHERE doctor_code = @code AND doctor_ymd <= @day AND (doctor_jungji = '' OR doctor_jungji >= @day) ORDER BY doctor_ymd DESC LIMIT 1",
+                New With {code, day}, WSREC.DBDir)
+        End Function
+
+        ''' <summary>The phrase (cc_myung) of the shortcut code of kind gubun ("" when none); with ownFirst a phrase of
+        ''' the signed-in user wins over a shared one.</summary>
+        Public Function ccSeek(gubun As String, code As String, Optional ownFirst As Boolean = False) As String
+            If Trim(If(code, "")) = "" Then Return ""
+            Return SeekScalar("SELECT cc_myung FROM cc WHERE cc_gubun = @gubun AND cc_code = @code " &
+                              If(ownFirst, "ORDER BY cc_username = @usr DESC ", "") & "LIMIT 1",
+                              New With {gubun, .code = Trim(code), .usr = USERNAME})
+        End Function
+    End Module
+End Namespace
