@@ -30,6 +30,13 @@ Public Module Program
         Screens("frmCodeSearch") = Function() MainWindow.CodeSearch("2")
 
         ' P6 doctor notes and charts
+        Screens("frmTsProg") = Function() MainWindow.OpenP6("frmTsProg")
+        Screens("frmPTresult") = Function() MainWindow.OpenP6("frmPTresult")
+        Screens("frmPsyList") = Function() MainWindow.OpenP6("frmPsyList")
+        Screens("frmElapsedRecord") = Function() MainWindow.OpenP6("frmElapsedRecord")
+        Screens("frmDementialLoad") = Function() MainWindow.OpenP6("frmDementialLoad")
+        Screens("frmFirstChart") = Function() MainWindow.OpenP6("frmFirstChart")
+        Screens("frmFirstChart_") = Function() MainWindow.OpenP6("frmFirstChart_")
 
         ' P7 nursing notes
         Screens("InspectionForm") = Function() Docked(New ComPublic.InspectionForm(MainWindow.WardLoaded().cmbNShift) With {.Public_Main = MainWindow})

@@ -185,10 +185,10 @@ Partial Public Class frmDoctorRecords
             cmbJinchal.DisplayMember = "Value"
             cmbJinchal.ValueMember = "Key"
 
-            If PJINCHAL <> "" Then
-                cmbJinchal.SelectedValue = PJINCHAL
+            If Public_Main.PJINCHAL <> "" Then
+                cmbJinchal.SelectedValue = Public_Main.PJINCHAL
 
-                If CurrentUser.Bu <> "99" AndAlso Trim(PJINCHAL) <> "" Then
+                If CurrentUser.Bu <> "99" AndAlso Trim(Public_Main.PJINCHAL) <> "" Then
                     If WSREC.Local = "M" Then
                         cmbJinchal.Enabled = False
                     End If

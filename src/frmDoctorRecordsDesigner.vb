@@ -109,7 +109,7 @@ Partial Public Class frmDoctorRecords
             SQL = SQL & " '" & Time & "', '" & SqlStr(txt, 0) & "', '" & newContent & "', '" & SqlStr(CurrentUser.ID, 0) & "', '', '', '" & important & "', '', '', '0', DATE_FORMAT(now(),'%Y%m%d%H%i%s'), '', '', "
             SQL = SQL & " '" & SqlStr(CurrentUser.ID, 0) & "', '', '', '" & SqlStr(Public_Main.EMRSignAuto, 0) & "', NULL, NULL, '', '', '', '', '', '', '', '' ) "
             My_EXECUTE(DbConnection, SQL, WSREC.DBDir, progAuto)
-            clsM.SaveLog_ProgressNote("A", progAuto, CurrentUser.ID, EMRSignAuto)
+            clsM.SaveLog_ProgressNote("A", progAuto, CurrentUser.ID, Public_Main.EMRSignAuto)
             MeMsg = $" 차트번호 : {Jr.Chart}`{Jr.Suname}`님의 {sFormat(Ymd, "0000년 00월 00일")}의 {If(ProgGubun = "A", "경과기록", "의사지시기록")}이 입력되었습니다." +
                     $"{vbCrLf}--내용--{vbCrLf}{txt}"
         Else
@@ -127,7 +127,7 @@ Partial Public Class frmDoctorRecords
             MSaveLogKind = SaveLogKind.간호관리기록U   '수정
             ' An update whose plain text did not change writes no log and leaves MeMsg as Nothing.
             If contentChanged Then
-                clsM.SaveLog_ProgressNote("U", progAuto, CurrentUser.ID, EMRSignAuto)
+                clsM.SaveLog_ProgressNote("U", progAuto, CurrentUser.ID, Public_Main.EMRSignAuto)
                 MeMsg = $" 차트번호 : {Jr.Chart}`{Jr.Suname}`님의 {sFormat(Ymd, "0000년 00월 00일")}의 {If(ProgGubun = "A", "경과기록", "의사지시기록")}이 변경되었습니다." + vbCrLf +
                     $"--기존내용--{vbCrLf & _loadingText}{vbCrLf}--변경내용--{vbCrLf & txt}"
             End If
@@ -227,7 +227,7 @@ Partial Public Class frmDoctorRecords
         SQL = SQL & " WHERE prog_auto = " & progAuto & " "
         My_EXECUTE(DbConnection, SQL, WSREC.DBDir)
         Dim clsM As New clsComPublic
-        clsM.SaveLog_ProgressNote("D", progAuto, CurrentUser.ID, EMRSignAuto)
+        clsM.SaveLog_ProgressNote("D", progAuto, CurrentUser.ID, Public_Main.EMRSignAuto)
         ' This request is keyed by the record number alone, while saves use the patient, date and
         ' room key.
         clsCert.RequestE(CurrentUser, SaveLogKind.간호관리기록D, WkSaveKind, New Cert.RequestKey(CLng(progAuto)), Nothing, Nothing)

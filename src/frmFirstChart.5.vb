@@ -26,6 +26,12 @@ Partial Public Class frmFirstChart
         End If
     End Sub
 
+    ''' <summary>Keeps the text of the section the menu was opened on as a phrase of that section's kind.</summary>
+    Private Sub 약속등록_Click(sender As Object, e As EventArgs) Handles 약속등록.Click
+        If Code = "" OrElse Trim(CodeText) = "" Then Exit Sub
+        DllReflection("cspKicho.dll", "clsKicho").Jung(WSREC, DbConnection, mUsrR, Code, Trim(CodeText))
+    End Sub
+
     Private Sub 약속조회ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 약속조회ToolStripMenuItem.Click
         ' Moving the panel onto the form lets it float above the chart sections instead of being
         ' clipped inside its old container.

@@ -7,7 +7,7 @@ Namespace cspModCommon
         Public Shared Function Login(user As Object, Optional ask As Boolean = False, Optional silent As Boolean = False) As Boolean
             Return False
         End Function
-        Public Shared Function Permission(user As Object) As Boolean
+        Public Shared Function Permission(user As Object, Optional isDelete As Boolean = False) As Boolean
             Return True
         End Function
         Public Shared Function RequestE(user As Object, kind As Integer, request As Integer, key As Cert.RequestKey, Optional a As Object = Nothing, Optional b As Object = Nothing) As Boolean

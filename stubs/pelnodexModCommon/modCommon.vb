@@ -83,6 +83,9 @@ Namespace pelnodexModCommon
         Public Function NumFormat(value As Object) As String
             Return C.NumFormat(value)
         End Function
+        Public Function DpQuery(Of T)(conn As MySqlConnection, sql As String, Optional param As Object = Nothing, Optional db As String = "") As IEnumerable(Of T)
+            Return C.DpQuery(Of T)(conn, sql, param, db)
+        End Function
         Public Function DpExecute(conn As MySqlConnection, sql As String, Optional param As Object = Nothing, Optional db As String = "") As Integer
             Return C.DpExecute(conn, sql, param, db)
         End Function
