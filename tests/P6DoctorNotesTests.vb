@@ -1,0 +1,96 @@
+Imports Xunit
+Imports cspModCommon
+Imports cspVarSetup
+Imports cspCalculateStructure.clsCalculateStructure
+
+''' <summary>The doctor-note screens as the host opens them: the host's main window is the Public_Main they read.</summary>
+Public Class P6DoctorNotesTests
+    Public Class Host
+        Public JR As jrRecord
+        Public IT As ittRecord
+        Public mUsrR As New clsVarSetup.userRecord With {.ID = "doc1", .Name = "김의사", .aInsert = "1", .aUpdate = "1", .aDelete = "1"}
+        Public PJINCHAL As String = ""
+        Public PGNAME As String = "진료실"
+        Public HanBang As Boolean = False
+        Public Schedule As Date = #2026-12-10#
+        Public txt_Chart As New TextBox
+    End Class
+
+    Private Shared Function Visit(chart As String) As Host
+        Db.Connect()
+        Exec($"DELETE FROM progressnote WHERE prog_chart = '{chart}'")
+        Return New Host With {.JR = New jrRecord With {.Saup = "01", .Chart = chart, .Ymd = "20261210", .Weibgu = "2", .Yuhyung = "04", .Jinchal = "01", .Suname = "홍길동"}}
+    End Function
+
+    Private Shared Function Elapsed(h As Host) As ComPublic.frmElapsedRecord
+        Dim f As New ComPublic.frmElapsedRecord With {.Public_Main = h}
+        f.Environment_Setting()
+        f.mSearch(h.JR)
+        Return f
+    End Function
+
+    Private Shared Function Document(f As Control) As RichTextBox
+        Return CType(f.Controls.Find("txt_Document", True)(0), RichTextBox)
+    End Function
+
+    <Fact>
+    Public Sub ElapsedRecord_WrittenNoteIsSaved_AndShowsAgainOnReopening_AndAChangeUpdatesTheSameRow()
+        Dim h = Visit("P6T001"), f = Elapsed(h)
+        Document(f).Text = "headache 3 days"
+        Assert.True(f.mSave(h.JR))
+        Dim rows = My_SELECT(DbConnection, "SELECT prog_gubun, prog_ymd, prog_progress, prog_username FROM progressnote WHERE prog_chart = 'P6T001' AND prog_dc <> '1'", WSREC.DBDir)
+        Assert.Equal(1, rows.Rows.Count)
+        Assert.Equal("A|20261210|headache 3 days|doc1", String.Join("|", rows.Rows(0).ItemArray))
+        Dim again = Elapsed(h)
+        Assert.Equal("headache 3 days", Document(again).Text.TrimEnd())
+        Document(again).Text = "headache better"
+        again.mSave(h.JR)
+        Assert.Equal("headache better", My_SELECT(DbConnection, "SELECT GROUP_CONCAT(prog_progress) FROM progressnote WHERE prog_chart = 'P6T001'", WSREC.DBDir).Rows(0)(0) & "")
+    End Sub
+
+    <Fact>
+    Public Sub ElapsedRecord_BlankNoteSavesNothing()
+        Dim h = Visit("P6T002"), f = Elapsed(h)
+        Document(f).Text = "   "
+        Assert.False(f.mSave(h.JR))
+        Assert.Equal(0L, CLng(My_SELECT(DbConnection, "SELECT COUNT(*) FROM progressnote WHERE prog_chart = 'P6T002'", WSREC.DBDir).Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub TsProg_ListsOnlyTheTherapyNotesOfTheChart_NotDeletedOnes()
+        Visit("P6T003")
+        Exec("INSERT INTO progressnote (prog_gubun, prog_saup, prog_weibgu, prog_chart, prog_yuhyung, prog_jinchal, prog_ymd, prog_dup, prog_time, prog_progress, prog_username, prog_dc) VALUES " &
+             "('T','01','2','P6T003','04','01','20261210',1,'110000','운동치료','doc1','0'), ('A','01','2','P6T003','04','01','20261210',1,'090000','경과','doc1','0'), " &
+             "('T','01','2','P6T003','04','01','20261209',1,'100000','지운 기록','doc1','1')")
+        Dim t As New ComPublic.frmTsProg
+        t.ProgressRead("01", "P6T003", "20261201", "20261231")
+        Dim s = CType(t.Controls.Find("sprTsProgressNote", True)(0), FarPoint.Win.Spread.FpSpread).Sheets(0)
+        Assert.Equal(2, s.RowCount)
+        Assert.Equal("운동치료", s.Cells(1, 1).Text)
+    End Sub
+
+    <Fact>
+    Public Sub ProgressNoteLog_ListsTheChangesOfOneNote_NewestFirst()
+        Db.Connect()
+        Exec("DELETE FROM progressnotelog WHERE prog_chart = 'P6T004';" &
+             "INSERT INTO progressnotelog (prog_logdatetime, prog_loguser, prog_auto, prog_chart, prog_ymd, prog_progress) VALUES " &
+             "('2026-12-10 09:00:00','doc1',77,'P6T004','20261210','처음'), ('2026-12-10 10:00:00','doc2',77,'P6T004','20261210','고침'), ('2026-12-10 11:00:00','doc1',78,'P6T004','20261210','다른 기록')")
+        Dim list = ComPublic.frmProgressNoteLog.GetPnList(New ProgressNoteModel With {.auto = 77, .chart = "P6T004", .ymd = "20261210"})
+        Assert.Equal({"고침", "처음"}, list.Select(Function(x) x.progress).ToArray())
+        Assert.Equal("doc2", list(0).loguser)
+    End Sub
+
+    <Fact>
+    Public Sub DementiaResults_OfTheChartAreListed_ExceptDeletedOnes()
+        Db.Connect()
+        Exec("DELETE FROM dementiaresultlist WHERE drl_chart = 'P6T005';" &
+             "INSERT INTO dementiaresultlist (drl_saup, drl_weibgu, drl_chart, drl_symd, drl_eymd, drl_mmse, drl_cdr, drl_gds, drl_nurse, drl_dc) VALUES " &
+             "('01','2','P6T005','20261201','20261201','24','0.5','3','이간호','0'), ('01','2','P6T005','20261101','20261101','20','1','4','이간호','1')")
+        Using d As New ComPublic.frmDementialLoad With {.JR = New jrRecord With {.Saup = "01", .Chart = "P6T005", .Ymd = "20261210", .Weibgu = "2"}}
+            d.Show()
+            Dim s = d.Controls.Find("spr_Dementia", True).Cast(Of FarPoint.Win.Spread.FpSpread)().First().Sheets(0)
+            Assert.Equal(1, s.RowCount)
+            Assert.Contains(Enumerable.Range(0, s.ColumnCount).Select(Function(c) s.Cells(0, c).Text), Function(x) x = "24")
+        End Using
+    End Sub
+End Class
