@@ -84,6 +84,19 @@ CREATE TABLE IF NOT EXISTS br (br_code VARCHAR(20));
 ALTER TABLE br ADD COLUMN IF NOT EXISTS br_myung VARCHAR(200);
 
 -- P3 patient list and visit calendar ---------------------------------------------------------------------------
+-- diagnoses of the claim statement (js + yyyyMM in the site database, made from js) with their special codes (br 06 + code)
+CREATE TABLE IF NOT EXISTS js (js_auto INT AUTO_INCREMENT PRIMARY KEY);
+ALTER TABLE js ADD COLUMN IF NOT EXISTS js_jrauto VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS js_ymd VARCHAR(8) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS js_chart VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS js_weibgu VARCHAR(1) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS js_yuhyung VARCHAR(2) DEFAULT '', ADD COLUMN IF NOT EXISTS js_jinchal VARCHAR(10) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS js_skcode VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS js_symd VARCHAR(8) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS js_result VARCHAR(1) DEFAULT '', ADD COLUMN IF NOT EXISTS js_sanghae VARCHAR(1) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS js_specialcode VARCHAR(10) DEFAULT '';
+CREATE TABLE IF NOT EXISTS br (br_code VARCHAR(20));
+ALTER TABLE br ADD COLUMN IF NOT EXISTS br_myung VARCHAR(200) DEFAULT '';
+CREATE TABLE IF NOT EXISTS bsh (bsh_bscode VARCHAR(100) DEFAULT '');
+ALTER TABLE bsh ADD COLUMN IF NOT EXISTS bsh_chart VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS bsh_ibymd VARCHAR(20) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS bsh_ymd VARCHAR(20) DEFAULT '';
 
 -- P4 herbal decoction and auto-insurance herbal ----------------------------------------------------------------
 

@@ -20,6 +20,7 @@ Public Module Program
         ' P2 diagnoses and claim notes
 
         ' P3 patient list and visit calendar
+        Screens("frmSpecialCodeList") = Function() New ComPublic.frmSpecialCodeList
 
         ' P4 herbal decoction and auto-insurance herbal
 

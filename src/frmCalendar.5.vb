@@ -61,16 +61,16 @@ Partial Public Class frmCalendar
         SQL = ""
         SQL = SQL & vbLf & "SELECT jr_auto "
         SQL = SQL & vbLf & "FROM " & JRYMTABLE & " "
-        SQL = SQL & vbLf & "WHERE jr_saup = " & SqlText(JR.Saup) & " "
-        SQL = SQL & vbLf & "  AND jr_weibgu = " & SqlText(JR.Weibgu) & " "
-        SQL = SQL & vbLf & "  AND jr_chart = " & SqlText(JR.Chart) & " "
-        SQL = SQL & vbLf & "  AND jr_yuhyung = " & SqlText(JR.Yuhyung) & " "
+        SQL = SQL & vbLf & "WHERE jr_saup = " & SqlQuoted(JR.Saup) & " "
+        SQL = SQL & vbLf & "  AND jr_weibgu = " & SqlQuoted(JR.Weibgu) & " "
+        SQL = SQL & vbLf & "  AND jr_chart = " & SqlQuoted(JR.Chart) & " "
+        SQL = SQL & vbLf & "  AND jr_yuhyung = " & SqlQuoted(JR.Yuhyung) & " "
         ' The room joins the match only for these setups; otherwise any room's row for that day is
         ' reused.
         If UCase$(Trim$(PatientSetupRecords(JR.Saup).kSetup10)) = "M" Or UCase$(Trim$(PatientSetupRecords(JR.Saup).kSetup28)) = "Y" Then
-            SQL = SQL & vbLf & " AND jr_jinchal = " & SqlText(JR.Jinchal) & " "
+            SQL = SQL & vbLf & " AND jr_jinchal = " & SqlQuoted(JR.Jinchal) & " "
         End If
-        SQL = SQL & vbLf & " AND jr_ymd = " & SqlText(Ymd) & " "
+        SQL = SQL & vbLf & " AND jr_ymd = " & SqlQuoted(Ymd) & " "
         ' Cancelled rows (jr_dc = '1') are ignored, so a cancelled visit leads to a fresh insert
         ' instead of being revived.
         SQL = SQL & vbLf & " AND jr_dc <> '1' "
@@ -102,17 +102,17 @@ Partial Public Class frmCalendar
             SQL = SQL & vbLf & "      , jr_etc11, jr_etc12, jr_etc13, jr_etc14, jr_etc15, jr_enctype, jr_birthday ) "
             SQL = SQL & vbLf & " VALUES ( "
             ' jr_dd holds only the day, characters 7-8 of Ymd.
-            SQL = SQL & vbLf & "        0, " & SqlText(JR.Saup) & ", " & SqlText(JR.Weibgu) & ", " & SqlText(JR.Chart) & ", " & SqlText(JR.Yuhyung) & ", " & SqlText(JR.Jinchal) & ", " & SqlText(Mid$(Ymd, 7, 2)) & ", " & SqlText(Ymd)
+            SQL = SQL & vbLf & "        0, " & SqlQuoted(JR.Saup) & ", " & SqlQuoted(JR.Weibgu) & ", " & SqlQuoted(JR.Chart) & ", " & SqlQuoted(JR.Yuhyung) & ", " & SqlQuoted(JR.Jinchal) & ", " & SqlQuoted(Mid$(Ymd, 7, 2)) & ", " & SqlQuoted(Ymd)
             ' Numeric amounts go in unquoted, so they must already be numeric or the statement
             ' fails.
-            SQL = SQL & vbLf & "      , " & SqlText(JR.Chojae) & ", " & SqlText(JR.Yewe) & ", " & SqlText(JR.Time) & ", " & SqlText(JR.Jy) & ", " & SqlText(JR.Gongje) & ", " & SqlText(JR.Gongsang) & ", " & JR.Toyak & ", " & JR.Chong & ""
-            SQL = SQL & vbLf & "      , " & JR.Bon & ", " & JR.Chung & ", " & JR.Bigub & ", " & JR.Gyobu & ", " & JR.Chongto & ", " & JR.Gigan & ", " & SqlText(JR.ChkTime) & ", " & SqlText(JR.Username)
-            SQL = SQL & vbLf & "      , " & SqlText(JR.Suname) & ", " & Encryptsql(JR.Jumin) & ", " & SqlText(JR.Sex) & ", " & JR.Age & ", " & SqlText(JR.SaupKiho) & ", " & SqlText(JR.Jungno) & ", " & SqlText(JR.Piboname)
-            SQL = SQL & vbLf & "      , " & SqlText(JR.Jongbl) & ", " & SqlText(JR.Kwamok) & ", " & SqlText(JR.SisulKiho) & ", " & SqlText(JR.sjHuhyu) & ", " & SqlText(JR.sjGubun) & ", " & SqlText(JR.Stat) & ", " & SqlText(JR.Simsa)
-            SQL = SQL & vbLf & "      , " & SqlText(JR.Gongdong) & ", '', '', '', '', '', '', '0', " & SqlText(JR.Vcode) & ", " & SqlText(JR.Np) & ", " & SqlText(JR.disNumber) & ", " & JR.teChongto & ""
-            SQL = SQL & vbLf & "      , DATE_FORMAT(now(),'%Y%m%d%H%i%s'), " & SqlText(JR.docDate) & ", '', '', " & SqlText(JR.docUser) & ", '', '', NULL, NULL, NULL, NULL, " & SqlText(JR.inCert)
-            SQL = SQL & vbLf & "      , " & SqlText(JR.docCert) & ", '', '', '', '', '', " & SqlText(JR.Jinchal) & ", " & SqlText(JR.Jr5) & ", " & SqlText(JR.Jr6) & ", '', '', '', '', " & SqlText(WSREC.Setup237)
-            SQL = SQL & vbLf & "      , " & SqlText(JR.birthDay) & " ) "
+            SQL = SQL & vbLf & "      , " & SqlQuoted(JR.Chojae) & ", " & SqlQuoted(JR.Yewe) & ", " & SqlQuoted(JR.Time) & ", " & SqlQuoted(JR.Jy) & ", " & SqlQuoted(JR.Gongje) & ", " & SqlQuoted(JR.Gongsang) & ", " & JR.Toyak & ", " & JR.Chong & ""
+            SQL = SQL & vbLf & "      , " & JR.Bon & ", " & JR.Chung & ", " & JR.Bigub & ", " & JR.Gyobu & ", " & JR.Chongto & ", " & JR.Gigan & ", " & SqlQuoted(JR.ChkTime) & ", " & SqlQuoted(JR.Username)
+            SQL = SQL & vbLf & "      , " & SqlQuoted(JR.Suname) & ", " & Encryptsql(JR.Jumin) & ", " & SqlQuoted(JR.Sex) & ", " & JR.Age & ", " & SqlQuoted(JR.SaupKiho) & ", " & SqlQuoted(JR.Jungno) & ", " & SqlQuoted(JR.Piboname)
+            SQL = SQL & vbLf & "      , " & SqlQuoted(JR.Jongbl) & ", " & SqlQuoted(JR.Kwamok) & ", " & SqlQuoted(JR.SisulKiho) & ", " & SqlQuoted(JR.sjHuhyu) & ", " & SqlQuoted(JR.sjGubun) & ", " & SqlQuoted(JR.Stat) & ", " & SqlQuoted(JR.Simsa)
+            SQL = SQL & vbLf & "      , " & SqlQuoted(JR.Gongdong) & ", '', '', '', '', '', '', '0', " & SqlQuoted(JR.Vcode) & ", " & SqlQuoted(JR.Np) & ", " & SqlQuoted(JR.disNumber) & ", " & JR.teChongto & ""
+            SQL = SQL & vbLf & "      , DATE_FORMAT(now(),'%Y%m%d%H%i%s'), " & SqlQuoted(JR.docDate) & ", '', '', " & SqlQuoted(JR.docUser) & ", '', '', NULL, NULL, NULL, NULL, " & SqlQuoted(JR.inCert)
+            SQL = SQL & vbLf & "      , " & SqlQuoted(JR.docCert) & ", '', '', '', '', '', " & SqlQuoted(JR.Jinchal) & ", " & SqlQuoted(JR.Jr5) & ", " & SqlQuoted(JR.Jr6) & ", '', '', '', '', " & SqlQuoted(WSREC.Setup237)
+            SQL = SQL & vbLf & "      , " & SqlQuoted(JR.birthDay) & " ) "
             My_EXECUTE(DbConnection, SQL, DBNAME & JR.Saup)
             '<- 'SaveProcess_jr_Insert
 
@@ -127,8 +127,8 @@ Partial Public Class frmCalendar
                 SQL = SQL & vbLf & " VALUES ( "
                 ' A placeholder line (dd_dup 1, empty code) is written only so the day carries its
                 ' status in the prescription table.
-                SQL = SQL & vbLf & " " & SqlText(JR.Saup) & ", " & SqlText(JR.Weibgu) & ", " & SqlText(JR.Chart) & ", " & SqlText(JR.Yuhyung) & ", " & SqlText(JR.Jinchal) & ", " & SqlText(Ymd) & ", 1, " & SqlText(JR.Chojae) & ", '', '', '', '', '', '', '', "
-                SQL = SQL & vbLf & " '', '', '', " & SqlText(Public_Main.mUsrR.name) & " ) "
+                SQL = SQL & vbLf & " " & SqlQuoted(JR.Saup) & ", " & SqlQuoted(JR.Weibgu) & ", " & SqlQuoted(JR.Chart) & ", " & SqlQuoted(JR.Yuhyung) & ", " & SqlQuoted(JR.Jinchal) & ", " & SqlQuoted(Ymd) & ", 1, " & SqlQuoted(JR.Chojae) & ", '', '', '', '', '', '', '', "
+                SQL = SQL & vbLf & " '', '', '', " & SqlQuoted(Public_Main.mUsrR.name) & " ) "
                 My_EXECUTE(DbConnection, SQL, WSREC.DBDir)
                 '<- 'DD_DefaultSave_From_Jr_Insert
             End If
@@ -139,13 +139,13 @@ Partial Public Class frmCalendar
             JR.Auto = DT.Rows(0).Item("jr_auto")
             SQL = ""
             SQL = SQL & vbLf & "UPDATE " & JRYMTABLE & " SET "
-            SQL = SQL & vbLf & "      jr_enctype = " & SqlText(WSREC.Setup237)
+            SQL = SQL & vbLf & "      jr_enctype = " & SqlQuoted(WSREC.Setup237)
             SQL = SQL & vbLf & "    , jr_jumin = " & Encryptsql(JR.Jumin) & ""
-            SQL = SQL & vbLf & "    , jr_birthday = " & SqlText(JR.birthDay)
-            SQL = SQL & vbLf & "    , jr_chojae = " & SqlText(JR.Chojae)
+            SQL = SQL & vbLf & "    , jr_birthday = " & SqlQuoted(JR.birthDay)
+            SQL = SQL & vbLf & "    , jr_chojae = " & SqlQuoted(JR.Chojae)
             SQL = SQL & vbLf & "    , jr_update = DATE_FORMAT(now(),'%Y%m%d%H%i%s')"
-            SQL = SQL & vbLf & "    , jr_upuser = " & SqlText(Public_Main.mUsrR.id)
-            SQL = SQL & vbLf & "    , jr_upcert = " & SqlText(JR.upCert)
+            SQL = SQL & vbLf & "    , jr_upuser = " & SqlQuoted(Public_Main.mUsrR.id)
+            SQL = SQL & vbLf & "    , jr_upcert = " & SqlQuoted(JR.upCert)
             SQL = SQL & vbLf & "WHERE jr_auto = " & JR.Auto & " "
             SQL = SQL & vbLf & "  AND jr_dc <> '1' "
             My_EXECUTE(DbConnection, SQL, DBNAME & JR.Saup)
@@ -156,13 +156,13 @@ Partial Public Class frmCalendar
                 SQL = ""
                 ' Unlike the reception lookup, this always filters by room.
                 SQL = SQL & vbLf & "UPDATE " & DDTABLE & " SET "
-                SQL = SQL & vbLf & "      dd_chojae = " & SqlText(JR.Chojae) & " "
-                SQL = SQL & vbLf & "WHERE dd_saup = " & SqlText(JR.Saup) & " "
-                SQL = SQL & vbLf & "  AND dd_weibgu = " & SqlText(JR.Weibgu) & " "
-                SQL = SQL & vbLf & "  AND dd_chart = " & SqlText(JR.Chart) & " "
-                SQL = SQL & vbLf & "  AND dd_yuhyung = " & SqlText(JR.Yuhyung) & " "
-                SQL = SQL & vbLf & "  AND dd_jinchal = " & SqlText(JR.Jinchal) & " "
-                SQL = SQL & vbLf & "  AND dd_ymd = " & SqlText(Ymd) & " "
+                SQL = SQL & vbLf & "      dd_chojae = " & SqlQuoted(JR.Chojae) & " "
+                SQL = SQL & vbLf & "WHERE dd_saup = " & SqlQuoted(JR.Saup) & " "
+                SQL = SQL & vbLf & "  AND dd_weibgu = " & SqlQuoted(JR.Weibgu) & " "
+                SQL = SQL & vbLf & "  AND dd_chart = " & SqlQuoted(JR.Chart) & " "
+                SQL = SQL & vbLf & "  AND dd_yuhyung = " & SqlQuoted(JR.Yuhyung) & " "
+                SQL = SQL & vbLf & "  AND dd_jinchal = " & SqlQuoted(JR.Jinchal) & " "
+                SQL = SQL & vbLf & "  AND dd_ymd = " & SqlQuoted(Ymd) & " "
                 My_EXECUTE(DbConnection, SQL, WSREC.DBDir)
 
 
@@ -177,7 +177,7 @@ Partial Public Class frmCalendar
     ''' <summary>
     ''' Quotes and escapes text for SQL; Nothing becomes ''.
     ''' </summary>
-    Private Shared Function SqlText(value As String) As String
+    Private Shared Function SqlQuoted(value As String) As String
         Return "'" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(If(value, "")) & "'"
     End Function
 

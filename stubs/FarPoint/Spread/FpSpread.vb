@@ -302,6 +302,15 @@ Namespace FarPoint.Win.Spread
             Return res
         End Function
 
+        ''' <summary>Prints sheet sheetIndex of spread, telling the user (not throwing) when no printer can take it.</summary>
+        Public Sub SafePrint(spread As FpSpread, sheetIndex As Integer)
+            Try
+                spread.PrintSheet(sheetIndex)
+            Catch ex As Exception When TypeOf ex Is Drawing.Printing.InvalidPrinterException OrElse TypeOf ex Is ComponentModel.Win32Exception
+                MessageBox.Show(ex.Message, "출력", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            End Try
+        End Sub
+
         ''' <summary>Prints a sheet on the default printer as a table of its visible columns.</summary>
         Public Sub PrintSheet(sheetIndex As Integer)
             Dim s = If(sheetIndex >= 0 AndAlso sheetIndex < Sheets.Count, Sheets(sheetIndex), ActiveSheet)
