@@ -23,19 +23,20 @@ Public Class P3PatientListTests
         f.Controls.Find("dtxtSpecial", True)(0).Text = codes
         CType(f.Controls.Find("cmbGyul", True)(0), ComboBox).SelectedIndex = result
         CType(f.Controls.Find(opt, True)(0), RadioButton).Checked = True
+        f.Show()
         CType(f.Controls.Find("btnStart", True)(0), Button).PerformClick()
         Return CType(f.Controls.Find("sprList", True)(0), FarPoint.Win.Spread.FpSpread).Sheets(0)
     End Function
 
-    Private Shared Function Charts(s As FarPoint.Win.Spread.SheetView) As String
-        Return String.Join(",", Enumerable.Range(0, s.RowCount).Select(Function(i) s.Cells(i, s.Columns("차트번호").Index).Value & "").Where(Function(c) c.StartsWith("P3S")))
+    Private Shared Function Charts(s As FarPoint.Win.Spread.SheetView, prefix As String) As String
+        Return String.Join(",", Enumerable.Range(0, s.RowCount).Select(Function(i) s.Cells(i, s.Columns("차트번호").Index).Value & "").Where(Function(c) c.StartsWith(prefix)))
     End Function
 
     <Fact>
     Public Sub SpecialCodeList_ListsThePatientsOfTheCode_NewestFirst_WithTheCodesName()
         JsRows("P3S001|20261203|2|V193|1|11", "P3S002|20261220|1|V193|1|11", "P3S003|20261210|2|V252|1|11")
         Dim s = SpecialList("V193")
-        Assert.Equal("P3S002,P3S001", Charts(s))
+        Assert.Equal("P3S002,P3S001", Charts(s, "P3S00"))
         Dim r = Enumerable.Range(0, s.RowCount).First(Function(i) s.Cells(i, s.Columns("차트번호").Index).Value & "" = "P3S002")
         Assert.Equal("입원", s.Cells(r, s.Columns("외/입").Index).Value & "")
         Assert.Equal("산정특례 암", s.Cells(r, s.Columns("특정기호명칭").Index).Value & "")
@@ -44,7 +45,7 @@ Public Class P3PatientListTests
     <Fact>
     Public Sub SpecialCodeList_FiltersByOutpatientOption_AndByResult_AndTakesSeveralCodes()
         JsRows("P3S011|20261204|2|V193|1|11", "P3S012|20261205|1|V193|1|11", "P3S013|20261206|2|V252|9|11")
-        Assert.Equal("P3S013,P3S011", Charts(SpecialList("V193, V252", 0, "opt외래")))
-        Assert.Equal("P3S013", Charts(SpecialList("V193,V252", 5)))
+        Assert.Equal("P3S013,P3S011", Charts(SpecialList("V193, V252", 0, "opt외래"), "P3S01"))
+        Assert.Equal("P3S013", Charts(SpecialList("V193,V252", 5), "P3S01"))
     End Sub
 End Class
