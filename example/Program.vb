@@ -24,10 +24,15 @@ Public Module Program
         ' P4 herbal decoction and auto-insurance herbal
 
         ' P5 code search and pickers
+        Screens("frmYscode") = Function() New ComPublic.frmYscode With {.Public_Main = MainWindow}
+        Screens("frmYscodes") = Function() New ComPublic.frmYscodes With {.Public_Main = MainWindow}
+        Screens("UserSkCodeSearch") = Function() Docked(MainWindow.SkCodeSearch())
+        Screens("frmCodeSearch") = Function() MainWindow.CodeSearch("2")
 
         ' P6 doctor notes and charts
 
         ' P7 nursing notes
+        Screens("InspectionForm") = Function() Docked(New ComPublic.InspectionForm(MainWindow.WardLoaded().cmbNShift) With {.Public_Main = MainWindow})
 
         ' P8 vitals and nursing flowsheets
 
@@ -36,6 +41,8 @@ Public Module Program
         Screens("frmHTreatment") = Function() MainWindow.OpenP9("frmHTreatment")
         Screens("frmMedication") = Function() MainWindow.OpenP9("frmMedication")
         Screens("frmHMedication") = Function() MainWindow.OpenP9("frmHMedication")
+        Screens("frmFoodHistory") = Function() MainWindow.OpenP9("frmFoodHistory")
+        Screens("frmFoodChange") = Function() MainWindow.OpenP9("frmFoodChange")
 
         ' P10 support-department results and radiology reading
 

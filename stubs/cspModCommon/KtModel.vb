@@ -1,11 +1,13 @@
-' Stand-in for the maker's cspModCommon.KtModel: a row of the code-name table kt.
+' Stand-in for the maker's cspModCommon.KtModel: a row of the class table kt (code, name).
 Namespace cspModCommon
     Public Class KtModel
-        Public code As String = "", myung As String = "", kita As String = "", username As String = ""
+        Inherits ModelBase
+        Public Property code As String = ""
+        Public Property myung As String = ""
         Public Sub New()
         End Sub
-        Public Sub New(row As DataRow)
-            ConvenientLib.Common.Sqls.DataReaderEx.SetProperties(Me, row)
+        Public Sub New(r As DataRow)
+            SetProperties(r)
         End Sub
     End Class
 End Namespace

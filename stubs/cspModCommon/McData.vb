@@ -1,9 +1,10 @@
-' Stand-in for the maker's cspModCommon.McData: reads the order-code table mc (hmc for 한방).
+' Stand-in for the maker's cspModCommon.McData: reads the bundle table mc (hmc for 한방) into McModel.
 Namespace cspModCommon
     Public Class McData
-        ''' <summary>The first code matching where (an empty model when none).</summary>
+        ''' <summary>The first bundle matching where (an empty model when none).</summary>
         Public Shared Function GetModel(fields As String, where As String, Optional hanbang As Boolean = False) As McModel
-            Return If(DataRows.Load(Of McModel)(If(hanbang, "hmc", "mc"), fields, where).FirstOrDefault(), New McModel)
+            Dim dt = modCommon.My_SELECT(modCommon.DbConnection, $"SELECT {fields} FROM {If(hanbang, "h", "")}mc WHERE 1=1 {where}", modCommon.WSREC.DBDir)
+            Return If(dt.Rows.Cast(Of DataRow).Select(Function(r) BrData.ModelOf(Of McModel)(r)).FirstOrDefault(), New McModel)
         End Function
     End Class
 End Namespace
