@@ -3,16 +3,19 @@ Imports MySql.Data.MySqlClient
 Namespace cspModCommon
     Friend Module DataRows
         ''' <summary>SELECT fields FROM table WHERE 1=1 where (the callers' own condition text), each row as a T.</summary>
-        Friend Function Load(Of T As New)(table As String, fields As String, where As String, Optional db As String = Nothing) As List(Of T)
+        Friend Function Load(Of T As New)(table As String, fields As String, where As String, Optional db As String = Nothing, Optional param As Object = Nothing) As List(Of T)
             Dim f = If(String.IsNullOrWhiteSpace(fields), "*", fields)
-            Dim dt = modCommon.My_SELECT(modCommon.DbConnection, $"SELECT {f} FROM {table} WHERE 1=1 {where}", If(db, modCommon.WSREC.DBDir))
+            Dim dt As New DataTable
+            Using c As New MySqlConnection(modCommon.DbConnection.ConnectionString)
+                c.Open() : c.ChangeDatabase(If(db, modCommon.WSREC.DBDir))
+                dt.Load(Dapper.SqlMapper.ExecuteReader(c, $"SELECT {f} FROM {table} WHERE 1=1 {where}", param))
+            End Using
             Return dt.Rows.Cast(Of DataRow).Select(Function(r)
-                                                     Dim m As New T
+                                                     Dim m As Object = New T
                                                      ConvenientLib.Common.Sqls.DataReaderEx.SetProperties(m, r)
-                                                     Return m
+                                                     Return CType(m, T)
                                                  End Function).ToList()
         End Function
-        ''' <summary>The first value of a parameterised query ("" when none).</summary>
         Friend Function Scalar(sql As String, param As Object, Optional db As String = Nothing) As String
             Using c As New MySqlConnection(modCommon.DbConnection.ConnectionString)
                 c.Open() : c.ChangeDatabase(If(db, modCommon.WSREC.DBDir))

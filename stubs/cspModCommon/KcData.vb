@@ -10,7 +10,7 @@ Namespace cspModCommon
         End Function
         ''' <summary>All readings of a patient, newest first.</summary>
         Public Shared Function GetDisplayList(chart As String) As List(Of KcModel)
-            Return GetList("*", $"AND kc_chart = '{DataRows.Esc(chart)}' ORDER BY kc_ymd DESC, kc_kctime DESC")
+            Return DataRows.Load(Of KcModel)("kc", "*", "AND kc_chart = @chart ORDER BY kc_ymd DESC, kc_kctime DESC", param:=New With {chart})
         End Function
 
         Public Class View
@@ -83,7 +83,7 @@ Namespace cspModCommon
             ''' <summary>True when a reading shown was changed or removed in the database since it was read.</summary>
             Public Function DataChanged(chart As String) As Boolean
                 For Each x In Rows().Where(Function(y) y.Old IsNot Nothing)
-                    Dim cur = GetList("*", $"AND kc_auto = {CLng(x.Old.auto)}").FirstOrDefault()
+                    Dim cur = DataRows.Load(Of KcModel)("kc", "*", "AND kc_auto = @auto", param:=New With {x.Old.auto}).FirstOrDefault()
                     If cur Is Nothing OrElse Not Same(cur, x.Old) Then Return True
                 Next
                 Return False

@@ -7,7 +7,7 @@ Namespace cspModCommon
         End Function
         ''' <summary>The patient of a chart number (an empty model when none); where narrows it further.</summary>
         Public Shared Function GetModel(chart As String, fields As String, Optional where As String = Nothing, Optional plain As Boolean = False) As WjModel
-            Return If(GetList(Nothing, fields, $"AND wj_chart = '{DataRows.Esc(chart)}' {where}").FirstOrDefault(), New WjModel)
+            Return If(DataRows.Load(Of WjModel)("wj", fields, "AND wj_chart = @chart " & where, param:=New With {chart}).FirstOrDefault(), New WjModel)
         End Function
         ''' <summary>Keeps a copy of the wj rows matching where in the log table (wjlog of the log database).</summary>
         Public Shared Sub SaveLog(kind As SaveLogKind, user As String, program As String, where As String)
