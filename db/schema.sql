@@ -1,6 +1,6 @@
 -- The MariaDB tables (and only the columns) that the built jobs read and write, in the plainest form.
 -- Loaded into the shared database (WSREC.DBDir) and the site database (WSREC.JinryoDir & "01").
--- Each part keeps its own block below. A table that another block may also declare is written as
+-- Each part keeps its own block below. Every table a block touches is written as
 --   CREATE TABLE IF NOT EXISTS t (first_column ...);
 --   ALTER TABLE t ADD COLUMN IF NOT EXISTS c ..., ADD COLUMN IF NOT EXISTS d ...;
 -- so that blocks add up and the file can be loaded again over an existing database.
