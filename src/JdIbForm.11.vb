@@ -194,7 +194,7 @@ Partial Public Class JdIbForm
 
         ' With the hide-count option on, tabs get bare labels and no queries are run.
         If BaseListR.진료실.환자수표시안함 Then
-            Tab_Item0.Text = If(Right(PgName, 4) = "수납등록", "수납", "진료")
+            Tab_Item0.Text = If(Strings.Right(PgName, 4) = "수납등록", "수납", "진료")
             Tab_Item1.Text = "전체"
             Tab_Item2.Text = "완료"
             Tab_Item3.Text = If(UseOptometry, "검안실", "")

@@ -90,7 +90,7 @@ Partial Public Class JdIbForm
         Private Sub DataTableAdd()
             ' Receipts live in one table per year, named from the first four characters of ymd.
             ' For example, "12345678" gives "sn1234".
-            Dim snTable = "sn" & Left(ymd, 4)
+            Dim snTable = "sn" & Strings.Left(ymd, 4)
             ' When the year table does not exist, _sunapTable stays Nothing and every lookup
             ' returns an empty result.
             If TableManagement.Instance.Exists(WSREC.DBDir, snTable) = False Then Return
@@ -221,7 +221,7 @@ GROUP BY sn_chart, sn_yuhyung, sn_jinchal "
             If ColTag = "외박" Then
                 If TypeOf CellX(_sv, _e.Row, ColTag).Tag Is StayOverListModel Then
                     ' This turns an HHmm string into HH:mm, so "0930" becomes "09:30".
-                    Dim f = Function(Time As String) Left(Time, 2) & ":" & Mid(Time, 3, 2)
+                    Dim f = Function(Time As String) Strings.Left(Time, 2) & ":" & Mid(Time, 3, 2)
                     Dim model As StayOverListModel = DirectCast(CellX(_sv, _e.Row, ColTag).Tag, StayOverListModel)
                     ' Index "1" shows 외박 and any other value shows 외출. Eight-digit dates get
                     ' dashes, so "12345678" shows as "1234-56-78".
@@ -371,7 +371,7 @@ GROUP BY sn_chart, sn_yuhyung, sn_jinchal "
 
     Private Function GetSnAuto(Chart As String, Jinchal As String, Yuhyung As String, Ymd As String) As Integer
         Dim Query As String
-        Query = $" SELECT sn_auto FROM sn{Left(Ymd, 4)}
+        Query = $" SELECT sn_auto FROM sn{Strings.Left(Ymd, 4)}
              WHERE sn_chart = @Chart
              AND sn_jinchal = @Jinchal 
              AND sn_yuhyung = @Yuhyung
@@ -390,7 +390,7 @@ GROUP BY sn_chart, sn_yuhyung, sn_jinchal "
 
 
     Private Function snTblEndUpdate(snAuto As Integer, Ymd As String) As Boolean
-        Dim snTbl As String = "sn" & Left(Ymd, 4)
+        Dim snTbl As String = "sn" & Strings.Left(Ymd, 4)
         Dim Query As String
         TableExist(DbConnection, "sunap", WSREC.DBDir, snTbl, True)
 

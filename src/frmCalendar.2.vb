@@ -81,7 +81,7 @@ Partial Public Class frmCalendar
 
                 ' Takes the year and month from the cell's Ymd and adds the clicked day. For
                 ' example, "202403" & "05" gives "20240305", which is shown as "2024-03-05".
-                Ymd = Left(Ptr.Ymd, 6) & Chun
+                Ymd = Strings.Left(Ptr.Ymd, 6) & Chun
                 DateSelector.Value = Format(Val(Ymd), "0000-00-00")
 
                 ' The chart is reloaded only when CalendarSetting returns False.
