@@ -516,11 +516,5 @@ Partial Public Class frmPrescriptions
 
     End Sub
 
-    Private Shared Function SqlText(ByVal value As String) As String
-        ' Appending "" turns Nothing into an empty string before escaping. Every caller wraps the
-        ' result in single quotes.
-        Return MySql.Data.MySqlClient.MySqlHelper.EscapeString(value & "")
-    End Function
-
 
 End Class

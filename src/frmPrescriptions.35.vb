@@ -206,11 +206,6 @@ MaxLinkNumberExit:
 
 #Region "처방전"
 
-    Private Shared Function SqlText(value As String) As String
-        If value Is Nothing Then Return ""
-        Return Global.MySql.Data.MySqlClient.MySqlHelper.EscapeString(value)
-    End Function
-
     Sub FdSave(wJr As clsCalculateStructure.jrRecord, wJy As clsCalculateStructure.jyRecord,
             Ymd As String, bsCode As String)
 

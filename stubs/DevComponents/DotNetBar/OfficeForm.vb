@@ -4,5 +4,7 @@ Namespace DevComponents.DotNetBar
         Inherits System.Windows.Forms.Form
 
         Public Property EnableGlass As Boolean = True
+        ''' <summary>Text shown in the title bar in place of Text where set.</summary>
+        Public Property TitleText As String = ""
     End Class
 End Namespace

@@ -50,6 +50,12 @@ Namespace FarPoint.Win.Spread
             Return Grid.PreferredRowHeight(_index)
         End Function
 
+        ''' <summary>Removes the row from its sheet (the rows below move up).</summary>
+        Public Sub Remove()
+            If Grid Is Nothing OrElse _index < 0 Then Return
+            If Grid.Sheet IsNot Nothing AndAlso Grid Is Grid.Sheet.Data Then Grid.Sheet.RemoveRows(_index, 1) Else Grid.RemoveRows(_index, 1)
+        End Sub
+
         Friend Function CloneRow() As Row
             Dim r = DirectCast(MemberwiseClone(), Row)
             If Data IsNot Nothing Then r.Data = Data.ToDictionary(Function(p) p.Key, Function(p) p.Value.CloneData())

@@ -38,6 +38,15 @@ Namespace cspCalculateStructure
             Public Etc3 As String
             Public Etc4 As String
             Public Etc5 As String
+            Public OGCR As String
+            ''' <summary>Clears the record: text fields to "", Auto to 0.</summary>
+            Public Sub Initialize()
+                Auto = 0 : Suname = "" : Sex = "" : birthDay = "" : Jumin = "" : Piboname = "" : Tel = "" : hpTel = "" : Post = ""
+                Juso = "" : Bunji = "" : Wekuk = "" : Saup = "" : Weibgu = "" : Chart = "" : Yuhyung = "" : Jinchal = "" : Ymd = ""
+                Index = "" : infectGubun = "" : infectCode = "" : infectName = "" : Check1 = "" : Check2 = "" : Check3 = ""
+                Status = "" : docName = "" : docMeonheo = "" : Yoyangkiho = "" : Dc = "" : inUser = "" : Etc1 = "" : Etc2 = ""
+                Etc3 = "" : Etc4 = "" : Etc5 = "" : OGCR = ""
+            End Sub
         End Structure
     End Class
 End Namespace

@@ -225,6 +225,52 @@ Namespace cspCalculateStructure
             Public puDate As String
             Public puUser As String
             Public upCert As String
+            Public Chart As String
+            ''' <summary>Fills the record from a row of a jy table: each field from its jy_ column of the same name, where the row has it.</summary>
+            Public Sub New(ro As DataRow)
+                Dim t = Function(c As String) If(ro.Table.Columns.Contains("jy_" & c), Trim(ro("jy_" & c) & ""), "")
+                Dim d = Function(c As String) Val(t(c))
+                Dim i = Function(c As String) CInt(Val(t(c)))
+                Dim l = Function(c As String) CLng(Val(t(c)))
+                Dim b = Function(c As String) t(c) = "1" OrElse t(c).ToLower() = "true"
+                hCode = t("hcode") : ysCode = t("yscode") : Yongbup = t("yongbup") : Myung = t("myung") : Gu = t("gu") : Ilto = d("ilto")
+                Auto = l("auto") : mCode = t("mcode") : Chongto = i("chongto") : Haesu = i("haesu") : yCode = t("ycode") : bCode = t("bcode")
+                Wecode = t("wecode") : Chamgo = t("chamgo") : Sungbun = t("sungbun") : Bs = t("bs") : Dup = i("dup") : Danga = d("danga")
+                Yakgu = t("yakgu") : dpGubun = t("dpgubun") : Simya = t("simya") : jCode = t("jcode") : Jinchal = t("jinchal") : Username = t("username")
+                gsChk = t("gschk") : mIlto = d("milto") : Extendcode = t("extendcode") : Gyobu = i("gyobu") : Jy7 = t("jy7") : OldJyAuto = l("oldjyauto")
+                Hyul1 = t("hyul1") : Hyul2 = t("hyul2") : Hyul3 = t("hyul3") : dpCode = t("dpcode") : Chim = t("chim") : jrAuto = l("jrauto")
+                Basis = t("basis") : Htoyak = d("htoyak") : Jy6 = t("jy6") : OrderDay = t("orderday") : Yuhyung = t("yuhyung") : seCode = t("secode")
+                Ymd = t("ymd") : DC = t("dc") : Gasan = t("gasan") : SutakKiho = t("sutakkiho") : bIlto = d("bilto") : mcAuto = l("mcauto")
+                spCode = t("spcode") : JGubun = t("jgubun") : Jy1 = t("jy1") : TewonYak = t("tewonyak") : OrderChongto = i("orderchongto") : Saup = t("saup")
+                Amp = t("amp") : Jy37 = t("jy37") : NotPulv = t("notpulv") : gubun = t("gubun") : BaseIlto = d("baseilto") : Etc13 = t("etc13")
+                Jy16 = t("jy16") : Jy28 = t("jy28") : Send = t("send") : Yewe = t("yewe") : pIlto = d("pilto") : weChk = t("wechk")
+                ybChasu = t("ybchasu") : ActingTime = t("actingtime") : Etc2 = t("etc2") : Giwang = t("giwang") : Jy12 = t("jy12") : Jy13 = t("jy13")
+                Jy17 = t("jy17") : Jy34 = t("jy34") : Jy35 = t("jy35") : NotJumsu = t("notjumsu") : Sutakgu = t("sutakgu") : orderNumber = t("ordernumber")
+                pojang = t("pojang") : smChk = t("smchk") : Gumsaymd = t("gumsaymd") : Jy8 = t("jy8") : OldJy = i("oldjy") : Yoyangno = t("yoyangno")
+                buBCode = t("bubcode") : ghChk = t("ghchk") : AddPct = i("addpct") : Bigup = t("bigup") : Bohoon = t("bohoon") : ChangeOrder = t("changeorder")
+                Changeymd = t("changeymd") : Jumsu = t("jumsu") : Jy14 = t("jy14") : Jy15 = t("jy15") : Jy21 = t("jy21") : Jy22 = t("jy22")
+                Jy23 = t("jy23") : Jy24 = t("jy24") : Jy27 = t("jy27") : Jy39 = t("jy39") : Jy5 = t("jy5") : Kumak = t("kumak")
+                MinusPct = i("minuspct") : NotLDRG = t("notldrg") : Tejang = d("tejang") : dIlto = d("dilto") : lIlto = d("lilto") : maChk = t("machk")
+                naiChk = t("naichk") : noinChk = t("noinchk") : onlyMedicalJumsu = t("onlymedicaljumsu") : rIlto = d("rilto") : xrayChk = t("xraychk") : ycodeChk = t("ycodechk")
+                Etc18 = t("etc18") : Jy11 = t("jy11") : Jy29 = t("jy29") : Kind = t("kind") : dcDate = t("dcdate") : pHaesu = i("phaesu")
+                spMyung = t("spmyung") : Age = t("age") : AgeDanwi = t("agedanwi") : Dur = t("dur") : Etc11 = t("etc11") : Etc3 = t("etc3")
+                Gongsang = t("gongsang") : JunyongMyung = t("junyongmyung") : Jy10 = t("jy10") : Jy20 = t("jy20") : Neuro = t("neuro") : OrderListStr = t("orderliststr")
+                dCode = t("dcode") : dcUser = t("dcuser") : durNumber = t("durnumber") : inCert = t("incert") : jyEtc15 = t("jyetc15") : pChongto = i("pchongto")
+                pWecode = t("pwecode") : pYongbup = t("pyongbup") : phCode = t("phcode") : pmCode = t("pmcode") : Changed = t("changed") : ChildIlto1 = t("childilto1")
+                ChildIlto2 = t("childilto2") : ChildIlto3 = t("childilto3") : ChildIlto4 = t("childilto4") : Etc10 = t("etc10") : Etc7 = t("etc7") : Etc8 = t("etc8")
+                Etc9 = t("etc9") : Jy25 = t("jy25") : NotReChongto = t("notrechongto") : OrderCount = t("ordercount") : ReIn = t("rein") : docDate = t("docdate")
+                docUser = t("docuser") : hemoNot = t("hemonot") : inputNs = b("inputns") : mcCode = t("mccode") : npNot = t("npnot") : oChamgo = t("ochamgo")
+                oChongto = i("ochongto") : oExtendcode = t("oextendcode") : oGiwang = t("ogiwang") : oGonghyu = t("ogonghyu") : oGsChk = t("ogschk") : oGu = t("ogu")
+                oHaesu = i("ohaesu") : oIlto = d("oilto") : oNotPulv = t("onotpulv") : oSend = t("osend") : oSimya = t("osimya") : oStat = t("ostat")
+                oWecode = t("owecode") : oYongbup = t("oyongbup") : odpCode = t("odpcode") : odpGubun = t("odpgubun") : overNot = t("overnot") : pChamgo = t("pchamgo")
+                pExtendcode = t("pextendcode") : pGiwang = t("pgiwang") : pGonghyu = t("pgonghyu") : pGu = t("pgu") : pSend = t("psend") : pSimya = t("psimya")
+                pStat = t("pstat") : pYsCode = t("pyscode") : pdpCode = t("pdpcode") : pdpGubun = t("pdpgubun") : satChk = t("satchk") : upUser = t("upuser")
+                ysGu = t("ysgu") : CanSendToJusasil = b("cansendtojusasil") : CanSendToYakguk = b("cansendtoyakguk") : Etc25 = t("etc25") : Etc6 = t("etc6") : IsJusaBuCode = b("isjusabucode")
+                IsYakgukBuCode = b("isyakgukbucode") : Jy30 = t("jy30") : actCert = t("actcert") : actDate = t("actdate") : actUser = t("actuser") : dcCert = t("dccert")
+                docCert = t("doccert") : maxIlto = d("maxilto") : oBasis = t("obasis") : oChim = t("ochim") : oHyul1 = t("ohyul1") : oHyul2 = t("ohyul2")
+                oHyul3 = t("ohyul3") : oSeCode = t("osecode") : pActingTime = t("pactingtime") : pGsChk = t("pgschk") : pJunyongMyung = t("pjunyongmyung") : pNotPulv = t("pnotpulv")
+                puCert = t("pucert") : puDate = t("pudate") : puUser = t("puuser") : upCert = t("upcert") : Chart = t("chart")
+            End Sub
             ''' <summary>One change of an order (처방 변경내용), kept in jy_etc22.</summary>
             Public Class OrderlistRecord
                 Public Gubun As String = ""
