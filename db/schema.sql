@@ -68,6 +68,14 @@ CREATE TABLE IF NOT EXISTS chunalist (
 );
 
 -- P1 prescription entry ----------------------------------------------------------------------------------------
+-- substitute names of an order line (baselist 약침술) and vaccine dose rounds (irpckind) of the order dialogs
+CREATE TABLE IF NOT EXISTS baselist (bl_auto INT AUTO_INCREMENT PRIMARY KEY);
+ALTER TABLE baselist ADD COLUMN IF NOT EXISTS bl_gubun VARCHAR(50) NOT NULL DEFAULT '', ADD COLUMN IF NOT EXISTS bl_code VARCHAR(100) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS bl_myung TEXT, ADD COLUMN IF NOT EXISTS bl_user VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS bl_etc1 VARCHAR(255) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS bl_etc2 VARCHAR(255) DEFAULT '', ADD COLUMN IF NOT EXISTS bl_etc3 VARCHAR(255) DEFAULT '', ADD COLUMN IF NOT EXISTS bl_etc4 VARCHAR(255) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS bl_etc5 VARCHAR(255) DEFAULT '', ADD COLUMN IF NOT EXISTS bl_blob BLOB, ADD COLUMN IF NOT EXISTS bl_encdata TEXT;
+CREATE TABLE IF NOT EXISTS irpckind (vcncode VARCHAR(20));
+ALTER TABLE irpckind ADD COLUMN IF NOT EXISTS vcntime VARCHAR(10) DEFAULT '', ADD COLUMN IF NOT EXISTS vcntmename VARCHAR(100) DEFAULT '';
 
 -- P2 diagnoses and claim notes ---------------------------------------------------------------------------------
 -- claim-statement notes (jc + yyyyMM in the site database, made from jc)

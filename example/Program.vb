@@ -16,6 +16,9 @@ Public Module Program
         Screens("FrmSplash") = Function() New ComPublic.FrmSplash With {.Public_Main = MainWindow}
 
         ' P1 prescription entry
+        Screens("frmEMRHYDayList") = Function() MainWindow.OpenP1("frmEMRHYDayList")
+        Screens("frmJunYongName") = Function() MainWindow.OpenP1("frmJunYongName")
+        Screens("frmYeChasu") = Function() MainWindow.OpenP1("frmYeChasu")
 
         ' P2 diagnoses and claim notes
 

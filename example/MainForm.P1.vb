@@ -1,0 +1,28 @@
+Imports cspModCommon
+
+''' <summary>The order dialogs of the prescription screen, opened for the chart and day as its order lines open them:
+''' the psychotropic day list for the ingredient of the day's outpatient drug, the substitute-name list and the
+''' vaccine dose number for the day's vaccination line (항 13).</summary>
+Partial Public Class MainForm
+    Public Function OpenP1(name As String) As Form
+        Dim saup = If(JR.Saup, "01")
+        Select Case name
+            Case "frmEMRHYDayList"
+                Dim sungbun = "", chongto = 0, wYmd = Date.ParseExact(JR.Ymd, "yyyyMMdd", Nothing)
+                Using r = Query(WSREC.DBDir, "SELECT ys_sungbun, dd_chongto FROM dd, ys WHERE dd_code = ys_code AND dd_saup = @p0 AND dd_chart = @p1 AND dd_ymd = @p2 AND dd_weibgu = '2' AND dd_gubun = 'B' LIMIT 1", saup, JR.Chart, JR.Ymd)
+                    If r.Read() Then sungbun = r("ys_sungbun") & "" : chongto = CInt(Val(r("dd_chongto") & ""))
+                End Using
+                Dim f As New ComPublic.frmEMRHYDayList
+                f.firstSetting(saup, JR.Chart, wYmd.AddMonths(-6).AddDays(1).ToString("yyyyMMdd"), JR.Ymd, JR.Ymd, chongto, sungbun)
+                Return f
+            Case "frmJunYongName"
+                Return New ComPublic.frmJunYongName With {.JunyongMyung = "", .ID = mUsrR.ID, .CalYmd = JR.Ymd}
+            Case Else
+                Dim mCode = ""
+                Using r = Query(WSREC.DBDir, "SELECT dd_mcode FROM dd WHERE dd_saup = @p0 AND dd_chart = @p1 AND dd_ymd = @p2 AND dd_hcode = '13' LIMIT 1", saup, JR.Chart, JR.Ymd)
+                    If r.Read() Then mCode = r("dd_mcode") & ""
+                End Using
+                Return New ComPublic.frmYeChasu With {.TitleText = mCode}
+        End Select
+    End Function
+End Class
