@@ -26,8 +26,8 @@ Public Class frmSanhu
             txtYuhyung.Text = CodeMyungSeek("유형", Public_Main.jr.yuhyung, False, "", False)
             txtYuhyung.Tag = Public_Main.jr.yuhyung
 
-            dtpSYmd.Value = Format(Val(Left(Public_Main.jr.ymd, 6) & "01"), "0000-00-00")
-            dtpEYmd.Value = Format(Val(Left(Public_Main.jr.ymd, 6) & NalsuGaesan2(Left(Public_Main.jr.ymd, 4), Mid(Public_Main.jr.ymd, 5, 2))), "0000-00-00")
+            dtpSYmd.Value = Format(Val(Strings.Left(Public_Main.jr.ymd, 6) & "01"), "0000-00-00")
+            dtpEYmd.Value = Format(Val(Strings.Left(Public_Main.jr.ymd, 6) & NalsuGaesan2(Strings.Left(Public_Main.jr.ymd, 4), Mid(Public_Main.jr.ymd, 5, 2))), "0000-00-00")
         End If
 
     End Sub
@@ -47,21 +47,21 @@ Public Class frmSanhu
 
         With sprSanHu.Sheets(0)
             Dim strTable As String = ""
-            Dim rowCnt As Integer = .GetLastNonEmptyRow(NonEmptyItemFlag.Data)
+            Dim rowCnt As Integer = .GetLastNonEmptyRow(FarPoint.Win.Spread.NonEmptyItemFlag.Data)
             Dim i As Integer = 0
             While i <= rowCnt
                 Dim strSql As String = ""
 
                 Dim SplitTag As String() = Split(.Rows(i).Tag, "|")
                 If Public_Main.jinsu Or UCase(WSREC.Setup4) <> "Y" Then     '현 테이블인 경우
-                    strTable = "jr" + Left(Replace(SplitTag(2), "-", ""), 6)
+                    strTable = "jr" + Strings.Left(Replace(SplitTag(2), "-", ""), 6)
                 Else    '이전 테이블인 경우
-                    strTable = "cjr" + Left(Replace(SplitTag(2), "-", ""), 6)
+                    strTable = "cjr" + Strings.Left(Replace(SplitTag(2), "-", ""), 6)
                 End If
 
                 strSql = " UPDATE " & strTable & " SET "
                 strSql &= vbLf & " jr_sjhuhyu = '" & IIf(.Cells(i, .Columns("후유증상").Index).Value = False, 0, 9) & "', "
-                strSql &= vbLf & " jr_sjgubun = '" & IIf(Left(SplitTag(1), 1) < "1" Or Left(SplitTag(1), 1) > "3", 0, Left(SplitTag(1), 1)) & "' "
+                strSql &= vbLf & " jr_sjgubun = '" & IIf(Strings.Left(SplitTag(1), 1) < "1" Or Strings.Left(SplitTag(1), 1) > "3", 0, Strings.Left(SplitTag(1), 1)) & "' "
                 strSql &= vbLf & " WHERE jr_auto = " & SplitTag(7) & " "
                 strSql &= vbLf & " AND jr_ymd = '" & Replace(SplitTag(2), "-", "") & "' "
 
@@ -121,30 +121,30 @@ Public Class frmSanhu
         Dim sanjaeGubun As String
         Dim JinRoimSil As String
 
-        While Left(SearchYMD, 6) <= Left(Eymd, 6)
-            Year = CInt(Left(SearchYMD, 4))
+        While Strings.Left(SearchYMD, 6) <= Strings.Left(Eymd, 6)
+            Year = CInt(Strings.Left(SearchYMD, 4))
             Mon = CInt(Mid(SearchYMD, 5, 2))
 
             If Public_Main.jinsu Or UCase(WSREC.Setup4) <> "Y" Then
-                bun = "jr" + Left(SearchYMD, 6)
+                bun = "jr" + Strings.Left(SearchYMD, 6)
             Else
-                bun = "cjr" + Left(SearchYMD, 6)
+                bun = "cjr" + Strings.Left(SearchYMD, 6)
             End If
             If TableManagement.Instance.Exists(If(PatientSetupRecords(Public_Main.jr.Saup).kSetup11 = "Y", WSREC.MisDir, WSREC.JinryoDir) & Public_Main.jr.Saup, bun) = True Then
-                If Left(SearchYMD, 6) = Left(Symd, 6) Then
+                If Strings.Left(SearchYMD, 6) = Strings.Left(Symd, 6) Then
                     TWait = Mid(Symd, 7, 2)
 
-                    If Left(SearchYMD, 6) = Left(Eymd, 6) Then
+                    If Strings.Left(SearchYMD, 6) = Strings.Left(Eymd, 6) Then
                         SYear = Mid(Eymd, 7, 2)
                     Else
-                        SYear = NalsuGaesan2(Left(SearchYMD, 4), Mid(SearchYMD, 5, 2))
+                        SYear = NalsuGaesan2(Strings.Left(SearchYMD, 4), Mid(SearchYMD, 5, 2))
                     End If
-                ElseIf Left(SearchYMD, 6) = Left(Eymd, 6) Then
+                ElseIf Strings.Left(SearchYMD, 6) = Strings.Left(Eymd, 6) Then
                     TWait = "01"
                     SYear = Mid(Eymd, 7, 2)
                 Else
                     TWait = "01"
-                    SYear = NalsuGaesan2(Left(SearchYMD, 4), Mid(SearchYMD, 5, 2))
+                    SYear = NalsuGaesan2(Strings.Left(SearchYMD, 4), Mid(SearchYMD, 5, 2))
                 End If
 
                 strSql = " SELECT jr_auto, jr_sjhuhyu, jr_sjgubun, jr_jinchal, jr_ymd, jr_chojae, jr_time FROM " & bun & " "
@@ -246,7 +246,7 @@ Public Class frmSanhu
     '----------------------------------------------------------------------------------------
     Private Sub sprSanHu_CellClick(sender As Object, e As FarPoint.Win.Spread.CellClickEventArgs) Handles sprSanHu.CellClick
         If e.ColumnHeader Then Exit Sub
-        If sprSanHu.Sheets(0).GetLastNonEmptyRow(NonEmptyItemFlag.Data) < 0 Then Exit Sub
+        If sprSanHu.Sheets(0).GetLastNonEmptyRow(FarPoint.Win.Spread.NonEmptyItemFlag.Data) < 0 Then Exit Sub
 
         If e.Button = Windows.Forms.MouseButtons.Left Then
 
@@ -288,7 +288,7 @@ Public Class frmSanhu
 
     Private Sub BlockSelected(ByVal Selecting As Boolean, Optional ByVal Col As Integer = 0)
         With sprSanHu.Sheets(0)
-            Dim nLastRow As Integer = .GetLastNonEmptyRow(NonEmptyItemFlag.Data)
+            Dim nLastRow As Integer = .GetLastNonEmptyRow(FarPoint.Win.Spread.NonEmptyItemFlag.Data)
 
             Dim k = 0
             While k <= nLastRow
@@ -309,7 +309,7 @@ Public Class frmSanhu
 
     Private Sub GubunBlockSelected(ByVal sjGubun As Integer, Optional ByVal Col As Integer = 0)
         With sprSanHu.Sheets(0)
-            Dim nLastRow As Integer = .GetLastNonEmptyRow(NonEmptyItemFlag.Data)
+            Dim nLastRow As Integer = .GetLastNonEmptyRow(FarPoint.Win.Spread.NonEmptyItemFlag.Data)
 
             Dim k = 0
             While k <= nLastRow

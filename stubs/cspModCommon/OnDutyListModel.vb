@@ -9,5 +9,6 @@ Namespace cspModCommon
         Public Property Chart As String = ""
         Public Property Name As String = ""
         Public Property Memo As String = ""
+        Public Property Gubun As String = ""
     End Class
 End Namespace

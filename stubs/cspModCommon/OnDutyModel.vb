@@ -6,5 +6,9 @@ Namespace cspModCommon
         Public Id As String = ""
         Public Time As String = ""
         Public Auto As Long
+        Public Eymd As String = ""
+        Public Etime As String = ""
+        Public Tki As String = ""
+        Public Ingye As String = ""
     End Class
 End Namespace

@@ -76,6 +76,16 @@ Namespace cspModCommon
                 .Where(Function(s) (Trim(PatientSetupRecords(CInt(Val(s)) Mod PatientSetupRecords.Length).kSetup11) = "Y") = hanbang).Distinct().ToList()
         End Function
 
+        ''' <summary>Fills a combo with the wards (the first three characters of the ward codes in bsh; csCombo column 0 = ward).</summary>
+        Public Sub ComboSet_Ward(combo As ComboBox, Optional addAll As Boolean = False)
+            combo.Items.Clear()
+            If addAll Then csCombo.ItemsAdd(combo, "전체", "")
+            If DbConnection Is Nothing Then Return
+            For Each r As DataRow In My_SELECT(DbConnection, "SELECT DISTINCT LEFT(bsh_bscode, 3) w FROM bsh WHERE IFNULL(bsh_bscode, '') <> '' ORDER BY w", WSREC.DBDir).Rows
+                csCombo.ItemsAdd(combo, Trim(ReadString(r("w"))), Trim(ReadString(r("w"))))
+            Next
+        End Sub
+
         ''' <summary>Fills a combo with the doctors in office on ymd ("code name"; csCombo column 0 = code).</summary>
         Public Sub ComboSet_Doctor(combo As ComboBox, ymd As String, Optional addAll As Boolean = False, Optional clear As Boolean = True, Optional hanbangOnly As Boolean = False)
             If clear Then combo.Items.Clear()

@@ -86,6 +86,12 @@ Namespace cspModCommon
                                      End Function)
         End Function
 
+        ''' <summary>The column names of a table, comma-separated in their order (for INSERT ... SELECT copies into log tables).</summary>
+        Public Function GetFieldStr_FromTable(db As String, table As String) As String
+            Return String.Join(", ", DpQuery(Of String)(DbConnection, "SELECT COLUMN_NAME FROM information_schema.COLUMNS WHERE TABLE_SCHEMA = @db AND TABLE_NAME = @table ORDER BY ORDINAL_POSITION",
+                                                        New With {db, table}))
+        End Function
+
         Public Function TableExist(conn As MySqlConnection, template As String, db As String, table As String, Optional create As Boolean = False) As Boolean
             Using c = Open(conn, ""), cmd As New MySqlCommand("SELECT COUNT(*) FROM information_schema.TABLES WHERE TABLE_SCHEMA = @db AND TABLE_NAME = @tb", c)
                 cmd.Parameters.AddWithValue("@db", db)

@@ -38,6 +38,9 @@ Namespace pelnodexModCommon
         Public Sub TableCreate(conn As MySqlConnection, list As IEnumerable)
             C.TableCreate(conn, list)
         End Sub
+        Public Function GetFieldStr_FromTable(db As String, table As String) As String
+            Return C.GetFieldStr_FromTable(db, table)
+        End Function
         Public Function Msg(text As Object, Optional buttons As MessageBoxButtons = MessageBoxButtons.OK, Optional icon As Integer = 1, Optional caption As String = "") As DialogResult
             Return C.Msg(text, buttons, icon, caption)
         End Function

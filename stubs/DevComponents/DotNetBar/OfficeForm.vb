@@ -4,5 +4,14 @@ Namespace DevComponents.DotNetBar
         Inherits System.Windows.Forms.Form
 
         Public Property EnableGlass As Boolean = True
+        ''' <summary>The caption shown in the title bar.</summary>
+        Public Property TitleText As String
+            Get
+                Return Text
+            End Get
+            Set(value As String)
+                Text = value
+            End Set
+        End Property
     End Class
 End Namespace
