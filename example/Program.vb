@@ -47,6 +47,19 @@ Public Module Program
         ' P10 support-department results and radiology reading
 
         ' P11 duty log and other tools
+        Screens("frm당직일지") = Function() MainWindow.OpenP11("frm당직일지")
+        Screens("frm당직인계") = Function() MainWindow.OpenP11("frm당직인계")
+        Screens("Frm당직일지리스트") = Function() MainWindow.OpenP11("Frm당직일지리스트")
+        Screens("frm당직환자구분") = Function() MainWindow.OpenP11("frm당직환자구분")
+        Screens("frm마약류의료쇼핑방지등록") = Function() MainWindow.OpenP11("frm마약류의료쇼핑방지등록")
+        Screens("userInput") = Function() MainWindow.OpenP11("userInput")
+        Screens("frmInputSetting") = Function() MainWindow.OpenP11("frmInputSetting")
+        Screens("frmJinryoChart") = Function() MainWindow.OpenP11("frmJinryoChart")
+        Screens("frmJinryoImage") = Function() MainWindow.OpenP11("frmJinryoImage")
+        Screens("frmJinryoToolTip") = Function() MainWindow.OpenP11("frmJinryoToolTip")
+        Screens("frmSchedule") = Function() MainWindow.OpenP11("frmSchedule")
+        Screens("frmSanhu") = Function() MainWindow.OpenP11("frmSanhu")
+        Screens("frmSangGupByungsil") = Function() MainWindow.OpenP11("frmSangGupByungsil")
 
         ' P12 order side panels and dialogs
 
