@@ -4,7 +4,7 @@ Namespace DevComponents.DotNetBar
         Inherits System.Windows.Forms.Form
 
         Public Property EnableGlass As Boolean = True
-        ''' <summary>The caption shown in the title bar.</summary>
+        ''' <summary>Text shown in the title bar in place of Text where set.</summary>
         Public Property TitleText As String
             Get
                 Return Text
