@@ -7,12 +7,16 @@ source db/setup.sh
 load_db "$DB_NAME"
 dotnet build tests/Tests.vbproj -c Release -nologo -v q -clp:ErrorsOnly
 RUNNER="$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48)/xunit.console.exe"
+rm -f tests/bin/results.xml
 set +e
-xvfb-run -a mono "$RUNNER" tests/bin/Release/ComPublic.Tests.dll -noshadow -xml tests/bin/results.xml
+# One test at a time: Windows Forms under Mono draws through a library that is not thread-safe.
+xvfb-run -a mono "$RUNNER" tests/bin/Release/ComPublic.Tests.dll -noshadow -parallel none -xml tests/bin/results.xml
 code=$?
 set -e
 python3 - <<'PY' || exit 1
-import xml.etree.ElementTree as ET
+import os, xml.etree.ElementTree as ET
+if not os.path.exists('tests/bin/results.xml'):
+    print('0 passed, 1 failed'); raise SystemExit(1)
 a = ET.parse('tests/bin/results.xml').getroot().find('assembly')
 passed, failed = int(a.get('passed')), int(a.get('failed')) + int(a.get('errors', 0))
 print(f"{passed} passed, {failed} failed")
