@@ -21,7 +21,7 @@ Public Class frmNsBatchAdd
     ''' </summary>
     Private ReadOnly Property nShift As String
         Get
-            Dim aResult As String = Left(cmbNShift.Text, 1)
+            Dim aResult As String = Strings.Left(cmbNShift.Text, 1)
             If aResult <> "M" AndAlso aResult <> "D" AndAlso aResult <> "E" AndAlso aResult <> "N" Then
                 aResult = "D"
             End If
@@ -38,7 +38,7 @@ Public Class frmNsBatchAdd
         modComSpread.SpreadSetCursor(Me)
         ' Only the first character counts. "1" switches to line-by-line entry in sprNeyong1 and
         ' hides the activity column by giving it 0% width.
-        GanhoGubun = Left(modCommon.WSREC.GanhoGubun, 1)
+        GanhoGubun = Strings.Left(modCommon.WSREC.GanhoGubun, 1)
         tpnl.ColumnStyles(0).SizeType = SizeType.Percent
         tpnl.ColumnStyles(1).SizeType = SizeType.Percent
         If GanhoGubun = "1" Then            'GanhoGubun 1인 경우 간호문제 txtNeyong1 panel 내부 컨트롤로 변경

@@ -188,7 +188,7 @@ Partial Public Class frmNurseRecords
     Private Sub NurseRecordSearch()
         clsKeyword.Search(CurrentRecord.Ymd,
             If(OptionIndex = 0, sprNurseRecord, sprNurseRecord1),
-              AddressOf HistoryLoad_Keyword, Nothing)
+              New nsDelegate(AddressOf HistoryLoad_Keyword), Nothing)
     End Sub
 
     ''' <summary>
@@ -520,7 +520,7 @@ AND ns_dc <> '1' ",
 
                 If Tag.Auto <= 0 Then Exit Sub
 
-                Select Case MyMsg("`" & Format(Val(Tag.Ymd), "0000년 00월 00일 ") & Left(Tag.Time, 2) & "시 " & Mid(Tag.Time, 3, 2) & "분`의 간호기록을 반복/수정 하겠습니까?",
+                Select Case MyMsg("`" & Format(Val(Tag.Ymd), "0000년 00월 00일 ") & Strings.Left(Tag.Time, 2) & "시 " & Mid(Tag.Time, 3, 2) & "분`의 간호기록을 반복/수정 하겠습니까?",
                                   "반복", "수정", "취소", 1, "예 시 상 사 (주)")
                     Case 1
                         Row = 0
@@ -530,7 +530,7 @@ AND ns_dc <> '1' ",
                             Dim nsR = Get_nsR_ByRow(Row)
 
                             If Tag.Auto = nsR.Auto Then
-                                Dim dTime As String = Left(Tag.Time, 2) & ":" & Mid(Tag.Time, 3, 2)
+                                Dim dTime As String = Strings.Left(Tag.Time, 2) & ":" & Mid(Tag.Time, 3, 2)
                                 If IsDate(dTime) = True Then
                                     ' The note's hour and minute are placed on today's date,
                                     ' because only HHmm is saved.
@@ -669,7 +669,7 @@ AND ns_dc <> '1' ",
                     Next
                 End With
 
-                Dim dTime As String = Left(nsR.Time, 2) & ":" & Mid(nsR.Time, 3, 2)
+                Dim dTime As String = Strings.Left(nsR.Time, 2) & ":" & Mid(nsR.Time, 3, 2)
 
                 If IsDate(dTime) = True Then
                     dtiTime1.Value = Format(Date.Now, "yyyy-MM-dd") & " " & Format(CDate(dTime), "HH:mm")
@@ -713,7 +713,7 @@ AND ns_dc <> '1' ",
                 ' This assumes the list is sorted newest first and that its first 10 characters
                 ' are in the same format as the mask, since the dates are compared as strings. The
                 ' first row on or before the typed date is scrolled to the top.
-                If Trim(Left(CStr(.Cells(Row, .Columns("과거일자").Index).Value), 10)) <= ymd Then
+                If Trim(Strings.Left(CStr(.Cells(Row, .Columns("과거일자").Index).Value), 10)) <= ymd Then
                     sprHisYmd1.SetViewportTopRow(0, Row)
 
                     .SetActiveCell(Row, .Columns("과거일자").Index)

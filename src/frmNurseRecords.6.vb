@@ -89,7 +89,7 @@ Partial Public Class frmNurseRecords
                 ' writes the time.
                 If spR > 0 And EndAuto > 0 And EndAuto <> ns.Auto Then
                     modComSpread.BorderSet(Me.sprNurseRecord1.Sheets(0), spR - 1, 0, spR - 1, sp.ColumnCount - 1, New ComplexBorderSide(ComplexBorderSideStyle.Flat, Color.LightGray), False, False, False, True)
-                    sp.Cells(spR, sp.Columns("시간").Index).Value = Left(ns.Time, 2) & ":" & Mid(ns.Time, 3, 2)
+                    sp.Cells(spR, sp.Columns("시간").Index).Value = Strings.Left(ns.Time, 2) & ":" & Mid(ns.Time, 3, 2)
                 End If
 
                 If i = 0 Then
@@ -101,7 +101,7 @@ Partial Public Class frmNurseRecords
                     End If
                     ' ipym and ipym1 hold the previous note's time and date, because they are
                     ' updated only after all of a note's lines.
-                    If ipym <> ns.Time Then sp.Cells(spR, sp.Columns("시간").Index).Value = Left(ns.Time, 2) & ":" & Mid(ns.Time, 3, 2)
+                    If ipym <> ns.Time Then sp.Cells(spR, sp.Columns("시간").Index).Value = Strings.Left(ns.Time, 2) & ":" & Mid(ns.Time, 3, 2)
                     If Not BaseListData.병동.과거력최초작성일시표시안함 Then
                         sp.Cells(spR, sp.Columns("최초작성일시").Index).Value = modCommon.getDate(ns.Indate).ToString("yyyy-MM-dd HH:mm:ss")
                     End If
@@ -503,7 +503,7 @@ Partial Public Class frmNurseRecords
                 Exit Sub
             End If
 
-            If Msg($"{CurrentRecord.Suname}님의 `{Format(Val(nsR.Ymd), "0000년 00월 00일")} {Left(nsR.Time, 2)}시 {Mid(nsR.Time, 3, 2)}분` 간호기록지를 삭제하시겠습니까?", vbYesNo) = DialogResult.No Then Exit Sub
+            If Msg($"{CurrentRecord.Suname}님의 `{Format(Val(nsR.Ymd), "0000년 00월 00일")} {Strings.Left(nsR.Time, 2)}시 {Mid(nsR.Time, 3, 2)}분` 간호기록지를 삭제하시겠습니까?", vbYesNo) = DialogResult.No Then Exit Sub
 
         Else
             If Msg($"{CurrentRecord.Suname}님의 `{Format(Val(Ymd), "0000년 00월 00일")}` 간호기록지를 모두 삭제하시겠습니까?", vbYesNo) = DialogResult.No Then Exit Sub

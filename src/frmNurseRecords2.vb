@@ -12,7 +12,7 @@ Public Class frmNurseRecords2
         Get
             ' Outpatient always gives 1; inpatient takes the first character of WSREC.GanhoGubun,
             ' and an empty or non-numeric one gives 0.
-            Return If(optWe.Checked, "1", Val(Left(WSREC.GanhoGubun, 1)))
+            Return If(optWe.Checked, "1", Val(Strings.Left(WSREC.GanhoGubun, 1)))
         End Get
     End Property
 

@@ -9,8 +9,9 @@ Namespace DevExpressLib.ComboBoxEditL
     ''' <summary>Helpers on a combo editor whose items are codes with their names.</summary>
     Public Module Extensions
         Private Class CodeItem
-            Public Code As String, Name As String
+            Public Code As String, Name As String, Shown As String
             Public Overrides Function ToString() As String
+                If Shown IsNot Nothing Then Return Shown
                 Return If(Name = "", Code, Code & "  " & Name)
             End Function
         End Class
@@ -24,6 +25,12 @@ Namespace DevExpressLib.ComboBoxEditL
             For Each r As DataRow In dt.Rows
                 cmb.Properties.Items.Add(New CodeItem With {.Code = r("code") & "", .Name = Trim(r("br_myung") & "")})
             Next
+        End Sub
+
+        ''' <summary>Adds an item of the code that shows as text.</summary>
+        <Runtime.CompilerServices.Extension>
+        Public Sub AddItem(cmb As DevExpress.XtraEditors.ComboBoxEdit, code As String, text As String)
+            cmb.Properties.Items.Add(New CodeItem With {.Code = code, .Name = text, .Shown = text})
         End Sub
 
         ''' <summary>The code of the chosen item (the typed text when none is chosen).</summary>

@@ -139,7 +139,7 @@ Namespace cspModComSpread
         ' ---- blocks, columns and checks
 
         ''' <summary>Whether a block (more than one cell, or whole rows or columns) is selected on the sheet.</summary>
-        Public Function IsBlockedSpread(spread As FpSpread, sheetIndex As Integer) As Boolean
+        Public Function IsBlockedSpread(spread As FpSpread, Optional sheetIndex As Integer = 0) As Boolean
             Dim sheet = spread.Sheets(sheetIndex)
             For i = 0 To sheet.SelectionCount - 1
                 Dim s = sheet.GetSelection(i)

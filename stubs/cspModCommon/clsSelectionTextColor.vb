@@ -1,8 +1,9 @@
-' Stand-in for the maker's cspModCommon.clsSelectionTextColor: rich text with keywords highlighted.
+' Stand-in for the maker's cspModCommon.clsSelectionTextColor: rich text with keywords highlighted (yellow
+' when no colour is given).
 Namespace cspModCommon
 
     Public Class clsSelectionTextColor
-        Public Shared Function GetRTF_FromText(text As String, keywords As String(), back As Color) As String
+        Public Shared Function GetRTF_FromText(text As String, keywords As String(), Optional back As Color = Nothing) As String
             Using rb As New RichTextBox
                 rb.Text = If(text, "")
                 Return Mark(rb, keywords, back)
@@ -19,6 +20,7 @@ Namespace cspModCommon
             End Using
         End Function
         Private Shared Function Mark(rb As RichTextBox, keywords As String(), back As Color) As String
+            If back.IsEmpty Then back = Color.Yellow
             For Each k In If(keywords, {})
                 If k = "" Then Continue For
                 Dim i = rb.Text.IndexOf(k, StringComparison.OrdinalIgnoreCase)

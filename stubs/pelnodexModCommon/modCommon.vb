@@ -86,6 +86,12 @@ Namespace pelnodexModCommon
         Public Function NumFormat(value As Object) As String
             Return C.NumFormat(value)
         End Function
+        Public Function ptScheduleCheck(chart As String, ymd As String, time As String, ByRef reason As String) As Boolean
+            Return C.ptScheduleCheck(chart, ymd, time, reason)
+        End Function
+        Public Function stayOverCheck(chart As String, ymd As String, time As String, ByRef reason As String) As Boolean
+            Return C.stayOverCheck(chart, ymd, time, reason)
+        End Function
         Public Function DpQuery(Of T)(conn As MySqlConnection, sql As String, Optional param As Object = Nothing, Optional db As String = "") As IEnumerable(Of T)
             Return C.DpQuery(Of T)(conn, sql, param, db)
         End Function
