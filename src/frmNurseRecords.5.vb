@@ -185,6 +185,48 @@ Partial Public Class frmNurseRecords
         End With
     End Sub
 
+    Private Sub btnCC_Click(sender As Object, e As EventArgs) Handles btnCC.Click
+        ' The bundle list sends the chosen text through the host (IPublicMainBy.Read_Nurse), which hands it to CodeRecord.
+        Dim frm As New frmNurseCode With {.Public_Main = Public_Main}
+        frm.Show()
+    End Sub
+
+    Private Sub mnuCodeAdd_Click(sender As Object, e As EventArgs) Handles mnuCodeAdd.Click
+        Dim Myung As String = ""
+        Dim Myung2 As String = ""
+
+        If sprNurseRecord.ActiveSheetIndex <> 0 Then Exit Sub
+
+        With sprNurseRecord.Sheets(0)
+            Dim Row As Integer = .ActiveRowIndex
+            ' In bundle-set mode a bundle holds the problem and the activity; otherwise the clicked cell's text.
+            If BaseListR.병동.간호묶음세트사용 Then
+                Myung = Trim(.Cells(Row, .Columns("간호문제").Index).Text)
+                Myung2 = Trim(.Cells(Row, .Columns("간호활동").Index).Text)
+            ElseIf .ActiveColumnIndex = .Columns("간호문제").Index Or .ActiveColumnIndex = .Columns("간호활동").Index Then
+                Myung = Trim(.Cells(Row, .ActiveColumnIndex).Text)
+            End If
+        End With
+
+        If Myung = "" And Myung2 = "" Then
+            Msg("묶음으로 등록할 간호기록이 없습니다.", MessageBoxButtons.OK, 1, "")
+            Exit Sub
+        End If
+
+        Dim Code As String = NsCodeAdd(Myung, Myung2, CurrentUser)
+        Msg($"간호기록묶음 [{Code}]으로 등록하였습니다.", MessageBoxButtons.OK, 1, "")
+    End Sub
+
+    ''' <summary>Adds a nursing bundle (cc, gubun 07) under the next free code; its name is the first line of the text.</summary>
+    Friend Shared Function NsCodeAdd(Myung As String, Myung2 As String, User As cspVarSetup.clsVarSetup.userRecord) As String
+        Dim Jinchal As String = ""
+        If BaseListR.병동.간호묶음스테이션적용 Then Jinchal = If(User.Bu = "11" AndAlso User.Jinchal <> "00", User.Jinchal, "00")
+        Dim Code As String = DpQueryFirst(Of String)(DbConnection, "SELECT LPAD(n, GREATEST(4, LENGTH(n)), '0') FROM (SELECT IFNULL(MAX(CAST(cc_code AS UNSIGNED)), 0) + 1 n FROM cc WHERE cc_gubun = '07') t", Nothing, WSREC.DBDir)
+        DpExecute(DbConnection, "INSERT INTO cc (cc_gubun, cc_code, cc_myung, cc_myung2, cc_etc1, cc_jinchal, cc_username) VALUES ('07', @Code, @Myung, @Myung2, @Name, @Jinchal, @User)",
+                  New With {Code, Myung, Myung2, .Name = Strings.Left(Split(Replace(If(Myung <> "", Myung, Myung2), vbCr, ""), vbLf)(0), 50), Jinchal, .User = User.ID}, WSREC.DBDir)
+        Return Code
+    End Function
+
     Private Sub NurseRecordSearch()
         clsKeyword.Search(CurrentRecord.Ymd,
             If(OptionIndex = 0, sprNurseRecord, sprNurseRecord1),
