@@ -9,4 +9,38 @@ Partial Public Class MainForm
         LoadWardPatient()
         Return Me
     End Function
+#If JdIbFormBuilt Then
+
+    ''' <summary>Opens a nursing-note screen the way the ward host does, for the patient of the chart and day.</summary>
+    Public Function OpenP7(name As String) As Form
+        WardLoaded()
+        PGNAME = "병동기록지"
+        Dim wbg = If(Weibgu = "2", "2", "1")
+        Select Case name
+            Case "frmNurseRecords"
+                Dim n As New ComPublic.frmNurseRecords With {.Public_Main = Me}
+                n.Environment_Setting(False, mUsrR, CInt(Val(EMRSIGN)), EMRSignFile, EMRSignAuto, cmbNShift, Gan.Saup, wbg, Gan.Chart, Gan.Suname,
+                                      Gan.Yuhyung, Gan.Ymd, Gan.Jinchal, Gan.Sex, JR.Age & "", Gan.Ibymd, Gan.Teymd, Gan.bsCode, Gan.Jumin)
+                Dim f = Program.Docked(n)
+                AddHandler f.Shown, Sub() n.mSearch()
+                Return f
+            Case "frmNurseRecords2"
+                Dim n2 As New ComPublic.frmNurseRecords2
+                n2.SetData(mUsrR, Gan.Chart, Gan.Ymd, wbg)
+                Dim f = Program.Docked(n2)
+                AddHandler f.Shown, Sub() n2.MSearch()
+                Return f
+            Case "frmNurseRecordLoad"
+                ' The host opens the history window through clsComPublic, which shows it itself.
+                Call New ComPublic.clsComPublic().NurseRecordLoad(mUsrR, Gan.Saup, wbg, Gan.Chart, Gan.Suname, Gan.Yuhyung, Gan.Ymd, Gan.Jinchal, Gan.Ibymd)
+                Return Nothing
+            Case "frmNsBatchAdd"
+                Dim b As New ComPublic.frmNsBatchAdd
+                b.BaseSetting(mUsrR, CInt(Val(EMRSIGN)), EMRSignAuto, EMRSignFile)
+                If Gan.Chart <> "" Then b.pListAdd(Gan.Saup, Gan.Ymd, Gan.Chart, Gan.Suname, Gan.Yuhyung, Gan.Jinchal, Gan.Sex, JR.Age & "", Gan.Ibymd, Gan.Teymd, Gan.bsCode)
+                Return Program.Docked(b)
+        End Select
+        Return Nothing
+    End Function
+#End If
 End Class

@@ -44,6 +44,12 @@ Public Module Program
 
         ' P7 nursing notes
         Screens("InspectionForm") = Function() Docked(New ComPublic.InspectionForm(MainWindow.WardLoaded().cmbNShift) With {.Public_Main = MainWindow})
+#If JdIbFormBuilt Then
+        Screens("frmNurseRecords") = Function() MainWindow.OpenP7("frmNurseRecords")
+        Screens("frmNurseRecords2") = Function() MainWindow.OpenP7("frmNurseRecords2")
+        Screens("frmNurseRecordLoad") = Function() MainWindow.OpenP7("frmNurseRecordLoad")
+        Screens("frmNsBatchAdd") = Function() MainWindow.OpenP7("frmNsBatchAdd")
+#End If
 
         ' P8 vitals and nursing flowsheets
 
