@@ -11,6 +11,7 @@ Public Class P7Host
     Public EMRSIGN As Integer = 0
     Public EMRSignAuto As String = ""
     Public EMRSignFile As String = ""
+    Public PGNAME As String = "병동기록지"
 End Class
 
 Public Class P7NursingTests
@@ -72,4 +73,118 @@ Public Class P7NursingTests
         Assert.Equal({"낙상", "욕창"}, DirectCast(got(2), List(Of String)).ToArray())
         owner.Close()
     End Sub
+#If JdIbFormBuilt Then
+
+    Private Shared Function Notes(f As Control) As FarPoint.Win.Spread.FpSpread
+        Return Find(Of FarPoint.Win.Spread.FpSpread)(f, "sprNurseRecord")
+    End Function
+
+    Private Shared Function OpenNotes(host As P7Host, chart As String, ymd As String, Optional weibgu As String = "1") As frmNurseRecords
+        Dim f As New frmNurseRecords(0) With {.Public_Main = host}
+        Dim w As New Form : w.Controls.Add(f) : w.Show()
+        f.Environment_Setting(False, host.mUsrR, 0, "", "", New ComboBox With {.Text = "D"}, "01", weibgu, chart, "간호환자", "", ymd, "", "1", "80", ymd, "", "", "")
+        f.mSearch()
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub NurseRecords_NoteWrittenSavedAndShownOnReopen()
+        Exec("DELETE FROM ns WHERE ns_chart = 'T7NS01'")
+        Dim host As New P7Host
+        Dim f = OpenNotes(host, "T7NS01", "20261210")
+        With Notes(f).Sheets(0)
+            .Cells(0, .Columns("시간").Index).Value = "10:30"
+            .Cells(0, .Columns("간호문제").Index).Value = "낙상 위험"
+            .Cells(0, .Columns("간호활동").Index).Value = "침상 난간 올림"
+        End With
+        Assert.True(f.mSave(True))
+
+        Dim ns = My_SELECT(DbConnection, "SELECT * FROM ns WHERE ns_chart = 'T7NS01' AND ns_dc <> '1'", WSREC.DBDir)
+        Assert.Equal(1, ns.Rows.Count)
+        Assert.Equal("1030", ns.Rows(0)("ns_time") & "")
+        Assert.Equal("t7nurse", ns.Rows(0)("ns_username") & "")
+        With Notes(OpenNotes(host, "T7NS01", "20261210")).Sheets(0)
+            Assert.Equal("낙상 위험", .Cells(0, .Columns("간호문제").Index).Text)
+            Assert.Equal("침상 난간 올림", .Cells(0, .Columns("간호활동").Index).Text)
+        End With
+    End Sub
+
+    <Fact>
+    Public Sub NurseRecords_RowClearedInTheGridIsDiscontinuedNotDeleted()
+        Exec("DELETE FROM ns WHERE ns_chart = 'T7NS02'")
+        Exec("INSERT INTO ns (ns_saup, ns_chart, ns_ymd, ns_time, ns_neyong1, ns_neyong2, ns_username, ns_dc) VALUES ('01', 'T7NS02', '20261210', '0900', '통증', '진통제 투여', 't7nurse', '0')")
+        Dim f = OpenNotes(New P7Host, "T7NS02", "20261210")
+        Notes(f).Sheets(0).Rows(0).Visible = False
+        Assert.True(f.mSave(True))
+        Assert.Equal("1", My_SELECT(DbConnection, "SELECT ns_dc FROM ns WHERE ns_chart = 'T7NS02'", WSREC.DBDir).Rows(0)(0) & "")
+    End Sub
+
+    <Fact>
+    Public Sub NurseRecords2_TabsShowInpatientAndOutpatientNotes()
+        Exec("DELETE FROM ns WHERE ns_chart = 'T7NS03'; DELETE FROM nso WHERE ns_chart = 'T7NS03'")
+        Exec("INSERT INTO ns (ns_saup, ns_chart, ns_ymd, ns_time, ns_neyong1, ns_dc, ns_etc4) VALUES ('01', 'T7NS03', '20261209', '0800', '입원 기록', '0', '')")
+        Exec("INSERT INTO nso (ns_saup, ns_chart, ns_ymd, ns_time, ns_neyong1, ns_dc, ns_etc4) VALUES ('01', 'T7NS03', '20261209', '0900', '외래 기록', '0', '')")
+        Dim f As New frmNurseRecords2
+        Dim w As New Form : w.Controls.Add(f) : w.Show()
+        f.SetData(New P7Host().mUsrR, "T7NS03", "20261210", "1")
+        f.MSearch()
+        Dim ib = TextOf(f)
+        f.SetData(New P7Host().mUsrR, "T7NS03", "20261210", "2")
+        f.MSearch()
+        Dim we = TextOf(f)
+        Assert.Contains("입원 기록", ib) : Assert.DoesNotContain("외래 기록", ib)
+        Assert.Contains("외래 기록", we) : Assert.DoesNotContain("입원 기록", we)
+        w.Close()
+    End Sub
+
+    Private Shared Function TextOf(f As Control) As String
+        Dim sb As New Text.StringBuilder
+        For Each sp In f.Controls.Find("sprNurseRecord", True).Concat(f.Controls.Find("sprNurseRecord1", True)).Cast(Of FarPoint.Win.Spread.FpSpread)()
+            For Each sh As FarPoint.Win.Spread.SheetView In sp.Sheets
+                For r = 0 To sh.RowCount - 1
+                    For c = 0 To sh.ColumnCount - 1
+                        sb.Append(sh.Cells(r, c).Text).Append("|")
+                    Next
+                Next
+            Next
+        Next
+        Return sb.ToString()
+    End Function
+
+    <Fact>
+    Public Sub NurseRecordLoad_ImportantOnlyFilterKeepsTheFlaggedNotes()
+        Exec("DELETE FROM ns WHERE ns_chart = 'T7NS04'")
+        Exec("INSERT INTO ns (ns_saup, ns_chart, ns_ymd, ns_time, ns_neyong1, ns_dc, ns_etc4) VALUES ('01', 'T7NS04', '20261208', '0800', '중요 관찰', '0', '1'), ('01', 'T7NS04', '20261208', '0900', '일반 관찰', '0', '')")
+        Call New clsComPublic().NurseRecordLoad(New P7Host().mUsrR, "01", "1", "T7NS04", "간호환자", "", "20261210", "", "20261201")
+        Dim f = Application.OpenForms.OfType(Of frmNurseRecordLoad).Last()
+        Application.DoEvents()
+        Dim all = TextOf(f)
+        Find(Of CheckBox)(f, "chkImportant").Checked = True
+        Dim important = TextOf(f)
+        Assert.Contains("일반 관찰", all) : Assert.Contains("중요 관찰", all)
+        Assert.Contains("중요 관찰", important) : Assert.DoesNotContain("일반 관찰", important)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub NsBatchAdd_OneNoteSavedForEachChosenPatient()
+        Exec("DELETE FROM ns WHERE ns_chart IN ('T7NB01', 'T7NB02')")
+        Dim b As New frmNsBatchAdd
+        Dim w As New Form : w.Controls.Add(b) : w.Show()
+        b.BaseSetting(New P7Host().mUsrR, 0, "", "")
+        b.pListAdd("01", "20261210", "T7NB01", "일괄환자1", "", "", "1", "70", "20261201", "", "")
+        b.pListAdd("01", "20261211", "T7NB02", "일괄환자2", "", "", "2", "75", "20261201", "", "")
+        b.pListAdd("01", "20261211", "T7NB02", "일괄환자2", "", "", "2", "75", "20261201", "", "")
+        Find(Of Control)(b, "txtNeyong1").Text = "수면 양호"
+        Find(Of Control)(b, "txtNeyong2").Text = "관찰함"
+        Find(Of Button)(b, "btnSave").PerformClick()
+
+        Dim ns = My_SELECT(DbConnection, "SELECT ns_chart, ns_ymd, ns_neyong1 FROM ns WHERE ns_chart IN ('T7NB01', 'T7NB02') ORDER BY ns_chart", WSREC.DBDir)
+        Assert.Equal(2, ns.Rows.Count)
+        Assert.Equal("20261210", ns.Rows(0)("ns_ymd") & "")
+        Assert.Equal("20261211", ns.Rows(1)("ns_ymd") & "")
+        Assert.Equal("수면 양호", ns.Rows(1)("ns_neyong1") & "")
+        w.Close()
+    End Sub
+#End If
 End Class

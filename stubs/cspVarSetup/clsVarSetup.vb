@@ -13,7 +13,7 @@ Namespace cspVarSetup
             Public cs20_2_중복체크 As Boolean
             Public DDDispYN As Boolean
             Public DrugBogoGubun As String
-            Public GanhoDESC As String
+            Public GanhoDESC As Boolean
             Public GanhoGubun As String
             Public GumsaSebuLock As Boolean
             Public GumsasilYn As Boolean
