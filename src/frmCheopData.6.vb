@@ -252,7 +252,7 @@ Partial Public Class frmCheopData
             ' only if the result is not below the minimum.
             If e.KeyChar = Chr(45) Then '45 = - Key
                 If minCash < 0 Then
-                    If (Left(sender.Text, 1) = Chr(45)) Then
+                    If (Strings.Left(sender.Text, 1) = Chr(45)) Then
                         sender.Text = Mid(sender.Text, 2)
                         sender.SelectionStart = inspoint - 1
                     Else
@@ -268,7 +268,7 @@ Partial Public Class frmCheopData
             End If
             e.Handled = True
 
-            Dim leftstr As String = Left(sender.Text, inspoint)
+            Dim leftstr As String = Strings.Left(sender.Text, inspoint)
             Dim rightstr As String = Mid(sender.Text, inspoint + inslen + 1)
 
             ' Builds the text as it would look after this key, replacing any selection, and
@@ -280,7 +280,7 @@ Partial Public Class frmCheopData
                 If CDec(NewValue) >= minCash And CDec(NewValue) <= maxCash Then
                     sender.Text = Format(CDec(NewValue), "#,##0")
                 End If
-                If Left(NewValue, 1) = Chr(45) Then
+                If Strings.Left(NewValue, 1) = Chr(45) Then
                     ' The same rule with the leading '-' counted in the length. "-9999" has
                     ' length 5, and 5 Mod 3 = 2.
                     If NewValue.Length > 4 And NewValue.Length Mod 3 = 2 Then
@@ -309,7 +309,7 @@ Partial Public Class frmCheopData
     Private Sub TxtCash_TextChanged(sender As Object, e As EventArgs)
         Dim MoveCursor As Integer
         ' A leading comma is dropped and the caret moves back one place to make up for it.
-        If Left(sender.Text, 1) = "," Then
+        If Strings.Left(sender.Text, 1) = "," Then
             sender.Text = Mid(sender.Text, 2)
             MoveCursor = -1
         End If

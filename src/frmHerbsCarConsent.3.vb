@@ -37,7 +37,7 @@ Partial Public Class frmHerbsCarConsent
         setValueFromCellTag("법정대리인사인", "", "IMAGE", ohccR.hccsR.guardSign)
 
         ' Ymd is read as yyyyMMdd: characters 1-4 are the year, 5-6 the month and 7-8 the day.
-        setValueFromCellTag("동의년도", Left(ohccR.Ymd, 4))
+        setValueFromCellTag("동의년도", Strings.Left(ohccR.Ymd, 4))
         setValueFromCellTag("동의월", Mid(ohccR.Ymd, 5, 2))
         setValueFromCellTag("동의일", Mid(ohccR.Ymd, 7, 2))
 

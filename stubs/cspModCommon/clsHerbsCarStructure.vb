@@ -8,7 +8,10 @@ Namespace cspModCommon
         End Function
         Protected Shared Function ColImage(dr As DataRow, name As String) As Image
             If dr Is Nothing OrElse Not dr.Table.Columns.Contains(name) Then Return Nothing
-            Return modCommon.ImgLoad(dr(name))
+            Dim b = TryCast(dr(name), Byte())
+            ' Signatures are stored compressed (modCommon.CompressByte).
+            If b IsNot Nothing AndAlso b.Length > 2 AndAlso b(0) = &H1F AndAlso b(1) = &H8B Then b = modCommon.DecompressByte_FromByte(b)
+            Return modCommon.ImgLoad(b)
         End Function
 
         Public Structure herbsCarConsentRecord
@@ -39,13 +42,16 @@ Namespace cspModCommon
         Public Structure herbsCarConsentSignRecord
             Public Auto, hccAuto As Double
             Public Sign, guardSign As Image
+            ''' <summary>The compressed signatures as saved.</summary>
+            Public signBuf, guardSignBuf As Byte()
             Public Sub Initialize()
-                Auto = 0 : hccAuto = 0 : Sign = Nothing : guardSign = Nothing
+                Auto = 0 : hccAuto = 0 : Sign = Nothing : guardSign = Nothing : signBuf = Nothing : guardSignBuf = Nothing
             End Sub
             ''' <summary>Fills the record from a herbscarconsentsign row (hccs_ columns).</summary>
             Public Sub readFromDr(dr As DataRow)
                 Auto = Val(Col(dr, "hccs_auto")) : hccAuto = Val(Col(dr, "hccs_hccauto"))
                 Sign = ColImage(dr, "hccs_sign") : guardSign = ColImage(dr, "hccs_guardsign")
+                signBuf = TryCast(dr("hccs_sign"), Byte()) : guardSignBuf = TryCast(dr("hccs_guardsign"), Byte())
             End Sub
         End Structure
     End Class

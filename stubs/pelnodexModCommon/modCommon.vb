@@ -65,5 +65,8 @@ Namespace pelnodexModCommon
         Public Function ServerTimeSeek() As String
             Return C.ServerTimeSeek()
         End Function
+        Public Function DllReflection(fileName As String, className As String, ParamArray args As Object()) As Object
+            Return C.DllReflection(fileName, className, args)
+        End Function
     End Module
 End Namespace

@@ -26,6 +26,12 @@ Namespace FarPoint.Win
             Me.New(left, top, right, bottom)
         End Sub
 
+        ''' <summary>Sides, a diagonal side and whether the diagonal goes up and down.</summary>
+        Public Sub New(left As ComplexBorderSide, top As ComplexBorderSide, right As ComplexBorderSide, bottom As ComplexBorderSide,
+                       diagonal As ComplexBorderSide, diagonalUp As Boolean, diagonalDown As Boolean)
+            Me.New(left, top, right, bottom)
+        End Sub
+
         Public Sub Paint(g As Graphics, b As Rectangle) Implements IBorder.Paint
             Left?.Draw(g, b.Left, b.Top, b.Left, b.Bottom - 1)
             Top?.Draw(g, b.Left, b.Top, b.Right - 1, b.Top)

@@ -19,11 +19,14 @@ Namespace cspCalculateStructure
             Public Kwamok As String
             Public Jinchal As String
             Public Chartno As String
+            Public BirthDay As String
+            ''' <summary>The address line (wj15).</summary>
+            Public Wj15 As String
             ''' <summary>Clears the record: text fields to "", the rest to their zero value.</summary>
             Public Sub Initialize()
                 Jumin = "" : Suname = "" : Piboname = "" : Tel = "" : hpTel = "" : Post = "" : juso = "" : Bunji = ""
                 Wekuk = "" : Sagoymd = "" : Mansung = "" : Chamgo = "" : acceptNO = "" : SaupKiho = "" : Kwamok = "" : Jinchal = ""
-                Chartno = ""
+                Chartno = "" : BirthDay = "" : Wj15 = ""
             End Sub
         End Structure
     End Class
