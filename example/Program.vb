@@ -22,6 +22,9 @@ Public Module Program
         ' P3 patient list and visit calendar
 
         ' P4 herbal decoction and auto-insurance herbal
+        Screens("FrmCheopGetCode") = Function() (Function(f As ComPublic.FrmCheopGetCode) If(New ComPublic.CheopGetCodeController(f, MainWindow.mUsrR) Is Nothing, Nothing, f))(New ComPublic.FrmCheopGetCode)
+        Screens("frmHerbsCarCodes") = Function() (Function(f As ComPublic.frmHerbsCarCodes) If(f.firstSetting(), f, f))(New ComPublic.frmHerbsCarCodes)
+        Screens("frmHerbsCarReasons") = Function() (Function(f As ComPublic.frmHerbsCarReasons) If(f.firstSetting(), f, f))(New ComPublic.frmHerbsCarReasons)
 
         ' P5 code search and pickers
 

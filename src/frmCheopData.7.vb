@@ -108,4 +108,35 @@ Partial Public Class frmCheopData
     Private Sub iiCheop_Click(sender As Object, e As EventArgs) Handles iiCheop.Click
         iiCheop.Select(0, iiCheop.Text.Length)
     End Sub
+
+    ''' <summary>자동차보험 첩약 내역: the herbal orders of the same accident acceptance number (사고접수번호별내역) or of the
+    ''' patient on the visit day (당일내역, Tag 환자별내역).</summary>
+    Private Sub btn사고접수번호별내역_Click(sender As Object, e As EventArgs) Handles btn사고접수번호별내역.Click, btn환자별내역.Click
+        Dim byAccept As Boolean = Trim(sender.Tag) = "사고접수번호별내역"
+        Dim acceptNO As String = Trim(txtAcceptNO.Text)
+        If byAccept AndAlso acceptNO = "" Then
+            Msg("사고접수번호가 없습니다.!!", MessageBoxButtons.OK, 1, "")
+            Exit Sub
+        End If
+        Dim Sql As String = " SELECT cd_ymd AS 일자, cd_chart AS 차트번호, cd_suname AS 수진자명, cd_myung AS 처방명, cd_cheop AS 첩수, cd_pack AS 팩수, " &
+                            " cd_acceptno AS 사고접수번호, cd_status AS 제출 FROM hcheopdata WHERE cd_index = 1 AND cd_dc <> '1' " &
+                            If(byAccept, " AND cd_acceptno = @accept ", " AND cd_chart = @chart AND cd_ymd = @ymd ") & " ORDER BY cd_ymd DESC, cd_auto DESC "
+        Dim dt As New DataTable
+        Using c As New MySql.Data.MySqlClient.MySqlConnection(DbConnection.ConnectionString)
+            c.Open() : c.ChangeDatabase(WSREC.DBDir)
+            Using cmd As New MySql.Data.MySqlClient.MySqlCommand(Sql, c)
+                cmd.Parameters.AddWithValue("@accept", acceptNO)
+                cmd.Parameters.AddWithValue("@chart", If(JrData.Chart, ""))
+                cmd.Parameters.AddWithValue("@ymd", If(JrData.Ymd, ""))
+                Using da As New MySql.Data.MySqlClient.MySqlDataAdapter(cmd)
+                    da.Fill(dt)
+                End Using
+            End Using
+        End Using
+        Using f As New Form With {.Text = sender.Text & If(byAccept, " (" & acceptNO & ")", ""), .Size = New Size(760, 400), .StartPosition = FormStartPosition.CenterParent}
+            f.Controls.Add(New DataGridView With {.Dock = DockStyle.Fill, .DataSource = dt, .ReadOnly = True, .AllowUserToAddRows = False,
+                                                  .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells})
+            f.ShowDialog(Me)
+        End Using
+    End Sub
 End Class

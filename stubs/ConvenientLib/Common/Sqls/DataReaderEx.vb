@@ -4,7 +4,9 @@ Imports System.Reflection
 Namespace ConvenientLib.Common.Sqls
 
     Public Class DataReaderEx
-        Public Shared Sub SetFieldsFromStruct(ByRef target As Object, row As Object)
+        ''' <summary>A record class given as Nothing is made first.</summary>
+        Public Shared Sub SetFieldsFromStruct(Of T)(ByRef target As T, row As Object)
+            If target Is Nothing AndAlso Not GetType(T).IsAbstract AndAlso GetType(T) IsNot GetType(Object) Then target = Activator.CreateInstance(Of T)()
             Dim boxed As Object = target
             Fill(boxed, row)
             target = boxed
