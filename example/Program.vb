@@ -22,8 +22,11 @@ Public Module Program
         ' P3 patient list and visit calendar
 
         ' P4 herbal decoction and auto-insurance herbal
+        Screens("frmCheopData") = Function() New ComPublic.frmCheopData(MainWindow.mUsrR, MainWindow.JR, MainWindow.WJ, New cspCalculateStructure.clsCalculateStructure.ittRecord, New List(Of cspCalculateStructure.clsCalculateStructure.hCheopDataRecord), New cspCalculateStructure.clsCalculateStructure.jsRecord() {})
         Screens("FrmCheopGetCode") = Function() (Function(f As ComPublic.FrmCheopGetCode) If(New ComPublic.CheopGetCodeController(f, MainWindow.mUsrR) Is Nothing, Nothing, f))(New ComPublic.FrmCheopGetCode)
         Screens("frmHerbsCarCodes") = Function() (Function(f As ComPublic.frmHerbsCarCodes) If(f.firstSetting(), f, f))(New ComPublic.frmHerbsCarCodes)
+        Screens("frmHerbsCarConsent") = Function() If(ComPublic.frmCheopData.herbsCarContentShow(Chart, Ymd, MainWindow.mUsrR), Nothing, Nothing)
+        Screens("frmHerbsCarConsentList") = Function() If(ComPublic.frmCheopData.herbsCarContentListShow(MainWindow.mUsrR), Nothing, Nothing)
         Screens("frmHerbsCarReasons") = Function() (Function(f As ComPublic.frmHerbsCarReasons) If(f.firstSetting(), f, f))(New ComPublic.frmHerbsCarReasons)
 
         ' P5 code search and pickers

@@ -3,8 +3,14 @@
 Namespace DevComponents.DotNetBar
     Public Class SuperTabControl
         Inherits System.Windows.Forms.Control
+        Implements System.ComponentModel.ISupportInitialize
 
         Private WithEvents strip As New TabItemStrip
+
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
 
         Public Sub New()
             SetStyle(ControlStyles.SupportsTransparentBackColor, True)
