@@ -30,10 +30,15 @@ Public Module Program
         Screens("frmHerbsCarReasons") = Function() (Function(f As ComPublic.frmHerbsCarReasons) If(f.firstSetting(), f, f))(New ComPublic.frmHerbsCarReasons)
 
         ' P5 code search and pickers
+        Screens("frmYscode") = Function() New ComPublic.frmYscode With {.Public_Main = MainWindow}
+        Screens("frmYscodes") = Function() New ComPublic.frmYscodes With {.Public_Main = MainWindow}
+        Screens("UserSkCodeSearch") = Function() Docked(MainWindow.SkCodeSearch())
+        Screens("frmCodeSearch") = Function() MainWindow.CodeSearch("2")
 
         ' P6 doctor notes and charts
 
         ' P7 nursing notes
+        Screens("InspectionForm") = Function() Docked(New ComPublic.InspectionForm(MainWindow.WardLoaded().cmbNShift) With {.Public_Main = MainWindow})
 
         ' P8 vitals and nursing flowsheets
 

@@ -78,7 +78,7 @@ Public Module modEMRWardRecord
     ''' </summary>
     Public Sub nsLogsInsertFromAuto(auto As Double, gubun As String, table As String)
         Dim db = cspModCommon.modCommon.WSREC.DBDir
-        SeekExecute(db, $"CREATE TABLE IF NOT EXISTS {table}logs SELECT '' AS log_gubun, '' AS log_date, t.* FROM {table} t WHERE 1 = 0")
+        SeekExecute(db, $"CREATE TABLE IF NOT EXISTS {table}logs SELECT CAST('' AS CHAR(1)) AS log_gubun, CAST('' AS CHAR(14)) AS log_date, t.* FROM {table} t WHERE 1 = 0")
         SeekExecute(db, $"INSERT INTO {table}logs SELECT @p0, @p1, t.* FROM {table} t WHERE {table}_auto = @p2", gubun, Format(Now, "yyyyMMddHHmmss"), auto)
     End Sub
 
@@ -95,6 +95,23 @@ Public Module modEMRWardRecord
     ''' <summary>ns_auto of the patient's latest live nursing record at the date and time (0 when none).</summary>
     Public Function nsAutoSeek(Chart As String, Ymd As String, nsTime As String) As Double
         Return Val(SeekValue(cspModCommon.modCommon.WSREC.DBDir, "SELECT MAX(ns_auto) FROM ns WHERE ns_chart = @p0 AND ns_ymd = @p1 AND ns_time = @p2 AND ns_dc <> '1'", Chart, Ymd, nsTime) & "")
+    End Function
+
+    ''' <summary>
+    ''' nsd_auto of the patient's live check-record row (nsdrg) of the date for the code, within the nursing record
+    ''' nsAuto when it is given (0 when none). byItem matches the item of a valued code ("D-03-4" matches "D-03-...").
+    ''' </summary>
+    Public Function nsDRGAutoSeek(Chart As String, Ymd As String, nsAuto As Double, Code As String, byItem As Boolean) As Double
+        Dim sql = "SELECT MAX(nsd_auto) FROM nsdrg WHERE nsd_chart = @p0 AND nsd_ymd = @p1 AND nsd_dc <> '1'"
+        sql &= If(byItem, " AND nsd_code LIKE CONCAT(@p2, '%')", " AND nsd_code = @p2")
+        If nsAuto > 0 Then sql &= " AND nsd_nsauto = @p3"
+        Dim item = If(byItem AndAlso Code.Contains("-"), Left(Code, Code.LastIndexOf("-"c) + 1), Code)
+        Return Val(SeekValue(cspModCommon.modCommon.WSREC.DBDir, sql, Chart, Ymd, item, nsAuto) & "")
+    End Function
+
+    ''' <summary>nsd_auto of the check-record row just written for the nursing record, date and code (0 when none).</summary>
+    Public Function nsdAutoSeek(nsAuto As Double, Chart As String, Ymd As String, Code As String) As Double
+        Return Val(SeekValue(cspModCommon.modCommon.WSREC.DBDir, "SELECT MAX(nsd_auto) FROM nsdrg WHERE nsd_nsauto = @p0 AND nsd_chart = @p1 AND nsd_ymd = @p2 AND nsd_code = @p3 AND nsd_dc <> '1'", nsAuto, Chart, Ymd, Code) & "")
     End Function
 
     ''' <summary>Reads the nursing record ns_auto = auto into rec; False when there is none.</summary>

@@ -7,9 +7,12 @@ Namespace DevComponents.DotNetBar
 
         Private WithEvents strip As New TabItemStrip
 
+        ''' <summary>The Designer's set-up bracket: layout waits until it ends.</summary>
         Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+            SuspendLayout()
         End Sub
         Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+            ResumeLayout()
         End Sub
 
         Public Sub New()
