@@ -68,6 +68,9 @@ Namespace pelnodexModCommon
         Public Function ServerTimeSeek() As String
             Return C.ServerTimeSeek()
         End Function
+        Public Function DllReflection(fileName As String, className As String, ParamArray args As Object()) As Object
+            Return C.DllReflection(fileName, className, args)
+        End Function
         Public Function SqlStr(value As Object, Optional mode As Integer = 0) As String
             Return C.SqlStr(value, mode)
         End Function
