@@ -1,6 +1,6 @@
 Imports cspModCommon
 
-''' <summary>What the code search and picker screens read from the main window.</summary>
+''' <summary>What the code search and picker screens read from the main window; they open in the doctor-room program (PGNAME 진료실), whose favourite and colour menus they offer.</summary>
 Partial Public Class MainForm
     ''' <summary>The doctor room chosen in the host (the visit's, else the user's), as its combo gives it.</summary>
     Public ReadOnly com_Jinchal As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
@@ -15,17 +15,34 @@ Partial Public Class MainForm
     Public SETUP111 As String = ""
     Public durClient As Object
 
-    ''' <summary>The diagnosis search control as the host sets it up: Public_Main, then Environment_Setting.</summary>
+    ''' <summary>The diagnosis search control as the host sets it up: Public_Main, Environment_Setting, then CodeSearch fills the chapter tree.</summary>
     Public Function SkCodeSearch() As Control
+        PGNAME = "진료실"
         Dim c As New ComPublic.CodeSearch.UserSkCodeSearch With {.Public_Main = Me}
         c.Environment_Setting()
+        c.CodeSearch()
         Return c
     End Function
 
-    ''' <summary>The order-code search as the host opens it: Public_Main, then Environment_Setting with the tab (1 분류, 2 상병, 3 묶음).</summary>
+    ''' <summary>The order-code search as the host opens it: Public_Main, Environment_Setting with the tab (1 분류, 2 상병, 3 묶음), then CodeSearch.</summary>
     Public Function CodeSearch(gubun As String) As Form
+        PGNAME = "진료실"
         Dim f As New ComPublic.frmCodeSearch With {.Public_Main = Me}
         f.Environment_Setting(gubun)
+        f.CodeSearch()
+        Return f
+    End Function
+
+    ''' <summary>A drug/fee code browser as the host shows it in its tab: the visit's settings, shown, then Tab_Click starts the search.</summary>
+    Public Function YsBrowser(f As Form) As Form
+        PGNAME = "진료실"
+        Dim b = TryCast(f, ComPublic.frmYscodes)
+        If b IsNot Nothing Then
+            b.Hanbang = (Hanbang = "1") : b.Weibgu = Weibgu : b.Jinchal = JinchalX : b.Ymd = JR.Ymd : b.PGName = PGNAME : b.Saup = JR.Saup : b.mUsrR = mUsrR
+        End If
+        CObj(f).Public_Main = Me
+        f.Show(Me)
+        CObj(f).Tab_Click()
         Return f
     End Function
 

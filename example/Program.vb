@@ -34,8 +34,8 @@ Public Module Program
         Screens("frmHerbsCarReasons") = Function() (Function(f As ComPublic.frmHerbsCarReasons) If(f.firstSetting(), f, f))(New ComPublic.frmHerbsCarReasons)
 
         ' P5 code search and pickers
-        Screens("frmYscode") = Function() New ComPublic.frmYscode With {.Public_Main = MainWindow}
-        Screens("frmYscodes") = Function() New ComPublic.frmYscodes With {.Public_Main = MainWindow}
+        Screens("frmYscode") = Function() MainWindow.YsBrowser(New ComPublic.frmYscode)
+        Screens("frmYscodes") = Function() MainWindow.YsBrowser(New ComPublic.frmYscodes)
         Screens("UserSkCodeSearch") = Function() Docked(MainWindow.SkCodeSearch())
         Screens("frmCodeSearch") = Function() MainWindow.CodeSearch("2")
 

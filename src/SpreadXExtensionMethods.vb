@@ -7,4 +7,8 @@ Public Module SpreadXExtensionMethods
     Public Function CellX(sheet As SheetView, row As Integer, label As String) As Cell
         Return sheet.Cells(row, sheet.Columns(label).Index)
     End Function
+    <Extension()>
+    Public Function CellX(sheet As SheetView, row As Integer, column As Integer) As Cell
+        Return sheet.Cells(row, column)
+    End Function
 End Module

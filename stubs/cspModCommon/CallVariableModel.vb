@@ -31,10 +31,11 @@ Namespace cspModCommon
         Public sk_kwamok As String = ""
         Public sk_ilyun As String = ""
         Public mcChongtoFix As Boolean
-        ''' <summary>Fills the 상병 (sk) fields from a row of the sk table.</summary>
+        ''' <summary>Fills the 상병 (sk) fields from a row of sk, skquery or sknames; a column the query didn't select stays "" (the 일련 is skn_ilyun when joined with sknames).</summary>
         Public Sub SetVariables_Sk(r As Object)
-            code = modCommon.ReadString(r("sk_code")) : myung = modCommon.ReadString(r("sk_kormyung")) : engMyung = modCommon.ReadString(r("sk_engmyung"))
-            sk_imperfect = modCommon.ReadString(r("sk_imperfect")) : sk_kwamok = modCommon.ReadString(r("sk_kwamok")) : sk_ilyun = modCommon.ReadString(r("sk_ilyun"))
+            Dim col = Function(n As String) If(TypeOf r Is DataRow AndAlso Not DirectCast(r, DataRow).Table.Columns.Contains(n), "", modCommon.ReadString(r(n)))
+            code = col("sk_code") : myung = col("sk_kormyung") : engMyung = col("sk_engmyung")
+            sk_imperfect = col("sk_imperfect") : sk_kwamok = col("sk_kwamok") : sk_ilyun = col("skn_ilyun") & col("sk_ilyun")
         End Sub
     End Class
 End Namespace
