@@ -124,6 +124,4 @@ Partial Public Class frmHistorys
         End Get
     End Property
 
-    Private ReadOnly Property mUsrR As clsVarSetup.userRecord
-
 End Class

@@ -153,7 +153,7 @@ Public Class frmYongbupChamgo
             If BrGubunText = "14" Then
                 ' Without "전체", an mcode starting with "3" matches that exact mcode or '51'; any
                 ' other mcode excludes all rows whose br_mcode starts with "3".
-                If Left(MCodeText, 1) = "3" Then
+                If Strings.Left(MCodeText, 1) = "3" Then
                     SQL &= String.Format(" " & vbCrLf &
                                "AND ( br_mcode = '{0}' OR br_mcode = '51' ) ", SqlText(MCodeText))
                 Else
@@ -180,7 +180,7 @@ Public Class frmYongbupChamgo
 
         For i = 1 To 6
             Dim Acting As String = Trim(ActingArr(i - 1))
-            Dim ChkTime As String = Left(Acting, 2) & ":" & Mid(Acting, 3, 2)
+            Dim ChkTime As String = Strings.Left(Acting, 2) & ":" & Mid(Acting, 3, 2)
 
             If Acting <> "" Then
                 If IsDate(ChkTime) = True Then
@@ -264,7 +264,7 @@ Public Class frmYongbupChamgo
         If chk.Focused = False Then Exit Sub
 
         ' The slot number is the last character of the name, 1 to 6.
-        Dim Num As String = Right(chk.Name, 1)
+        Dim Num As String = Strings.Right(chk.Name, 1)
         Dim dti As DevComponents.Editors.DateTimeAdv.DateTimeInput = pnlActing.Controls("dtiT" & Num)
 
         If chk.Checked Then
@@ -301,7 +301,7 @@ Public Class frmYongbupChamgo
                 ' 4i. For example, slot 2 reads characters 5 to 8. An invalid group keeps its
                 ' default.
                 Dim TimeNum As String = Mid(tmpStr, (i * 4) - 3, 4)
-                Dim ChkTime As String = Left(TimeNum, 2) & ":" & Mid(TimeNum, 3, 2)
+                Dim ChkTime As String = Strings.Left(TimeNum, 2) & ":" & Mid(TimeNum, 3, 2)
                 If IsDate(ChkTime) = True Then
                     Arr(i) = ChkTime
                 End If

@@ -7,10 +7,13 @@ Namespace cspModCommon
                 Return Read(NameOf(양방진료실_개인정신치료경과기록문구))
             End Get
         End Property
-        Public Shared ReadOnly Property 한방진료실_부항술코드 As String
+        Public Shared Property 한방진료실_부항술코드 As String
             Get
                 Return Read(NameOf(한방진료실_부항술코드))
             End Get
+            Set(value As String)
+                Write(NameOf(한방진료실_부항술코드), value)
+            End Set
         End Property
         ''' <summary>bl_myung of the baselist row of group Settings named name.</summary>
         Friend Shared Function Read(name As String) As String

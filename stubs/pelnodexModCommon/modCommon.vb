@@ -99,5 +99,13 @@ Namespace pelnodexModCommon
                            alignment As DevComponents.DotNetBar.SuperGrid.Style.Alignment, editorKind As String, format As String, [readOnly] As Boolean)
             C.SetGrid(panel, index, width, header, alignment, editorKind, format, [readOnly])
         End Sub
+        Public ReadOnly Property BaseListR As cspModCommon.BaseListRecord
+            Get
+                Return C.BaseListR
+            End Get
+        End Property
+        Public Function DllReflection(fileName As String, className As String, ParamArray args As Object()) As Object
+            Return C.DllReflection(fileName, className, args)
+        End Function
     End Module
 End Namespace
