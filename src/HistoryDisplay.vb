@@ -62,7 +62,7 @@ AND dd_ymd >= '{SqlText(sYmd)}' "
             Else
                 If Trim(hCode) <> "" Then
                     strQuery &= $"
-, {_parent("ys")}
+, {_parent.Tbl("ys")}
 WHERE dd_code = ys_code 
 AND dd_chart = '{SqlText(CurrentRecord.Chart)}' 
 AND LEFT(ys_hmcode, 2) = '{SqlText(hCode)}' "

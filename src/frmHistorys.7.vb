@@ -27,7 +27,8 @@ Partial Public Class frmHistorys
             Dim lastCheck As String = ""
             Dim startRow As Integer = row + 1 '추가된 첫번째 행
             Dim bsMan As New HistoryBs(CurrentRecord.Chart)
-            DoctorData.Find.SetList("")
+            Dim doctorFind As New DoctorData.Find
+            doctorFind.SetList("")
             For Each d As clsCalculateStructure.ddRecord In ddList
                 Dim strBohunGubun As String = ""
                 ' The veterans' division joins the visit key only for outpatient records (Weibgu
@@ -70,7 +71,7 @@ Partial Public Class frmHistorys
                             sv.Cells(row, sv.Columns("명칭").Index).Value = _
                                 String.Format("{0}/{1}/{2}/{3} {4}", _
                                               Format(Val(d.Ymd), "0000-00-00"), chojaeName, yuhyungName, d.Jinchal, _
-                                              DoctorData.Find.GetModel(d.Jinchal, d.Ymd).myung)
+                                              doctorFind.GetModel(d.Jinchal, d.Ymd).myung)
                             ' The header text spans from 명칭 to the last column, so the long visit
                             ' description is not clipped.
                             sv.AddSpanCell(row, sv.Columns("명칭").Index, 1, sv.ColumnCount - sv.Columns("명칭").Index)
@@ -241,7 +242,7 @@ Partial Public Class frmHistorys
             For i As Integer = 0 To sv.RowCount - 1 '참고의 height 정배치 하기
                 If sv.Cells(i, sv.Columns("코드").Index).Value = "<참 고>" Then sv.Rows(i).Height = sv.GetPreferredRowHeight(i)
             Next
-            DoctorData.Find.Clear()
+            doctorFind.Clear()
             _parent.ImagesDisplay()
 
             ' The last used row is captured before the colour pass, so the sheet can be cut back

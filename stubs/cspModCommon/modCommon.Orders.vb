@@ -1,5 +1,6 @@
 ' Stand-in for the maker's cspModCommon.modCommon module (the order-sheet and order-dialog part): whether a table
-' exists, the age text of a resident number, rows of a query as models, and a digits-only key filter.
+' exists, the age text of a resident number, rows of a query as models, and a digits-only key filter and
+' a control found by its name.
 Namespace cspModCommon
     Partial Public Module modCommon
         ''' <summary>True when table exists in database db.</summary>
@@ -30,5 +31,10 @@ Namespace cspModCommon
         Public Sub CheckNum(e As KeyPressEventArgs)
             If Not (Char.IsDigit(e.KeyChar) OrElse Char.IsControl(e.KeyChar)) Then e.Handled = True
         End Sub
+
+        ''' <summary>The control named name anywhere inside container (Nothing when none).</summary>
+        Public Function FindControlByName(name As String, container As Control) As Control
+            Return container.Controls.Find(name, True).FirstOrDefault()
+        End Function
     End Module
 End Namespace
