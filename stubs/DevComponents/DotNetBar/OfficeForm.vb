@@ -5,6 +5,13 @@ Namespace DevComponents.DotNetBar
 
         Public Property EnableGlass As Boolean = True
         ''' <summary>Text shown in the title bar in place of Text where set.</summary>
-        Public Property TitleText As String = ""
+        Public Property TitleText As String
+            Get
+                Return Text
+            End Get
+            Set(value As String)
+                Text = value
+            End Set
+        End Property
     End Class
 End Namespace
