@@ -110,8 +110,5 @@ Namespace pelnodexModCommon
                 Return C.BaseListR
             End Get
         End Property
-        Public Function DllReflection(fileName As String, className As String, ParamArray args As Object()) As Object
-            Return C.DllReflection(fileName, className, args)
-        End Function
     End Module
 End Namespace
