@@ -79,6 +79,11 @@ Public Module Program
         Screens("frmSangGupByungsil") = Function() MainWindow.OpenP11("frmSangGupByungsil")
 
         ' P12 order side panels and dialogs
+        Screens("frmsprSunap") = Function() MainWindow.OpenP12("frmsprSunap")
+        Screens("frmYongbupChamgo") = Function() MainWindow.OpenP12("frmYongbupChamgo")
+        Screens("frmJyUpdateChk") = Function() MainWindow.OpenP12("frmJyUpdateChk")
+        Screens("frmDuplicationChk") = Function() MainWindow.OpenP12("frmDuplicationChk")
+        Screens("frmCuppingCodeSave") = Function() MainWindow.OpenP12("frmCuppingCodeSave")
 
         ' clsComPublic calls
 

@@ -1,0 +1,39 @@
+Imports cspModCommon
+
+''' <summary>What the order side panels and dialogs read from the main window, and how the host opens them.</summary>
+Partial Public Class MainForm
+    ''' <summary>The payment summary panel of the prescription screen (the host keeps one).</summary>
+    Public frmsprSunap As ComPublic.frmsprSunap
+
+    ''' <summary>Opens a panel or dialog of the order part as the prescription screen does.</summary>
+    Public Function OpenP12(name As String) As Form
+        Select Case name
+            Case "frmsprSunap"
+                frmsprSunap = New ComPublic.frmsprSunap With {.Public_Main = Me, .ClaimData = JR, .WjtData = WJ}
+                Return Program.Docked(frmsprSunap)
+            Case "frmYongbupChamgo"
+                ' As the prescription screen does for an order line: its code, name, usage group and daily count; the
+                ' usage and remark chosen come back to the caller.
+                Dim line = FirstOrderLine(), yongbup = "", extend = ""
+                Dim f As New ComPublic.frmYongbupChamgo
+                f.YongbupChamgoShow(line.code, line.myung, 0, line.hcode, line.mcode, line.yongbup, "", yongbup, extend, CBool(Val(Hanbang)), CInt(Val(line.haesu)))
+                Console.WriteLine($"용법: {yongbup}  참고: {extend}")
+                Return Nothing
+            Case "frmJyUpdateChk" : Return New ComPublic.frmJyUpdateChk With {.jyDic = New Dictionary(Of Integer, List(Of String))}
+            Case "frmDuplicationChk" : Return New ComPublic.frmDuplicationChk(FirstOrderLine().code)
+            Case "frmCuppingCodeSave" : Return New ComPublic.frmCuppingCodeSave
+        End Select
+        Return Nothing
+    End Function
+
+    ''' <summary>The first order line of the visit (jy + yyyyMM of the site database), blank when none.</summary>
+    Private Function FirstOrderLine() As (code As String, myung As String, hcode As String, mcode As String, yongbup As String, haesu As String)
+        Dim site = WSREC.JinryoDir & "01", table = "jy" & Strings.Left(JR.Ymd & "", 6)
+        If JR.Chart & "" <> "" AndAlso TableManagement.Instance.Exists(site, table) Then
+            Using r = Query(site, $"SELECT * FROM {table} WHERE jy_chart = @p0 AND jy_ymd = @p1 AND jy_dc <> '1' ORDER BY jy_auto LIMIT 1", JR.Chart, JR.Ymd)
+                If r.Read() Then Return (r("jy_yscode") & "", r("jy_myung") & "", r("jy_hcode") & "", r("jy_mcode") & "", r("jy_yongbup") & "", r("jy_haesu") & "")
+            End Using
+        End If
+        Return ("", "", "13", "", "", "0")
+    End Function
+End Class
