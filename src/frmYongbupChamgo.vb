@@ -244,7 +244,7 @@ Public Class frmYongbupChamgo
     End Sub
 
     Private Sub frmYongbupChamgo_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
-        Me.Dispose()
+        If Not IsDisposed Then Me.Dispose()
     End Sub
 
     Private Sub txtChamgo_Enter(sender As Object, e As EventArgs) Handles txtChamgo.Enter
