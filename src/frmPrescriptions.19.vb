@@ -22,7 +22,7 @@ Partial Public Class frmPrescriptions
     ''' sIndex shifts the first target column. With sIndex 2, the first acupoint goes into 혈3.
     ''' Values beyond the last existing 혈 column are dropped.
     ''' </summary>
-    Private Sub InputHyul(ByVal sIndex As Integer)
+    Private Sub InputHyul(Optional ByVal sIndex As Integer = 0)
         With PrescriptionSpread.Sheets("진료내역")
             Dim row As Integer = .ActiveRowIndex
             Dim Code As String = Trim(CellX(PrescriptionSpread.Sheets("진료내역"), row, "코드").Value)

@@ -115,7 +115,7 @@ Partial Public Class frmPrescriptions
 
             With PrescriptionSpread.Sheets("OrderDay")
                 .RowCount = rs.Rows.Count
-                Dim cIdx As Func(Of String, Integer) = AddressOf GetColumnIndex
+                Dim cIdx As Func(Of String, Integer) = GetIndexClosure(PrescriptionSpread.Sheets("OrderDay"))
 
                 Dim i = 0
                 For Each rw As DataRow In rs.Rows
@@ -204,7 +204,7 @@ Partial Public Class frmPrescriptions
         Dim StrSimYa As String = ""
 
         Dim sheetViewWith As SheetView = PrescriptionSpread.Sheets("진료내역")
-        Dim cIdx As Func(Of String, Integer) = AddressOf GetColumnIndex
+        Dim cIdx As Func(Of String, Integer) = GetIndexClosure(sheetViewWith)
         For i As Integer = 0 To sheetViewWith.GetLastNonEmptyRow(NonEmptyItemFlag.Data)
 
             StrGu030405 = Trim(sheetViewWith.Cells(i, cIdx("항")).Value)

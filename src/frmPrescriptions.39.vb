@@ -255,7 +255,7 @@ Partial Public Class frmPrescriptions
                               End Sub
 
             Dim crow As Integer
-            Dim ps As PreScriptionRecord
+            Dim ps As cspCalculateStructure.clsCalculateStructure.wysRecord
             Dim brow As Integer
             ' A Seq of -1 means a new decoction, so rows are appended. Any other Seq updates the
             ' rows already entered for it.

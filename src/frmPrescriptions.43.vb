@@ -18,7 +18,7 @@ Partial Public Class frmPrescriptions
 
     Private Async Sub 처방AI상병추천_Click(sender As Object, e As EventArgs) Handles 처방AI상병추천.Click
         ' Rows whose Y code is blank are dropped before the request.
-        Dim names = cspModComSpread.modComSpread.GetSelectionRowList(Me.PrescriptionSpread.Sheets("진료내역")).Select(Function(x) Me.GetYCodeByRow(x)).Where(Function(x) Not String.IsNullOrWhiteSpace(x)).ToList()
+        Dim names = cspModComSpread.modComSpread.GetSelectionRowList(Me.PrescriptionSpread.Sheets("진료내역")).Select(Function(x) Me.GetJyByRow(x).yCode).Where(Function(x) Not String.IsNullOrWhiteSpace(x)).ToList()
         Dim res = Await _diseaseRecommander.Recommand(names, AddressOf SendDisease)
         ' Other results show no notice.
         Select Case res

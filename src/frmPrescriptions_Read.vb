@@ -123,7 +123,7 @@ Partial Public Class frmPrescriptions
 
                 k = 0
 
-                Dim GetHeader As Func(Of String, Integer) = GetColumnIndex(.Name)
+                Dim GetHeader As Func(Of String, Integer) = GetIndexClosure(subSh)
 
                 For Each dr As DataRow In dt.Rows
                     With dr
@@ -168,47 +168,47 @@ Partial Public Class frmPrescriptions
                             r.Hyul3 = Trim$(.Item("jy_hyul3") & "")
 
                             '가감
-                            .Cells(k, GetHeader("가감")).Value = BasisMyungSetting(r.Basis)
+                            subSh.Cells(k, GetHeader("가감")).Value = BasisMyungSetting(r.Basis)
                             '가감코드
-                            .Cells(k, GetHeader("가감코드")).Value = r.seCode
+                            subSh.Cells(k, GetHeader("가감코드")).Value = r.seCode
                             '침술
-                            .Cells(k, GetHeader("침술")).Value = ChimMyungSetting(r.Chim)
+                            subSh.Cells(k, GetHeader("침술")).Value = ChimMyungSetting(r.Chim)
                             '혈1
-                            .Cells(k, GetHeader("혈1")).Value = HyulHMyungSetting(r.Hyul1)
+                            subSh.Cells(k, GetHeader("혈1")).Value = HyulHMyungSetting(r.Hyul1)
                             '혈2
-                            .Cells(k, GetHeader("혈2")).Value = HyulHMyungSetting(r.Hyul2)
+                            subSh.Cells(k, GetHeader("혈2")).Value = HyulHMyungSetting(r.Hyul2)
                             '혈3
-                            .Cells(k, GetHeader("혈3")).Value = HyulHMyungSetting(r.Hyul3)
+                            subSh.Cells(k, GetHeader("혈3")).Value = HyulHMyungSetting(r.Hyul3)
                         End If
 
                         ' Column 0's Tag holds the whole record, including fields that get no
                         ' column here such as Htoyak, mCode and Bs.
-                        .Cells(k, 0).Tag = r
+                        subSh.Cells(k, 0).Tag = r
 
                         '코드
-                        .Cells(k, GetHeader("코드")).Value = r.ysCode
+                        subSh.Cells(k, GetHeader("코드")).Value = r.ysCode
                         '명칭
-                        .Cells(k, GetHeader("명칭")).Value = r.Myung
+                        subSh.Cells(k, GetHeader("명칭")).Value = r.Myung
                         'G
-                        .Cells(k, GetHeader("G")).Value = r.Gu
+                        subSh.Cells(k, GetHeader("G")).Value = r.Gu
                         '예
-                        .Cells(k, GetHeader("예")).Value = r.Wecode
+                        subSh.Cells(k, GetHeader("예")).Value = r.Wecode
                         '일투
-                        .Cells(k, GetHeader("일투")).Value = Format(r.Ilto, "##,##0.000")
+                        subSh.Cells(k, GetHeader("일투")).Value = Format(r.Ilto, "##,##0.000")
                         'D
-                        .Cells(k, GetHeader("D")).Value = r.Haesu
+                        subSh.Cells(k, GetHeader("D")).Value = r.Haesu
                         '총
-                        .Cells(k, GetHeader("총")).Value = r.Chongto
+                        subSh.Cells(k, GetHeader("총")).Value = r.Chongto
                         '용법
-                        .Cells(k, GetHeader("용법")).Value = r.Yongbup
+                        subSh.Cells(k, GetHeader("용법")).Value = r.Yongbup
                         '참고사항
-                        .Cells(k, GetHeader("참고사항")).Value = r.Chamgo
+                        subSh.Cells(k, GetHeader("참고사항")).Value = r.Chamgo
                         '입력자
-                        .Cells(k, GetHeader("입력자")).Value = r.Username
+                        subSh.Cells(k, GetHeader("입력자")).Value = r.Username
                         '입력일시
-                        .Cells(k, GetHeader("입력일시")).Value = r.Etc2
+                        subSh.Cells(k, GetHeader("입력일시")).Value = r.Etc2
                         'jyAuto
-                        .Cells(k, GetHeader("jyAuto")).Value = r.Auto
+                        subSh.Cells(k, GetHeader("jyAuto")).Value = r.Auto
 
                         k += 1
 

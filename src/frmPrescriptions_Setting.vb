@@ -62,7 +62,7 @@ Partial Public Class frmPrescriptions
 
     End Function
 
-    Private Sub SheetTabColor(ByVal SheetName As String, ByVal tColor As Color)
+    Private Sub SheetTabColor(ByVal SheetName As String, Optional ByVal tColor As Color = Nothing)
 
         Dim Index As Integer = GetSheetIndex(SheetName)
 
@@ -103,7 +103,7 @@ Partial Public Class frmPrescriptions
         Dim jyReduceALL As New Dictionary(Of Integer, List(Of jyrData))
         Dim jyReduceCount As Integer = 0
 
-        Dim GetHeader As Func(Of String, Integer) = GetColumnIndex(subSh.Name)
+        Dim GetHeader As Func(Of String, Integer) = GetIndexClosure(subSh)
 
         subSh.RowCount = 0
 
@@ -176,35 +176,35 @@ Partial Public Class frmPrescriptions
                             r.Hyul3 = Trim$(.Item("jy_hyul3") & "")
 
                             '가감
-                            .Cells(iRowIdx, GetHeader("가감")).Value = BasisMyungSetting(r.Basis)
+                            subSh.Cells(iRowIdx, GetHeader("가감")).Value = BasisMyungSetting(r.Basis)
                             '가감코드
-                            .Cells(iRowIdx, GetHeader("가감코드")).Value = r.seCode
+                            subSh.Cells(iRowIdx, GetHeader("가감코드")).Value = r.seCode
                             '침술
-                            .Cells(iRowIdx, GetHeader("침술")).Value = ChimMyungSetting(r.Chim)
+                            subSh.Cells(iRowIdx, GetHeader("침술")).Value = ChimMyungSetting(r.Chim)
                             '혈1
-                            .Cells(iRowIdx, GetHeader("혈1")).Value = HyulHMyungSetting(r.Hyul1)
+                            subSh.Cells(iRowIdx, GetHeader("혈1")).Value = HyulHMyungSetting(r.Hyul1)
                             '혈2
-                            .Cells(iRowIdx, GetHeader("혈2")).Value = HyulHMyungSetting(r.Hyul2)
+                            subSh.Cells(iRowIdx, GetHeader("혈2")).Value = HyulHMyungSetting(r.Hyul2)
                             '혈3
-                            .Cells(iRowIdx, GetHeader("혈3")).Value = HyulHMyungSetting(r.Hyul3)
+                            subSh.Cells(iRowIdx, GetHeader("혈3")).Value = HyulHMyungSetting(r.Hyul3)
                         End If
 
                         '코드
-                        .Cells(iRowIdx, GetHeader("코드")).Value = r.ysCode
+                        subSh.Cells(iRowIdx, GetHeader("코드")).Value = r.ysCode
                         '명칭
-                        .Cells(iRowIdx, GetHeader("명칭")).Value = r.Myung
+                        subSh.Cells(iRowIdx, GetHeader("명칭")).Value = r.Myung
                         'G
-                        .Cells(iRowIdx, GetHeader("G")).Value = r.Gu
+                        subSh.Cells(iRowIdx, GetHeader("G")).Value = r.Gu
                         '예
-                        .Cells(iRowIdx, GetHeader("예")).Value = r.Wecode
+                        subSh.Cells(iRowIdx, GetHeader("예")).Value = r.Wecode
                         '일투
-                        .Cells(iRowIdx, GetHeader("일투")).Value = Format(r.Ilto, "##,##0.000")
+                        subSh.Cells(iRowIdx, GetHeader("일투")).Value = Format(r.Ilto, "##,##0.000")
                         'D
-                        .Cells(iRowIdx, GetHeader("D")).Value = r.Haesu
+                        subSh.Cells(iRowIdx, GetHeader("D")).Value = r.Haesu
                         '총
-                        .Cells(iRowIdx, GetHeader("총")).Value = r.Chongto
+                        subSh.Cells(iRowIdx, GetHeader("총")).Value = r.Chongto
                         '용법
-                        .Cells(iRowIdx, GetHeader("용법")).Value = r.Yongbup
+                        subSh.Cells(iRowIdx, GetHeader("용법")).Value = r.Yongbup
                         'P(포함여부)
                         '착색데이터가 1일경우 체크 있음을 뜻하는 값 1 세팅
                         If Val(r.Bs) = 1 AndAlso r.Etc11 = "1" Then
@@ -218,15 +218,15 @@ Partial Public Class frmPrescriptions
                         CellX(subSh, iRowIdx, "P").Locked = True
                         CellX(subSh, iRowIdx, "P").VerticalAlignment = CellVerticalAlignment.Center
                         '참고사항
-                        .Cells(iRowIdx, GetHeader("참고사항")).Value = r.Chamgo
+                        subSh.Cells(iRowIdx, GetHeader("참고사항")).Value = r.Chamgo
                         'DCUser
-                        .Cells(iRowIdx, GetHeader("DCUser")).Value = r.dcUser
+                        subSh.Cells(iRowIdx, GetHeader("DCUser")).Value = r.dcUser
                         'DC일시
-                        .Cells(iRowIdx, GetHeader("DC일시")).Value = Format(Val(r.dcDate), "0000-00-00 00:00:00")
+                        subSh.Cells(iRowIdx, GetHeader("DC일시")).Value = Format(Val(r.dcDate), "0000-00-00 00:00:00")
                         'OrderDay
-                        .Cells(iRowIdx, GetHeader("OrderDay")).Value = Format(Val(r.OrderDay), "0000-00-00")
+                        subSh.Cells(iRowIdx, GetHeader("OrderDay")).Value = Format(Val(r.OrderDay), "0000-00-00")
                         'Order일수
-                        .Cells(iRowIdx, GetHeader("Order일수")).Value = r.OrderChongto
+                        subSh.Cells(iRowIdx, GetHeader("Order일수")).Value = r.OrderChongto
 
                         Dim jyReduce As New List(Of jyrData)
                         Dim Myung As String = r.Myung

@@ -25,9 +25,9 @@ Namespace cspModCommon
         ''' <summary>The plug-ins reached by name (Ref.CspSeek.MediInfo...).</summary>
         Public ReadOnly Ref As New PluginRefs
 
-        Public Enum XXXXParseType
-            None
-        End Enum
+        Public Class XXXXParseType
+            ' holds no members here
+        End Class
 
         ' ---- messages
         Public Function Msg(text As Object, Optional buttons As MessageBoxButtons = MessageBoxButtons.OK, Optional icon As Integer = 1, Optional caption As String = "") As DialogResult
@@ -137,7 +137,7 @@ Namespace cspModCommon
             If mode = "-" Then Return Math.Floor(Math.Round(value * f, 6)) / f
             Return Math.Round(value, digits, MidpointRounding.AwayFromZero)
         End Function
-        Public Function RoundD(value As Double, digits As Integer, Optional roundUp As Boolean = False, Optional mode As String = "") As Double
+        Public Function RoundD(value As Double, Optional digits As Integer = 4, Optional roundUp As Boolean = False, Optional mode As String = "") As Double
             Return Round(value, digits, roundUp, mode)
         End Function
         ''' <summary>Puts the digits of value into a mask of 0s: sFormat("20240131", "0000-00-00").</summary>

@@ -17,6 +17,7 @@ Namespace cspCalculateStructure
             Public bohunGubun As String
             Public Dd As String
             Public Jr12 As String
+            Public Jy As String
             Public Jr3 As String
             Public Time As String
             Public Gongje As String

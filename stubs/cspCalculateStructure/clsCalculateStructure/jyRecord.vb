@@ -204,6 +204,12 @@ Namespace cspCalculateStructure
             Public Etc6 As String
             Public IsJusaBuCode As Boolean
             Public IsYakgukBuCode As Boolean
+            Public CanSendToJiwon As Boolean
+            Public JyInserted As Boolean
+            Public ChChanged As Boolean
+            Public jyEtc2 As String
+            Public oAuto As Double
+            Public pgName As String
             Public Jy30 As String
             Public actCert As String
             Public actDate As String

@@ -3,6 +3,7 @@ Namespace cspCalculateStructure
     Partial Public Class clsCalculateStructure
         Public Structure wysRecord
             Public Dcode As String
+            Public Code As String
             Public ReadResult As String
             Public korMyung As String
             Public Ilto As String
