@@ -76,7 +76,7 @@ Partial Public Class frmPrescriptions
         Dim ccmyung As String = Nothing
         Dim mcc_Rs As DataTable
 
-        SqlStr = " SELECT cc_myung FROM " & get_Tbl("mcc")
+        SqlStr = " SELECT cc_myung FROM " & Tbl("mcc")
         SqlStr &= " WHERE cc_mccode= '" & Replace(mcCode, "'", "''") & "' "
         SqlStr &= " AND cc_gubun = '" & Replace(Idex, "'", "''") & "' "
         SqlStr &= " ORDER BY cc_dup ASC "
@@ -151,7 +151,7 @@ Partial Public Class frmPrescriptions
 
     Private Function GetMceList(ByVal code As String, ByVal index As String) As List(Of cspModCommon.MceModel)
         Dim tableQuery As String = $" 
-SELECT * FROM {get_Tbl("mce")}
+SELECT * FROM {Tbl("mce")}
 WHERE mce_code= '{Replace(code, "'", "''")}' 
 AND ( mce_index = '{Replace(index, "'", "''")}' 
 OR mce_index = 'B' ) 
@@ -195,7 +195,7 @@ ORDER BY mce_index ASC, mce_dup ASC "
         ' Patients under 8 use the 'C' rows when the code has any, and the 'A' rows otherwise.
         If CurrentRecord.Age < 8 Then
 
-            SqlStr = " SELECT 1 FROM " & get_Tbl("mce")
+            SqlStr = " SELECT 1 FROM " & Tbl("mce")
             SqlStr &= " WHERE mce_code= '" & Replace(mcCode, "'", "''") & "' "
             SqlStr &= " AND mce_index = 'C' "
 

@@ -203,3 +203,58 @@ Partial Public Class frmPrescriptions
         sh.AddSpanCell(row, 0, 1, sh.ColumnCount - 1)
     End Sub
 End Class
+
+''' <summary>What an order save tells the other departments about.</summary>
+Public Enum AddOrderMessageKind
+    Laboratory
+    Radiology
+    AddedOrder
+End Enum
+
+''' <summary>
+''' Tells the lab, radiology or the ward of orders added to a visit. The messaging between workstations is an
+''' outside service: the composed message goes to whoever listens on Sending.
+''' </summary>
+Public Class AddOrderMessageManager
+    Public Shared Event Sending(kind As AddOrderMessageKind, jr As clsCalculateStructure.jrRecord, userId As String, title As String, text As String)
+    Private ReadOnly _jr As clsCalculateStructure.jrRecord
+    Private ReadOnly _userId As String
+    Public Sub New(jr As clsCalculateStructure.jrRecord, userId As String)
+        _jr = jr : _userId = userId
+    End Sub
+    Public Sub SendMessage(kind As AddOrderMessageKind, text As String, Optional bsCode As String = "", Optional names As List(Of String) = Nothing)
+        If Trim(text) = "" Then Return
+        Dim title = $"{Trim(_jr.Suname)}({Trim(_jr.Chart)}) " & Choose(kind + 1, "검사 추가처방", "방사선 추가처방", "추가처방")
+        If Trim(bsCode) <> "" Then title &= $" [{Trim(bsCode)}]"
+        If names IsNot Nothing AndAlso names.Count > 0 Then title &= " - " & String.Join(", ", names.Distinct())
+        RaiseEvent Sending(kind, _jr, _userId, title, text)
+    End Sub
+End Class
+
+''' <summary>A failed drug-shopping check, logged with the machine it ran on.</summary>
+Public Class PdsFailModel
+    Public Property Gubun As String
+    Public Property EdiCode As String
+    Public Property Memo As String
+    Public Property Saup As String
+    Public Property Chart As String
+    Public Property Jinchal As String
+    Public Property User As String
+    Public Property Computer As String
+End Class
+
+''' <summary>Medication (acting) records of orders (md, hmd for 한방): a deleted order's records are marked DC.</summary>
+Public Class MdRepository
+    Private ReadOnly _table As String
+    Public Sub New(hanbang As Boolean)
+        _table = If(hanbang, "hmd", "md")
+    End Sub
+    Public Sub DeleteOne(userId As String, jyAuto As Double, chart As String, ymd As String, ysCode As String)
+        modDataSeek.SeekExecute(WSREC.DBDir, $"UPDATE {_table} SET md_dc = '1', md_username = @p0 WHERE md_jyauto = @p1 AND md_chart = @p2 AND md_ymd = @p3 AND md_yscode = @p4 AND md_dc <> '1'",
+                                userId, jyAuto, chart, ymd, ysCode)
+    End Sub
+    Public Sub DeleteOneDay(userId As String, saup As String, chart As String, yuhyung As String, jinchal As String, ymd As String)
+        modDataSeek.SeekExecute(WSREC.DBDir, $"UPDATE {_table} SET md_dc = '1', md_username = @p0 WHERE md_saup = @p1 AND md_chart = @p2 AND md_yuhyung = @p3 AND md_jinchal = @p4 AND md_ymd = @p5 AND md_dc <> '1'",
+                                userId, saup, chart, yuhyung, jinchal, ymd)
+    End Sub
+End Class

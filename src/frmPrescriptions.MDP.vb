@@ -41,7 +41,7 @@ Partial Public Class frmPrescriptions
         ' Patients under 8 use the 'C' variant of the bundle only when it has 'C' rows; otherwise
         ' they fall back to 'A'. 'B' rows are read for every age.
         If CurrentRecord.Age < 8 Then
-            SQL = " SELECT 1 FROM " & get_Tbl("mce")
+            SQL = " SELECT 1 FROM " & Tbl("mce")
             SQL = SQL & " WHERE mce_code= '" & Replace(mcCode, "'", "''") & "' "
             SQL = SQL & " AND mce_index = 'C' "
             dt = My_SELECT(DbConnection, SQL, WSREC.DBDir)
@@ -53,7 +53,7 @@ Partial Public Class frmPrescriptions
             dt = Nothing
         End If
         With PrescriptionSpread.Sheets("진료내역")
-            SQL = " SELECT * FROM " & get_Tbl("mce")                               '2004.01.31
+            SQL = " SELECT * FROM " & Tbl("mce")                               '2004.01.31
             SQL = SQL & " WHERE mce_code= '" & Replace(mcCode, "'", "''") & "' "
             SQL = SQL & " AND ( mce_index = '" & mcIndex & "' "
             SQL = SQL & " OR mce_index = 'B' ) "
@@ -246,7 +246,7 @@ Partial Public Class frmPrescriptions
                              ByRef jCode As String) As String
         Dim SQL As String
         Dim dt As DataTable
-        SQL = " SELECT mc_myung,mc_hmcode FROM " & get_Tbl("mc")
+        SQL = " SELECT mc_myung,mc_hmcode FROM " & Tbl("mc")
         SQL = SQL & " WHERE mc_code = '" & Replace(mcCode, "'", "''") & "' "
         dt = My_SELECT(DbConnection, SQL, WSREC.DBDir)
         ' An unknown bundle gives an empty name and clears both codes.
@@ -270,7 +270,7 @@ Partial Public Class frmPrescriptions
     Public Function ktKitaSeek(ByVal Gubun As String, ByVal Code As String) As String
         Dim SQL As String
         Dim dt As DataTable
-        SQL = " SELECT kt_kita FROM " & get_Tbl("kt")
+        SQL = " SELECT kt_kita FROM " & Tbl("kt")
         ' kt_code holds the group in its first two characters and the code in characters 3-4.
         ' Gubun "19" with Code "05" matches kt_code starting "1905".
         SQL = SQL & " WHERE LEFT(kt_code, 2) = '" & Replace(Gubun, "'", "''") & "' "

@@ -9,5 +9,11 @@ Namespace cspModCommon
         Public etc9 As String = ""
         Public saup As String = ""
         Public jinchal As String = ""
+        ''' <summary>The doctor's name (the same as myung).</summary>
+        Public ReadOnly Property name As String
+            Get
+                Return myung
+            End Get
+        End Property
     End Class
 End Namespace

@@ -13,5 +13,7 @@ Namespace cspModels.Jinryo
         Public Property Weibgu As String = ""
         Public Property Yuhyung As String = ""
         Public Property Jinchal As String = ""
+        Public Property Etc3 As String = ""
+        Public Property Etc4 As String = ""
     End Class
 End Namespace

@@ -28,5 +28,10 @@ Namespace cspModels.Jinryo
         Public Property Etc11 As String = ""
         Public Property Etc23 As String = ""
         Public Property Etc26 As String = ""
+        Public Property Etc1 As String = ""
+        Public Property Etc4 As String = ""
+        Public Property Etc15 As String = ""
+        Public Property Etc22 As String = ""
+        Public Property Etc24 As String = ""
     End Class
 End Namespace
