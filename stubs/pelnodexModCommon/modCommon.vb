@@ -38,6 +38,9 @@ Namespace pelnodexModCommon
         Public Sub TableCreate(conn As MySqlConnection, list As IEnumerable)
             C.TableCreate(conn, list)
         End Sub
+        Public Function GetFieldStr_FromTable(db As String, table As String) As String
+            Return C.GetFieldStr_FromTable(db, table)
+        End Function
         Public Function Msg(text As Object, Optional buttons As MessageBoxButtons = MessageBoxButtons.OK, Optional icon As Integer = 1, Optional caption As String = "") As DialogResult
             Return C.Msg(text, buttons, icon, caption)
         End Function
@@ -64,6 +67,9 @@ Namespace pelnodexModCommon
         End Function
         Public Function ServerTimeSeek() As String
             Return C.ServerTimeSeek()
+        End Function
+        Public Function DllReflection(fileName As String, className As String, ParamArray args As Object()) As Object
+            Return C.DllReflection(fileName, className, args)
         End Function
         Public Function SqlStr(value As Object, Optional mode As Integer = 0) As String
             Return C.SqlStr(value, mode)
