@@ -1334,8 +1334,12 @@ Module modPublic
         Return False
     End Function
 
-    Friend Function NumericV(ByVal myCell As FarPoint.Win.Spread.Cell, ByVal NotValue As Decimal) As Decimal
-        If IsNumeric(myCell.Value) Then Return myCell.Value Else Return NotValue
+    Friend Function NumericV(ByVal myCell As FarPoint.Win.Spread.Cell, Optional ByVal NotValue As Decimal = 0) As Decimal
+        Return NumericV(myCell.Value, NotValue)
+    End Function
+
+    Friend Function NumericV(ByVal value As Object, Optional ByVal NotValue As Decimal = 0) As Decimal
+        If IsNumeric(value) Then Return value Else Return NotValue
     End Function
 
     Public Sub spreadGroupSetting(SETUPGROUPTREE As String, Sv As SheetView, Row As Integer, Col As Integer, Gu As String, NodeKey As String, Optional ByVal Extend As String = "", Optional ByVal nHistory As Boolean = False)

@@ -86,6 +86,21 @@ Namespace cspModCommon
                                      End Function)
         End Function
 
+        ''' <summary>The same, for work that the caller asks to run as one unit (inUnit).</summary>
+        Public Function Transaction(conn As MySqlConnection, work As Action, inUnit As Boolean) As Boolean
+            Return Transaction(conn, work)
+        End Function
+
+        ''' <summary>Runs a unit of work and returns its result (the default of T after an error, which is shown).</summary>
+        Public Function Transaction(Of T)(conn As MySqlConnection, work As Func(Of T)) As T
+            Try
+                Return work()
+            Catch ex As Exception
+                Msg(ex.Message, MessageBoxButtons.OK, 2, "")
+                Return Nothing
+            End Try
+        End Function
+
         ''' <summary>The column names of a table, comma-separated in their order (for INSERT ... SELECT copies into log tables).</summary>
         Public Function GetFieldStr_FromTable(db As String, table As String) As String
             Return String.Join(", ", DpQuery(Of String)(DbConnection, "SELECT COLUMN_NAME FROM information_schema.COLUMNS WHERE TABLE_SCHEMA = @db AND TABLE_NAME = @table ORDER BY ORDINAL_POSITION",

@@ -13,6 +13,13 @@ Namespace FarPoint.Win.Spread
             End Get
         End Property
 
+        ''' <summary>The look of the grid's text tips (the grid's own).</summary>
+        Public ReadOnly Property TextTipAppearance As TipAppearance
+            Get
+                Return Owner?.TextTipAppearance
+            End Get
+        End Property
+
         Public ReadOnly Property ActiveSheetIndex As Integer
             Get
                 Return If(Owner Is Nothing, 0, Owner.ActiveSheetIndex)
