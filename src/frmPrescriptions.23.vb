@@ -217,7 +217,7 @@ Partial Public Class frmPrescriptions
             TempBasisCode.DropDownMaxHeight = 600
 
             With PrescriptionSpread.Sheets("진료내역")
-                Dim sCol = Function(colTag As String) .Column(colTag)
+                Dim sCol = Function(colTag As String) .Columns(colTag).Index
                 ' The cell type is attached before items are added. The items still appear because
                 ' the cell holds this same object.
                 .Cells(Row, sCol("가감코드")).CellType = TempBasisCode

@@ -46,7 +46,7 @@ Partial Public Class frmPrescriptions
         PrintDeviceFont(590, 90, 100, 1, 1, 0, False, Trim(OrderData.Suname))
         PrintDeviceFont(20, 125, 100, 1, 1, 0, False, "주민번호 : ")
         ' Only the first 7 characters of the resident number print; the rest is masked.
-        PrintDeviceFont(160, 125, 100, 1, 1, 0, False, sFormat(Left(OrderData.Jumin, 7), "000000-0") & "******")
+        PrintDeviceFont(160, 125, 100, 1, 1, 0, False, sFormat(Strings.Left(OrderData.Jumin, 7), "000000-0") & "******")
         PrintDeviceFont(450, 125, 100, 1, 1, 0, False, "나    이 : ")
         PrintDeviceFont(590, 125, 100, 1, 1, 0, False, Naimsg)
         PrintDeviceFont(20, 160, 100, 1, 1, 0, False, "초 재 진 : ")

@@ -9,5 +9,10 @@ Namespace FarPoint.Win.Spread
         Public Sub New(keyData As Keys)
             Me.KeyData = keyData : KeyCode = keyData And Keys.KeyCode
         End Sub
+
+        Public Sub New(keyData As Keys, handled As Boolean)
+            Me.New(keyData)
+            Me.Handled = handled
+        End Sub
     End Class
 End Namespace
