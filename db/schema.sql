@@ -67,6 +67,24 @@ CREATE TABLE IF NOT EXISTS chunalist (
   cl_dcdate VARCHAR(14)
 );
 
+-- modPublic: diagnosis names (sk, hsk for 한방), the claim item of a usage, dose formulas, 첩약 prescriptions
+CREATE TABLE IF NOT EXISTS sk (sk_code VARCHAR(20));
+ALTER TABLE sk ADD COLUMN IF NOT EXISTS sk_ymd VARCHAR(8), ADD COLUMN IF NOT EXISTS sk_kormyung VARCHAR(200),
+  ADD COLUMN IF NOT EXISTS sk_engmyung VARCHAR(200);
+CREATE TABLE IF NOT EXISTS hsk LIKE sk;
+ALTER TABLE kt ADD COLUMN IF NOT EXISTS kt_hcode VARCHAR(4), ADD COLUMN IF NOT EXISTS kt_mcode VARCHAR(4);
+CREATE TABLE IF NOT EXISTS ysf (ysf_code VARCHAR(20));
+ALTER TABLE ysf ADD COLUMN IF NOT EXISTS ysf_gubun VARCHAR(2), ADD COLUMN IF NOT EXISTS ysf_ymd VARCHAR(8),
+  ADD COLUMN IF NOT EXISTS ysf_formula VARCHAR(200), ADD COLUMN IF NOT EXISTS ysf_kyukyuk DOUBLE, ADD COLUMN IF NOT EXISTS ysf_base DOUBLE,
+  ADD COLUMN IF NOT EXISTS ysf_time VARCHAR(1), ADD COLUMN IF NOT EXISTS ysf_add DOUBLE;
+CREATE TABLE IF NOT EXISTS herbsrx (hrx_auto INT AUTO_INCREMENT PRIMARY KEY);
+ALTER TABLE herbsrx ADD COLUMN IF NOT EXISTS hrx_jrauto DOUBLE, ADD COLUMN IF NOT EXISTS hrx_jyauto DOUBLE,
+  ADD COLUMN IF NOT EXISTS hrx_ymd VARCHAR(8), ADD COLUMN IF NOT EXISTS hrx_gubun VARCHAR(2), ADD COLUMN IF NOT EXISTS hrx_skgubun VARCHAR(2),
+  ADD COLUMN IF NOT EXISTS hrx_skcode VARCHAR(20), ADD COLUMN IF NOT EXISTS hrx_code VARCHAR(20), ADD COLUMN IF NOT EXISTS hrx_chongto DOUBLE,
+  ADD COLUMN IF NOT EXISTS hrx_kumak DOUBLE, ADD COLUMN IF NOT EXISTS hrx_send VARCHAR(1) DEFAULT '', ADD COLUMN IF NOT EXISTS hrx_dc VARCHAR(1) DEFAULT '0';
+CREATE TABLE IF NOT EXISTS herbsrxl (hrxl_auto INT AUTO_INCREMENT PRIMARY KEY);
+ALTER TABLE herbsrxl ADD COLUMN IF NOT EXISTS hrxl_rxauto DOUBLE;
+
 -- P1 prescription entry ----------------------------------------------------------------------------------------
 
 -- P2 diagnoses and claim notes ---------------------------------------------------------------------------------

@@ -14,15 +14,15 @@ Namespace cspModCommon
             Return DateUtils.LoopMonthRange(first, last).Reverse()
         End Function
 
-        ''' <summary>The order history table (dd, or hdd for 한방) of the chart.</summary>
-        Public Function HistoryTableNameSeek(chart As String, hanbang As Boolean) As String
-            Return If(hanbang, "hdd", "dd")
-        End Function
-
-        ''' <summary>A colour from "RRGGBB".</summary>
-        Public Function ConvertToRbg(hex As String) As Color
-            Dim v = Convert.ToInt32(hex.TrimStart("#"c), 16)
-            Return Color.FromArgb((v >> 16) And 255, (v >> 8) And 255, v And 255)
+        ''' <summary>The changes of an order kept in jy_etc22: records split by "|", fields (ymd^gubun^code^myung^neyong) by "^".</summary>
+        Public Function GetList_OrderNeyong(text As String) As List(Of cspCalculateStructure.clsCalculateStructure.jyRecord.OrderlistRecord)
+            Dim list As New List(Of cspCalculateStructure.clsCalculateStructure.jyRecord.OrderlistRecord)
+            For Each rec In If(text, "").Split({"|"c}, StringSplitOptions.RemoveEmptyEntries)
+                Dim f = rec.Split("^"c)
+                Dim Item = Function(i As Integer) If(i < f.Length, f(i), "")
+                list.Add(New cspCalculateStructure.clsCalculateStructure.jyRecord.OrderlistRecord With {.Ymd = Item(0), .Gubun = Item(1), .Code = Item(2), .Myung = Item(3), .Neyong = Item(4)})
+            Next
+            Return list
         End Function
 
         ''' <summary>Full years at ymd of one born on birth (yyyyMMdd); 0 when the birth day is unknown.</summary>
