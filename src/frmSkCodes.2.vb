@@ -113,14 +113,14 @@ Partial Public Class frmSkCodes
             js.Etc4 = GetStr(Trim(CellX(SkSpread.Sheets(0), row, "명칭").Value), 0)
             js.Etc5 = GetStr(Trim(CellX(SkSpread.Sheets(0), row, "명칭2").Value), 0)
             js.Etc6 = Trim(CellX(SkSpread.Sheets(0), row, "재입원").Value)
-            js.Part = Left(CellX(SkSpread.Sheets(0), row, "P").Value, 1)
-            js.Kwamok = Left(CellX(SkSpread.Sheets(0), row, "과").Value, 2)
+            js.Part = Strings.Left(CellX(SkSpread.Sheets(0), row, "P").Value, 1)
+            js.Kwamok = Strings.Left(CellX(SkSpread.Sheets(0), row, "과").Value, 2)
             js.Symd = Replace(CellX(SkSpread.Sheets(0), row, "개시일자").Text, "-", "")
             js.inDate = Trim(CellX(SkSpread.Sheets(0), row, "개시일자").Tag)
-            js.Result = Left(CellX(SkSpread.Sheets(0), row, "결").Value, 1)
-            js.Sanghae = Left(CellX(SkSpread.Sheets(0), row, "상").Value, 1)
-            js.SpecialCode = Left(CellX(SkSpread.Sheets(0), row, "특정기호").Value, 4)
-            js.Js1 = Left(CellX(SkSpread.Sheets(0), row, "주").Value, 1)
+            js.Result = Strings.Left(CellX(SkSpread.Sheets(0), row, "결").Value, 1)
+            js.Sanghae = Strings.Left(CellX(SkSpread.Sheets(0), row, "상").Value, 1)
+            js.SpecialCode = Strings.Left(CellX(SkSpread.Sheets(0), row, "특정기호").Value, 4)
+            js.Js1 = Strings.Left(CellX(SkSpread.Sheets(0), row, "주").Value, 1)
             ' A blank or unlisted value falls to "2".
             Select Case js.Js1
                 Case "1", "3", "9"    '1.주 상병, 3.부 상병, 9. BCG
@@ -132,7 +132,7 @@ Partial Public Class frmSkCodes
             ' accepted through UCase.
             If Trim(jr.Weibgu) = "1" And Trim(jr.Yuhyung) = "04" Then                '건강보험이고 입력경로 외래일때
                 '2013.7.1부터 질병코드별DRG Code 입력
-                js.Js2 = UCase(Left(CellX(SkSpread.Sheets(0), row, "DRG").Value, 1))         'N  Non/Y Y     (입력)         
+                js.Js2 = UCase(Strings.Left(CellX(SkSpread.Sheets(0), row, "DRG").Value, 1))         'N  Non/Y Y     (입력)         
                 Select Case js.Js2
                     Case "N", "U", "W"
                     Case Else
@@ -149,7 +149,7 @@ Partial Public Class frmSkCodes
             If js.Jinchal = "00" Then js.Jinchal = jr.Jinchal
 
 
-            js.Js3 = Left(CellX(SkSpread.Sheets(0), row, "면허종류").Value, 1)
+            js.Js3 = Strings.Left(CellX(SkSpread.Sheets(0), row, "면허종류").Value, 1)
             js.Js4 = Trim(CellX(SkSpread.Sheets(0), row, "면허번호").Value)
 
             jrAuto = 0
@@ -187,14 +187,14 @@ Partial Public Class frmSkCodes
             js.Etc5 = GetStr(Trim(.Cells(row, .Columns("명칭2").Index).Value), 0)
             js.Etc6 = Trim(CellX(SkSpread.Sheets(0), row, "재입원").Value)
 
-            js.Part = Left(.Cells(row, .Columns("P").Index).Value, 1)
-            js.Kwamok = Left(.Cells(row, .Columns("과").Index).Value, 2)
+            js.Part = Strings.Left(.Cells(row, .Columns("P").Index).Value, 1)
+            js.Kwamok = Strings.Left(.Cells(row, .Columns("과").Index).Value, 2)
             js.Symd = Replace(.Cells(row, .Columns("개시일자").Index).Text, "-", "")
             js.inDate = Trim(.Cells(row, .Columns("개시일자").Index).Tag)
-            js.Result = Left(.Cells(row, .Columns("결").Index).Value, 1)
-            js.Sanghae = Left(.Cells(row, .Columns("상").Index).Value, 1)
-            js.SpecialCode = Left(.Cells(row, .Columns("특정기호").Index).Value, 4)
-            js.Js1 = Left(.Cells(row, .Columns("주").Index).Value, 1)
+            js.Result = Strings.Left(.Cells(row, .Columns("결").Index).Value, 1)
+            js.Sanghae = Strings.Left(.Cells(row, .Columns("상").Index).Value, 1)
+            js.SpecialCode = Strings.Left(.Cells(row, .Columns("특정기호").Index).Value, 4)
+            js.Js1 = Strings.Left(.Cells(row, .Columns("주").Index).Value, 1)
             Select Case js.Js1
                 Case "1", "3", "9"    '1.주 상병, 3.부 상병, 9. BCG
                 Case Else
@@ -202,7 +202,7 @@ Partial Public Class frmSkCodes
             End Select
             If Trim(jr.Weibgu) = "1" And Trim(jr.Yuhyung) = "04" Then                '건강보험이고 입력경로 외래일때
                 '2013.7.1부터 질병코드별DRG Code 입력
-                js.Js2 = UCase(Left(.Cells(row, .Columns("DRG").Index).Value, 1))   'N Non/Y Y     (입력)         
+                js.Js2 = UCase(Strings.Left(.Cells(row, .Columns("DRG").Index).Value, 1))   'N Non/Y Y     (입력)         
                 Select Case js.Js2
                     Case "N", "U", "W"
                     Case Else
@@ -218,7 +218,7 @@ Partial Public Class frmSkCodes
             If js.Jinchal = "00" Then js.Jinchal = jr.Jinchal
 
 
-            js.Js3 = Left(.Cells(row, .Columns("면허종류").Index).Value, 1)
+            js.Js3 = Strings.Left(.Cells(row, .Columns("면허종류").Index).Value, 1)
             js.Js4 = Trim(.Cells(row, .Columns("면허번호").Index).Value)
 
             jrAuto = 0

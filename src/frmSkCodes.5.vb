@@ -32,12 +32,12 @@ Partial Public Class frmSkCodes
             If reLoad = True Then
                 ' On reload the whole month of Ymd is read: day 01 through the end day from
                 ' NalsuGaesan2.
-                CheoFr1 = Left(Ymd, 6) & "01"
-                CheoFr2 = Left(Ymd, 6) & NalsuGaesan2(Val(Left(Ymd, 4)), Val(Mid(Ymd, 5, 2)))
+                CheoFr1 = Strings.Left(Ymd, 6) & "01"
+                CheoFr2 = Strings.Left(Ymd, 6) & NalsuGaesan2(Val(Strings.Left(Ymd, 4)), Val(Mid(Ymd, 5, 2)))
             Else
                 ' With Setup42 "Y", the period starts at Chungymd, otherwise at Ibymd. Either
                 ' falls back to Ymd when blank.
-                If UCase(Left(Trim(WSREC.Setup42), 1)) = "Y" Then
+                If UCase(Strings.Left(Trim(WSREC.Setup42), 1)) = "Y" Then
                     If Trim(IT.Chungymd) = "" Then
                         CheoFr1 = Ymd
                     Else
@@ -67,8 +67,8 @@ Partial Public Class frmSkCodes
 
                 ' Only yyyyMM is compared. If the end month is past the cap month, the end becomes
                 ' the last day of the cap month.
-                If Left(CheoFr2, 6) > Left(dtTempData, 6) Then
-                    CheoFr2 = Left(dtTempData, 6) & NalsuGaesan2(Val(Left(dtTempData, 4)), _
+                If Strings.Left(CheoFr2, 6) > Strings.Left(dtTempData, 6) Then
+                    CheoFr2 = Strings.Left(dtTempData, 6) & NalsuGaesan2(Val(Strings.Left(dtTempData, 4)), _
                          Val(Mid(dtTempData, 5, 2)))
                 End If
             End If
@@ -79,8 +79,8 @@ Partial Public Class frmSkCodes
                 CheoFr1 = Ymd
                 CheoFr2 = Ymd
             Else
-                CheoFr1 = Left(Ymd, 6) & "01"
-                CheoFr2 = Left(Ymd, 6) & NalsuGaesan2(Val(Left(Ymd, 4)), Val(Mid(Ymd, 5, 2)))
+                CheoFr1 = Strings.Left(Ymd, 6) & "01"
+                CheoFr2 = Strings.Left(Ymd, 6) & NalsuGaesan2(Val(Strings.Left(Ymd, 4)), Val(Mid(Ymd, 5, 2)))
             End If
         End If
 
@@ -189,7 +189,7 @@ Partial Public Class frmSkCodes
                     ' Dots are removed, then one is put back after the third character: "A0901"
                     ' becomes "A09.01".
                     .skCode = Replace(Trim(dr("js_skcode") & ""), ".", "")
-                    If Len(.skCode) > 3 Then .skCode = Left(.skCode, 3) & "." & Mid(.skCode, 4)
+                    If Len(.skCode) > 3 Then .skCode = Strings.Left(.skCode, 3) & "." & Mid(.skCode, 4)
                     .Kwamok = Trim(dr("js_kwamok") & "")
 
                     'Ocs 유형 때문에 이전 기록 수정하면 cEndcode 가 제대로 되지 않는값 제거.
@@ -200,7 +200,7 @@ Partial Public Class frmSkCodes
                             If Trim(IT.Chungymd) <> "" Then
                                 .Symd = Trim(IT.Chungymd)
                             Else
-                                .Symd = Left(Jymd, 6) & "01"
+                                .Symd = Strings.Left(Jymd, 6) & "01"
                             End If
                         End If
                     End If

@@ -74,10 +74,10 @@ Partial Public Class frmSkCodes
                                     ' "yyyyMMdd" before it goes to skLeaveRow.
                                     Dim Ilja As String = Replace(.Cells(nRow, ColInfo("개시일자")).Text, "-", "")
                                     ' Only the first character of the 상 cell is passed on.
-                                    Dim sangil As String = Left(Trim(CType(.Cells(nRow, ColInfo("상")).Value, String)), 1)
+                                    Dim sangil As String = Strings.Left(Trim(CType(.Cells(nRow, ColInfo("상")).Value, String)), 1)
                                     ' The special code is cut to 4 characters, the length of codes
                                     ' such as "S027" and "V193".
-                                    Dim SpecialCode As String = Left(Trim(CType(.Cells(nRow, ColInfo("특정기호")).Value, String)), 4)
+                                    Dim SpecialCode As String = Strings.Left(Trim(CType(.Cells(nRow, ColInfo("특정기호")).Value, String)), 4)
                                     Select Case nCol
                                         Case ColInfo("코드")
                                             .Cells(nRow, ColInfo("코드")).Value = UCase(Code)
@@ -266,8 +266,8 @@ Partial Public Class frmSkCodes
 
                                     Dim Code As String = UCase(Trim(.Cells(nRow, ColInfo("코드")).Value))
                                     Dim Ilja As String = Replace(.Cells(nRow, ColInfo("개시일자")).Text, "-", "")
-                                    Dim sangil As String = Left(Trim(.Cells(nRow, ColInfo("상")).Value), 1)
-                                    Dim SpecialCode As String = Left(Trim(.Cells(nRow, ColInfo("특정기호")).Value), 4)
+                                    Dim sangil As String = Strings.Left(Trim(.Cells(nRow, ColInfo("상")).Value), 1)
+                                    Dim SpecialCode As String = Strings.Left(Trim(.Cells(nRow, ColInfo("특정기호")).Value), 4)
                                     Select Case nCol
                                         Case ColInfo("코드")
                                             .Cells(nRow, ColInfo("코드")).Value = UCase(Code)
