@@ -100,6 +100,11 @@ ALTER TABLE jc ADD COLUMN IF NOT EXISTS jc_jrauto DOUBLE DEFAULT 0, ADD COLUMN I
 -- remark codes of the claim statement (br_code 70 + code)
 CREATE TABLE IF NOT EXISTS br (br_code VARCHAR(20));
 ALTER TABLE br ADD COLUMN IF NOT EXISTS br_myung VARCHAR(200);
+-- note codes (br_code 07 + code: format help br_etc1/br_etc2, br_mcode 1 hidden) and saved note phrases (so, kind 5)
+ALTER TABLE br ADD COLUMN IF NOT EXISTS br_mcode VARCHAR(1) DEFAULT '', ADD COLUMN IF NOT EXISTS br_etc1 VARCHAR(200) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS br_etc2 TEXT;
+CREATE TABLE IF NOT EXISTS so (so_gubun VARCHAR(2));
+ALTER TABLE so ADD COLUMN IF NOT EXISTS so_code VARCHAR(20), ADD COLUMN IF NOT EXISTS so_name VARCHAR(100), ADD COLUMN IF NOT EXISTS so_myung TEXT;
 
 -- P3 patient list and visit calendar ---------------------------------------------------------------------------
 

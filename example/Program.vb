@@ -18,6 +18,7 @@ Public Module Program
         ' P1 prescription entry
 
         ' P2 diagnoses and claim notes
+        Screens("frmConsultation") = Function() MainWindow.OpenP2("frmConsultation")
 
         ' P3 patient list and visit calendar
 

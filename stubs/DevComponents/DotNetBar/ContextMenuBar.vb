@@ -3,6 +3,12 @@
 Namespace DevComponents.DotNetBar
     Public Class ContextMenuBar
         Inherits System.Windows.Forms.Control
+        Implements System.ComponentModel.ISupportInitialize
+
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
 
         Private ReadOnly menus As New Dictionary(Of Control, ContextMenuStrip)
 

@@ -3,6 +3,12 @@
 Namespace DevComponents.DotNetBar
     Public Class SuperTabStrip
         Inherits System.Windows.Forms.Control
+        Implements System.ComponentModel.ISupportInitialize
+
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
 
         Private WithEvents strip As New TabItemStrip
         Private mAlign As eTabStripAlignment
