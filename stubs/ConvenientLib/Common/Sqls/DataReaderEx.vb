@@ -5,14 +5,17 @@ Namespace ConvenientLib.Common.Sqls
 
     Public Class DataReaderEx
         Public Shared Sub SetFieldsFromStruct(ByRef target As Object, row As Object)
-            Dim boxed As Object = target
+            ' A structure is filled in one box held as ValueType: Visual Basic copies a boxed structure each time
+            ' an Object is handed on, so fields set through an Object would land in a copy.
+            Dim boxed As ValueType = TryCast(target, ValueType)
+            If boxed Is Nothing Then Fill(target, row) : Return
             Fill(boxed, row)
             target = boxed
         End Sub
         Public Shared Sub SetProperties(target As Object, row As Object)
             Fill(target, row)
         End Sub
-        Private Shared Sub Fill(target As Object, row As Object)
+        Private Shared Sub Fill(Of TTarget As Class)(target As TTarget, row As Object)
             Dim names As New List(Of String)
             If TypeOf row Is IDataRecord Then
                 Dim r = CType(row, IDataRecord)
