@@ -9,11 +9,18 @@ Namespace DevExpressLib.ComboBoxEditL
     ''' <summary>Helpers on a combo editor whose items are codes with their names.</summary>
     Public Module Extensions
         Private Class CodeItem
-            Public Code As String, Name As String
+            Public Code As String, Name As String, Shown As String
             Public Overrides Function ToString() As String
+                If Shown IsNot Nothing Then Return Shown
                 Return If(Name = "", Code, Code & "  " & Name)
             End Function
         End Class
+
+        ''' <summary>Adds an item that stands for value and shows text.</summary>
+        <Runtime.CompilerServices.Extension>
+        Public Sub AddItem(cmb As DevExpress.XtraEditors.ComboBoxEdit, value As String, text As String)
+            cmb.Properties.Items.Add(New CodeItem With {.Code = value, .Name = text, .Shown = text})
+        End Sub
 
         ''' <summary>Fills the combo with the remark codes of the claim statement (br codes 70xx), an empty one first when asked.</summary>
         <Runtime.CompilerServices.Extension>
