@@ -93,6 +93,24 @@ ALTER TABLE jy ADD COLUMN IF NOT EXISTS jy_puuser VARCHAR(20) DEFAULT '', ADD CO
 ALTER TABLE jr ADD COLUMN IF NOT EXISTS jr_etc3 VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS jr_etc4 VARCHAR(20) DEFAULT '',
   ADD COLUMN IF NOT EXISTS jr_etc29 VARCHAR(20) DEFAULT '';
 
+-- modPublic: diagnosis names (sk, hsk for 한방), the claim item of a usage, dose formulas, 첩약 prescriptions
+CREATE TABLE IF NOT EXISTS sk (sk_code VARCHAR(20));
+ALTER TABLE sk ADD COLUMN IF NOT EXISTS sk_ymd VARCHAR(8), ADD COLUMN IF NOT EXISTS sk_kormyung VARCHAR(200),
+  ADD COLUMN IF NOT EXISTS sk_engmyung VARCHAR(200);
+CREATE TABLE IF NOT EXISTS hsk LIKE sk;
+ALTER TABLE kt ADD COLUMN IF NOT EXISTS kt_hcode VARCHAR(4), ADD COLUMN IF NOT EXISTS kt_mcode VARCHAR(4);
+CREATE TABLE IF NOT EXISTS ysf (ysf_code VARCHAR(20));
+ALTER TABLE ysf ADD COLUMN IF NOT EXISTS ysf_gubun VARCHAR(2), ADD COLUMN IF NOT EXISTS ysf_ymd VARCHAR(8),
+  ADD COLUMN IF NOT EXISTS ysf_formula VARCHAR(200), ADD COLUMN IF NOT EXISTS ysf_kyukyuk DOUBLE, ADD COLUMN IF NOT EXISTS ysf_base DOUBLE,
+  ADD COLUMN IF NOT EXISTS ysf_time VARCHAR(1), ADD COLUMN IF NOT EXISTS ysf_add DOUBLE;
+CREATE TABLE IF NOT EXISTS herbsrx (hrx_auto INT AUTO_INCREMENT PRIMARY KEY);
+ALTER TABLE herbsrx ADD COLUMN IF NOT EXISTS hrx_jrauto DOUBLE, ADD COLUMN IF NOT EXISTS hrx_jyauto DOUBLE,
+  ADD COLUMN IF NOT EXISTS hrx_ymd VARCHAR(8), ADD COLUMN IF NOT EXISTS hrx_gubun VARCHAR(2), ADD COLUMN IF NOT EXISTS hrx_skgubun VARCHAR(2),
+  ADD COLUMN IF NOT EXISTS hrx_skcode VARCHAR(20), ADD COLUMN IF NOT EXISTS hrx_code VARCHAR(20), ADD COLUMN IF NOT EXISTS hrx_chongto DOUBLE,
+  ADD COLUMN IF NOT EXISTS hrx_kumak DOUBLE, ADD COLUMN IF NOT EXISTS hrx_send VARCHAR(1) DEFAULT '', ADD COLUMN IF NOT EXISTS hrx_dc VARCHAR(1) DEFAULT '0';
+CREATE TABLE IF NOT EXISTS herbsrxl (hrxl_auto INT AUTO_INCREMENT PRIMARY KEY);
+ALTER TABLE herbsrxl ADD COLUMN IF NOT EXISTS hrxl_rxauto DOUBLE;
+
 -- P1 prescription entry ----------------------------------------------------------------------------------------
 -- substitute names of an order line (baselist 약침술) and vaccine dose rounds (irpckind) of the order dialogs
 CREATE TABLE IF NOT EXISTS baselist (bl_auto INT AUTO_INCREMENT PRIMARY KEY);
@@ -116,6 +134,11 @@ ALTER TABLE jc ADD COLUMN IF NOT EXISTS jc_jrauto DOUBLE DEFAULT 0, ADD COLUMN I
 -- remark codes of the claim statement (br_code 70 + code)
 CREATE TABLE IF NOT EXISTS br (br_code VARCHAR(20));
 ALTER TABLE br ADD COLUMN IF NOT EXISTS br_myung VARCHAR(200);
+-- note codes (br_code 07 + code: format help br_etc1/br_etc2, br_mcode 1 hidden) and saved note phrases (so, kind 5)
+ALTER TABLE br ADD COLUMN IF NOT EXISTS br_mcode VARCHAR(1) DEFAULT '', ADD COLUMN IF NOT EXISTS br_etc1 VARCHAR(200) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS br_etc2 TEXT;
+CREATE TABLE IF NOT EXISTS so (so_gubun VARCHAR(2));
+ALTER TABLE so ADD COLUMN IF NOT EXISTS so_code VARCHAR(20), ADD COLUMN IF NOT EXISTS so_name VARCHAR(100), ADD COLUMN IF NOT EXISTS so_myung TEXT;
 
 -- P3 patient list and visit calendar ---------------------------------------------------------------------------
 -- diagnoses of the claim statement (js + yyyyMM in the site database, made from js) with their special codes (br 06 + code)
