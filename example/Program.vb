@@ -21,6 +21,7 @@ Public Module Program
         Screens("frmYeChasu") = Function() MainWindow.OpenP1("frmYeChasu")
 
         ' P2 diagnoses and claim notes
+        Screens("frmConsultation") = Function() MainWindow.OpenP2("frmConsultation")
 
         ' P3 patient list and visit calendar
         Screens("frmSpecialCodeList") = Function() New ComPublic.frmSpecialCodeList
