@@ -21,6 +21,7 @@ Public Module Program
         Screens("frmYeChasu") = Function() MainWindow.OpenP1("frmYeChasu")
 
         ' P2 diagnoses and claim notes
+        Screens("frmConsultation") = Function() MainWindow.OpenP2("frmConsultation")
 
         ' P3 patient list and visit calendar
         Screens("frmSpecialCodeList") = Function() New ComPublic.frmSpecialCodeList
@@ -79,6 +80,11 @@ Public Module Program
         Screens("frmSangGupByungsil") = Function() MainWindow.OpenP11("frmSangGupByungsil")
 
         ' P12 order side panels and dialogs
+        Screens("frmsprSunap") = Function() MainWindow.OpenP12("frmsprSunap")
+        Screens("frmYongbupChamgo") = Function() MainWindow.OpenP12("frmYongbupChamgo")
+        Screens("frmJyUpdateChk") = Function() MainWindow.OpenP12("frmJyUpdateChk")
+        Screens("frmDuplicationChk") = Function() MainWindow.OpenP12("frmDuplicationChk")
+        Screens("frmCuppingCodeSave") = Function() MainWindow.OpenP12("frmCuppingCodeSave")
 
         ' clsComPublic calls
 
