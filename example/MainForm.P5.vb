@@ -3,7 +3,7 @@ Imports cspModCommon
 ''' <summary>What the code search and picker screens read from the main window; they open in the doctor-room program (PGNAME 진료실), whose favourite and colour menus they offer.</summary>
 Partial Public Class MainForm
     ''' <summary>The doctor room chosen in the host (the visit's, else the user's), as its combo gives it.</summary>
-    Public ReadOnly com_Jinchal As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
+    Public ReadOnly com_Jinchal As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList, .Dock = DockStyle.Top}
     ''' <summary>The date the screens work on (the visit's date).</summary>
     Public ReadOnly Property Schedule As Date
         Get
@@ -46,6 +46,23 @@ Partial Public Class MainForm
         Return f
     End Function
 
+    ''' <summary>The symptom picker as the host shows it: Public_Main, shown (Load sets it up), then ccLoad fills the tree and list.</summary>
+    Public Function Symptom() As Form
+        PGNAME = "진료실"
+        Dim f As New ComPublic.frmSymptom With {.Public_Main = Me}
+        f.Show(Me)
+        f.ccLoad()
+        Return f
+    End Function
+
+    ''' <summary>The nursing phrase picker as the ward host shows it: Public_Main, shown, then nurseSoLoad lists the phrases.</summary>
+    Public Function NurseCode() As Form
+        Dim f As New ComPublic.frmNurseCode With {.Public_Main = Me}
+        f.Show(Me)
+        f.nurseSoLoad()
+        Return f
+    End Function
+
     Private Sub P5_Load(sender As Object, e As EventArgs) Handles Me.Load
         Dim jinchal = If(Trim(JR.Jinchal & "") <> "", JR.Jinchal, mUsrR.Jinchal & "")
         Dim rooms As New List(Of KeyValuePair(Of String, String))
@@ -55,6 +72,7 @@ Partial Public Class MainForm
             End While
         End Using
         If Not rooms.Any(Function(k) k.Key = jinchal) Then rooms.Insert(0, New KeyValuePair(Of String, String)(jinchal, jinchal))
+        Controls.Add(com_Jinchal)
         com_Jinchal.DisplayMember = "Value" : com_Jinchal.ValueMember = "Key"
         com_Jinchal.DataSource = rooms
         com_Jinchal.SelectedValue = jinchal

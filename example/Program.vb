@@ -39,6 +39,8 @@ Public Module Program
         Screens("frmYscodes") = Function() MainWindow.YsBrowser(New ComPublic.frmYscodes)
         Screens("UserSkCodeSearch") = Function() Docked(MainWindow.SkCodeSearch())
         Screens("frmCodeSearch") = Function() MainWindow.CodeSearch("2")
+        Screens("frmSymptom") = Function() MainWindow.Symptom()
+        Screens("frmNurseCode") = Function() MainWindow.NurseCode()
 
         ' P6 doctor notes and charts
         Screens("frmTsProg") = Function() MainWindow.OpenP6("frmTsProg")

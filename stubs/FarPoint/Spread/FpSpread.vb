@@ -595,6 +595,32 @@ Namespace FarPoint.Win.Spread
                 TextRenderer.DrawText(e.Graphics, t, If(e.CellStyle.Font, Font), e.CellBounds, e.CellStyle.ForeColor,
                                       TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
                 e.Handled = True
+            ElseIf e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso e.RowIndex < s.RowCount AndAlso
+                   s.Data.Spans.Any(Function(x) x.Contains(e.RowIndex, e.ColumnIndex)) Then
+                ' A span shows as one cell: each cell of it paints the whole block with the first cell's text.
+                Dim sp = s.Data.Spans.First(Function(x) x.Contains(e.RowIndex, e.ColumnIndex))
+                Dim r As New Rectangle(e.CellBounds.Location, Size.Empty)
+                For c = sp.Column To Math.Min(sp.Column + sp.ColumnCount, _grid.ColumnCount) - 1
+                    If Not _grid.Columns(c).Visible Then Continue For
+                    If c < e.ColumnIndex Then r.X -= _grid.Columns(c).Width
+                    r.Width += _grid.Columns(c).Width
+                Next
+                For rw = sp.Row To Math.Min(sp.Row + sp.RowCount, _grid.RowCount) - 1
+                    If Not _grid.Rows(rw).Visible Then Continue For
+                    If rw < e.RowIndex Then r.Y -= _grid.Rows(rw).Height
+                    r.Height += _grid.Rows(rw).Height
+                Next
+                Dim sel = (e.State And DataGridViewElementStates.Selected) <> 0
+                Dim fc = s.Data.ForeColorAt(sp.Row, sp.Column)
+                Using bg As New SolidBrush(If(sel, e.CellStyle.SelectionBackColor, e.CellStyle.BackColor)), gp As New Pen(_grid.GridColor)
+                    e.Graphics.FillRectangle(bg, r)
+                    e.Graphics.DrawLine(gp, r.Left, r.Bottom - 1, r.Right - 1, r.Bottom - 1)
+                    e.Graphics.DrawLine(gp, r.Right - 1, r.Top, r.Right - 1, r.Bottom - 1)
+                End Using
+                TextRenderer.DrawText(e.Graphics, s.Data.TextAt(sp.Row, sp.Column), If(s.Data.FontAt(sp.Row, sp.Column), e.CellStyle.Font), r,
+                                      If(sel, e.CellStyle.SelectionForeColor, If(fc.IsEmpty, e.CellStyle.ForeColor, fc)),
+                                      TextFormatFlags.Left Or TextFormatFlags.VerticalCenter Or TextFormatFlags.WordBreak)
+                e.Handled = True
             ElseIf e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso e.RowIndex < s.RowCount Then
                 Dim b = s.Data.GetData(e.RowIndex, e.ColumnIndex, False)?.Border
                 If b Is Nothing Then Return
