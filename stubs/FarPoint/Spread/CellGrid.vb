@@ -259,7 +259,12 @@ Namespace FarPoint.Win.Spread
                     Dim t = TextAt(row, p.Key)
                     If t = "" Then Continue For
                     Dim f = If(FontAt(row, p.Key), Control.DefaultFont)
-                    Dim sz = g.MeasureString(t, f, Math.Max(1, CInt(ColList(p.Key).Width) - 4))
+                    ' A spanned cell is measured across the width of all its columns.
+                    Dim sp = SpanAt(row, p.Key), w As Single = 0
+                    For c = p.Key To Math.Min(p.Key + If(sp Is Nothing, 1, sp.ColumnCount), ColList.Count) - 1
+                        w += ColList(c).Width
+                    Next
+                    Dim sz = g.MeasureString(t, f, Math.Max(1, CInt(w) - 4))
                     h = Math.Max(h, sz.Height + 4)
                 Next
             End Using
