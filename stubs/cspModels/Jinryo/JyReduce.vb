@@ -12,5 +12,10 @@ Namespace cspModels.Jinryo
         Public Property Yongbup As String = ""
         Public Property OIlto As Double
         Public Property OHaesu As Double
+        Public Property OYongbup As String = ""
+        Public Property JyAuto As Double
+        Public Property JrAuto As Double
+        Public Property User As String = ""
+        Public Property [Date] As String = ""
     End Class
 End Namespace
