@@ -6,7 +6,6 @@ Imports cspModCommon.modCommon
 
 ''' <summary>Column lookup by header tag (e.g. "코드" gives that column's index).</summary>
 Public Delegate Function TagStrFunc(Of T, TResult)(tag As T) As TResult
-Public Delegate Function ColumnIndexLookup(Of T, TResult)(tag As T) As TResult
 ''' <summary>Opens a section of the loaded order list: section key and header name.</summary>
 Public Delegate Sub KeyHeaderAction(Of T1, T2)(key As T1, header As T2)
 ''' <summary>Work done on one row of a sheet.</summary>
