@@ -1,5 +1,5 @@
 ' Stand-in for the maker's cspModCommon.clsKicho: look-ups of the base codes: phrases of the cc table (by kind and
-' code) and diagnosis names.
+' code), diagnosis names and the claim item of a usage.
 Namespace cspModCommon
     Public Class clsKicho
         ''' <summary>A phrase of the cc table.</summary>
@@ -17,5 +17,14 @@ Namespace cspModCommon
         Public Shared Function skMyungSeek(code As String, ymd As String, Optional hanbang As Boolean = False) As String
             Return modCommon.skMyungSeek(code, ymd, hanbang)
         End Function
+        ''' <summary>The claim item (항/목) that a usage (용법) puts an order under: the usage row (kt 'yb') names it in
+        ''' kt_hcode/kt_mcode; hCode and mCode stay as they are when it names none.</summary>
+        Public Shared Sub mCodeSeek(hanbang As Boolean, yongbup As String, ByRef hCode As String, ByRef mCode As String)
+            If Trim(If(yongbup, "")) = "" Then Return
+            Dim dt = modCommon.DpQuery(Of (h As String, m As String))(modCommon.DbConnection,
+                "SELECT kt_hcode, kt_mcode FROM kt WHERE kt_code = 'yb' AND kt_kita = @yongbup LIMIT 1", New With {yongbup}, modCommon.WSREC.DBDir).ToList()
+            If dt.Count = 0 OrElse Trim(modCommon.ReadString(dt(0).h)) = "" Then Return
+            hCode = Trim(dt(0).h) : mCode = Trim(modCommon.ReadString(dt(0).m))
+        End Sub
     End Class
 End Namespace

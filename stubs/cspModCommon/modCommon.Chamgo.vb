@@ -14,6 +14,17 @@ Namespace cspModCommon
             Return DateUtils.LoopMonthRange(first, last).Reverse()
         End Function
 
+        ''' <summary>The changes of an order kept in jy_etc22: records split by "|", fields (ymd^gubun^code^myung^neyong) by "^".</summary>
+        Public Function GetList_OrderNeyong(text As String) As List(Of cspCalculateStructure.clsCalculateStructure.jyRecord.OrderlistRecord)
+            Dim list As New List(Of cspCalculateStructure.clsCalculateStructure.jyRecord.OrderlistRecord)
+            For Each rec In If(text, "").Split({"|"c}, StringSplitOptions.RemoveEmptyEntries)
+                Dim f = rec.Split("^"c)
+                Dim Item = Function(i As Integer) If(i < f.Length, f(i), "")
+                list.Add(New cspCalculateStructure.clsCalculateStructure.jyRecord.OrderlistRecord With {.Ymd = Item(0), .Gubun = Item(1), .Code = Item(2), .Myung = Item(3), .Neyong = Item(4)})
+            Next
+            Return list
+        End Function
+
         ''' <summary>Full years at ymd of one born on birth (yyyyMMdd); 0 when the birth day is unknown.</summary>
         Public Function AgeCalculate2(ymd As Object, birth As Object) As Integer
             Dim d = getDate(ymd, Date.Today), b = getDate(birth, Date.MinValue)

@@ -105,5 +105,10 @@ Namespace pelnodexModCommon
                            alignment As DevComponents.DotNetBar.SuperGrid.Style.Alignment, editorKind As String, format As String, [readOnly] As Boolean)
             C.SetGrid(panel, index, width, header, alignment, editorKind, format, [readOnly])
         End Sub
+        Public ReadOnly Property BaseListR As cspModCommon.BaseListRecord
+            Get
+                Return C.BaseListR
+            End Get
+        End Property
     End Module
 End Namespace
