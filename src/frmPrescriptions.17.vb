@@ -125,11 +125,11 @@ Partial Public Class frmPrescriptions
                             gack = Trim(txtSpread.Text)
                             If IsNumeric(gack) Then
                                 If Trim(CurrentRecord.Weibgu) = "1" Then
-                                    ' When Weibgu is "1", the total cannot exceed chkTotoCount.
+                                    ' When Weibgu is "1", the total cannot exceed MaxDays.
                                     ' The box stays focused with its text selected, and no row is
                                     ' changed.
-                                    If chkTotoCount(False) < gack Then
-                                        Msg("총투는 " & chkTotoCount(False) & "일까지 설정이 가능합니다.", MessageBoxButtons.OK, 1, "")
+                                    If MaxDays(False) < gack Then
+                                        Msg("총투는 " & MaxDays(False) & "일까지 설정이 가능합니다.", MessageBoxButtons.OK, 1, "")
                                         Me.txtSpread.SelectAll()
                                         Me.txtSpread.Focus()
                                         Exit Sub

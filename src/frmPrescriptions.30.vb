@@ -277,7 +277,7 @@ Partial Public Class frmPrescriptions
 
                 If rIlsu < 2 Then
                     Transaction(DbConnection, Sub()
-                                                  mkSk_JS(dtGetStr)
+                                                  HisSk.HistoryInsert(dtGetStr)
                                               End Sub, True)
 
                 Else
@@ -285,7 +285,7 @@ Partial Public Class frmPrescriptions
 
                     For i As Integer = 1 To rIlsu
                         dateStr = Format(DateAdd("d", 1, Dtrim(dateStr)), "yyyyMMdd")
-                        Transaction(DbConnection, Sub() mkSk_JS(dateStr), True)
+                        Transaction(DbConnection, Sub() HisSk.HistoryInsert(dateStr), True)
                     Next
                 End If
             End If

@@ -187,4 +187,13 @@ Partial Public Class frmPrescriptions
         Return wR
     End Function
 
+    ''' <summary>진료내역의 한 줄(sourceRow)을 항별 시트(처치및수술, 검사, 방사선, 투석, 한방...)의 row에 보인다: 검, 야와 원래 줄 번호(index)도.</summary>
+    Private Sub hCodeDisplay(sheetName As String, row As Integer, jy As jyRecord, sourceRow As Integer, newOrder As Boolean)
+        CbDisplay(_currentUser, PrescriptionSpread, sheetName, Hanbang, CurrentRecord.Weibgu, PGNAME, JINSU, EmrInsuranceCode, KBYS, CurrentRecord, SETUPGROUPTREE, row, jy, True, If(newOrder, "Y", "N"))
+        Dim sv As SheetView = PrescriptionSpread.Sheets(sheetName)
+        If sv.Columns("검") IsNot Nothing Then sv.Cells(row, sv.Columns("검").Index).Value = (jy.gsChk = "Y")
+        If sv.Columns("야") IsNot Nothing Then sv.Cells(row, sv.Columns("야").Index).Value = If(jy.Simya = "Y", 1, If(jy.Simya = "S", 2, 0))
+        If sv.Columns("index") IsNot Nothing Then sv.Cells(row, sv.Columns("index").Index).Value = sourceRow
+    End Sub
+
 End Class

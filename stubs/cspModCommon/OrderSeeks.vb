@@ -1,5 +1,5 @@
 ' Stand-in for the maker's cspModCommon order-entry helpers: the fee-code look-ups of an order line (modCommon.ysRepSeek,
-' mediListSeek, SellerDateSeek, dpCodeSeek, jyReduceSeek), YsRepository, ChunaLib, CsChk, MemberData, BhData,
+' mediListSeek, SellerDateSeek, dpCodeSeek, jyReduceSeek), YsRepository, CsChk, MemberData, BhData,
 ' ReimbursementLog.DrugQuantityAdjuster (pharmacy dispensing rows of ch + yyyyMM), OrderLink.OrderLinkLib and EMR인증.JyGubun.
 Imports MySql.Data.MySqlClient
 Imports cspCalculateStructure.clsCalculateStructure
@@ -74,27 +74,6 @@ Namespace cspModCommon
         End Function
     End Class
 
-    ''' <summary>추나요법: which order lines are chuna and the yearly count of a patient.</summary>
-    Public Class ChunaLib
-        ''' <summary>A 한방 추나 line (항 04, 목 53/54) on the 한방 screens from 2019-04-08, where the site uses chuna.</summary>
-        Public Shared Function Use(hanbang As Boolean, pgName As String, yuhyung As String, ymd As String, saupKiho As String, hCode As String, mCode As String) As Boolean
-            Return hanbang AndAlso UCase(modCommon.WSREC.UseChuna) = "Y" AndAlso Trim(ymd) >= "20190408" AndAlso
-                (yuhyung = "04" Or yuhyung = "05" Or yuhyung = "07") AndAlso Trim(hCode) = "04" AndAlso (Trim(mCode) = "53" Or Trim(mCode) = "54")
-        End Function
-        Public Shared Function Create() As ChunaLib
-            Return New ChunaLib()
-        End Function
-        ''' <summary>False (with the message) when the patient has had 20 chuna lines this year before ymd.</summary>
-        Public Function CheckChartCount(saup As String, suname As String, jumin As String, yuhyung As String, gongsang As String, ymd As String, acceptNo As String) As Boolean
-            Dim n = modCommon.DpQuery(Of Long)(modCommon.DbConnection,
-                "SELECT COUNT(*) FROM chunalist WHERE cl_chart IN (SELECT wj_chart FROM wj WHERE wj_jumin = @j) AND cl_ymd >= @y0 AND cl_ymd < @y AND cl_dc <> '1'",
-                New With {.j = jumin, .y0 = Left(ymd, 4) & "0101", .y = ymd}, modCommon.WSREC.DBDir).FirstOrDefault()
-            If n < 20 Then Return True
-            modCommon.Msg($"{suname}님은 올해 추나요법을 {n}회 받았습니다.!! (연 20회)", MessageBoxButtons.OK, 1, "")
-            Return False
-        End Function
-    End Class
-
     Public Module CsChk
         ''' <summary>True when the code has a drug note to show on entry (ys_etc5 of ys/hys), given in message.</summary>
         Public Function MedinfoEtc1Chk(hanbang As Boolean, ysCode As String, ByRef message As String) As Boolean
@@ -107,6 +86,7 @@ Namespace cspModCommon
     Public Class MemberModel
         Public Property id As String = ""
         Public Property jinchal As String = ""
+        Public Property name As String = ""
     End Class
     Public Class MemberData
         ''' <summary>The member of user_id id with the column asked for (jinchal), under the extra condition given.</summary>
@@ -115,6 +95,12 @@ Namespace cspModCommon
             Dim m As New MemberModel With {.id = If(id, "")}
             If t.Rows.Count > 0 AndAlso column = "user_jinchal" Then m.jinchal = Trim(t.Rows(0)(1) & "")
             Return m
+        End Function
+        ''' <summary>The members with the columns asked for (user_id, user_name, user_jinchal), under the extra condition given.</summary>
+        Public Shared Function GetList(columns As String, condition As String) As List(Of MemberModel)
+            Dim t = modCommon.My_SELECT(modCommon.DbConnection, $"SELECT {columns} FROM member WHERE 1 = 1 {condition}", modCommon.WSREC.DBDir)
+            Dim V = Function(r As DataRow, c As String) If(t.Columns.Contains(c), Trim(r(c) & ""), "")
+            Return t.Rows.Cast(Of DataRow).Select(Function(r) New MemberModel With {.id = V(r, "user_id"), .name = V(r, "user_name"), .jinchal = V(r, "user_jinchal")}).ToList()
         End Function
     End Class
 
