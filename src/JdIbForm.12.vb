@@ -76,8 +76,8 @@ Partial Public Class JdIbForm
 
                         .Cells(rowIndex, .Columns("종별").Index).Value = ""
 
-                        .Cells(rowIndex, .Columns("입원일자").Index).Value = Me(jd.Ibymd)
-                        .Cells(rowIndex, .Columns("퇴원일자").Index).Value = Me(jd.Teymd)
+                        .Cells(rowIndex, .Columns("입원일자").Index).Value = DateDisplay(jd.Ibymd)
+                        .Cells(rowIndex, .Columns("퇴원일자").Index).Value = DateDisplay(jd.Teymd)
 
                         ' Discharged patients ("2") and admitted patients who already have a
                         ' discharge date get different colours on columns 1 to 7.
@@ -329,7 +329,7 @@ Partial Public Class JdIbForm
                     AND jr_ymd = '{3}'
                     AND jr_jinchal <> '{4}'
                     AND jr_dc <> '1'                     
-                    ORDER BY jr_jinchal ", Strings.Left(Ymd, 6), MySqlHelper.EscapeString(jdR.Saup & ""), MySqlHelper.EscapeString(jdR.Chart & ""), Ymd, PJINCHAL)
+                    ORDER BY jr_jinchal ", Strings.Left(Ymd, 6), MySqlHelper.EscapeString(jdR.Saup & ""), MySqlHelper.EscapeString(jdR.Chart & ""), Ymd, Public_Main.PJINCHAL)
             Dim dt As DataTable = My_SELECT(DbConnection, tSql, DBNAME & jdR.Saup)
             Dim JinchList As New Dictionary(Of String, String)
 

@@ -25,7 +25,7 @@ Partial Public Class JdIbForm
                     Dim 병동Able As Boolean        ' 바코드 활성화 여부
                     Dim 열람요청Able As Boolean    ' 열람요청 활성화 여부
 
-                    병동Able = IIf(UCase(Split(SafeBarcode, ",")(0)) = "Y" And Weibgu = "1" And Strings.Right(PgName, 4) <> "처방등록", True, False)
+                    병동Able = IIf(UCase(Split(SafeBarcode, ",")(0)) = "Y" And WeibguCode = "1" And Strings.Right(PgName, 4) <> "처방등록", True, False)
                     열람요청Able = modCommon.WSREC.UseReading And CurrentUser.ReadingAuth <> "9" And Strings.Right(PgName, 4) <> "처방등록"
 
                     열람요청sep_병동.Visible = 열람요청Able
@@ -115,7 +115,7 @@ Partial Public Class JdIbForm
                         Case "진료실", "한방진료실", "수납등록", "한방수납등록", "처방등록", "한방처방등록"  '한방처방전출력 : 2014년07월13일
                             '금일진료, 전체, 금일수납, 금일완료
 
-                            If Weibgu = "1" Then
+                            If WeibguCode = "1" Then
 
                                 Select Case Part
                                     Case "진료", "수납", "전체", "완료"

@@ -242,7 +242,7 @@ Partial Public Class JdIbForm
                     ' colour wins on 진료실.
                     SetColorOfConsult(sv, iRow, GetModel.Consult)
                 Next
-                .RowCount = .GetLastNonEmptyRow() + 1
+                .RowCount = .GetLastNonEmptyRow(FarPoint.Win.Spread.NonEmptyItemFlag.Data) + 1
             End With
 
             ' Matched against the exact tab caption; other tabs skip the per-room data colouring.

@@ -692,8 +692,8 @@ GROUP BY jr_auto, jr_saup, jr_chart, jr_jinchal, jr_yuhyung, it_ibymd ", ymd, ym
                 Dim jdibModel As New JdIbModel
                 jdibModel.SetDataOfConsult(reader)
                 ' Consults show the doctor's name, while SetOtherData shows myung.
-                jdibModel.ToJinchalName = docFind.GetDoctorModel(jdibModel.ToJinchal, _ymd).name
-                jdibModel.FromJinchalName = docFind.GetDoctorModel(jdibModel.FromJinchal, _ymd).name
+                jdibModel.ToJinchalName = docFind.GetDoctorModel(jdibModel.ToJinchal, _ymd).myung
+                jdibModel.FromJinchalName = docFind.GetDoctorModel(jdibModel.FromJinchal, _ymd).myung
                 result.Add(jdibModel)
             Loop
         End Using

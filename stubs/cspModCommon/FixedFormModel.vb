@@ -6,5 +6,6 @@ Namespace cspModCommon
         Public Property Chart As String = ""
         Public Property Ymd As String = ""
         Public Property Score As String = ""
+        Public Property Gubun As String = ""
     End Class
 End Namespace

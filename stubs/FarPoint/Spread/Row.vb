@@ -10,7 +10,18 @@ Namespace FarPoint.Win.Spread
         Friend Data As Dictionary(Of Integer, CellData)
         Friend HeaderData As Dictionary(Of Integer, CellData)
 
-        Public Property Visible As Boolean = True
+        Friend _range As List(Of Row)
+        Private _visible As Boolean = True
+        ''' <summary>Whether the row (or each row of a range from Rows(i, j)) is shown.</summary>
+        Public Property Visible As Boolean
+            Get
+                Return _visible
+            End Get
+            Set(value As Boolean)
+                _visible = value
+                If _range IsNot Nothing Then _range.ForEach(Sub(r) r.Visible = value)
+            End Set
+        End Property
         Public Property Resizable As Boolean = True
         Public Property Tag As Object
 

@@ -17,6 +17,13 @@ Namespace FarPoint.Win.Spread
             End Get
         End Property
 
+        ''' <summary>The rows index to index2 as one row (setting Visible sets each).</summary>
+        Default Public ReadOnly Property Item(index As Integer, index2 As Integer) As Row
+            Get
+                Return New Row With {._range = Enumerable.Range(index, Math.Max(0, index2 - index + 1)).Select(Function(i) _g.RowList(i)).ToList()}
+            End Get
+        End Property
+
         ''' <summary>The row whose label, else tag, is the text given (Nothing when none).</summary>
         Default Public ReadOnly Property Item(label As String) As Row
             Get
