@@ -24,6 +24,7 @@ Public Module Program
 
         ' P3 patient list and visit calendar
         Screens("frmSpecialCodeList") = Function() New ComPublic.frmSpecialCodeList
+        Screens("JdIbForm") = Function() Docked(MainWindow.PatientList())
 
         ' P4 herbal decoction and auto-insurance herbal
 
