@@ -76,6 +76,16 @@ Namespace cspModCommon
                 .Where(Function(s) (Trim(PatientSetupRecords(CInt(Val(s)) Mod PatientSetupRecords.Length).kSetup11) = "Y") = hanbang).Distinct().ToList()
         End Function
 
+        ''' <summary>Fills a combo with the wards (the first three characters of the ward codes in bsh; csCombo column 0 = ward).</summary>
+        Public Sub ComboSet_Ward(combo As ComboBox, Optional addAll As Boolean = False)
+            combo.Items.Clear()
+            If addAll Then csCombo.ItemsAdd(combo, "전체", "")
+            If DbConnection Is Nothing Then Return
+            For Each r As DataRow In My_SELECT(DbConnection, "SELECT DISTINCT LEFT(bsh_bscode, 3) w FROM bsh WHERE IFNULL(bsh_bscode, '') <> '' ORDER BY w", WSREC.DBDir).Rows
+                csCombo.ItemsAdd(combo, Trim(ReadString(r("w"))), Trim(ReadString(r("w"))))
+            Next
+        End Sub
+
         ''' <summary>Fills a combo with the doctors in office on ymd ("code name"; csCombo column 0 = code).</summary>
         Public Sub ComboSet_Doctor(combo As ComboBox, ymd As String, Optional addAll As Boolean = False, Optional clear As Boolean = True, Optional hanbangOnly As Boolean = False)
             If clear Then combo.Items.Clear()
@@ -142,6 +152,32 @@ Namespace cspModCommon
             If p.Length <> 4 OrElse Not p.All(Function(x) IsNumeric(x)) Then Return
             f.StartPosition = FormStartPosition.Manual
             f.Bounds = New Rectangle(CInt(p(0)), CInt(p(1)), CInt(p(2)), CInt(p(3)))
+        End Sub
+
+        ''' <summary>Writes the size of each named control under owner into sizes ("name|width|height" a line).</summary>
+        Public Sub ControlsSize_MakeCollection(owner As Control, ByRef sizes As Specialized.StringCollection)
+            If sizes Is Nothing Then sizes = New Specialized.StringCollection
+            sizes.Clear()
+            Dim list = sizes
+            Dim walk As Action(Of Control) = Sub(p)
+                                                 For Each c As Control In p.Controls
+                                                     If c.Name <> "" Then list.Add($"{c.Name}|{c.Width}|{c.Height}")
+                                                     walk(c)
+                                                 Next
+                                             End Sub
+            walk(owner)
+        End Sub
+
+        ''' <summary>Gives the named controls under owner the sizes ControlsSize_MakeCollection wrote (nothing when none).</summary>
+        Public Sub ControlsSize_Load(owner As Control, sizes As Specialized.StringCollection)
+            If sizes Is Nothing Then Return
+            For Each line In sizes
+                Dim p = If(line, "").Split("|"c)
+                If p.Length <> 3 OrElse Not IsNumeric(p(1)) OrElse Not IsNumeric(p(2)) Then Continue For
+                Dim found = owner.Controls.Find(p(0), True)
+                If found.Length = 0 OrElse found(0).Dock = DockStyle.Fill Then Continue For
+                found(0).Size = New Size(CInt(p(1)), CInt(p(2)))
+            Next
         End Sub
 
         ''' <summary>Runs a query whose rows hold four objects one after another; splitOn names the first column of

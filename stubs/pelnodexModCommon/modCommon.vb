@@ -38,6 +38,9 @@ Namespace pelnodexModCommon
         Public Sub TableCreate(conn As MySqlConnection, list As IEnumerable)
             C.TableCreate(conn, list)
         End Sub
+        Public Function GetFieldStr_FromTable(db As String, table As String) As String
+            Return C.GetFieldStr_FromTable(db, table)
+        End Function
         Public Function Msg(text As Object, Optional buttons As MessageBoxButtons = MessageBoxButtons.OK, Optional icon As Integer = 1, Optional caption As String = "") As DialogResult
             Return C.Msg(text, buttons, icon, caption)
         End Function
@@ -65,6 +68,9 @@ Namespace pelnodexModCommon
         Public Function ServerTimeSeek() As String
             Return C.ServerTimeSeek()
         End Function
+        Public Function DllReflection(fileName As String, className As String, ParamArray args As Object()) As Object
+            Return C.DllReflection(fileName, className, args)
+        End Function
         Public Function SqlStr(value As Object, Optional mode As Integer = 0) As String
             Return C.SqlStr(value, mode)
         End Function
@@ -82,6 +88,9 @@ Namespace pelnodexModCommon
         End Function
         Public Function NumFormat(value As Object) As String
             Return C.NumFormat(value)
+        End Function
+        Public Function DpQuery(Of T)(conn As MySqlConnection, sql As String, Optional param As Object = Nothing, Optional db As String = "") As IEnumerable(Of T)
+            Return C.DpQuery(Of T)(conn, sql, param, db)
         End Function
         Public Function DpExecute(conn As MySqlConnection, sql As String, Optional param As Object = Nothing, Optional db As String = "") As Integer
             Return C.DpExecute(conn, sql, param, db)
