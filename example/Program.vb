@@ -25,6 +25,7 @@ Public Module Program
 
         ' P3 patient list and visit calendar
         Screens("frmSpecialCodeList") = Function() New ComPublic.frmSpecialCodeList
+        Screens("JdIbForm") = Function() Docked(MainWindow.PatientList())
 
         ' P4 herbal decoction and auto-insurance herbal
         Screens("frmCheopData") = Function() New ComPublic.frmCheopData(MainWindow.mUsrR, MainWindow.JR, MainWindow.WJ, New cspCalculateStructure.clsCalculateStructure.ittRecord, New List(Of cspCalculateStructure.clsCalculateStructure.hCheopDataRecord), New cspCalculateStructure.clsCalculateStructure.jsRecord() {})
