@@ -12,7 +12,6 @@ Public Delegate Sub KeyHeaderAction(Of T1, T2)(key As T1, header As T2)
 Public Delegate Sub TRowAction(Of T)(row As T)
 Public Delegate Sub RowUpdateAction(Of T)(row As T)
 Public Delegate Sub HCodeAction(Of T)(hCode As T)
-Public Delegate Sub RowAction()
 ''' <summary>A lookup on a table of a database by its auto number.</summary>
 Public Delegate Function DatabaseTableAutoFunc(Of T1, T2, T3, TResult)(database As T1, table As T2, auto As T3) As TResult
 
