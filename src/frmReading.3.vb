@@ -420,7 +420,7 @@ Partial Public Class frmReading
         AutoItX.Send("^{C}", 0)
     End Sub
 
-    Private Sub mnuCut_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuCut.Click
+    Private Sub mnuCut_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CutMenuItem.Click
         AutoItX.Send("^{X}", 0)
     End Sub
 

@@ -11,6 +11,18 @@ Namespace Cert
         Public Property sex As String
         Public Property age As String
         Public Property bsCode As String
+        ''' <summary>The reading report's order, visit, exam and signer (방사선 판독).</summary>
+        Public Property gdAuto As Integer
+        Public Property jrAuto As Integer
+        Public Property ysCode As String
+        Public Property Myung As String
+        Public Property Result As String
+        Public Property jinchal As String
+        Public Property MeonHeo As String
+        Public Property DocName As String
+        Public Property FilmDate As String
+        Public Property PdDate As String
+        Public Property PdTime As String
         Public Sub New(auto As Long)
             Me.Auto = auto
         End Sub

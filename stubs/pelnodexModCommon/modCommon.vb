@@ -65,5 +65,14 @@ Namespace pelnodexModCommon
         Public Function ServerTimeSeek() As String
             Return C.ServerTimeSeek()
         End Function
+        Public Function jinchalMyungSeek2(jinchal As String, ymd As String, ByRef doctorName As String, ByRef myung As String, ByRef meonheo As String, ByRef kwamok As String) As String
+            Return C.jinchalMyungSeek2(jinchal, ymd, doctorName, myung, meonheo, kwamok)
+        End Function
+        Public Sub MCombox_Doctor(cmb As ComboBox, ymd As String, Optional withAll As Boolean = False, Optional hanbang As Boolean = False, Optional keyValue As Boolean = False)
+            C.MCombox_Doctor(cmb, ymd, withAll, hanbang, keyValue)
+        End Sub
+        Public Sub MCombox_Saup(cmb As ComboBox, label As Control, Optional hanbang As Boolean = False)
+            C.MCombox_Saup(cmb, label, hanbang)
+        End Sub
     End Module
 End Namespace

@@ -10,6 +10,18 @@ Namespace FarPoint.Win.Spread
         Private _label As String
 
         Public Property Visible As Boolean = True
+        ''' <summary>The columns a range column (Columns(i, j)) stands for.</summary>
+        Friend _range As List(Of Column)
+
+        Public Shadows Property Locked As Boolean
+            Get
+                Return MyBase.Locked
+            End Get
+            Set(value As Boolean)
+                MyBase.Locked = value
+                If _range IsNot Nothing Then _range.ForEach(Sub(c) c.Locked = value)
+            End Set
+        End Property
         Public Property Resizable As Boolean = True
         Public Property Tag As Object
         Public Property DataField As String

@@ -18,6 +18,13 @@ Namespace FarPoint.Win.Spread
             End Get
         End Property
 
+        ''' <summary>The columns index to index2 as one: what is set on it is set on each.</summary>
+        Default Public ReadOnly Property Item(index As Integer, index2 As Integer) As Column
+            Get
+                Return New Column With {._range = Enumerable.Range(index, index2 - index + 1).Select(Function(i) _g.ColList(i)).ToList()}
+            End Get
+        End Property
+
         ''' <summary>The column whose label is the name (else whose tag is); Nothing when none.</summary>
         Default Public ReadOnly Property Item(label As String) As Column
             Get
