@@ -34,6 +34,8 @@ Public Module Program
         ' P9 treatment, medication and meals
 
         ' P10 support-department results and radiology reading
+        Screens("frmReadingList") = Function() New ComPublic.frmReadingList With {.Public_Main = MainWindow, .mUsrR = MainWindow.mUsrR}
+        Screens("frmShowHbA1c") = Function() MainWindow.HbA1cWindow()
 
         ' P11 duty log and other tools
 
