@@ -2,6 +2,15 @@
 Namespace DevComponents.DotNetBar
     Public Class Bar
         Inherits ItemStripControl
+        Implements System.ComponentModel.ISupportInitialize
+
+        ''' <summary>The Designer's set-up bracket: layout waits until it ends.</summary>
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+            SuspendLayout()
+        End Sub
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+            ResumeLayout()
+        End Sub
 
         Public Property AntiAlias As Boolean
         Public Property IsMaximized As Boolean

@@ -3,6 +3,15 @@
 Namespace DevComponents.DotNetBar
     Public Class ContextMenuBar
         Inherits System.Windows.Forms.Control
+        Implements System.ComponentModel.ISupportInitialize
+
+        ''' <summary>The Designer's set-up bracket: layout waits until it ends.</summary>
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+            SuspendLayout()
+        End Sub
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+            ResumeLayout()
+        End Sub
 
         Private ReadOnly menus As New Dictionary(Of Control, ContextMenuStrip)
 

@@ -3,8 +3,17 @@
 Namespace DevComponents.DotNetBar
     Public Class SuperTabControl
         Inherits System.Windows.Forms.Control
+        Implements System.ComponentModel.ISupportInitialize
 
         Private WithEvents strip As New TabItemStrip
+
+        ''' <summary>The Designer's set-up bracket: layout waits until it ends.</summary>
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+            SuspendLayout()
+        End Sub
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+            ResumeLayout()
+        End Sub
 
         Public Sub New()
             SetStyle(ControlStyles.SupportsTransparentBackColor, True)
