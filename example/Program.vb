@@ -24,14 +24,25 @@ Public Module Program
         ' P4 herbal decoction and auto-insurance herbal
 
         ' P5 code search and pickers
+        Screens("frmYscode") = Function() New ComPublic.frmYscode With {.Public_Main = MainWindow}
+        Screens("frmYscodes") = Function() New ComPublic.frmYscodes With {.Public_Main = MainWindow}
+        Screens("UserSkCodeSearch") = Function() Docked(MainWindow.SkCodeSearch())
+        Screens("frmCodeSearch") = Function() MainWindow.CodeSearch("2")
 
         ' P6 doctor notes and charts
 
         ' P7 nursing notes
+        Screens("InspectionForm") = Function() Docked(New ComPublic.InspectionForm(MainWindow.WardLoaded().cmbNShift) With {.Public_Main = MainWindow})
 
         ' P8 vitals and nursing flowsheets
 
         ' P9 treatment, medication and meals
+        Screens("frmTreatment") = Function() MainWindow.OpenP9("frmTreatment")
+        Screens("frmHTreatment") = Function() MainWindow.OpenP9("frmHTreatment")
+        Screens("frmMedication") = Function() MainWindow.OpenP9("frmMedication")
+        Screens("frmHMedication") = Function() MainWindow.OpenP9("frmHMedication")
+        Screens("frmFoodHistory") = Function() MainWindow.OpenP9("frmFoodHistory")
+        Screens("frmFoodChange") = Function() MainWindow.OpenP9("frmFoodChange")
 
         ' P10 support-department results and radiology reading
         Screens("frmReadingList") = Function() New ComPublic.frmReadingList With {.Public_Main = MainWindow, .mUsrR = MainWindow.mUsrR}

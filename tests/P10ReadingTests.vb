@@ -3,6 +3,9 @@ Imports System.Windows.Forms
 Imports Xunit
 Imports cspModCommon
 
+' Windows Forms under Mono is not safe across test classes run side by side: the screens' tests run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>Radiology reading entry (frmReading) as clsComPublic.PandokShow opens it, and its repositories.</summary>
 Public Class P10ReadingTests
     ''' <summary>A visit of chart on 2026-12-01 with the given radiology exams (jy202612 of site 01).</summary>

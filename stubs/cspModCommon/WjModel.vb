@@ -1,13 +1,12 @@
-' Stand-in for the maker's cspModCommon.WjModel: a row of the patient table (wj): the columns its callers read.
+' Stand-in for the maker's cspModCommon.WjModel: a row of the patient table wj (the columns its callers read).
 Namespace cspModCommon
     Public Class WjModel
-        Inherits ModelBase
-        Public Property chart As String = ""
-        Public Property suname As String = ""
-        Public Property birthday As String = ""
-        Public Property sex As String = ""
-        Public Property tel As String = ""
-        Public Property post As String = ""
-        Public Property bunji As String = ""
+        Public chart, suname, birthday, sex, tel, hptel, post, bunji, jumin, chamgo, etc8, etc24 As String
+        ''' <summary>The chart number (the same as chart).</summary>
+        Public ReadOnly Property Chartno As String
+            Get
+                Return chart
+            End Get
+        End Property
     End Class
 End Namespace

@@ -14,6 +14,8 @@ Namespace cspModCommon
         Private Function Open(conn As MySqlConnection, db As String) As MySqlConnection
             Dim c As New MySqlConnection(conn.ConnectionString)
             c.Open()
+            ' The files name the shared database (WSREC.DBDir) by its site name cs2002.
+            If db = "cs2002" Then db = WSREC.DBDir
             If db <> "" Then c.ChangeDatabase(db)
             Return c
         End Function
@@ -48,12 +50,14 @@ Namespace cspModCommon
 
         ''' <summary>Runs a query and maps each row's columns to T's properties/fields by name.</summary>
         Public Function DpQuery(Of T)(conn As MySqlConnection, sql As String, Optional param As Object = Nothing, Optional db As String = "") As IEnumerable(Of T)
+            cspModels.ColumnMap.Use()
             Using c = Open(conn, db)
                 Return c.Query(Of T)(sql, param).ToList()
             End Using
         End Function
 
         Public Function DpQueryFirst(Of T)(conn As MySqlConnection, sql As String, Optional param As Object = Nothing, Optional db As String = "") As T
+            cspModels.ColumnMap.Use()
             Using c = Open(conn, db)
                 Return c.QueryFirstOrDefault(Of T)(sql, param)
             End Using
