@@ -9,7 +9,16 @@ Namespace FarPoint.Win.Spread
         Friend _width As Single = -1
         Private _label As String
 
-        Public Property Visible As Boolean = True
+        Public Property Visible As Boolean
+            Get
+                Return _visible
+            End Get
+            Set(value As Boolean)
+                _visible = value
+                If _range IsNot Nothing Then _range.ForEach(Sub(c) c.Visible = value)
+            End Set
+        End Property
+        Private _visible As Boolean = True
         ''' <summary>The columns a range column (Columns(i, j)) stands for.</summary>
         Friend _range As List(Of Column)
 
