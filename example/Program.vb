@@ -64,6 +64,8 @@ Public Module Program
         Screens("frmFoodChange") = Function() MainWindow.OpenP9("frmFoodChange")
 
         ' P10 support-department results and radiology reading
+        Screens("frmReadingList") = Function() New ComPublic.frmReadingList With {.Public_Main = MainWindow, .mUsrR = MainWindow.mUsrR}
+        Screens("frmShowHbA1c") = Function() MainWindow.HbA1cWindow()
 
         ' P11 duty log and other tools
         Screens("frm당직일지") = Function() MainWindow.OpenP11("frm당직일지")
