@@ -1,16 +1,9 @@
-' Stand-in for the maker's cspModCommon.TabletPatientData and TabletPatientModel: the tablet charting records of a
-' patient (table tp: tp_auto, tp_chart, tp_ymd, tp_kind "0" first visit / else progress).
+' Stand-in for the maker's cspModCommon.TabletPatientData: reads the tablet registrations of patients (tp).
 Namespace cspModCommon
-    Public Class TabletPatientModel
-        Public Property Auto As Long
-        Public Property Chart As String = ""
-        Public Property Ymd As String = ""
-        Public Property Kind As String = ""
-    End Class
     Public Class TabletPatientData
-        ''' <summary>SELECT fields FROM tp WHERE 1=1 where, each row as a TabletPatientModel.</summary>
         Public Shared Function GetList(fields As String, where As String) As List(Of TabletPatientModel)
-            Return DataRows.Load(Of TabletPatientModel)("tp", fields, where)
+            Dim dt = modCommon.My_SELECT(modCommon.DbConnection, $"SELECT {fields} FROM tp WHERE 1=1 {where}", modCommon.WSREC.DBDir)
+            Return dt.Rows.Cast(Of DataRow).Select(Function(r) BrData.ModelOf(Of TabletPatientModel)(r)).ToList()
         End Function
     End Class
 End Namespace
