@@ -1,5 +1,5 @@
 ' Stand-in for the maker's cspModCommon order-entry helpers: the fee-code look-ups of an order line (modCommon.ysRepSeek,
-' mediListSeek, SellerDateSeek, dpCodeSeek, jyReduceSeek), YsRepository, CsChk, MemberData, BhData,
+' mediListSeek, SellerDateSeek, dpCodeSeek, jyReduceSeek), YsRepository, CsChk, BhData,
 ' ReimbursementLog.DrugQuantityAdjuster (pharmacy dispensing rows of ch + yyyyMM), OrderLink.OrderLinkLib and EMR인증.JyGubun.
 Imports MySql.Data.MySqlClient
 Imports cspCalculateStructure.clsCalculateStructure
@@ -82,27 +82,6 @@ Namespace cspModCommon
             Return message <> ""
         End Function
     End Module
-
-    Public Class MemberModel
-        Public Property id As String = ""
-        Public Property jinchal As String = ""
-        Public Property name As String = ""
-    End Class
-    Public Class MemberData
-        ''' <summary>The member of user_id id with the column asked for (jinchal), under the extra condition given.</summary>
-        Public Shared Function GetModel(id As String, column As String, condition As String) As MemberModel
-            Dim t = modCommon.My_SELECT(modCommon.DbConnection, $"SELECT user_id, {column} FROM member WHERE user_id = '{MySqlHelper.EscapeString(If(id, ""))}' {condition} LIMIT 1", modCommon.WSREC.DBDir)
-            Dim m As New MemberModel With {.id = If(id, "")}
-            If t.Rows.Count > 0 AndAlso column = "user_jinchal" Then m.jinchal = Trim(t.Rows(0)(1) & "")
-            Return m
-        End Function
-        ''' <summary>The members with the columns asked for (user_id, user_name, user_jinchal), under the extra condition given.</summary>
-        Public Shared Function GetList(columns As String, condition As String) As List(Of MemberModel)
-            Dim t = modCommon.My_SELECT(modCommon.DbConnection, $"SELECT {columns} FROM member WHERE 1 = 1 {condition}", modCommon.WSREC.DBDir)
-            Dim V = Function(r As DataRow, c As String) If(t.Columns.Contains(c), Trim(r(c) & ""), "")
-            Return t.Rows.Cast(Of DataRow).Select(Function(r) New MemberModel With {.id = V(r, "user_id"), .name = V(r, "user_name"), .jinchal = V(r, "user_jinchal")}).ToList()
-        End Function
-    End Class
 
     Public Class BhModel
         Public Property Chart As String = ""
