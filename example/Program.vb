@@ -25,6 +25,7 @@ Public Module Program
 
         ' P3 patient list and visit calendar
         Screens("frmSpecialCodeList") = Function() New ComPublic.frmSpecialCodeList
+        Screens("JdIbForm") = Function() Docked(MainWindow.PatientList())
 
         ' P4 herbal decoction and auto-insurance herbal
         Screens("frmCheopData") = Function() New ComPublic.frmCheopData(MainWindow.mUsrR, MainWindow.JR, MainWindow.WJ, New cspCalculateStructure.clsCalculateStructure.ittRecord, New List(Of cspCalculateStructure.clsCalculateStructure.hCheopDataRecord), New cspCalculateStructure.clsCalculateStructure.jsRecord() {})
@@ -65,6 +66,8 @@ Public Module Program
         Screens("frmFoodChange") = Function() MainWindow.OpenP9("frmFoodChange")
 
         ' P10 support-department results and radiology reading
+        Screens("frmReadingList") = Function() New ComPublic.frmReadingList With {.Public_Main = MainWindow, .mUsrR = MainWindow.mUsrR}
+        Screens("frmShowHbA1c") = Function() MainWindow.HbA1cWindow()
 
         ' P11 duty log and other tools
         Screens("frm당직일지") = Function() MainWindow.OpenP11("frm당직일지")
