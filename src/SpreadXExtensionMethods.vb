@@ -11,4 +11,8 @@ Public Module SpreadXExtensionMethods
     Public Function CellX(sheet As SheetView, row As Integer, column As Integer) As Cell
         Return sheet.Cells(row, column)
     End Function
+    <Extension()>
+    Public Function CellX(sheet As SheetView, row As Integer, label As String, row2 As Integer, label2 As String) As Cell
+        Return cspModComSpread.modComSpread.CellX(sheet, row, label, row2, label2)
+    End Function
 End Module
