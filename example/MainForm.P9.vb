@@ -57,6 +57,10 @@ Partial Public Class MainForm
                 h.Environment_Setting()
                 AddHandler h.Shown, Sub() h.mSearch()
                 Return h
+            Case "frmFoods"
+                Dim fd As New ComPublic.frmFoods With {.Public_Main = Me}
+                fd.Environment_Setting()
+                Return Program.Docked(fd)
             Case "frmFoodHistory"
                 Dim fh As New ComPublic.frmFoodHistory
                 fh.foodList(JR.Chart, Gan.Ibymd, JR.Ymd, mUsrR, JR.Saup, Gan.Ibymd, JR.Suname, JR.Sex, Trim(JR.Age))

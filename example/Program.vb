@@ -64,6 +64,7 @@ Public Module Program
         Screens("frmHMedication") = Function() MainWindow.OpenP9("frmHMedication")
         Screens("frmFoodHistory") = Function() MainWindow.OpenP9("frmFoodHistory")
         Screens("frmFoodChange") = Function() MainWindow.OpenP9("frmFoodChange")
+        Screens("frmFoods") = Function() MainWindow.OpenP9("frmFoods")
 
         ' P10 support-department results and radiology reading
         Screens("frmReadingList") = Function() New ComPublic.frmReadingList With {.Public_Main = MainWindow, .mUsrR = MainWindow.mUsrR}

@@ -237,6 +237,11 @@ Partial Public Class frmFoodHistory
     End Sub
 
 
+    '배식시간(kt 2701~2704) 보기
+    Private Sub cmdTime_Click(sender As Object, e As EventArgs) Handles cmdTime.Click
+        Msg(String.Join(vbCrLf, FoodTimeSeek().Select(Function(t) $"{ConvertKindToText(t.Key)} : {t.Value}")), MessageBoxButtons.OK, 1, cmdTime.Text)
+    End Sub
+
     Private Sub cmdPrint_Click(sender As Object, e As EventArgs) Handles cmdPrint.Click
         If modCommon.Msg("식이과거내역을 출력하시겠습니까?", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then Exit Sub
 
