@@ -1,5 +1,6 @@
 Imports Xunit
 Imports cspModCommon
+Imports cspCalculateStructure.clsCalculateStructure
 
 Public Class P9MealTests
     ''' <summary>An admission of the chart with a day's meal order: breakfast and lunch diets, breakfast served.</summary>
@@ -49,4 +50,49 @@ Public Class P9MealTests
         Assert.StartsWith("당뇨식", row(4) & "")
         Assert.Equal("일반식", History("P9F002").Cells(0, History("P9F002").Columns("점심식이").Index).Value & "")
     End Sub
+    ''' <summary>The host as frmFoods reads it: the visit, the admission and the user.</summary>
+    Public Class Host
+        Public JR As jrRecord
+        Public IT As cspCalculateStructure.clsCalculateStructure.ittRecord
+        Public mUsrR As New cspVarSetup.clsVarSetup.userRecord With {.ID = "n1", .Name = "김간호", .aInsert = "1", .aUpdate = "1"}
+        Public Hanbang As Boolean = False
+        Public JINSU As Boolean = True
+        Public Schedule As Date = #2026-12-11#
+    End Class
+
+    Private Shared Function Foods(chart As String, ymd As String) As FarPoint.Win.Spread.SheetView
+        Dim f As New ComPublic.frmFoods With {.Public_Main = New Host With {
+            .JR = New jrRecord With {.Saup = "01", .Chart = chart, .Ymd = ymd, .Suname = "이환자"},
+            .IT = New cspCalculateStructure.clsCalculateStructure.ittRecord With {.Chart = chart, .Ibymd = "20261201"}}}
+        f.Environment_Setting()
+        Return CType(f.Controls.Find("sprFood", True)(0), FarPoint.Win.Spread.FpSpread).Sheets(0)
+    End Function
+
+    <Fact>
+    Public Sub Foods_TheDaysMealOrderShowsPerMeal_AndAServedMealIsLocked()
+        MealDay("P9F003")
+        Exec("UPDATE besiklist SET bl_l_bgubun = '01-01', bl_l_bname = '일반식', bl_l_memo = '저염', bl_l_inuser = 'n1' WHERE bl_chart = 'P9F003'")
+        Dim s = Foods("P9F003", "20261210")
+        Assert.Equal("일반식|1800|1", $"{s.Cells(0, s.Columns("식이").Index).Value}|{s.Cells(0, s.Columns("칼로리").Index).Value}|{s.Cells(0, s.Columns("C").Index).Value}")
+        Assert.Equal("당뇨식|일반식|1500|저염|n1", $"{s.Cells(1, s.Columns("식이").Index).Value}|{s.Cells(1, s.Columns("보호자").Index).Value}|{s.Cells(1, s.Columns("칼로리").Index).Value}|{s.Cells(1, s.Columns("참고사항").Index).Value}|{s.Cells(1, s.Columns("사용자").Index).Value}")
+        Assert.True(s.Cells(0, s.Columns("식이").Index).Locked)
+        Assert.False(s.Cells(1, s.Columns("식이").Index).Locked)
+    End Sub
+
+    <Fact>
+    Public Sub Foods_ADayWithoutAnOrderCarriesTheLastOrderToEveryMeal_AndADietNoLongerServedGivesWayToTheBreakfast()
+        MealDay("P9F004")
+        Dim s = Foods("P9F004", "20261211")
+        For r = 0 To 2
+            Assert.Equal("당뇨식|0", $"{s.Cells(r, s.Columns("식이").Index).Value}|{s.Cells(r, s.Columns("blAuto").Index).Value}")
+        Next
+        Exec("UPDATE besikcode SET bc_endymd = '20261211' WHERE bc_gubun = '01' AND bc_secode = '02'")
+        Try
+            Dim again = Foods("P9F004", "20261211")
+            Assert.Equal("일반식|일반식", $"{again.Cells(1, s.Columns("식이").Index).Value}|{again.Cells(2, s.Columns("식이").Index).Value}")
+        Finally
+            Exec("UPDATE besikcode SET bc_endymd = '99991231' WHERE bc_gubun = '01' AND bc_secode = '02'")
+        End Try
+    End Sub
+
 End Class

@@ -7,7 +7,7 @@ Public Class P9TreatmentMedicationTests
         Db.Connect()
         Exec($"DELETE FROM it WHERE it_chart = '{chart}'; INSERT INTO it (it_chart, it_ibymd, it_teymd, it_bscode, it_jinchal, it_dc, it_fymd) VALUES ('{chart}', '20261201', '', '301', 'D01', '0', '20261201');" &
              $"DELETE FROM ich WHERE ch_chart = '{chart}'; INSERT INTO ich (ch_chart, ch_ibymd, ch_startymd, ch_endymd, ch_kwamok) VALUES ('{chart}', '20261201', '20261201', '', '01');" &
-             "DELETE FROM doctor; INSERT INTO doctor (doctor_saup, doctor_kwamok, doctor_ymd, doctor_jungji) VALUES ('01', '01', '20200101', '');" &
+             "DELETE FROM doctor WHERE doctor_code = 'P9M'; INSERT INTO doctor (doctor_code, doctor_saup, doctor_kwamok, doctor_ymd, doctor_jungji) VALUES ('P9M', '01', '01', '20200101', '');" &
              $"DELETE FROM md WHERE md_chart = '{chart}';" &
              $"CREATE TABLE IF NOT EXISTS {WSREC.JinryoDir}01.jr202612 LIKE jr; CREATE TABLE IF NOT EXISTS {WSREC.JinryoDir}01.jy202612 LIKE jy;" &
              $"DELETE FROM {WSREC.JinryoDir}01.jy202612 WHERE jy_chart = '{chart}';" &
@@ -44,5 +44,84 @@ Public Class P9TreatmentMedicationTests
         f.mSearch()
         Return f
     End Function
+
+    ''' <summary>The ward host as the treatment screens read it: the admitted patient (Gan), the user and the program name.</summary>
+    Public Class Ward
+        Public Gan As ComPublic.modEMRWardRecord.GanhoRec
+        Public txt_chart As New TextBox
+        Public PGNAME As String = "병동기록지"
+        Public EMRSIGN As String = "0", EMRSignAuto As String = "0", EMRSignFile As String = "", PJINCHAL As String = ""
+        Public mUsrR As New clsVarSetup.userRecord With {.ID = "n1", .Name = "김간호", .aInsert = "1"}
+    End Class
+
+    Private Shared Function Patient(chart As String, ymd As String) As Ward
+        Dim w As New Ward With {.Gan = New ComPublic.modEMRWardRecord.GanhoRec With {.Saup = "01", .Chart = chart, .Ymd = ymd, .Ibymd = "20261201", .Suname = "이환자", .Teymd = "", .Yuhyung = "11", .Jinchal = "D01", .bsCode = "301", .Sex = "F", .Nai = "40"}}
+        w.txt_chart.Text = chart
+        Return w
+    End Function
+
+    Private Shared Function Sheet(f As ComPublic.frmTreatment, i As Integer) As FarPoint.Win.Spread.SheetView
+        Return CType(f.Controls.Find("TreatmentSpread", True)(0), FarPoint.Win.Spread.FpSpread).Sheets(i)
+    End Function
+
+    Private Shared Function Treatment(w As Ward) As ComPublic.frmTreatment
+        Dim f As New ComPublic.frmTreatment With {.Public_Main = w}
+        f.Environment_Setting()
+        f.mSearch()
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub Treatment_ADayShiftsDoneItemIsSavedWithItsFourDigitTime_AndShowsAgainAndInThePastRecords()
+        Db.Connect()
+        Exec("DELETE FROM ntps WHERE ntps_ntpauto IN (SELECT ntp_auto FROM ntp WHERE ntp_chart = 'P9T101'); DELETE FROM ntp WHERE ntp_chart = 'P9T101';" &
+             "DELETE FROM ntpcode WHERE ntpc_code = 'P9T1'; INSERT INTO ntpcode (ntpc_section, ntpc_sectionname, ntpc_dup, ntpc_code, ntpc_myung, ntpc_count, ntpc_feedback) VALUES ('P9', '드레싱', 1, 'P9T1', '상처 드레싱', 1, '0')")
+        Dim w = Patient("P9T101", Format(Now, "yyyyMMdd"))
+        Dim f = Treatment(w), s = Sheet(f, 0)
+        Dim row = Enumerable.Range(0, s.RowCount).First(Function(r) s.Cells(r, s.Columns("시행코드").Index).Value & "" = "P9T1")
+        s.Cells(row, s.Columns("시행").Index).Value = True
+        s.Cells(row, s.Columns("시간").Index).Value = #2026-12-10 09:00#
+        f.mSave(False)
+        Assert.Equal("D|1|0900", My_SELECT(DbConnection, "SELECT CONCAT(ntps_shift, '|', ntps_check, '|', ntps_time) FROM ntps JOIN ntp ON ntp_auto = ntps_ntpauto WHERE ntp_chart = 'P9T101' AND ntps_code = 'P9T1'", WSREC.DBDir).Rows(0)(0) & "")
+        Dim again = Treatment(w), s2 = Sheet(again, 0)
+        Dim r2 = Enumerable.Range(0, s2.RowCount).First(Function(r) s2.Cells(r, s2.Columns("시행코드").Index).Value & "" = "P9T1")
+        Assert.True(CBool(s2.Cells(r2, s2.Columns("시행").Index).Value))
+        Assert.Equal("09:00", s2.Cells(r2, s2.Columns("시간").Index).Text)
+        again.HistoryLoad()
+        Dim h = Sheet(again, 1), hr = Enumerable.Range(2, h.RowCount - 2).First(Function(r) h.RowHeader.Cells(r, 1).Value & "" = "상처 드레싱")
+        Assert.Equal("09:00", h.Cells(hr, 3).Value & "")
+    End Sub
+
+    <Fact>
+    Public Sub Treatment_ADoneItemWithoutATimeTakesTheSaveTime_AndAnotherShiftStartsFromTheCodeList()
+        Db.Connect()
+        Exec("DELETE FROM ntps WHERE ntps_ntpauto IN (SELECT ntp_auto FROM ntp WHERE ntp_chart = 'P9T102'); DELETE FROM ntp WHERE ntp_chart = 'P9T102';" &
+             "DELETE FROM ntpcode WHERE ntpc_code = 'P9T2'; INSERT INTO ntpcode (ntpc_section, ntpc_sectionname, ntpc_dup, ntpc_code, ntpc_myung, ntpc_count, ntpc_feedback) VALUES ('P9', '드레싱', 2, 'P9T2', '배액관 관리', 1, '0')")
+        Dim f = Treatment(Patient("P9T102", "20261210")), s = Sheet(f, 0)
+        Dim row = Enumerable.Range(0, s.RowCount).First(Function(r) s.Cells(r, s.Columns("시행코드").Index).Value & "" = "P9T2")
+        s.Cells(row, s.Columns("시행").Index).Value = True
+        f.mSave(False)
+        f.Controls.Find("cmbShift", True)(0).Text = "E Evening"
+        f.mSearch()
+        Dim r2 = Enumerable.Range(0, s.RowCount).First(Function(r) s.Cells(r, s.Columns("시행코드").Index).Value & "" = "P9T2")
+        Assert.False(CBool(If(s.Cells(r2, s.Columns("시행").Index).Value, False)))
+        Assert.Equal(4, (My_SELECT(DbConnection, "SELECT ntps_time FROM ntps JOIN ntp ON ntp_auto = ntps_ntpauto WHERE ntp_chart = 'P9T102' AND ntps_code = 'P9T2' AND ntps_shift = 'D'", WSREC.DBDir).Rows(0)(0) & "").Length)
+    End Sub
+
+    <Fact>
+    Public Sub HerbalMedication_TodaysRecordShowsEachDoseWithItsTimeAndResponsibleNurse()
+        Db.Connect()
+        Dim today = Format(Now, "yyyyMMdd")
+        Exec($"DELETE FROM hmd WHERE md_chart = 'P9T103'; INSERT INTO hmd (md_saup, md_chart, md_ibymd, md_ymd, md_dup, md_yscode, md_etc1, md_yongbup, md_ilto, md_chk1, md_user1, md_time1, md_chk2, md_user2, md_time2, md_chk3, md_user3, md_time3, md_chk4, md_user4, md_time4, md_chk5, md_user5, md_time5, md_chk6, md_user6, md_time6, md_jyauto) " &
+             $"VALUES ('01', 'P9T103', '20261201', '{today}', 1, 'H001', '보중익기탕', 'TID', 3, '1', '박간호', '0930', '0', '', '', '0', '', '', '0', '', '', '0', '', '', '0', '', '', 0)")
+        Dim f As New ComPublic.frmHMedication With {.Public_Main = Patient("P9T103", today)}
+        f.Environment_Setting()
+        f.mSearch()
+        Dim s = CType(f.Controls.Find("spr_HMedication", True)(0), FarPoint.Win.Spread.FpSpread).Sheets(0)
+        Assert.Equal("보중익기탕", s.Cells(0, s.Columns("처방명칭").Index).Value & "")
+        Assert.True(CBool(s.Cells(0, s.Columns("c1").Index).Value))
+        Assert.Equal("박간호|09:30", $"{s.Cells(0, s.Columns("간호사1").Index).Value}|{s.Cells(0, s.Columns("시간1").Index).Value}")
+        Assert.False(CBool(s.Cells(0, s.Columns("c2").Index).Value))
+    End Sub
 
 End Class
