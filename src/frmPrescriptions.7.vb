@@ -78,8 +78,9 @@ Partial Public Class frmPrescriptions
         Dim dtJY As DataTable
         Dim SQL As String
         Dim JYT As String = JYTABLE & Mid(CurrentRecord.Ymd, 1, 6)
+        Dim sJKValue() As String = Nothing
         Dim Danga As Func(Of Double) = Function() As Double
-                                           Return modPublic.GetDanga(JYData.Yuhyung, JYData.Gu, modCommon.Get(Of String)(YD, 4), modCommon.Get(Of String)(YD, 5), modCommon.Get(Of String)(YD, 6))
+                                           Return modPublic.GetDanga(JYData.Yuhyung, JYData.Gu, modCommon.Get(Of String)(sJKValue, 4), modCommon.Get(Of String)(sJKValue, 5), modCommon.Get(Of String)(sJKValue, 6))
                                        End Function
 
         ' In this case items are read from the "ji" table instead of JYTABLE. The month suffix is
@@ -136,7 +137,6 @@ Partial Public Class frmPrescriptions
             For Each drJY As DataRow In dtJY.Rows
                 With Me.PrescriptionSpread.Sheets("타과오더")
                     Dim sYSValue() As String
-                    Dim sJKValue() As String
 
                     Row = Row + 1
                     ' Grows the sheet one row per item. This also resets the count raised by the

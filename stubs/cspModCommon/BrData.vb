@@ -7,6 +7,11 @@ Namespace cspModCommon
             Return dt.Rows.Cast(Of DataRow).Select(Function(r) ModelOf(Of BrModel)(r)).ToList()
         End Function
 
+        ''' <summary>The first row matching where; an empty model when none.</summary>
+        Public Shared Function GetModel(fields As String, where As String, Optional hanbang As Boolean = False) As BrModel
+            Return If(GetList(fields, where & " LIMIT 1", hanbang).FirstOrDefault(), New BrModel)
+        End Function
+
         ''' <summary>A model filled from a row (column tbl_field fills field).</summary>
         Friend Shared Function ModelOf(Of T As {ModelBase, New})(r As DataRow) As T
             Dim m As New T

@@ -4,5 +4,6 @@ Namespace cspModCommon
         Inherits ModelBase
         Public Property code As String = ""
         Public Property myung As String = ""
+        Public Property mcode As String = ""
     End Class
 End Namespace

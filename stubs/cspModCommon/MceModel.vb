@@ -22,6 +22,12 @@ Namespace cspModCommon
         Public yewe As String = ""
         Public Sub New()
         End Sub
+        ''' <summary>Fills the fields from a row of mce (column mce_field fills field).</summary>
+        Public Sub New(r As DataRow)
+            For Each f In GetType(MceModel).GetFields()
+                If r.Table.Columns.Contains("mce_" & f.Name) Then f.SetValue(Me, Trim(r("mce_" & f.Name) & ""))
+            Next
+        End Sub
         Public Sub New(other As MceModel)
             For Each f In GetType(MceModel).GetFields()
                 f.SetValue(Me, f.GetValue(other))

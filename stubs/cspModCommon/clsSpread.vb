@@ -8,7 +8,7 @@ Namespace cspModCommon
             Private ReadOnly _rows As New List(Of Object())
             Public ReadOnly Property DropDownWidth As Integer
             Public ReadOnly Property DropDownHeight As Integer
-            Public Sub New(dropDownWidth As Integer, dropDownHeight As Integer, x As Integer, y As Integer)
+            Public Sub New(dropDownWidth As Integer, dropDownHeight As Integer, Optional x As Integer = 0, Optional y As Integer = 0)
                 Me.DropDownWidth = dropDownWidth
                 Me.DropDownHeight = dropDownHeight
             End Sub
@@ -26,11 +26,17 @@ Namespace cspModCommon
             Public Sub ItemsAdd(values As Object())
                 _rows.Add(values)
             End Sub
-            ''' <summary>The cell type to give a cell; its items are the rows.</summary>
-            Public ReadOnly Property gcComboCellType As CellType.ComboBoxCellType
+            ''' <summary>The cell type to give a cell: the columns are its list columns, the rows its items (the first text shown).</summary>
+            Public ReadOnly Property gcComboCellType As GrapeCity.Win.Spread.InputMan.CellType.GcComboBoxCellType
                 Get
-                    Return New CellType.ComboBoxCellType With {
-                        .Items = _rows.Select(Function(r) String.Join("   ", r.Select(Function(v) CStr(If(v, ""))))).ToArray()}
+                    Dim ct As New GrapeCity.Win.Spread.InputMan.CellType.GcComboBoxCellType With {.DropDownMaxHeight = DropDownHeight}
+                    For Each c In _columns
+                        ct.ListColumns.Add(c.Header)
+                    Next
+                    For Each r In _rows
+                        ct.Items.Add(New GrapeCity.Win.Spread.InputMan.CellType.ListItemInfo(r.Select(Function(v) CObj(CStr(If(v, "")))).ToArray()))
+                    Next
+                    Return ct
                 End Get
             End Property
         End Class

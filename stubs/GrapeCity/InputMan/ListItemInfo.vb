@@ -2,6 +2,8 @@
 Namespace GrapeCity.Win.Spread.InputMan.CellType
     Public Class ListItemInfo
         Public Property SubItems As Object()
+        ''' <summary>The colour the item's text is listed in.</summary>
+        Public Property ForeColor As System.Drawing.Color = System.Drawing.Color.Empty
 
         Public Sub New(ParamArray subItems As Object())
             Me.SubItems = If(subItems, New Object() {})

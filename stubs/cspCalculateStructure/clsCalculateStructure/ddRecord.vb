@@ -2,6 +2,16 @@
 Namespace cspCalculateStructure
     Partial Public Class clsCalculateStructure
         Public Structure ddRecord
+            ''' <summary>Fills the text fields from a row of a dd table (column dd_field fills field).</summary>
+            Public Sub New(r As DataRow)
+                Dim t = Function(c As String) If(r.Table.Columns.Contains("dd_" & c), Trim(r("dd_" & c) & ""), "")
+                Ymd = t("ymd") : Code = t("code") : Gubun = t("gubun") : Myung = t("myung") : CellGubun = t("cellgubun") : Jinchal = t("jinchal")
+                Gupyeo = t("gupyeo") : Yuhyung = t("yuhyung") : Weibgu = t("weibgu") : Dup = t("dup") : Saup = t("saup") : Yewe = t("yewe")
+                Chart = t("chart") : Chamgo = t("chamgo") : Etc3 = t("etc3") : Haesu = t("haesu") : Ilto = t("ilto") : Chongto = t("chongto")
+                Etc2 = t("etc2") : Yongbup = t("yongbup") : Basis = t("basis") : Chim = t("chim") : Hyul1 = t("hyul1") : Hyul2 = t("hyul2")
+                Hyul3 = t("hyul3") : Seq = t("seq") : Chojae = t("chojae") : Etc4 = t("etc4") : junyongMyung = t("junyongmyung") : seCode = t("secode")
+                Etc1 = t("etc1") : Etc5 = t("etc5") : hCode = t("hcode") : mCode = t("mcode")
+            End Sub
             Public Ymd As String
             Public Code As String
             Public Gubun As String
