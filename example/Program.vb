@@ -35,6 +35,7 @@ Public Module Program
         Screens("InspectionForm") = Function() Docked(New ComPublic.InspectionForm(MainWindow.WardLoaded().cmbNShift) With {.Public_Main = MainWindow})
 
         ' P8 vitals and nursing flowsheets
+        Screens("frmIOSheet") = Function() MainWindow.OpenP8("frmIOSheet")
 
         ' P9 treatment, medication and meals
         Screens("frmTreatment") = Function() MainWindow.OpenP9("frmTreatment")

@@ -10,7 +10,7 @@ Partial Public Class TprVitalsForm
     ''' 15-23 across three, and meals, procedures, orders and signatures sit below. Gan and
     ''' Public_Main are late-bound, so a member they lack fails only at run time.
     ''' </summary>
-    Private Function ntprReadFormSpread(Auto As Double, nCol As Integer, Gan) As ntprRecord
+    Private Function ntprReadFormSpread(Auto As Double, nCol As Integer, Gan As Object) As ntprRecord
         With VitalSpread.Sheets(0)
             ' An empty or blank first signature cell falls back to the logged-in user's ID.
             ' Signatures two and three are stored exactly as entered.

@@ -103,6 +103,22 @@ Partial Public Class frmIOSheet
                                           "Totalkcal", "Urinecc", "Stool",
                                           "Vomit", "Etc", "Total"}
                 End If
+                ' A date's total row: the sums of its rows (StartRow up to RowIndex) under the date in the 일자 tag.
+                Dim AddTotalRow = Sub(gName As String)
+                                      If gName = "" Then Return
+                                      If RowIndex >= .RowCount Then .RowCount += 100
+                                      .Cells(RowIndex, .Columns("일자").Index).Tag = gName
+                                      .Cells(RowIndex, .Columns("작성자").Index).Value = "합계"
+                                      For Each cName As String In ColumnNames
+                                          Dim nSum As Double = 0
+                                          For r As Integer = StartRow To RowIndex - 1
+                                              nSum += Val(.Cells(r, .Columns(cName).Index).Value & "")
+                                          Next
+                                          .Cells(RowIndex, .Columns(cName).Index).Value = nSum
+                                      Next
+                                      .Rows(RowIndex).BackColor = Color.LightYellow
+                                      RowIndex += 1
+                                  End Sub
                 For Each dR As DataRow In dt.Rows '2012-07-17
                     RowIndex += 1
                     Dim ioR As nsIORecord

@@ -190,7 +190,7 @@ Partial Public Class frmIOSheet
 
     End Sub
 
-    Private Sub sprIO_ComboCloseUp(sender As Object, e As EditorNotifyEventArgs)
+    Private Sub sprIO_ComboCloseUp(sender As Object, e As EditorNotifyEventArgs) Handles sprIO.ComboCloseUp
         Dim cin As String
         Dim cIn2 As String
         Dim IR As nsIORecord
@@ -326,7 +326,7 @@ Partial Public Class frmIOSheet
         End If
     End Function
 
-    Private Sub btnSave_Click(sender As Object, e As EventArgs)
+    Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         ' mSave runs inside one transaction on DbConnection.
         Transaction(Of Boolean)(DbConnection, AddressOf mSave)
     End Sub

@@ -238,10 +238,10 @@ Partial Public Class frmIOSheet
              WHERE io_auto = @Auto "
         DpExecute(DbConnection, mSql, New With {.Mid = _currentUser.ID, .Auto = Auto}, "cs2002")
     End Sub
-    Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         Call Transaction(DbConnection, AddressOf mDelete)
     End Sub
-    Private Sub sprIO_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub sprIO_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles sprIO.KeyDown, sprIOHistory.KeyDown
         If e.KeyCode = Keys.Delete AndAlso InputPanel.Visible Then
             With CType(sender, FpSpread)
                 With .Sheets(0)

@@ -140,7 +140,7 @@ Partial Public Class frmIOSheet
         sp.RemoveRows(Row, 1)
     End Sub
 
-    Private Sub btnCancel_Click(sender As Object, e As EventArgs)
+    Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
         mSearch()
     End Sub
 
@@ -163,7 +163,7 @@ Partial Public Class frmIOSheet
         End If
 
     End Sub
-    Private Sub sprIOHistory_CellDoubleClick(sender As Object, e As FarPoint.Win.Spread.CellClickEventArgs)
+    Private Sub sprIOHistory_CellDoubleClick(sender As Object, e As FarPoint.Win.Spread.CellClickEventArgs) Handles sprIOHistory.CellDoubleClick
 
         Dim sp As FarPoint.Win.Spread.SheetView = sprIOHistory.Sheets(0)
 
@@ -267,7 +267,7 @@ Partial Public Class frmIOSheet
         Next
     End Sub
 
-    Private Sub sprIO_CellClick(sender As Object, e As FarPoint.Win.Spread.CellClickEventArgs)
+    Private Sub sprIO_CellClick(sender As Object, e As FarPoint.Win.Spread.CellClickEventArgs) Handles sprIO.CellClick, sprIOHistory.CellClick
         If e.ColumnHeader Then Exit Sub
         If e.Button <> MouseButtons.Right Then Exit Sub
         Dim cs As FarPoint.Win.Spread.FpSpread = sender
@@ -300,14 +300,14 @@ Partial Public Class frmIOSheet
         End If
     End Sub
 
-    Private Sub 줄삭제_Click(sender As Object, e As EventArgs)
+    Private Sub 줄삭제_Click(sender As Object, e As EventArgs) Handles 줄삭제.Click
         Dim cs As FarPoint.Win.Spread.FpSpread = ctmsDel.Tag
 
         LineDelete(cs, cs.Sheets(0).ActiveRowIndex, True)
 
     End Sub
 
-    Private Sub sprIOHistory_TopChange(sender As Object, e As FarPoint.Win.Spread.TopChangeEventArgs)
+    Private Sub sprIOHistory_TopChange(sender As Object, e As FarPoint.Win.Spread.TopChangeEventArgs) Handles sprIOHistory.TopChange
         Dim lastRow As Integer = sprIOHistory.GetViewportBottomRow(0)
 
         Dim sp As FarPoint.Win.Spread.SheetView = sprIOHistory.Sheets(0)

@@ -25,14 +25,15 @@ Namespace FarPoint.Win.Spread
             End Get
         End Property
 
-        ''' <summary>The column whose label is the name (else whose tag is); Nothing when none.</summary>
+        ''' <summary>The column whose tag is the name (else whose label is); Nothing when none. The tag comes first: a
+        ''' column's label may repeat another's tag (a "종류" label under the tag Diet종류 beside the column tagged 종류).</summary>
         Default Public ReadOnly Property Item(label As String) As Column
             Get
                 For Each c In _g.ColList
-                    If c.Label = label Then Return c
+                    If c.Tag IsNot Nothing AndAlso c.Tag.ToString() = label Then Return c
                 Next
                 For Each c In _g.ColList
-                    If c.Tag IsNot Nothing AndAlso c.Tag.ToString() = label Then Return c
+                    If c.Label = label Then Return c
                 Next
                 Return Nothing
             End Get

@@ -2,6 +2,8 @@
 Namespace GrapeCity.Win.Spread.InputMan.CellType
     Public Class ListItemInfo
         Public Property SubItems As Object()
+        ''' <summary>The text colour of the item in the drop-down list.</summary>
+        Public Property ForeColor As System.Drawing.Color
 
         Public Sub New(ParamArray subItems As Object())
             Me.SubItems = If(subItems, New Object() {})

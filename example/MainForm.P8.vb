@@ -1,0 +1,17 @@
+''' <summary>Opens the vital and nursing flowsheet screens (P8) the way the ward host does, on the admitted patient (Gan).</summary>
+Partial Public Class MainForm
+    Public Function OpenP8(name As String) As Form
+        LoadWardPatient()
+        PGNAME = "병동기록지"
+        Gan.Nai = CStr(JR.Age)
+        Select Case name
+            Case "frmIOSheet"
+                Dim io As New ComPublic.frmIOSheet
+                io.Environment_Setting(mUsrR, Gan.Saup, Gan.Ymd, Gan.Chart, Gan.Suname, Gan.Yuhyung, Gan.Jinchal, Gan.Ibymd, Gan.bsCode, Gan.Nai, Gan.Sex, PGNAME)
+                Dim f = Program.Docked(io)
+                AddHandler f.Shown, Sub() io.mSearch()
+                Return f
+        End Select
+        Return Nothing
+    End Function
+End Class
