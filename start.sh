@@ -9,6 +9,7 @@ for d in "$DB_NAME" "${DB_NAME}01"; do
   sql -e "CREATE DATABASE IF NOT EXISTS \`$d\` CHARACTER SET utf8mb4"
   sql "$d" < db/schema.sql
 done
+sql -e "CREATE DATABASE IF NOT EXISTS \`${DB_NAME}log\` CHARACTER SET utf8mb4"
 dotnet build example/Example.vbproj -c Release -nologo -v q -clp:ErrorsOnly
 EXE=example/bin/Release/ComPublicStart.exe
 if [ -n "$DISPLAY" ]; then mono "$EXE" "$@"; else xvfb-run -a -s "-screen 0 1600x1000x24" mono "$EXE" "$@"; fi

@@ -32,4 +32,6 @@ load_db() {
     sql -e "DROP DATABASE IF EXISTS \`$d\`; CREATE DATABASE \`$d\` CHARACTER SET utf8mb4;"
     sql "$d" < "$ROOT/db/schema.sql"
   done
+  # The log database (WSREC.DBDir & "log"): its tables are made by the code from the templates (nstprlog...).
+  sql -e "DROP DATABASE IF EXISTS \`${1}log\`; CREATE DATABASE \`${1}log\` CHARACTER SET utf8mb4;"
 }

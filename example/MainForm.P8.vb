@@ -11,6 +11,8 @@ Partial Public Class MainForm
                 Dim f = Program.Docked(io)
                 AddHandler f.Shown, Sub() io.mSearch()
                 Return f
+            Case "TprVitalsForm"
+                Return Program.Docked(New ComPublic.TprVitalsForm With {.Public_Main = Me})
         End Select
         Return Nothing
     End Function

@@ -36,6 +36,7 @@ Public Module Program
 
         ' P8 vitals and nursing flowsheets
         Screens("frmIOSheet") = Function() MainWindow.OpenP8("frmIOSheet")
+        Screens("TprVitalsForm") = Function() MainWindow.OpenP8("TprVitalsForm")
 
         ' P9 treatment, medication and meals
         Screens("frmTreatment") = Function() MainWindow.OpenP9("frmTreatment")

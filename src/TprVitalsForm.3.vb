@@ -165,7 +165,7 @@ Partial Public Class TprVitalsForm
             ntprReadFormSpread.lintubation2 = ""
             ntprReadFormSpread.lintubation3 = ""
             ntprReadFormSpread.lintubation4 = ""
-            ntprReadFormSpread.cintubation1 = .Cells(45, nCol).Value
+            ntprReadFormSpread.cintubation1 = .Cells(46, nCol).Value
             ntprReadFormSpread.cintubation2 = ""
             ntprReadFormSpread.cintubation3 = ""
             ntprReadFormSpread.cintubation4 = ""

@@ -445,7 +445,7 @@ ON DUPLICATE KEY UPDATE
     .Cells(43, col).Value,
     .Cells(44, col).Value,
     .Cells(45, col).Value,
-    .Cells(45, col).Value,
+    .Cells(46, col).Value,
     .Cells(47, col).Value,
     .Cells(48, col).Value,
     .Cells(49, col).Value,
@@ -511,13 +511,13 @@ ON DUPLICATE KEY UPDATE
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         ' The sheet is reloaded after the transaction call so that day Tags and values reflect the
         ' database.
-        Transaction(DbConnection, AddressOf mSave)
+        Transaction(DbConnection, AddressOf NTPRYmdSave)
         mSearch()
     End Sub
 
     Private Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btnDelete.Click
         ' The sheet is reloaded after the transaction call, as with save.
-        Transaction(DbConnection, AddressOf mDelete)
+        Transaction(DbConnection, AddressOf RecordDeleteByDay)
         mSearch()
     End Sub
 

@@ -11,6 +11,10 @@ Namespace cspModComSpread
         Public Function CellX(sheet As SheetView, row As Integer, label As String) As Cell
             Return sheet.Cells(row, sheet.Columns(label).Index)
         End Function
+        ''' <summary>The cell at a row and column index.</summary>
+        Public Function CellX(sheet As SheetView, row As Integer, column As Integer) As Cell
+            Return sheet.Cells(row, column)
+        End Function
         ''' <summary>The cells from a row in one labelled column to a row in another.</summary>
         Public Function CellX(sheet As SheetView, row As Integer, label As String, row2 As Integer, label2 As String) As Cell
             Return sheet.Cells(row, sheet.Columns(label).Index, row2, sheet.Columns(label2).Index)

@@ -14,10 +14,17 @@ Namespace cspModCommon
         Private Function Open(conn As MySqlConnection, db As String) As MySqlConnection
             Dim c As New MySqlConnection(conn.ConnectionString)
             c.Open()
-            ' The files name the shared database (WSREC.DBDir) by its site name cs2002.
-            If db = "cs2002" Then db = WSREC.DBDir
+            db = SiteDb(db)
             If db <> "" Then c.ChangeDatabase(db)
             Return c
+        End Function
+
+        ''' <summary>The files name the shared database (WSREC.DBDir) by its site name cs2002, and its log database
+        ''' (WSREC.DBDir &amp; "log") cs2002log.</summary>
+        Private Function SiteDb(db As String) As String
+            If db = "cs2002" Then Return WSREC.DBDir
+            If db = "cs2002log" Then Return WSREC.DBDir & "log"
+            Return db
         End Function
 
         Public Function My_SELECT(conn As MySqlConnection, sql As String, Optional db As String = "") As DataTable
@@ -97,6 +104,7 @@ Namespace cspModCommon
         End Function
 
         Public Function TableExist(conn As MySqlConnection, template As String, db As String, table As String, Optional create As Boolean = False) As Boolean
+            db = SiteDb(db)
             Using c = Open(conn, ""), cmd As New MySqlCommand("SELECT COUNT(*) FROM information_schema.TABLES WHERE TABLE_SCHEMA = @db AND TABLE_NAME = @tb", c)
                 cmd.Parameters.AddWithValue("@db", db)
                 cmd.Parameters.AddWithValue("@tb", table)
@@ -109,6 +117,7 @@ Namespace cspModCommon
         ''' <summary>Creates table in db when missing, shaped like the template table (the table's own name when the template is empty)
         ''' found in db or in the shared database.</summary>
         Public Sub TableCreate(conn As MySqlConnection, template As String, db As String, table As String)
+            db = SiteDb(db)
             If template = "" Then template = table
             If TableExist(conn, "", db, table) Then TableManagement.Instance.Add(db, table) : Return
             Dim src As String = Nothing
