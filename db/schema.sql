@@ -1,6 +1,6 @@
 -- The MariaDB tables (and only the columns) that the built jobs read and write, in the plainest form.
 -- Loaded into the shared database (WSREC.DBDir) and the site database (WSREC.JinryoDir & "01").
--- Each part keeps its own block below. A table that another block may also declare is written as
+-- Each part keeps its own block below. Every table a block touches is written as
 --   CREATE TABLE IF NOT EXISTS t (first_column ...);
 --   ALTER TABLE t ADD COLUMN IF NOT EXISTS c ..., ADD COLUMN IF NOT EXISTS d ...;
 -- so that blocks add up and the file can be loaded again over an existing database.
@@ -66,6 +66,32 @@ CREATE TABLE IF NOT EXISTS chunalist (
   cl_jinchal VARCHAR(10), cl_ymd VARCHAR(8), cl_status VARCHAR(1), cl_dc VARCHAR(1) DEFAULT '0', cl_dcuser VARCHAR(20),
   cl_dcdate VARCHAR(14)
 );
+-- cspModCommon stand-in data classes: patients (wj), herbal prescriptions (hcheopdata, hcheopdatalist), basic exams
+-- (kc), herb ingredients (yakga), acting and pickup marks on the order tables (jy + yyyyMM, jr + yyyyMM from jy, jr)
+ALTER TABLE wj ADD COLUMN IF NOT EXISTS wj_post VARCHAR(10) DEFAULT '', ADD COLUMN IF NOT EXISTS wj_bunji VARCHAR(200) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS wj_chamgo TEXT, ADD COLUMN IF NOT EXISTS wj_etc8 VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS wj_etc24 VARCHAR(20) DEFAULT '';
+CREATE TABLE IF NOT EXISTS hcheopdata (cd_auto INT AUTO_INCREMENT PRIMARY KEY);
+ALTER TABLE hcheopdata ADD COLUMN IF NOT EXISTS cd_index INT DEFAULT 0, ADD COLUMN IF NOT EXISTS cd_chcode VARCHAR(20) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS cd_myung VARCHAR(200) DEFAULT '', ADD COLUMN IF NOT EXISTS cd_user VARCHAR(20) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS cd_jrauto DOUBLE DEFAULT 0, ADD COLUMN IF NOT EXISTS cd_jyauto DOUBLE DEFAULT 0, ADD COLUMN IF NOT EXISTS cd_saup VARCHAR(4) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS cd_chart VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS cd_ymd VARCHAR(8) DEFAULT '', ADD COLUMN IF NOT EXISTS cd_status VARCHAR(4) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS cd_acceptno VARCHAR(40) DEFAULT '', ADD COLUMN IF NOT EXISTS cd_dc VARCHAR(1) DEFAULT '', ADD COLUMN IF NOT EXISTS cd_dcuser VARCHAR(20) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS cd_dcdate VARCHAR(14) DEFAULT '', ADD COLUMN IF NOT EXISTS cd_yscode VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS cd_syscode VARCHAR(20) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS cd_byscode VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS cd_tyscode VARCHAR(20) DEFAULT '';
+CREATE TABLE IF NOT EXISTS hcheopdatalist (cdl_cdauto DOUBLE DEFAULT 0);
+ALTER TABLE hcheopdatalist ADD COLUMN IF NOT EXISTS cdl_dup INT DEFAULT 0, ADD COLUMN IF NOT EXISTS cdl_code VARCHAR(20) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS cdl_yakje VARCHAR(200) DEFAULT '', ADD COLUMN IF NOT EXISTS cdl_danwi VARCHAR(10) DEFAULT '', ADD COLUMN IF NOT EXISTS cdl_volumn DOUBLE DEFAULT 0;
+CREATE TABLE IF NOT EXISTS kc (kc_auto INT AUTO_INCREMENT PRIMARY KEY);
+ALTER TABLE kc ADD COLUMN IF NOT EXISTS kc_chart VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS kc_yuhyung VARCHAR(4) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS kc_ymd VARCHAR(8) DEFAULT '', ADD COLUMN IF NOT EXISTS kc_kctime VARCHAR(6) DEFAULT '', ADD COLUMN IF NOT EXISTS kc_username VARCHAR(20) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS kc_kc1 VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS kc_kc2 VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS kc_kc3 VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS kc_kc4 VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS kc_kc5 VARCHAR(20) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS kc_kc6 VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS kc_kc7 VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS kc_kc8 VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS kc_kc9 VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS kc_kc10 VARCHAR(20) DEFAULT '';
+CREATE TABLE IF NOT EXISTS yakga (ya_code VARCHAR(20));
+ALTER TABLE yakga ADD COLUMN IF NOT EXISTS ya_ymd VARCHAR(8) DEFAULT '', ADD COLUMN IF NOT EXISTS ya_sungbun VARCHAR(20) DEFAULT '';
+CREATE TABLE IF NOT EXISTS jy (jy_auto INT AUTO_INCREMENT PRIMARY KEY);
+ALTER TABLE jy ADD COLUMN IF NOT EXISTS jy_puuser VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS jy_pudate VARCHAR(14) DEFAULT '';
+ALTER TABLE jr ADD COLUMN IF NOT EXISTS jr_etc3 VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS jr_etc4 VARCHAR(20) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS jr_etc29 VARCHAR(20) DEFAULT '';
 
 -- P1 prescription entry ----------------------------------------------------------------------------------------
 
@@ -84,6 +110,19 @@ CREATE TABLE IF NOT EXISTS br (br_code VARCHAR(20));
 ALTER TABLE br ADD COLUMN IF NOT EXISTS br_myung VARCHAR(200);
 
 -- P3 patient list and visit calendar ---------------------------------------------------------------------------
+-- diagnoses of the claim statement (js + yyyyMM in the site database, made from js) with their special codes (br 06 + code)
+CREATE TABLE IF NOT EXISTS js (js_auto INT AUTO_INCREMENT PRIMARY KEY);
+ALTER TABLE js ADD COLUMN IF NOT EXISTS js_jrauto VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS js_ymd VARCHAR(8) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS js_chart VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS js_weibgu VARCHAR(1) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS js_yuhyung VARCHAR(2) DEFAULT '', ADD COLUMN IF NOT EXISTS js_jinchal VARCHAR(10) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS js_skcode VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS js_symd VARCHAR(8) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS js_result VARCHAR(1) DEFAULT '', ADD COLUMN IF NOT EXISTS js_sanghae VARCHAR(1) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS js_specialcode VARCHAR(10) DEFAULT '';
+CREATE TABLE IF NOT EXISTS br (br_code VARCHAR(20));
+ALTER TABLE br ADD COLUMN IF NOT EXISTS br_myung VARCHAR(200) DEFAULT '';
+CREATE TABLE IF NOT EXISTS bsh (bsh_bscode VARCHAR(100) DEFAULT '');
+ALTER TABLE bsh ADD COLUMN IF NOT EXISTS bsh_chart VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS bsh_ibymd VARCHAR(20) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS bsh_ymd VARCHAR(20) DEFAULT '';
 
 -- P4 herbal decoction and auto-insurance herbal ----------------------------------------------------------------
 
