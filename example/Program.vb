@@ -38,6 +38,7 @@ Public Module Program
         ' P8 vitals and nursing flowsheets
         Screens("frmIOSheet") = Function() MainWindow.OpenP8("frmIOSheet")
         Screens("TprVitalsForm") = Function() MainWindow.OpenP8("TprVitalsForm")
+        Screens("frmInsulin") = Function() New ComPublic.frmInsulin With {.Public_Main = MainWindow}
 
         ' P9 treatment, medication and meals
         Screens("frmTreatment") = Function() MainWindow.OpenP9("frmTreatment")
