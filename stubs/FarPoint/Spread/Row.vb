@@ -10,7 +10,18 @@ Namespace FarPoint.Win.Spread
         Friend Data As Dictionary(Of Integer, CellData)
         Friend HeaderData As Dictionary(Of Integer, CellData)
 
-        Public Property Visible As Boolean = True
+        Friend _range As List(Of Row)
+        Private _visible As Boolean = True
+        ''' <summary>Whether the row (or each row of a range from Rows(i, j)) is shown.</summary>
+        Public Property Visible As Boolean
+            Get
+                Return _visible
+            End Get
+            Set(value As Boolean)
+                _visible = value
+                If _range IsNot Nothing Then _range.ForEach(Sub(r) r.Visible = value)
+            End Set
+        End Property
         Public Property Resizable As Boolean = True
         Public Property Tag As Object
 
@@ -49,6 +60,12 @@ Namespace FarPoint.Win.Spread
             If Grid Is Nothing OrElse _index < 0 Then Return Height
             Return Grid.PreferredRowHeight(_index)
         End Function
+
+        ''' <summary>Removes the row from its sheet (the rows below move up).</summary>
+        Public Sub Remove()
+            If Grid Is Nothing OrElse _index < 0 Then Return
+            If Grid.Sheet IsNot Nothing AndAlso Grid Is Grid.Sheet.Data Then Grid.Sheet.RemoveRows(_index, 1) Else Grid.RemoveRows(_index, 1)
+        End Sub
 
         Friend Function CloneRow() As Row
             Dim r = DirectCast(MemberwiseClone(), Row)
