@@ -13,6 +13,12 @@ Partial Public Class MainForm
                 Return f
             Case "TprVitalsForm"
                 Return Program.Docked(New ComPublic.TprVitalsForm With {.Public_Main = Me})
+            Case "frmInsulinData"
+                Dim ins As New ComPublic.frmInsulinData
+                ins.FirstSetting(mUsrR, Gan.Saup, Gan.Chart, Gan.Ymd, Gan.Suname, Gan.Yuhyung, Gan.Jinchal, Gan.Ibymd, Gan.bsCode, Gan.Nai, Gan.Sex, CInt(Val(EMRSIGN)), EMRSignAuto, EMRSignFile)
+                Dim f = Program.Docked(ins)
+                AddHandler f.Shown, Sub() ins.ListLoad()
+                Return f
         End Select
         Return Nothing
     End Function

@@ -57,6 +57,7 @@ Public Module Program
         Screens("frmIOSheet") = Function() MainWindow.OpenP8("frmIOSheet")
         Screens("TprVitalsForm") = Function() MainWindow.OpenP8("TprVitalsForm")
         Screens("frmInsulin") = Function() New ComPublic.frmInsulin With {.Public_Main = MainWindow}
+        Screens("frmInsulinData") = Function() MainWindow.OpenP8("frmInsulinData")
 
         ' P9 treatment, medication and meals
         Screens("frmTreatment") = Function() MainWindow.OpenP9("frmTreatment")

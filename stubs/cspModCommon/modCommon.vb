@@ -86,16 +86,6 @@ Namespace cspModCommon
             End Try
         End Function
 
-        ''' <summary>The typed form: the work's own result, or the type's default when it fails.</summary>
-        Public Function Transaction(Of T)(conn As MySqlConnection, work As Func(Of T)) As T
-            Dim result As T = Nothing
-            Transaction(conn, Function()
-                                  result = work()
-                                  Return True
-                              End Function)
-            Return result
-        End Function
-
         Public Function Transaction(conn As MySqlConnection, work As Action) As Boolean
             Return Transaction(conn, Function()
                                          work()
