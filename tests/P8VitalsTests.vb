@@ -3,6 +3,17 @@ Imports cspModCommon
 Imports FarPoint.Win.Spread
 
 Public Class P8VitalsTests
+    Implements IDisposable
+    ''' <summary>The screens a test opened, released after it.</summary>
+    Private Shared ReadOnly Opened As New List(Of Control)
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each c In Opened
+            c.Dispose()
+        Next
+        Opened.Clear()
+    End Sub
+
     Private Shared ReadOnly Nurse As New cspVarSetup.clsVarSetup.userRecord With {.ID = "n8", .Name = "간호사", .aInsert = "1", .aUpdate = "1", .aDelete = "1"}
 
     Private Shared Function Grid(c As Control, name As String) As SheetView
@@ -15,6 +26,7 @@ Public Class P8VitalsTests
         Dim io As New ComPublic.frmIOSheet
         io.Environment_Setting(Nurse, "01", ymd, chart, "이환자", "11", "01", "20261201", "W1", "40", "F", "병동기록지")
         io.mSearch()
+        Opened.Add(io)
         Return io
     End Function
 
@@ -77,6 +89,7 @@ Public Class P8VitalsTests
             .Yuhyung = "11", .Jinchal = "01", .bsCode = "W1"}}
         Dim t As New ComPublic.TprVitalsForm With {.Public_Main = host}
         t.Environment_Setting()
+        Opened.Add(t)
         Return t
     End Function
 
@@ -84,6 +97,7 @@ Public Class P8VitalsTests
     Public Sub TprSheet_SavesTodaysColumnAndUpdatesTheDayBefore_WithALogOfEach_AndShowsThemAgain()
         Db.Exec("DELETE FROM nstpr WHERE ntpr_chart = 'P8T001'; INSERT INTO nstpr (ntpr_chart, ntpr_ymd, ntpr_ibymd, ntpr_bphigh1) VALUES ('P8T001', '20261213', '20261201', '130')")
         Dim t = Tpr("P8T001")
+        If TableExist(DbConnection, "", WSREC.DBDir & "log", "nstprlog") Then My_EXECUTE(DbConnection, "DELETE FROM nstprlog WHERE ntpr_chart = 'P8T001'", WSREC.DBDir & "log")
         Dim s = Grid(t, "VitalSpread")
         Assert.Equal("2026-12-13", s.Cells(0, 0).Value & "")
         Assert.Equal("130", s.Cells(2, 0).Value & "")

@@ -6,6 +6,11 @@ Namespace DevComponents.DotNetBar
         Private WithEvents box As New ToolStripComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
         Private mFontCombo As Boolean
 
+        ''' <summary>The box is released with its bar; left to the finalizer, Mono's host would lay out a bar already gone.</summary>
+        Public Sub New()
+            GC.SuppressFinalize(box)
+        End Sub
+
         Public Event SelectedIndexChanged As EventHandler
 
         Public ReadOnly Property Items As ComboBox.ObjectCollection
