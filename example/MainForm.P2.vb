@@ -1,9 +1,11 @@
 Imports cspModCommon
 
 ''' <summary>What the diagnosis and claim-note screens read from the host: the admission of the chart on the day (IT,
-''' filled by LoadWardPatient) and the note window that the host keeps open beside the prescription (frmChamgo).</summary>
+''' filled by LoadWardPatient), the note window that the host keeps open beside the prescription (frmChamgo) and the
+''' diagnoses of the visit that the diagnosis panel (frmSkcodes) last read (JS).</summary>
 Partial Public Class MainForm
     Public frmChamgo As ComPublic.frmConsultation
+    Public JS() As cspCalculateStructure.clsCalculateStructure.jsRecord
 
     ''' <summary>Opens a screen of the diagnosis and claim-note part the way the host does.</summary>
     Public Function OpenP2(name As String) As Form
@@ -14,6 +16,18 @@ Partial Public Class MainForm
                     .DBNAME = WSREC.JinryoDir, .JRTABLE = JRTABLE, .JCTABLE = "jc", .JITEM = "jc"}
                 frmChamgo.Environment_Setting()
                 Return frmChamgo
+            Case "frmSkCodes", "frmKichoGumsa"
+                ' The diagnosis panel of the 진료실 program, kept as Public_Main.frmSkcodes and loaded with the visit's diagnoses.
+                PGNAME = "진료실"
+                Dim sk As New ComPublic.frmSkCodes With {.Public_Main = Me, .DBNAME = WSREC.JinryoDir, .JRTABLE = JRTABLE, .JSTABLE = "js"}
+                frmSkcodes = sk
+                Dim f = Docked(sk, "상병")
+                AddHandler f.Shown, Sub()
+                                        sk.mSearch(JR.Ymd)
+                                        sk.KcRead()
+                                        If name = "frmKichoGumsa" Then Call New ComPublic.frmKichoGumsa(JR, mUsrR, AddressOf sk.KcRead).Show()
+                                    End Sub
+                Return f
         End Select
         Return Nothing
     End Function

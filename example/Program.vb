@@ -22,6 +22,8 @@ Public Module Program
 
         ' P2 diagnoses and claim notes
         Screens("frmConsultation") = Function() MainWindow.OpenP2("frmConsultation")
+        Screens("frmSkCodes") = Function() MainWindow.OpenP2("frmSkCodes")
+        Screens("frmKichoGumsa") = Function() MainWindow.OpenP2("frmKichoGumsa")
 
         ' P3 patient list and visit calendar
         Screens("frmSpecialCodeList") = Function() New ComPublic.frmSpecialCodeList

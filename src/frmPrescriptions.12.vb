@@ -666,8 +666,8 @@ Partial Public Class frmPrescriptions
                     Case System.Windows.Forms.Keys.F5
                         ' F5 moves focus only when frmSkCodes exists and its first sheet is
                         ' active.
-                        If Not Me.frmSkCodes Is Nothing AndAlso Me.frmSkCodes.sprCBSk.ActiveSheetIndex = 0 Then
-                            Me.frmSkCodes.sprCBSk.Focus()
+                        If Not Me.frmSkCodes Is Nothing AndAlso Me.frmSkCodes.SkSpread.ActiveSheetIndex = 0 Then
+                            Me.frmSkCodes.SkSpread.Focus()
                             Me.frmSkCodes.LastFocus()
                         End If
 

@@ -107,7 +107,7 @@ Partial Public Class frmPrescriptions
         Dim 체크 As Boolean = False '원외 처방 중복 체크 2018.09.26
         For Each ddRow In dd레코드
             If ddRow.Gubun = "C" Then
-                frmSkCodes.CBSK(ddRow.Code, frmSkCodes.sprCBSk.Sheets(0).GetLastNonEmptyRow(FarPoint.Win.Spread.NonEmptyItemFlag.Data) + 1, False, False, True, Nothing, Nothing, ddRow.Chamgo)
+                frmSkCodes.LookupSkCode(ddRow.Code, frmSkCodes.SkSpread.Sheets(0).GetLastNonEmptyRow(FarPoint.Win.Spread.NonEmptyItemFlag.Data) + 1, False, False, True, Nothing, Nothing, ddRow.Chamgo)
             ElseIf ddRow.Gubun = "D" AndAlso Ch6체크 Then   '2022.10.23 - 사용
                 SetTextOnJungsangTextBox(ddRow.Myung)   '2022.10.23 - 사용
             Else

@@ -9,6 +9,9 @@ Namespace cspModCommon
         Public etc9 As String = ""
         Public saup As String = ""
         Public jinchal As String = ""
+        Public kind As String = ""
+        Public meonheo As String = ""
+        Public kwamok As String = ""
         ''' <summary>The doctor's name (the same as myung).</summary>
         Public ReadOnly Property name As String
             Get

@@ -12,6 +12,9 @@ Namespace cspModCommon
                 Me.DropDownWidth = dropDownWidth
                 Me.DropDownHeight = dropDownHeight
             End Sub
+            Public Sub New(dropDownWidth As Integer, dropDownHeight As Integer)
+                Me.New(dropDownWidth, dropDownHeight, 0, 0)
+            End Sub
             ''' <summary>The combo that edits the cell of a ComboCloseUp (Nothing for another editor).</summary>
             Public Shared Function GetGcComboBoxEditingControl(e As EditorNotifyEventArgs) As GrapeCity.Win.Spread.InputMan.CellType.GcComboBoxEditingControl
                 Return TryCast(e.EditingControl, GrapeCity.Win.Spread.InputMan.CellType.GcComboBoxEditingControl)
@@ -25,6 +28,14 @@ Namespace cspModCommon
             End Sub
             Public Sub ItemsAdd(values As Object())
                 _rows.Add(values)
+            End Sub
+            ''' <summary>As ItemsAdd; the item's tag and image are not shown.</summary>
+            Public Sub ItemsAdd(values As Object(), tag As Object, image As Object)
+                ItemsAdd(values)
+            End Sub
+            ''' <summary>Adds a one-text row.</summary>
+            Public Sub ListAdd(text As String)
+                _rows.Add(New Object() {text})
             End Sub
             ''' <summary>The cell type to give a cell; its items are the rows.</summary>
             Public ReadOnly Property gcComboCellType As CellType.ComboBoxCellType

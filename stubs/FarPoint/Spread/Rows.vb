@@ -30,10 +30,13 @@ Namespace FarPoint.Win.Spread
             End Get
         End Property
 
-        Public ReadOnly Property Count As Integer
+        Public Property Count As Integer
             Get
                 Return _g.RowCount
             End Get
+            Set(value As Integer)
+                _g.SetRowCount(value)
+            End Set
         End Property
 
         Public ReadOnly Property [Default] As Row

@@ -29,6 +29,7 @@ Namespace cspCalculateStructure
             Public Ymd As String
             Public Rein As String
             Public Skip As String
+            Public Dup As Integer
         End Structure
     End Class
 End Namespace
