@@ -1,0 +1,148 @@
+Imports Xunit
+Imports cspModCommon
+Imports cspCalculateStructure.clsCalculateStructure
+Imports FarPoint.Win.Spread
+
+Public Class P2SkCodesTests
+    ''' <summary>The prescription screen beside the panel: the panel hands it the visit after a row changes.</summary>
+    Public Class Prescription
+        Public Left As Integer
+        Public Sub LeaveRow(jr As jrRecord)
+            Left += 1
+        End Sub
+    End Class
+
+    ''' <summary>What the diagnosis panel reads from the host's main window.</summary>
+    Public Class Host
+        Public JR As jrRecord
+        Public IT As New ittRecord
+        Public WJ As New wjtRecord
+        Public JS() As jsRecord
+        Public mUsrR As New cspVarSetup.clsVarSetup.userRecord With {.ID = "u1", .aSelect = "1", .aDelete = "1", .aUpdate = "1"}
+        Public Name As String = "MainForm"
+        Public PGNAME As String = "진료실"
+        Public Hanbang As Boolean
+        Public JINSU As Boolean
+        Public txt_chart As New TextBox
+        Public frmPrescription As New Prescription
+        Public frmSkcodes As ComPublic.frmSkCodes
+        Public ReadOnly Property Schedule As Date
+            Get
+                Return Date.ParseExact(JR.Ymd, "yyyyMMdd", Nothing)
+            End Get
+        End Property
+    End Class
+
+    ''' <summary>The panel as the host makes it, for an outpatient visit of the chart on 2026-12-01 (doctor P2D, names
+    ''' of J20.9 and K29.7 in sk).</summary>
+    Private Shared Function Open(chart As String, Optional fresh As Boolean = True) As ComPublic.frmSkCodes
+        Db.Connect()
+        Dim site = $"`{WSREC.JinryoDir}01`"
+        If fresh Then
+            Exec($"DELETE FROM sk WHERE sk_code IN ('J209', 'K297'); INSERT INTO sk (sk_code, sk_ymd, sk_kormyung, sk_engmyung) VALUES " &
+                 "('J209', '20200101', '급성 기관지염', 'Acute bronchitis'), ('K297', '20200101', '상세불명의 위염', 'Gastritis');" &
+                 "DELETE FROM doctor WHERE doctor_code = 'P2D'; INSERT INTO doctor (doctor_code, doctor_myung, doctor_ymd, doctor_jungji, doctor_kind, doctor_meonheo, doctor_kwamok) " &
+                 "VALUES ('P2D', '김의사', '20200101', '', '1', '12345', '03');" &
+                 $"CREATE TABLE IF NOT EXISTS {site}.jr202612 LIKE {site}.jr; DELETE FROM {site}.jr202612 WHERE jr_chart = '{chart}';" &
+                 $"INSERT INTO {site}.jr202612 (jr_saup, jr_chart, jr_ymd, jr_dd, jr_weibgu, jr_yuhyung, jr_jinchal, jr_dc) VALUES ('01', '{chart}', '20261201', '01', '2', '04', 'P2D', '0');" &
+                 $"CREATE TABLE IF NOT EXISTS {site}.js202612 LIKE {site}.js; DELETE FROM {site}.js202612 WHERE js_chart = '{chart}'")
+        End If
+        Dim host As New Host With {.JR = New jrRecord With {.Saup = "01", .Weibgu = "2", .Chart = chart, .Yuhyung = "04", .Jinchal = "P2D", .Ymd = "20261201", .Jr12 = "1"}}
+        host.txt_chart.Text = chart
+        Dim sk As New ComPublic.frmSkCodes With {.Public_Main = host, .DBNAME = WSREC.JinryoDir, .JRTABLE = "jr", .JSTABLE = "js", .SKTABLE = "sk"}
+        host.frmSkcodes = sk
+        Return sk
+    End Function
+
+    Private Shared Function Row(sk As ComPublic.frmSkCodes, r As Integer, ParamArray tags As String()) As String
+        Dim s = sk.SkSpread.Sheets(0)
+        Return String.Join("|", tags.Select(Function(t) Trim(s.Cells(r, s.Columns(t).Index).Text & "")))
+    End Function
+
+    Private Shared Sub Click(sk As ComPublic.frmSkCodes, item As String)
+        CType(GetType(ComPublic.frmSkCodes).GetProperty(item, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(sk), ToolStripItem).PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub ACodeIsPutOnTheRowWithItsNameDateDepartmentAndLicence_AndNotTwiceWithTheDuplicateCheck()
+        Dim sk = Open("P2S0001")
+        sk.LookupSkCode("j20.9", 0, False)
+        Dim again As String = "J209"
+        sk.LookupSkCode(again, 1, False, DupChk:=True)
+        Assert.Equal("J20.9|급성 기관지염|Acute bronchitis|2026-12-01|03|1|P2D|12345", Row(sk, 0, "코드", "명칭", "명칭2", "개시일자", "과", "결", "진", "면허번호"))
+        Assert.Equal("", again)
+        Assert.Equal(0, sk.SkSpread.Sheets(0).GetLastNonEmptyRow(NonEmptyItemFlag.Data))
+    End Sub
+
+    <Fact>
+    Public Sub ARowMovesUpAndTheChosenRowIsDeleted()
+        Dim sk = Open("P2S0002")
+        sk.LookupSkCode("J209", 0, False)
+        sk.LookupSkCode("K297", 1, False)
+        Assert.True(sk.MoveSk("K29.7", 0))
+        Assert.Equal({"K29.7", "J20.9"}, {Row(sk, 0, "코드"), Row(sk, 1, "코드")})
+        sk.SkSpread.Sheets(0).SetActiveCell(0, 0)
+        Click(sk, "줄지우기")
+        Assert.Equal("J20.9", Row(sk, 0, "코드"))
+        Assert.Equal(0, sk.SkSpread.Sheets(0).GetLastNonEmptyRow(NonEmptyItemFlag.Data))
+    End Sub
+
+    <Fact>
+    Public Sub DiagnosesWithTheirFlagsAreSavedToTheMonthTableAndReadAgain()
+        Dim sk = Open("P2S0003")
+        sk.LookupSkCode("J209", 0, False)
+        sk.LookupSkCode("K297", 1, False)
+        With sk.SkSpread.Sheets(0)
+            .Cells(1, .Columns("상").Index).Value = "1"
+            .Cells(1, .Columns("특정기호").Index).Value = "V193"
+            .Cells(0, .Columns("주").Index).Value = "1 주상병"
+            .SetActiveCell(1, 0)
+        End With
+        Click(sk, "재입원등록")
+        Dim host As Host = sk.Public_Main
+        sk.JsSave(host.JR, host.IT, host.WJ, host.JS)
+
+        Dim again = Open("P2S0003", fresh:=False)
+        again.mSearch("20261201")
+        Assert.Equal({"J20.9|급성 기관지염|||1 주상병|", "K29.7|상세불명의 위염|1|V193||1"},
+                     {Row(again, 0, "코드", "명칭", "상", "특정기호", "주", "재입원"), Row(again, 1, "코드", "명칭", "상", "특정기호", "주", "재입원")})
+        Assert.Equal(2, UBound(CType(again.Public_Main, Host).JS))
+    End Sub
+
+    <Theory>
+    <InlineData("", 0)>
+    <InlineData("Y", 1)>
+    Public Sub TheSameCodeTwiceOnOneDayKeepsOneRowUnlessTheSiteAllowsRepeats(setup72 As String, lastRow As Integer)
+        Dim sk = Open("P2S0004")
+        Dim before = WSREC.Setup72
+        WSREC.Setup72 = setup72
+        Try
+            sk.LookupSkCode("J209", 0, False)
+            sk.LookupSkCode("J209", 1, False)
+            sk.RemoveDuplicatedCodes()
+            Assert.Equal(lastRow, sk.SkSpread.Sheets(0).GetLastNonEmptyRow(NonEmptyItemFlag.Data))
+        Finally
+            WSREC.Setup72 = before
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub BasicExamsAddedInTheGridAreSavedOnClosing()
+        Db.Connect()
+        Exec("DELETE FROM kc WHERE kc_chart = 'P2S0005'")
+        Dim jr As New jrRecord With {.Chart = "P2S0005", .Yuhyung = "04", .Ymd = Now.ToString("yyyyMMdd")}
+        Dim closed As Boolean
+        Dim f As New ComPublic.frmKichoGumsa(jr, New cspVarSetup.clsVarSetup.userRecord With {.ID = "u1", .aSelect = "1"}, Sub() closed = True)
+        f.Show()
+        Dim s = CType(f.Controls.Find("sprKC", True)(0), FpSpread).Sheets(0)
+        s.RowCount = 1
+        s.Cells(0, 0).Value = Now.ToString("yyyy-MM-dd")
+        s.Cells(0, 1).Value = "09:30"
+        s.Cells(0, 2).Value = "130"
+        s.Cells(0, 3).Value = "85"
+        f.Close()
+        Dim saved = KcData.GetDisplayList("P2S0005")
+        Assert.True(closed)
+        Assert.Equal("0930|130|85|u1", $"{saved.Single().kctime}|{saved(0).kc1}|{saved(0).kc2}|{saved(0).username}")
+    End Sub
+End Class
