@@ -27,6 +27,7 @@ Public Module Program
 
         ' P3 patient list and visit calendar
         Screens("frmSpecialCodeList") = Function() New ComPublic.frmSpecialCodeList
+        Screens("JdIbForm") = Function() Docked(MainWindow.PatientList())
 
         ' P4 herbal decoction and auto-insurance herbal
         Screens("frmCheopData") = Function() New ComPublic.frmCheopData(MainWindow.mUsrR, MainWindow.JR, MainWindow.WJ, New cspCalculateStructure.clsCalculateStructure.ittRecord, New List(Of cspCalculateStructure.clsCalculateStructure.hCheopDataRecord), New cspCalculateStructure.clsCalculateStructure.jsRecord() {})
@@ -37,10 +38,12 @@ Public Module Program
         Screens("frmHerbsCarReasons") = Function() (Function(f As ComPublic.frmHerbsCarReasons) If(f.firstSetting(), f, f))(New ComPublic.frmHerbsCarReasons)
 
         ' P5 code search and pickers
-        Screens("frmYscode") = Function() New ComPublic.frmYscode With {.Public_Main = MainWindow}
-        Screens("frmYscodes") = Function() New ComPublic.frmYscodes With {.Public_Main = MainWindow}
+        Screens("frmYscode") = Function() MainWindow.YsBrowser(New ComPublic.frmYscode)
+        Screens("frmYscodes") = Function() MainWindow.YsBrowser(New ComPublic.frmYscodes)
         Screens("UserSkCodeSearch") = Function() Docked(MainWindow.SkCodeSearch())
         Screens("frmCodeSearch") = Function() MainWindow.CodeSearch("2")
+        Screens("frmSymptom") = Function() MainWindow.Symptom()
+        Screens("frmNurseCode") = Function() MainWindow.NurseCode()
 
         ' P6 doctor notes and charts
         Screens("frmTsProg") = Function() MainWindow.OpenP6("frmTsProg")
@@ -65,6 +68,8 @@ Public Module Program
         Screens("frmFoodChange") = Function() MainWindow.OpenP9("frmFoodChange")
 
         ' P10 support-department results and radiology reading
+        Screens("frmReadingList") = Function() New ComPublic.frmReadingList With {.Public_Main = MainWindow, .mUsrR = MainWindow.mUsrR}
+        Screens("frmShowHbA1c") = Function() MainWindow.HbA1cWindow()
 
         ' P11 duty log and other tools
         Screens("frm당직일지") = Function() MainWindow.OpenP11("frm당직일지")
@@ -82,6 +87,11 @@ Public Module Program
         Screens("frmSangGupByungsil") = Function() MainWindow.OpenP11("frmSangGupByungsil")
 
         ' P12 order side panels and dialogs
+        Screens("frmsprSunap") = Function() MainWindow.OpenP12("frmsprSunap")
+        Screens("frmYongbupChamgo") = Function() MainWindow.OpenP12("frmYongbupChamgo")
+        Screens("frmJyUpdateChk") = Function() MainWindow.OpenP12("frmJyUpdateChk")
+        Screens("frmDuplicationChk") = Function() MainWindow.OpenP12("frmDuplicationChk")
+        Screens("frmCuppingCodeSave") = Function() MainWindow.OpenP12("frmCuppingCodeSave")
 
         ' clsComPublic calls
 

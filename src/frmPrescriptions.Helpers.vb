@@ -6,14 +6,12 @@ Imports cspModCommon.modCommon
 
 ''' <summary>Column lookup by header tag (e.g. "코드" gives that column's index).</summary>
 Public Delegate Function TagStrFunc(Of T, TResult)(tag As T) As TResult
-Public Delegate Function ColumnIndexLookup(Of T, TResult)(tag As T) As TResult
 ''' <summary>Opens a section of the loaded order list: section key and header name.</summary>
 Public Delegate Sub KeyHeaderAction(Of T1, T2)(key As T1, header As T2)
 ''' <summary>Work done on one row of a sheet.</summary>
 Public Delegate Sub TRowAction(Of T)(row As T)
 Public Delegate Sub RowUpdateAction(Of T)(row As T)
 Public Delegate Sub HCodeAction(Of T)(hCode As T)
-Public Delegate Sub RowAction()
 ''' <summary>A lookup on a table of a database by its auto number.</summary>
 Public Delegate Function DatabaseTableAutoFunc(Of T1, T2, T3, TResult)(database As T1, table As T2, auto As T3) As TResult
 

@@ -1,8 +1,13 @@
-' Stand-in for the maker's cspModCommon.CsText: the texts of the codes a diagnosis row and a registration carry, read
-' from the settings (baselist): 상해외인 (bl_code code, bl_myung name, bl_etc1 the types it is for, blank for all)
+' Stand-in for the maker's cspModCommon.CsText: display texts of codes: admission types (code group 입원유형) and the
+' codes a diagnosis row and a registration carry, read from the settings (baselist): 상해외인 (bl_code code, bl_myung name, bl_etc1 the types it is for, blank for all)
 ' and 산정특례구분 (the kinds of registration).
 Namespace cspModCommon
-    Partial Public Class CsText
+    Public Class CsText
+        ''' <summary>The name of an admission type code (code group 입원유형).</summary>
+        Public Shared Function GetIbYuhyungText(code As String) As String
+            If Trim(code) = "" Then Return ""
+            Return modCommon.CodeMyungSeek("입원유형", code, False, "", False)
+        End Function
         Private Shared Function Rows(group As String) As DataTable
             Using c As New MySql.Data.MySqlClient.MySqlConnection(modCommon.DbConnection.ConnectionString)
                 c.Open() : c.ChangeDatabase(modCommon.WSREC.DBDir)
