@@ -4,6 +4,12 @@ Imports cspCalculateStructure.clsCalculateStructure
 Imports FarPoint.Win.Spread
 
 Public Class P2SkCodesTests
+    Implements IDisposable
+
+    ''' <summary>The names put in sk are taken out again, so that other screens' searches do not meet them.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Exec("DELETE FROM sk WHERE sk_code IN ('J209', 'K297')")
+    End Sub
     ''' <summary>The prescription screen beside the panel: the panel hands it the visit after a row changes.</summary>
     Public Class Prescription
         Public Left As Integer
