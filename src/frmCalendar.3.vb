@@ -328,6 +328,9 @@ AND jr_auto = {pxAuto} "
         Dim To_Row As Integer = -1
         Dim To_Col As Integer = -1
 
+        ' One cell position for each day of the month, by day number (1 to 31).
+        If CalendarDays Is Nothing Then ReDim CalendarDays(31)
+
         CalendarSpread.SuspendLayout()
         With CalendarSpread.Sheets(0)
 
@@ -374,7 +377,7 @@ AND jr_auto = {pxAuto} "
                 For iCol = 1 To 7
 
                     TmpDate = DateAdd("d", 1, TmpDate)
-                    nDays = Day(TmpDate)
+                    nDays = DateAndTime.Day(TmpDate)
                     ' With NotJinryo each day takes columns 1 to 7; otherwise it takes the even
                     ' columns 2 to 14, leaving the odd column to its left beside it.
                     If NotJinryo = True Then

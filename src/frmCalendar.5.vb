@@ -368,8 +368,8 @@ Partial Public Class frmCalendar
     ''' </summary>
     Private Sub btn감염X_Click(sender As Object, e As EventArgs) Handles btn감염X.Click, btn감염X취소.Click
         ' The insert permission is checked before any prompt or write.
-        If Trim$(CurrentUser.aInsert) <> "1" Then
-            modCommon.Msg(CurrentUser.Name & "님은 `입력`권한이 없습니다.!!" & vbCrLf & vbCrLf & "권한관리자에게 문의하세요.!!", MessageBoxButtons.OK, 1, "")
+        If Trim$(Public_Main.mUsrR.aInsert) <> "1" Then
+            modCommon.Msg(Public_Main.mUsrR.Name & "님은 `입력`권한이 없습니다.!!" & vbCrLf & vbCrLf & "권한관리자에게 문의하세요.!!", MessageBoxButtons.OK, 1, "")
             Exit Sub
         End If
 

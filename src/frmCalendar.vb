@@ -39,7 +39,7 @@ Partial Public Class frmCalendar
     ''' </summary>
     Public Public_Main As Object
     ''' <summary>
-    ''' The array starts as Nothing, so code that indexes it before it is assigned will throw.
+    ''' The cell of each day of the shown month, by day number (1 to 31); CalMaking makes it on first use.
     ''' </summary>
     Public CalendarDays() As CalendarCell
     Public DBNAME As String

@@ -7,7 +7,7 @@ Namespace cspModCommon
         End Sub
 
         Public Shared Sub Show예약등록(dto As Show예약등록Dto)
-            ShowPlain("예약등록", $"차트번호: {dto.Chart}{vbCrLf}수진자명: {dto.Suname}{vbCrLf}진료실: {dto.Jinchal}{vbCrLf}외/입: {dto.Weibgu}{vbCrLf}유형: {dto.Yuhyung}{vbCrLf}일자: {dto.Ymd}")
+            ShowPlain("예약등록", $"차트번호: {dto.Chart}{vbCrLf}수진자명: {dto.Suname}{vbCrLf}진료실: {dto.Jinchal}{vbCrLf}외/입: {dto.Weibgu}{vbCrLf}유형: {dto.Yuhyung}{vbCrLf}일자: {dto.Ymd}{If(dto.Lab = "", "", vbCrLf & "검사: " & dto.Lab)}")
         End Sub
 
         Private Shared Sub ShowPlain(title As String, text As String)
@@ -25,6 +25,7 @@ Namespace cspModCommon
             Public Property Weibgu As String
             Public Property Yuhyung As String
             Public Property Ymd As String
+            Public Property Lab As String = ""
         End Class
     End Class
 End Namespace

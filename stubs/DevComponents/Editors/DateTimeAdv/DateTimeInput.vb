@@ -16,10 +16,12 @@ Namespace DevComponents.Editors.DateTimeAdv
         Private ReadOnly buttons As New List(Of KeyValuePair(Of InputButtonSettings, Button))
 
         Public Event ButtonCustomClick As EventHandler
+        Public Event ButtonCustom2Click As EventHandler
 
         Public Sub New()
             MonthCalendar.Changed = Sub() MyBase.ShowUpDown = Not MonthCalendar.Visible
             AddButton(ButtonCustom, Sub() RaiseEvent ButtonCustomClick(Me, EventArgs.Empty))
+            AddButton(ButtonCustom2, Sub() RaiseEvent ButtonCustom2Click(Me, EventArgs.Empty))
             ButtonClear.Text = "×"
             AddButton(ButtonClear, Sub() Value = Date.MinValue)
             mReady = True
@@ -29,6 +31,7 @@ Namespace DevComponents.Editors.DateTimeAdv
         Public ReadOnly Property MonthCalendar As New MonthCalendarAdv
         Public ReadOnly Property ButtonDropDown As New InputButtonSettings With {.Visible = True}
         Public ReadOnly Property ButtonCustom As New InputButtonSettings
+        Public ReadOnly Property ButtonCustom2 As New InputButtonSettings
         Public ReadOnly Property ButtonClear As New InputButtonSettings
         Public Property Style As DevComponents.DotNetBar.eDotNetBarStyle
         Public Property InputHorizontalAlignment As eHorizontalAlignment
