@@ -109,7 +109,8 @@ Partial Public Class JdIbForm
         Dim DbDir As String = Mid(Res, 2, 2)
         Dim tDbName As String = IIf(Public_Main.Hanbang, WSREC.MisDir, WSREC.JinryoDir) & DbDir
         Dim tJrTable = JRTABLE & Mid(Ymd, 1, 6)
-        If Not TableManagement.Instance.Exists(tDbName, tJrTable) Then Return ""
+        ' The month's visit table is made from its template when missing (no visit yet), so the counts after it still run.
+        If Not TableManagement.Instance.Exists(tDbName, tJrTable) Then TableCreate(DbConnection, JRTABLE, tDbName, tJrTable)
 
         Dim SQL As String = If(Fields = "1", " SELECT jr_chart ", " SELECT jr_saup, jr_ymd, jr_chart, jr_yuhyung, jr_suname, jr_sex, jr_jinchal, jr_birthday ")
         SQL &= $" FROM {tDbName}.{tJrTable} WHERE jr_weibgu = '2' AND jr_ymd = '{MySqlHelper.EscapeString(Ymd)}' AND jr_dc <> '1' "
