@@ -48,4 +48,89 @@ Public Class P3PatientListTests
         Assert.Equal("P3S013,P3S011", Charts(SpecialList("V193, V252", 0, "opt외래"), "P3S01"))
         Assert.Equal("P3S013", Charts(SpecialList("V193,V252", 5), "P3S01"))
     End Sub
+
+    ''' <summary>The day's registrations (chart|yuhyung|boryu) of room 01, the room's doctor and the signed-in user.</summary>
+    Private Shared Sub JdRows(ymd As String, ParamArray rows As String())
+        Exec("DELETE FROM member WHERE user_id = 'p3'; INSERT INTO member (user_id, user_name, user_bu, user_jinchal) VALUES ('p3', 'P3', '1', '01');" &
+             "DELETE FROM doctor WHERE doctor_code = '01'; INSERT INTO doctor (doctor_code, doctor_myung, doctor_ymd, doctor_jungji, doctor_saup, doctor_kwamok) VALUES ('01', '김의사', '20000101', '', '01', '01');" &
+             $"DELETE FROM jd WHERE jd_ymd = '{ymd}';")
+        For Each r In rows
+            Dim v = r.Split("|"c)
+            Exec($"INSERT INTO jd (jd_ymd, jd_saup, jd_chart, jd_suname, jd_yuhyung, jd_jinchal, jd_time, jd_boryu, jd_check) VALUES ('{ymd}', '01', '{v(0)}', '환자{v(0)}', '{v(1)}', '01', '{ymd}0900', '{v(2)}', '0')")
+        Next
+    End Sub
+
+    ''' <summary>The patient list as the host opens it on its doctor-room page for the day, shown (which runs its search).</summary>
+    Private Shared Function PatientList(ymd As String, ByRef host As ComPublicStart.MainForm) As ComPublic.JdIbForm
+        host = New ComPublicStart.MainForm
+        host.LoadPatient("p3", "", ymd)
+        Dim f = ComPublicStart.Program.Docked(host.PatientList())
+        f.Show()
+        Return CType(f.Controls(0), ComPublic.JdIbForm)
+    End Function
+
+    Private Shared Function Sheet(l As ComPublic.JdIbForm) As FarPoint.Win.Spread.SheetView
+        Return CType(l.Controls.Find("sprList", True)(0), FarPoint.Win.Spread.FpSpread).ActiveSheet
+    End Function
+
+    Private Shared Function TabText(l As ComPublic.JdIbForm, i As Integer) As String
+        Return CType(l.Tab_Main.Tabs(i), DevComponents.DotNetBar.TabItem).Text
+    End Function
+
+    Private Shared Function ListCharts(l As ComPublic.JdIbForm) As String
+        Dim s = Sheet(l)
+        Return String.Join(",", Enumerable.Range(0, s.RowCount).Select(Function(i) s.Cells(i, s.Columns("차트번호").Index).Value & ""))
+    End Function
+
+    Private Shared Function ReadOne(sql As String) As String
+        Db.Connect()
+        Dim dt = My_SELECT(DbConnection, sql, WSREC.DBDir)
+        Return If(dt.Rows.Count = 0, "", dt.Rows(0)(0) & "")
+    End Function
+
+    <Fact>
+    Public Sub PatientList_WaitingTab_ShowsTheDaysRegistrations_CountingWaitingAndOnHold()
+        JdRows("20270111", "P3J001|11|", "P3J002|21|", "P3J003|11|1")
+        Dim host As ComPublicStart.MainForm = Nothing
+        Dim l = PatientList("20270111", host)
+        Assert.Equal("진료(대기-2,보류-1)", TabText(l, 0))
+        Assert.Equal("P3J001,P3J002,P3J003", ListCharts(l))
+    End Sub
+
+    <Fact>
+    Public Sub PatientList_DoubleClickingARow_HandsThePatientToTheHost()
+        JdRows("20270112", "P3J011|11|", "P3J012|11|")
+        Dim host As ComPublicStart.MainForm = Nothing
+        Dim l = PatientList("20270112", host)
+        Dim grid = l.Controls.Find("sprList", True)(0).Controls.OfType(Of DataGridView)().First()
+        Dim row = ListCharts(l).Split(","c).ToList().IndexOf("P3J012")
+        GetType(DataGridView).GetMethod("OnCellMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+            Invoke(grid, {New DataGridViewCellMouseEventArgs(1, row, 1, 1, New MouseEventArgs(MouseButtons.Left, 2, 1, 1, 0))})
+        Assert.Equal("P3J012", host.JR.Chart)
+        Assert.Equal("20270112", host.JR.Ymd)
+    End Sub
+
+    <Fact>
+    Public Sub PatientList_CancellingARegistration_TakesItOffTheWaitingList()
+        JdRows("20270113", "P3J021|11|", "P3J022|11|")
+        Dim host As ComPublicStart.MainForm = Nothing
+        Dim l = PatientList("20270113", host)
+        l.JdDelete("01", "P3J021", "11", "01", "20270113", 4)
+        l.mSearch()
+        Assert.Equal("P3J022", ListCharts(l))
+        Assert.Equal("진료(대기-1,보류-0)", TabText(l, 0))
+        Assert.Equal("4", ReadOne("SELECT jd_check FROM jd WHERE jd_chart = 'P3J021'"))
+    End Sub
+
+    <Fact>
+    Public Sub PatientList_TabsAfterTheDoneTab_CountTheirRequests_EvenBeforeTheMonthsFirstVisit()
+        JdRows("20270214", "P3J031|11|")
+        Exec("DROP TABLE IF EXISTS jr202702; DELETE FROM gd03 WHERE gd_chart LIKE 'P3J03%';" &
+             "INSERT INTO gd03 (gd_chart, gd_weibgu, gd_ymd, gd_jinchal, gd_dc) VALUES ('P3J031', '2', '20270214', '01', '0'), ('P3J032', '2', '20270214', '01', '1')")
+        Dim host As ComPublicStart.MainForm = Nothing
+        Dim l = PatientList("20270214", host)
+        Assert.Equal("완료(0)", TabText(l, 2))
+        Assert.Equal("검사실(1)", TabText(l, 4))
+        Assert.Equal("방사선실(0)", TabText(l, 5))
+    End Sub
 End Class
