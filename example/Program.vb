@@ -36,10 +36,12 @@ Public Module Program
         Screens("frmHerbsCarReasons") = Function() (Function(f As ComPublic.frmHerbsCarReasons) If(f.firstSetting(), f, f))(New ComPublic.frmHerbsCarReasons)
 
         ' P5 code search and pickers
-        Screens("frmYscode") = Function() New ComPublic.frmYscode With {.Public_Main = MainWindow}
-        Screens("frmYscodes") = Function() New ComPublic.frmYscodes With {.Public_Main = MainWindow}
+        Screens("frmYscode") = Function() MainWindow.YsBrowser(New ComPublic.frmYscode)
+        Screens("frmYscodes") = Function() MainWindow.YsBrowser(New ComPublic.frmYscodes)
         Screens("UserSkCodeSearch") = Function() Docked(MainWindow.SkCodeSearch())
         Screens("frmCodeSearch") = Function() MainWindow.CodeSearch("2")
+        Screens("frmSymptom") = Function() MainWindow.Symptom()
+        Screens("frmNurseCode") = Function() MainWindow.NurseCode()
 
         ' P6 doctor notes and charts
         Screens("frmTsProg") = Function() MainWindow.OpenP6("frmTsProg")
@@ -64,6 +66,8 @@ Public Module Program
         Screens("frmFoodChange") = Function() MainWindow.OpenP9("frmFoodChange")
 
         ' P10 support-department results and radiology reading
+        Screens("frmReadingList") = Function() New ComPublic.frmReadingList With {.Public_Main = MainWindow, .mUsrR = MainWindow.mUsrR}
+        Screens("frmShowHbA1c") = Function() MainWindow.HbA1cWindow()
 
         ' P11 duty log and other tools
         Screens("frm당직일지") = Function() MainWindow.OpenP11("frm당직일지")

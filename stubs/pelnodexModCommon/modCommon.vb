@@ -71,6 +71,15 @@ Namespace pelnodexModCommon
         Public Function DllReflection(fileName As String, className As String, ParamArray args As Object()) As Object
             Return C.DllReflection(fileName, className, args)
         End Function
+        Public Function jinchalMyungSeek2(jinchal As String, ymd As String, ByRef doctorName As String, ByRef myung As String, ByRef meonheo As String, ByRef kwamok As String) As String
+            Return C.jinchalMyungSeek2(jinchal, ymd, doctorName, myung, meonheo, kwamok)
+        End Function
+        Public Sub MCombox_Doctor(cmb As ComboBox, ymd As String, Optional withAll As Boolean = False, Optional hanbang As Boolean = False, Optional keyValue As Boolean = False)
+            C.MCombox_Doctor(cmb, ymd, withAll, hanbang, keyValue)
+        End Sub
+        Public Sub MCombox_Saup(cmb As ComboBox, label As Control, Optional hanbang As Boolean = False)
+            C.MCombox_Saup(cmb, label, hanbang)
+        End Sub
         Public Function SqlStr(value As Object, Optional mode As Integer = 0) As String
             Return C.SqlStr(value, mode)
         End Function
