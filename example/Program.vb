@@ -22,6 +22,8 @@ Public Module Program
 
         ' P2 diagnoses and claim notes
         Screens("frmConsultation") = Function() MainWindow.OpenP2("frmConsultation")
+        Screens("frmSkCodes") = Function() MainWindow.OpenP2("frmSkCodes")
+        Screens("frmKichoGumsa") = Function() MainWindow.OpenP2("frmKichoGumsa")
 
         ' P3 patient list and visit calendar
         Screens("frmSpecialCodeList") = Function() New ComPublic.frmSpecialCodeList
@@ -56,6 +58,10 @@ Public Module Program
         Screens("InspectionForm") = Function() Docked(New ComPublic.InspectionForm(MainWindow.WardLoaded().cmbNShift) With {.Public_Main = MainWindow})
 
         ' P8 vitals and nursing flowsheets
+        Screens("frmIOSheet") = Function() MainWindow.OpenP8("frmIOSheet")
+        Screens("TprVitalsForm") = Function() MainWindow.OpenP8("TprVitalsForm")
+        Screens("frmInsulin") = Function() New ComPublic.frmInsulin With {.Public_Main = MainWindow}
+        Screens("frmInsulinData") = Function() MainWindow.OpenP8("frmInsulinData")
 
         ' P9 treatment, medication and meals
         Screens("frmTreatment") = Function() MainWindow.OpenP9("frmTreatment")

@@ -10,7 +10,7 @@ Partial Public Class TprVitalsForm
     ''' 15-23 across three, and meals, procedures, orders and signatures sit below. Gan and
     ''' Public_Main are late-bound, so a member they lack fails only at run time.
     ''' </summary>
-    Private Function ntprReadFormSpread(Auto As Double, nCol As Integer, Gan) As ntprRecord
+    Private Function ntprReadFormSpread(Auto As Double, nCol As Integer, Gan As Object) As ntprRecord
         With VitalSpread.Sheets(0)
             ' An empty or blank first signature cell falls back to the logged-in user's ID.
             ' Signatures two and three are stored exactly as entered.
@@ -165,7 +165,7 @@ Partial Public Class TprVitalsForm
             ntprReadFormSpread.lintubation2 = ""
             ntprReadFormSpread.lintubation3 = ""
             ntprReadFormSpread.lintubation4 = ""
-            ntprReadFormSpread.cintubation1 = .Cells(45, nCol).Value
+            ntprReadFormSpread.cintubation1 = .Cells(46, nCol).Value
             ntprReadFormSpread.cintubation2 = ""
             ntprReadFormSpread.cintubation3 = ""
             ntprReadFormSpread.cintubation4 = ""
