@@ -4,10 +4,12 @@ Namespace cspModCommon
     Public Class CsReflection
         Private Const Flags As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.IgnoreCase
 
-        ''' <summary>The field (or property) name of target as text ("" when there is none).</summary>
-        Public Shared Function GetStructValue(Of T)(target As T, name As String) As String
-            Dim f = GetType(T).GetField(name, Flags)
-            Dim v = If(f IsNot Nothing, f.GetValue(target), GetType(T).GetProperty(name, Flags)?.GetValue(target))
+        ''' <summary>The field (or property) name of target as text ("" when there is none); T names the kind of record,
+        ''' the field is looked for on the record given.</summary>
+        Public Shared Function GetStructValue(Of T)(target As Object, name As String) As String
+            Dim ty = If(target?.GetType(), GetType(T))
+            Dim f = ty.GetField(name, Flags)
+            Dim v = If(f IsNot Nothing, f.GetValue(target), ty.GetProperty(name, Flags)?.GetValue(target))
             Return If(v Is Nothing, "", v.ToString())
         End Function
 
