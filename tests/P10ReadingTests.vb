@@ -13,7 +13,7 @@ Public Class P10ReadingTests
         Exec("CREATE TABLE IF NOT EXISTS ch202612 LIKE ch;" &
              $"DELETE FROM breport WHERE bre_chart = '{chart}'; DELETE FROM gd09 WHERE gd_chart = '{chart}';" &
              $"DELETE FROM wj WHERE wj_chart = '{chart}'; INSERT INTO wj (wj_chart, wj_suname, wj_birthday, wj_sex) VALUES ('{chart}', '홍길동', '19800515', 'M');" &
-             "DELETE FROM doctor WHERE doctor_code = '01'; INSERT INTO doctor (doctor_code, doctor_myung, doctor_name, doctor_meonheo, doctor_kwamok, doctor_ymd, doctor_jungji) VALUES ('01', '내과', '김의사', '12345', '01', '20200101', '');")
+             "DELETE FROM doctor WHERE doctor_code = '01'; INSERT INTO doctor (doctor_code, doctor_myung, doctor_name, doctor_meonheo, doctor_kwamok, doctor_ymd, doctor_jungji, doctor_saup) VALUES ('01', '내과', '김의사', '12345', '01', '20200101', '', '01');")
         Dim site = WSREC.DBDir & "01"
         My_EXECUTE(DbConnection, $"CREATE TABLE IF NOT EXISTS jy202612 LIKE jy; DELETE FROM jy202612 WHERE jy_chart = '{chart}'", site)
         For i = 0 To exams.Length - 1

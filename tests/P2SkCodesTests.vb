@@ -47,8 +47,8 @@ Public Class P2SkCodesTests
         If fresh Then
             Exec($"DELETE FROM sk WHERE sk_code IN ('J209', 'K297'); INSERT INTO sk (sk_code, sk_ymd, sk_kormyung, sk_engmyung) VALUES " &
                  "('J209', '20200101', '급성 기관지염', 'Acute bronchitis'), ('K297', '20200101', '상세불명의 위염', 'Gastritis');" &
-                 "DELETE FROM doctor WHERE doctor_code = 'P2D'; INSERT INTO doctor (doctor_code, doctor_myung, doctor_ymd, doctor_jungji, doctor_kind, doctor_meonheo, doctor_kwamok) " &
-                 "VALUES ('P2D', '김의사', '20200101', '', '1', '12345', '03');" &
+                 "DELETE FROM doctor WHERE doctor_code = 'P2D'; INSERT INTO doctor (doctor_code, doctor_myung, doctor_ymd, doctor_jungji, doctor_kind, doctor_meonheo, doctor_kwamok, doctor_saup) " &
+                 "VALUES ('P2D', '김의사', '20200101', '', '1', '12345', '03', '01');" &
                  $"CREATE TABLE IF NOT EXISTS {site}.jr202612 LIKE {site}.jr; DELETE FROM {site}.jr202612 WHERE jr_chart = '{chart}';" &
                  $"INSERT INTO {site}.jr202612 (jr_saup, jr_chart, jr_ymd, jr_dd, jr_weibgu, jr_yuhyung, jr_jinchal, jr_dc) VALUES ('01', '{chart}', '20261201', '01', '2', '04', 'P2D', '0');" &
                  $"CREATE TABLE IF NOT EXISTS {site}.js202612 LIKE {site}.js; DELETE FROM {site}.js202612 WHERE js_chart = '{chart}'")
