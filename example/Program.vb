@@ -21,17 +21,29 @@ Public Module Program
         Screens("frmYeChasu") = Function() MainWindow.OpenP1("frmYeChasu")
 
         ' P2 diagnoses and claim notes
+        Screens("frmConsultation") = Function() MainWindow.OpenP2("frmConsultation")
+        Screens("frmSkCodes") = Function() MainWindow.OpenP2("frmSkCodes")
+        Screens("frmKichoGumsa") = Function() MainWindow.OpenP2("frmKichoGumsa")
 
         ' P3 patient list and visit calendar
         Screens("frmSpecialCodeList") = Function() New ComPublic.frmSpecialCodeList
+        Screens("JdIbForm") = Function() Docked(MainWindow.PatientList())
 
         ' P4 herbal decoction and auto-insurance herbal
+        Screens("frmCheopData") = Function() New ComPublic.frmCheopData(MainWindow.mUsrR, MainWindow.JR, MainWindow.WJ, New cspCalculateStructure.clsCalculateStructure.ittRecord, New List(Of cspCalculateStructure.clsCalculateStructure.hCheopDataRecord), New cspCalculateStructure.clsCalculateStructure.jsRecord() {})
+        Screens("FrmCheopGetCode") = Function() (Function(f As ComPublic.FrmCheopGetCode) If(New ComPublic.CheopGetCodeController(f, MainWindow.mUsrR) Is Nothing, Nothing, f))(New ComPublic.FrmCheopGetCode)
+        Screens("frmHerbsCarCodes") = Function() (Function(f As ComPublic.frmHerbsCarCodes) If(f.firstSetting(), f, f))(New ComPublic.frmHerbsCarCodes)
+        Screens("frmHerbsCarConsent") = Function() If(ComPublic.frmCheopData.herbsCarContentShow(Chart, Ymd, MainWindow.mUsrR), Nothing, Nothing)
+        Screens("frmHerbsCarConsentList") = Function() If(ComPublic.frmCheopData.herbsCarContentListShow(MainWindow.mUsrR), Nothing, Nothing)
+        Screens("frmHerbsCarReasons") = Function() (Function(f As ComPublic.frmHerbsCarReasons) If(f.firstSetting(), f, f))(New ComPublic.frmHerbsCarReasons)
 
         ' P5 code search and pickers
-        Screens("frmYscode") = Function() New ComPublic.frmYscode With {.Public_Main = MainWindow}
-        Screens("frmYscodes") = Function() New ComPublic.frmYscodes With {.Public_Main = MainWindow}
+        Screens("frmYscode") = Function() MainWindow.YsBrowser(New ComPublic.frmYscode)
+        Screens("frmYscodes") = Function() MainWindow.YsBrowser(New ComPublic.frmYscodes)
         Screens("UserSkCodeSearch") = Function() Docked(MainWindow.SkCodeSearch())
         Screens("frmCodeSearch") = Function() MainWindow.CodeSearch("2")
+        Screens("frmSymptom") = Function() MainWindow.Symptom()
+        Screens("frmNurseCode") = Function() MainWindow.NurseCode()
 
         ' P6 doctor notes and charts
         Screens("frmTsProg") = Function() MainWindow.OpenP6("frmTsProg")
@@ -52,6 +64,10 @@ Public Module Program
 #End If
 
         ' P8 vitals and nursing flowsheets
+        Screens("frmIOSheet") = Function() MainWindow.OpenP8("frmIOSheet")
+        Screens("TprVitalsForm") = Function() MainWindow.OpenP8("TprVitalsForm")
+        Screens("frmInsulin") = Function() New ComPublic.frmInsulin With {.Public_Main = MainWindow}
+        Screens("frmInsulinData") = Function() MainWindow.OpenP8("frmInsulinData")
 
         ' P9 treatment, medication and meals
         Screens("frmTreatment") = Function() MainWindow.OpenP9("frmTreatment")
@@ -60,8 +76,11 @@ Public Module Program
         Screens("frmHMedication") = Function() MainWindow.OpenP9("frmHMedication")
         Screens("frmFoodHistory") = Function() MainWindow.OpenP9("frmFoodHistory")
         Screens("frmFoodChange") = Function() MainWindow.OpenP9("frmFoodChange")
+        Screens("frmFoods") = Function() MainWindow.OpenP9("frmFoods")
 
         ' P10 support-department results and radiology reading
+        Screens("frmReadingList") = Function() New ComPublic.frmReadingList With {.Public_Main = MainWindow, .mUsrR = MainWindow.mUsrR}
+        Screens("frmShowHbA1c") = Function() MainWindow.HbA1cWindow()
 
         ' P11 duty log and other tools
         Screens("frm당직일지") = Function() MainWindow.OpenP11("frm당직일지")
@@ -79,6 +98,11 @@ Public Module Program
         Screens("frmSangGupByungsil") = Function() MainWindow.OpenP11("frmSangGupByungsil")
 
         ' P12 order side panels and dialogs
+        Screens("frmsprSunap") = Function() MainWindow.OpenP12("frmsprSunap")
+        Screens("frmYongbupChamgo") = Function() MainWindow.OpenP12("frmYongbupChamgo")
+        Screens("frmJyUpdateChk") = Function() MainWindow.OpenP12("frmJyUpdateChk")
+        Screens("frmDuplicationChk") = Function() MainWindow.OpenP12("frmDuplicationChk")
+        Screens("frmCuppingCodeSave") = Function() MainWindow.OpenP12("frmCuppingCodeSave")
 
         ' clsComPublic calls
 

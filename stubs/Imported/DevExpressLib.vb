@@ -16,6 +16,12 @@ Namespace DevExpressLib.ComboBoxEditL
             End Function
         End Class
 
+        ''' <summary>Adds an item that stands for value and shows text.</summary>
+        <Runtime.CompilerServices.Extension>
+        Public Sub AddItem(cmb As DevExpress.XtraEditors.ComboBoxEdit, value As String, text As String)
+            cmb.Properties.Items.Add(New CodeItem With {.Code = value, .Name = text, .Shown = text})
+        End Sub
+
         ''' <summary>Fills the combo with the remark codes of the claim statement (br codes 70xx), an empty one first when asked.</summary>
         <Runtime.CompilerServices.Extension>
         Public Sub AddItemsOfMyungse(cmb As DevExpress.XtraEditors.ComboBoxEdit, addEmpty As Boolean)
@@ -25,12 +31,6 @@ Namespace DevExpressLib.ComboBoxEditL
             For Each r As DataRow In dt.Rows
                 cmb.Properties.Items.Add(New CodeItem With {.Code = r("code") & "", .Name = Trim(r("br_myung") & "")})
             Next
-        End Sub
-
-        ''' <summary>Adds an item of the code that shows as text.</summary>
-        <Runtime.CompilerServices.Extension>
-        Public Sub AddItem(cmb As DevExpress.XtraEditors.ComboBoxEdit, code As String, text As String)
-            cmb.Properties.Items.Add(New CodeItem With {.Code = code, .Name = text, .Shown = text})
         End Sub
 
         ''' <summary>The code of the chosen item (the typed text when none is chosen).</summary>

@@ -13,6 +13,13 @@ Namespace cspModCommon
                 Dim v = modCommon.BaseListValue(group, name).ToUpper()
                 Return v = "1" OrElse v = "Y" OrElse v = "TRUE"
             End Function
+            ''' <summary>Saves a switch the screen changes ("1"/"0"), adding its row when missing.</summary>
+            Protected Sub Write(group As String, name As String, value As Boolean)
+                Dim p = New With {.g = group, .c = name, .v = If(value, "1", "0")}
+                If modCommon.DpExecute(modCommon.DbConnection, "UPDATE baselist SET bl_myung = @v WHERE bl_gubun = @g AND bl_code = @c", p, modCommon.WSREC.DBDir) = 0 Then
+                    modCommon.DpExecute(modCommon.DbConnection, "INSERT INTO baselist (bl_gubun, bl_code, bl_myung) VALUES (@g, @c, @v)", p, modCommon.WSREC.DBDir)
+                End If
+            End Sub
         End Class
         Public Class G병동
             Inherits Group
@@ -75,20 +82,29 @@ Namespace cspModCommon
         End Class
         Public Class G첩약
             Inherits Group
-            Public ReadOnly Property 병동코드사용 As Boolean
+            Public Property 병동코드사용 As Boolean
                 Get
                     Return Read("첩약", NameOf(병동코드사용))
                 End Get
+                Set(value As Boolean)
+                    Write("첩약", NameOf(병동코드사용), value)
+                End Set
             End Property
-            Public ReadOnly Property 자보청구사용 As Boolean
+            Public Property 자보청구사용 As Boolean
                 Get
                     Return Read("첩약", NameOf(자보청구사용))
                 End Get
+                Set(value As Boolean)
+                    Write("첩약", NameOf(자보청구사용), value)
+                End Set
             End Property
-            Public ReadOnly Property 자보탕전료사용 As Boolean
+            Public Property 자보탕전료사용 As Boolean
                 Get
                     Return Read("첩약", NameOf(자보탕전료사용))
                 End Get
+                Set(value As Boolean)
+                    Write("첩약", NameOf(자보탕전료사용), value)
+                End Set
             End Property
         End Class
         Public Class G출력

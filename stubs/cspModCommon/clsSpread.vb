@@ -8,9 +8,12 @@ Namespace cspModCommon
             Private ReadOnly _rows As New List(Of Object())
             Public ReadOnly Property DropDownWidth As Integer
             Public ReadOnly Property DropDownHeight As Integer
-            Public Sub New(dropDownWidth As Integer, dropDownHeight As Integer, x As Integer, y As Integer)
+            Public Sub New(dropDownWidth As Integer, dropDownHeight As Integer, Optional x As Integer = 0, Optional y As Integer = 0)
                 Me.DropDownWidth = dropDownWidth
                 Me.DropDownHeight = dropDownHeight
+            End Sub
+            Public Sub New(dropDownWidth As Integer, dropDownHeight As Integer)
+                Me.New(dropDownWidth, dropDownHeight, 0, 0)
             End Sub
             ''' <summary>The combo that edits the cell of a ComboCloseUp (Nothing for another editor).</summary>
             Public Shared Function GetGcComboBoxEditingControl(e As EditorNotifyEventArgs) As GrapeCity.Win.Spread.InputMan.CellType.GcComboBoxEditingControl
@@ -26,11 +29,25 @@ Namespace cspModCommon
             Public Sub ItemsAdd(values As Object())
                 _rows.Add(values)
             End Sub
-            ''' <summary>The cell type to give a cell; its items are the rows.</summary>
-            Public ReadOnly Property gcComboCellType As CellType.ComboBoxCellType
+            ''' <summary>As ItemsAdd; the item's tag and image are not shown.</summary>
+            Public Sub ItemsAdd(values As Object(), tag As Object, image As Object)
+                ItemsAdd(values)
+            End Sub
+            ''' <summary>Adds a one-text row.</summary>
+            Public Sub ListAdd(text As String)
+                _rows.Add(New Object() {text})
+            End Sub
+            ''' <summary>The cell type to give a cell: the columns are its list columns, the rows its items (the first text shown).</summary>
+            Public ReadOnly Property gcComboCellType As GrapeCity.Win.Spread.InputMan.CellType.GcComboBoxCellType
                 Get
-                    Return New CellType.ComboBoxCellType With {
-                        .Items = _rows.Select(Function(r) String.Join("   ", r.Select(Function(v) CStr(If(v, ""))))).ToArray()}
+                    Dim ct As New GrapeCity.Win.Spread.InputMan.CellType.GcComboBoxCellType With {.DropDownMaxHeight = DropDownHeight}
+                    For Each c In _columns
+                        ct.ListColumns.Add(c.Header)
+                    Next
+                    For Each r In _rows
+                        ct.Items.Add(New GrapeCity.Win.Spread.InputMan.CellType.ListItemInfo(r.Select(Function(v) CObj(CStr(If(v, "")))).ToArray()))
+                    Next
+                    Return ct
                 End Get
             End Property
         End Class

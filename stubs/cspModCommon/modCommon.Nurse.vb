@@ -2,10 +2,10 @@
 ' the checks made before a nursing note is written at a time the patient is away.
 Namespace cspModCommon
     Partial Public Module modCommon
-        ''' <summary>Drops the trailing line breaks of a text box's text; returns the text left.</summary>
-        Public Function TextReturn(box As Object) As String
+        ''' <summary>Drops the trailing line breaks of a text box's text; returns the lines left.</summary>
+        Public Function TextReturn(box As Object) As String()
             box.Text = CStr(box.Text & "").TrimEnd(ChrW(13), ChrW(10))
-            Return box.Text
+            Return CStr(box.Text).Split({vbCrLf, vbLf}, StringSplitOptions.None)
         End Function
 
         ''' <summary>True (reason set) when the patient has a physiotherapy appointment (ptschedule) on ymd at time (HHmm).</summary>
