@@ -66,6 +66,8 @@ Public Module Program
         ' P10 support-department results and radiology reading
         Screens("frmReadingList") = Function() New ComPublic.frmReadingList With {.Public_Main = MainWindow, .mUsrR = MainWindow.mUsrR}
         Screens("frmShowHbA1c") = Function() MainWindow.HbA1cWindow()
+        Screens("frmJiwonResult") = Function() MainWindow.JiwonResultWindow()
+        Screens("frmJiwonResultList") = Function() MainWindow.JiwonResultListWindow()
 
         ' P11 duty log and other tools
         Screens("frm당직일지") = Function() MainWindow.OpenP11("frm당직일지")

@@ -244,7 +244,7 @@ Partial Public Class frmJiwonResult
         End If
     End Sub
 
-    Private Sub btn_PanDokInput_Click(sender As Object, e As EventArgs)
+    Private Sub btn_PanDokInput_Click(sender As Object, e As EventArgs) Handles btn_PanDokInput.Click
         Dim j As Integer
         Dim c As String = ""
         Dim p As String

@@ -210,7 +210,7 @@ Partial Public Class frmJiwonResult
             .RowCount = Ds1.Rows.Count
             Dim TRow As Integer, DRow As DataRow
             For Each DRow In Ds1.Rows
-                Dim strEymd As String = Left(Trim(DRow.Item("bo_outymd") & ""), 8)
+                Dim strEymd As String = Strings.Left(Trim(DRow.Item("bo_outymd") & ""), 8)
                 Dim Mcode1 As String = Trim(DRow.Item("bo_yscode") & "")
                 If strTemp <> strEymd Then
                     If IsDate(Format(Val(strEymd), "0000-00-00")) Then .Cells(TRow, 0).Value = Format(Val(strEymd), "0000-00-00")

@@ -123,8 +123,13 @@ Namespace cspModCommon
             If template = "" Then template = table
             If TableExist(conn, "", db, table) Then TableManagement.Instance.Add(db, table) : Return
             Dim src As String = Nothing
-            For Each d In {db, WSREC.DBDir}
-                If d <> "" AndAlso Not (d = db AndAlso template = table) AndAlso TableExist(conn, "", d, template) Then src = d : Exit For
+            ' A kind of database given in its place ("support", "jinryo") names no table: a monthly table (ch202401)
+            ' is then shaped like the table of its name less the month (ch).
+            For Each tp In {template, table.TrimEnd("0123456789".ToCharArray())}
+                For Each d In {db, WSREC.DBDir}
+                    If d <> "" AndAlso Not (d = db AndAlso tp = table) AndAlso TableExist(conn, "", d, tp) Then src = d : template = tp : Exit For
+                Next
+                If src IsNot Nothing Then Exit For
             Next
             If src Is Nothing Then Throw New InvalidOperationException($"No table {template} to create {db}.{table} from.")
             My_EXECUTE(conn, $"CREATE TABLE IF NOT EXISTS `{db}`.`{table}` LIKE `{src}`.`{template}`", "")

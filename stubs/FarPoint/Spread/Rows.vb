@@ -37,10 +37,14 @@ Namespace FarPoint.Win.Spread
             End Get
         End Property
 
-        Public ReadOnly Property Count As Integer
+        ''' <summary>The number of rows; setting it adds or removes rows at the end, as RowCount does.</summary>
+        Public Property Count As Integer
             Get
                 Return _g.RowCount
             End Get
+            Set(value As Integer)
+                If _g.IsDataArea AndAlso _g.Sheet IsNot Nothing Then _g.Sheet.RowCount = value Else _g.SetRowCount(value)
+            End Set
         End Property
 
         Public ReadOnly Property [Default] As Row

@@ -71,11 +71,11 @@ FROM {h}ys y WHERE {col} = @value AND (IFNULL(ys_jungji, '') = '' OR ys_jungji >
             code = If(rows.Count = 0, "", Text(rows(0)(0)))
         End Sub
 
-        ''' <summary>Findings of kind gubun: the chosen texts (one a line) after a two-character kind prefix.</summary>
+        ''' <summary>A finding of kind gubun: its code after a two-character kind prefix (the callers read the finding by code).</summary>
         Public Sub Sosearch(wsRec As Object, conn As Object, gubun As String, ByRef text As String)
             Dim sql = "SELECT so_code AS 코드, so_name AS 명칭, so_myung AS 내용 FROM so WHERE so_gubun = @gubun ORDER BY so_code"
-            Dim rows = Pick("소견 선택", Query(conn, wsRec, sql, New With {gubun}), True)
-            text = If(rows.Count = 0, "", Left(gubun & "  ", 2) & String.Join(vbCrLf, rows.Select(Function(r) Plugins.PluginDialogs.Text(r(2)))))
+            Dim rows = Pick("소견 선택", Query(conn, wsRec, sql, New With {gubun}))
+            text = If(rows.Count = 0, "", Left(gubun & "  ", 2) & Plugins.PluginDialogs.Text(rows(0)(0)))
         End Sub
 
         ''' <summary>A patient found by chart or name (value is the search text): chart, two spaces, name.</summary>
