@@ -87,8 +87,13 @@ Namespace DevComponents.DotNetBar
             RaiseEvent SelectedTabChanged(Me, New SuperTabStripSelectedTabChangedEventArgs(oldTab, newTab))
         End Sub
 
+        ' A click on a tab raises it once the tab is selected (the strip gives no MouseClick for a click on an item).
+        Private Sub strip_TabClicked(item As BaseItem) Handles strip.TabClicked
+            RaiseEvent TabStripMouseClick(Me, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+        End Sub
+
         Private Sub strip_MouseClick(sender As Object, e As MouseEventArgs) Handles strip.MouseClick
-            RaiseEvent TabStripMouseClick(Me, e)
+            If strip.GetItemAt(e.Location) Is Nothing Then RaiseEvent TabStripMouseClick(Me, e)
         End Sub
     End Class
 End Namespace
