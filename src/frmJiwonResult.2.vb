@@ -250,6 +250,9 @@ Partial Public Class frmJiwonResult
         Dim p As String
 
         p = ""
+        ' Each input starts from an empty queue (the sheet is laid out with blank rows), so the
+        ' checks below see only the rows queued now.
+        spr_Reading.Sheets(0).RowCount = 0
 
         ' With any selection, every row with a column 5 code is queued, not only the selected
         ' rows.

@@ -360,7 +360,7 @@ Public Module modDataSeek
 
     ''' <summary>Birth date yyyyMMdd from a resident number (7th digit gives the century).</summary>
     Public Function birthDaySeek(Jumin As String) As String
-        Dim j = Replace(Trim(Jumin & ""), "-", "")
+        Dim j = Replace(Trim(Jumin & ""), "-", "") & ""
         If j.Length < 7 OrElse Not IsNumeric(Left(j, 6)) Then Return ""
         Dim g = Mid(j, 7, 1)
         Return If("1256".Contains(g), "19", If("3478".Contains(g), "20", "18")) & Left(j, 6)
