@@ -22,6 +22,8 @@ Public Module Program
 
         ' P2 diagnoses and claim notes
         Screens("frmConsultation") = Function() MainWindow.OpenP2("frmConsultation")
+        Screens("frmSkCodes") = Function() MainWindow.OpenP2("frmSkCodes")
+        Screens("frmKichoGumsa") = Function() MainWindow.OpenP2("frmKichoGumsa")
 
         ' P3 patient list and visit calendar
         Screens("frmSpecialCodeList") = Function() New ComPublic.frmSpecialCodeList
@@ -36,10 +38,12 @@ Public Module Program
         Screens("frmHerbsCarReasons") = Function() (Function(f As ComPublic.frmHerbsCarReasons) If(f.firstSetting(), f, f))(New ComPublic.frmHerbsCarReasons)
 
         ' P5 code search and pickers
-        Screens("frmYscode") = Function() New ComPublic.frmYscode With {.Public_Main = MainWindow}
-        Screens("frmYscodes") = Function() New ComPublic.frmYscodes With {.Public_Main = MainWindow}
+        Screens("frmYscode") = Function() MainWindow.YsBrowser(New ComPublic.frmYscode)
+        Screens("frmYscodes") = Function() MainWindow.YsBrowser(New ComPublic.frmYscodes)
         Screens("UserSkCodeSearch") = Function() Docked(MainWindow.SkCodeSearch())
         Screens("frmCodeSearch") = Function() MainWindow.CodeSearch("2")
+        Screens("frmSymptom") = Function() MainWindow.Symptom()
+        Screens("frmNurseCode") = Function() MainWindow.NurseCode()
 
         ' P6 doctor notes and charts
         Screens("frmTsProg") = Function() MainWindow.OpenP6("frmTsProg")
@@ -54,6 +58,10 @@ Public Module Program
         Screens("InspectionForm") = Function() Docked(New ComPublic.InspectionForm(MainWindow.WardLoaded().cmbNShift) With {.Public_Main = MainWindow})
 
         ' P8 vitals and nursing flowsheets
+        Screens("frmIOSheet") = Function() MainWindow.OpenP8("frmIOSheet")
+        Screens("TprVitalsForm") = Function() MainWindow.OpenP8("TprVitalsForm")
+        Screens("frmInsulin") = Function() New ComPublic.frmInsulin With {.Public_Main = MainWindow}
+        Screens("frmInsulinData") = Function() MainWindow.OpenP8("frmInsulinData")
 
         ' P9 treatment, medication and meals
         Screens("frmTreatment") = Function() MainWindow.OpenP9("frmTreatment")
@@ -62,6 +70,7 @@ Public Module Program
         Screens("frmHMedication") = Function() MainWindow.OpenP9("frmHMedication")
         Screens("frmFoodHistory") = Function() MainWindow.OpenP9("frmFoodHistory")
         Screens("frmFoodChange") = Function() MainWindow.OpenP9("frmFoodChange")
+        Screens("frmFoods") = Function() MainWindow.OpenP9("frmFoods")
 
         ' P10 support-department results and radiology reading
         Screens("frmReadingList") = Function() New ComPublic.frmReadingList With {.Public_Main = MainWindow, .mUsrR = MainWindow.mUsrR}
