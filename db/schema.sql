@@ -970,6 +970,20 @@ ALTER TABLE vs ADD COLUMN IF NOT EXISTS vs_aspiration VARCHAR(50) DEFAULT '',
   ADD COLUMN IF NOT EXISTS vs_vomitus VARCHAR(50) DEFAULT '',
   ADD COLUMN IF NOT EXISTS vs_weight VARCHAR(50) DEFAULT '', ADD COLUMN IF NOT EXISTS vs_ymd VARCHAR(50) DEFAULT '',
   ADD COLUMN IF NOT EXISTS vs_yuhyung VARCHAR(50) DEFAULT '';
+-- the vital-sign screen (frmVital) reads every column of vs and marks a deleted entry with its user
+ALTER TABLE vs ADD COLUMN IF NOT EXISTS vs_teymd VARCHAR(50) DEFAULT '', ADD COLUMN IF NOT EXISTS vs_weymd VARCHAR(50) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS vs_etc1 VARCHAR(50) DEFAULT '', ADD COLUMN IF NOT EXISTS vs_etc2 VARCHAR(50) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS vs_etc3 VARCHAR(50) DEFAULT '', ADD COLUMN IF NOT EXISTS vs_etc4 VARCHAR(200) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS vs_etc5 VARCHAR(50) DEFAULT '', ADD COLUMN IF NOT EXISTS vs_etc6 VARCHAR(50) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS vs_etc7 VARCHAR(50) DEFAULT '', ADD COLUMN IF NOT EXISTS vs_etc8 VARCHAR(50) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS vs_etc9 VARCHAR(50) DEFAULT '', ADD COLUMN IF NOT EXISTS vs_etc10 VARCHAR(50) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS vs_dcuser VARCHAR(50) DEFAULT '', ADD COLUMN IF NOT EXISTS vs_incert VARCHAR(50) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS vs_upcert VARCHAR(50) DEFAULT '', ADD COLUMN IF NOT EXISTS vs_dccert VARCHAR(50) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS vs_shift VARCHAR(50) DEFAULT '';
+-- the normal ranges of the vital signs (baselist VSS: code BloodPressureHighMin ..., name the value)
+CREATE TABLE IF NOT EXISTS baselist (bl_auto INT AUTO_INCREMENT PRIMARY KEY);
+ALTER TABLE baselist ADD COLUMN IF NOT EXISTS bl_gubun VARCHAR(50) NOT NULL DEFAULT '', ADD COLUMN IF NOT EXISTS bl_code VARCHAR(100) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS bl_myung TEXT;
 
 -- P9 treatment, medication and meals ---------------------------------------------------------------------------
 -- treatment plan (ntp/ntps/ntpcode), medication records (md, hmd for herbal, and logs), the order tables they read
