@@ -62,6 +62,9 @@ Public Module Program
         Screens("TprVitalsForm") = Function() MainWindow.OpenP8("TprVitalsForm")
         Screens("frmInsulin") = Function() New ComPublic.frmInsulin With {.Public_Main = MainWindow}
         Screens("frmInsulinData") = Function() MainWindow.OpenP8("frmInsulinData")
+#If JdIbFormBuilt Then
+        Screens("frmVital") = Function() MainWindow.OpenP8("frmVital")
+#End If
 
         ' P9 treatment, medication and meals
         Screens("frmTreatment") = Function() MainWindow.OpenP9("frmTreatment")

@@ -323,6 +323,8 @@ Partial Public Class frmVital
 
             Dim setDat = Sub(title As String, sIvalName As String)
 
+                             ' 선택하지 않은 항목은 조회하지 않았으므로 계열을 만들지 않는다.
+                             If Not dR.Table.Columns.Contains(sIvalName) Then Exit Sub
                              'Series Append Text에 사용할 List(Of String)이 없으면 생성
                              If chtVal.ContainsKey(title) = False Then
                                  chtVal(title) = New List(Of String)
@@ -392,6 +394,7 @@ Partial Public Class frmVital
                 Dim t = chtVal(key)
 
                 'Series Append Text에 사용할 List(Of String)이 있다
+                If .Series.IndexOf(key) < 0 Then .Series.Add(key).ChartType = SeriesChartType.Line
                 .Series(key).Points.DataBindXY(SecTxt, t)
 
                 '0이면 표시자 ㄴㄴ

@@ -7,6 +7,8 @@ Namespace cspModCommon
         Public Shared Function MapSingle(Of TSource, TDestination)(source As TSource) As TDestination
             Dim target As Object = Activator.CreateInstance(GetType(TDestination))
             If source Is Nothing Then Return DirectCast(target, TDestination)
+            ' A record structure is filled in its box: passed on as Object, Visual Basic would hand over a copy.
+            Dim box As ValueType = TryCast(target, ValueType)
             Const F = BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase
             Dim st = source.GetType()
             For Each m As MemberInfo In GetType(TDestination).GetMembers(F)
@@ -22,10 +24,10 @@ Namespace cspModCommon
                 Try
                     If TypeOf m Is FieldInfo Then
                         Dim fi = DirectCast(m, FieldInfo)
-                        If Not fi.IsInitOnly Then fi.SetValue(target, Conv(value, fi.FieldType))
+                        If Not fi.IsInitOnly Then If box IsNot Nothing Then fi.SetValue(box, Conv(value, fi.FieldType)) Else fi.SetValue(target, Conv(value, fi.FieldType))
                     ElseIf TypeOf m Is PropertyInfo Then
                         Dim pi = DirectCast(m, PropertyInfo)
-                        If pi.CanWrite AndAlso pi.GetIndexParameters().Length = 0 Then pi.SetValue(target, Conv(value, pi.PropertyType))
+                        If pi.CanWrite AndAlso pi.GetIndexParameters().Length = 0 Then If box IsNot Nothing Then pi.SetValue(box, Conv(value, pi.PropertyType)) Else pi.SetValue(target, Conv(value, pi.PropertyType))
                     End If
                 Catch ex As Exception When TypeOf ex Is InvalidCastException OrElse TypeOf ex Is FormatException OrElse TypeOf ex Is OverflowException
                 End Try
