@@ -51,6 +51,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
 
     Public Class DataPointCollection
         Inherits Collection(Of DataPoint)
+        Friend Owner As Series
         ''' <summary>One point per X value: the X value's text is the label, the Y value read as a number.</summary>
         Public Sub DataBindXY(xValue As IEnumerable, ParamArray yValues As IEnumerable())
             Clear()
@@ -60,15 +61,19 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                 Add(New DataPoint With {.AxisLabel = CStr(x), .YValues = {If(i < ys.Count, Val(CStr(ys(i))), 0)}})
                 i += 1
             Next
+            Owner?.Chart?.Invalidate()
         End Sub
     End Class
 
     Public Class Series
         Public Sub New()
+            Points.Owner = Me
         End Sub
         Public Sub New(name As String)
+            Me.New()
             Me.Name = name
         End Sub
+        Friend Chart As Chart
         Public Property Name As String = ""
         Public Property ChartArea As String = ""
         Public Property Legend As String = ""
@@ -96,8 +101,19 @@ Namespace System.Windows.Forms.DataVisualization.Charting
 
     Public Class SeriesCollection
         Inherits NamedCollection(Of Series)
-        Friend Sub New()
+        Private ReadOnly _chart As Chart
+        Friend Sub New(chart As Chart)
             MyBase.New(Function(s) s.Name)
+            _chart = chart
+        End Sub
+        Protected Overrides Sub InsertItem(index As Integer, item As Series)
+            item.Chart = _chart
+            MyBase.InsertItem(index, item)
+            _chart.Invalidate()
+        End Sub
+        Protected Overrides Sub ClearItems()
+            MyBase.ClearItems()
+            _chart.Invalidate()
         End Sub
         Public Overloads Function Add(name As String) As Series
             Dim s As New Series(name)
@@ -114,9 +130,10 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                                                      Color.Brown, Color.OliveDrab, Color.DeepPink, Color.SteelBlue, Color.Goldenrod, Color.SlateGray, Color.Indigo, Color.Tomato}
         Public ReadOnly Property ChartAreas As New NamedCollection(Of ChartArea)(Function(a) a.Name)
         Public ReadOnly Property Legends As New NamedCollection(Of Legend)(Function(l) l.Name)
-        Public ReadOnly Property Series As New SeriesCollection
+        Public ReadOnly Property Series As SeriesCollection
 
         Public Sub New()
+            Series = New SeriesCollection(Me)
             DoubleBuffered = True
             BackColor = Color.White
         End Sub
