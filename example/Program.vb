@@ -68,6 +68,9 @@ Public Module Program
         Screens("TprVitalsForm") = Function() MainWindow.OpenP8("TprVitalsForm")
         Screens("frmInsulin") = Function() New ComPublic.frmInsulin With {.Public_Main = MainWindow}
         Screens("frmInsulinData") = Function() MainWindow.OpenP8("frmInsulinData")
+#If JdIbFormBuilt Then
+        Screens("frmVital") = Function() MainWindow.OpenP8("frmVital")
+#End If
 
         ' P9 treatment, medication and meals
         Screens("frmTreatment") = Function() MainWindow.OpenP9("frmTreatment")
@@ -81,6 +84,8 @@ Public Module Program
         ' P10 support-department results and radiology reading
         Screens("frmReadingList") = Function() New ComPublic.frmReadingList With {.Public_Main = MainWindow, .mUsrR = MainWindow.mUsrR}
         Screens("frmShowHbA1c") = Function() MainWindow.HbA1cWindow()
+        Screens("frmJiwonResult") = Function() MainWindow.JiwonResultWindow()
+        Screens("frmJiwonResultList") = Function() MainWindow.JiwonResultListWindow()
 
         ' P11 duty log and other tools
         Screens("frm당직일지") = Function() MainWindow.OpenP11("frm당직일지")
