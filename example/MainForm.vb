@@ -46,6 +46,8 @@ Partial Public Class MainForm
                 If r.Read() Then DataReaderEx.SetFieldsFromStruct(JR, r)
             End Using
         End If
+        ' The patient chosen is known by name even where the visit row (or no visit that day) gives none.
+        If Trim(JR.Suname & "") = "" Then JR.Suname = WJ.Suname
         Weibgu = JR.Weibgu & ""
     End Sub
 
