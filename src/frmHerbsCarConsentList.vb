@@ -161,7 +161,7 @@ ORDER BY hcc_ymd ASC, hcc_chart ASC"
             CellX(sprList.ActiveSheet, nRow, "민감정보제3자제공동의").Value = Trim(hcsR.민감정보제3자제공동의) = "1"
             If Trim(hcsR.Under14) = "1" Then
                 ' Guardian columns are filled only when Under14 is "1". Otherwise they stay blank.
-                CellX(sprList.ActiveSheet, nRow, "법정대리인동의").Value = Trim(hcsR.개인정보동의) = "1"
+                CellX(sprList.ActiveSheet, nRow, "법정대리인동의").Value = Trim(hcsR.법정대리인동의) = "1"
                 CellX(sprList.ActiveSheet, nRow, "법정대리인").Value = Trim(hcsR.guardName)
                 CellX(sprList.ActiveSheet, nRow, "법정대리인전화번호").Value = Trim(hcsR.guardTel)
             End If

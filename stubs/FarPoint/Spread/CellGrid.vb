@@ -178,7 +178,8 @@ Namespace FarPoint.Win.Spread
 
         Friend Function CellTypeAt(row As Integer, col As Integer) As BaseCellType
             For Each s In Layers(row, col)
-                If s.CellType IsNot Nothing Then Return s.CellType
+                ' A column's cell type is for its data cells: header and footer cells of that column keep their text.
+                If s.CellType IsNot Nothing AndAlso (IsDataArea OrElse col < 0 OrElse col >= ColList.Count OrElse s IsNot ColList(col)) Then Return s.CellType
             Next
             Return Nothing
         End Function
