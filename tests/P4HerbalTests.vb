@@ -99,4 +99,19 @@ Public Class P4HerbalTests
             Assert.Equal("2026-12-05", CStr(cspModComSpread.modComSpread.CellX(sheet, 0, "동의일자").Value))
         End Using
     End Sub
+
+    ''' <summary>For a child the list's guardian column shows the guardian's own answer, not the patient's consent.</summary>
+    <Fact>
+    Public Sub ConsentList_ChildRow_ShowsGuardianConsent()
+        Exec("DELETE FROM herbscarconsent WHERE hcc_chart = 'P4T00006';" &
+             "INSERT INTO herbscarconsent (hcc_ymd, hcc_chart, hcc_개인정보동의, hcc_under14, hcc_guardname, hcc_법정대리인동의, hcc_dc) VALUES " &
+             "('20261207', 'P4T00006', '1', '1', '보호자', '0', '0')")
+        Using f As New frmHerbsCarConsentList
+            Dim load = f.GetType().GetMethod("herbsCarConsentListLoad", BindingFlags.NonPublic Or BindingFlags.Instance)
+            Assert.True(CBool(load.Invoke(f, {"20261201", "20261231", "P4T00006"})))
+            Dim sheet = CType(GetFriend(f, "_sprList"), FarPoint.Win.Spread.FpSpread).ActiveSheet
+            Assert.False(CBool(cspModComSpread.modComSpread.CellX(sheet, 0, "법정대리인동의").Value))
+            Assert.Equal("보호자", CStr(cspModComSpread.modComSpread.CellX(sheet, 0, "법정대리인").Value))
+        End Using
+    End Sub
 End Class
