@@ -141,4 +141,31 @@ Public Class P11DutyToolsTests
         Assert.Equal("1", Rows($"SELECT in_dc FROM input WHERE in_auto = {saved.Rows(0)("in_auto")}").Rows(0)(0))
         Assert.Equal(1, Rows($"SELECT * FROM inputlog WHERE in_auto = {saved.Rows(0)("in_auto")} AND in_loggubun = 'D'").Rows.Count)
     End Sub
+
+    Public Class SanhuHost
+        Public JR As cspCalculateStructure.clsCalculateStructure.jrRecord
+        Public JINSU As Boolean = True
+        Public Hanbang As Boolean = False
+    End Class
+
+    ''' <summary>The sequelae screen lists the chart's visits of the month of the current visit's type and insurance, with their flags.</summary>
+    <Fact>
+    Public Sub Sanhu_ListsTheMonthsVisitsOfTheSameTypeAndInsurance()
+        Dim site = WSREC.JinryoDir & "01"
+        Exec($"CREATE TABLE IF NOT EXISTS {site}.jr202611 LIKE {site}.jr; DELETE FROM {site}.jr202611 WHERE jr_chart = 'P11S1';" &
+             $"INSERT INTO {site}.jr202611 (jr_saup, jr_chart, jr_ymd, jr_dd, jr_weibgu, jr_yuhyung, jr_dc, jr_time, jr_sjhuhyu, jr_sjgubun) VALUES " &
+             "('01', 'P11S1', '20261103', '03', '2', '08', '0', '0930', '9', '1'), ('01', 'P11S1', '20261110', '10', '2', '08', '0', '1000', '0', '0')," &
+             "('01', 'P11S1', '20261112', '12', '2', '04', '0', '1000', '0', '0'), ('01', 'P11S1', '20261113', '13', '2', '08', '1', '1000', '0', '0')")
+        Dim jr As New cspCalculateStructure.clsCalculateStructure.jrRecord With {.Saup = "01", .Chart = "P11S1", .Ymd = "20261110", .Weibgu = "2", .Yuhyung = "08", .Suname = "산재환자"}
+        Using f As New ComPublic.frmSanhu With {.Public_Main = New SanhuHost With {.JR = jr}}
+            f.FirstSetting()
+            Assert.Equal("산재환자", Ctl(Of Control)(f, "txtSuname").Text)
+            f.IljaLoad("20261101", "20261130")
+            Dim sh = Ctl(Of FarPoint.Win.Spread.FpSpread)(f, "sprSanHu").Sheets(0)
+            Assert.Equal(2, sh.RowCount)
+            Assert.Equal("2026-11-03", sh.Cells(0, 2).Value)
+            Assert.True(CBool(sh.Cells(0, 0).Value))
+            Assert.False(CBool(sh.Cells(1, 0).Value))
+        End Using
+    End Sub
 End Class
