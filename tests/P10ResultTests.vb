@@ -30,7 +30,7 @@ Public Class P10ResultTests
     ''' <summary>The screen made and loaded as the host makes it for the patient's visit (kind: 03 lab, 05 radiology, 09 readings).</summary>
     Private Shared Function Open(chart As String, kind As String) As ComPublic.frmJiwonResult
         Connect()
-        Exec("DELETE FROM doctor WHERE doctor_code = '01'; INSERT INTO doctor (doctor_code, doctor_myung, doctor_name, doctor_meonheo, doctor_kwamok, doctor_ymd, doctor_jungji) VALUES ('01', '내과', '김의사', '12345', '01', '20200101', '')")
+        Exec("DELETE FROM doctor WHERE doctor_code = '01'; INSERT INTO doctor (doctor_code, doctor_myung, doctor_name, doctor_meonheo, doctor_kwamok, doctor_ymd, doctor_jungji, doctor_saup) VALUES ('01', '내과', '김의사', '12345', '01', '20200101', '', '01')")
         Dim host As New Host With {.JR = New jrRecord With {.Saup = "01", .Weibgu = "2", .Chart = chart, .Yuhyung = "04", .Jinchal = "01", .Ymd = Ymd},
                                    .WJ = New wjtRecord With {.Suname = "환자", .Jumin = "800101-1234567"}}
         Dim f As New ComPublic.frmJiwonResult With {.Public_Main = host, .CurrentUser = New cspVarSetup.clsVarSetup.userRecord With {.ID = "u1", .aSelect = "1"}}
