@@ -1,10 +1,14 @@
 Imports System.Runtime.CompilerServices
 Imports FarPoint.Win.Spread
 
-''' <summary>Sheet helpers called as members of the sheet: a cell by its column's label.</summary>
+''' <summary>Sheet helpers called as members of the sheet: a cell by its column's label, or the cells between two.</summary>
 Public Module SpreadXExtensionMethods
     <Extension()>
     Public Function CellX(sheet As SheetView, row As Integer, label As String) As Cell
         Return sheet.Cells(row, sheet.Columns(label).Index)
+    End Function
+    <Extension()>
+    Public Function CellX(sheet As SheetView, row As Integer, label As String, row2 As Integer, label2 As String) As Cell
+        Return sheet.Cells(row, sheet.Columns(label).Index, row2, sheet.Columns(label2).Index)
     End Function
 End Module

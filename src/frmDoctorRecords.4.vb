@@ -221,7 +221,7 @@ Partial Public Class frmDoctorRecords
         If sprHis.ActiveSheetIndex <> 0 Then Exit Sub
 
         If e.Control = True AndAlso e.KeyCode = Keys.F Then
-            clsKeyword.Search(modEMRWardRecord.Gan.Ymd, sprHis, AddressOf HistoryLoad_Keyword, Nothing)
+            clsKeyword.Search(modEMRWardRecord.Gan.Ymd, sprHis, New docDelegate(AddressOf HistoryLoad_Keyword), Nothing)
         ElseIf e.KeyCode = Keys.Enter Then
 
             With sprHis.ActiveSheet

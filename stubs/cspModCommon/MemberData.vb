@@ -5,5 +5,9 @@ Namespace cspModCommon
             Dim dt = modCommon.My_SELECT(modCommon.DbConnection, $"SELECT {fields} FROM member WHERE 1=1 {where}", modCommon.WSREC.DBDir)
             Return dt.Rows.Cast(Of DataRow).Select(Function(r) BrData.ModelOf(Of MemberModel)(r)).ToList()
         End Function
+        ''' <summary>The user of that id (an empty model when none).</summary>
+        Public Shared Function GetModel(id As String, fields As String, where As String) As MemberModel
+            Return If(DataRows.Load(Of MemberModel)("member", fields, "AND user_id = @id " & where, param:=New With {id}).FirstOrDefault(), New MemberModel)
+        End Function
     End Class
 End Namespace

@@ -4,5 +4,6 @@ Namespace cspModCommon
         Inherits ModelBase
         Public id As String = ""
         Public name As String = ""
+        Public jinchal As String = ""
     End Class
 End Namespace

@@ -1,5 +1,6 @@
 ' Stand-in for the maker's cspModCommon.modCommon module (the doctor-note part): doctor names and business of a
-' doctor code on a day, and the phrase shortcuts (cc table) typed into the notes.
+' doctor code on a day, the phrase shortcuts (cc table) typed into the notes
+' and the rich text pasted into them.
 Namespace cspModCommon
     Partial Public Module modCommon
         ''' <summary>The name of the user of that id ("" when none).</summary>
@@ -41,6 +42,27 @@ Namespace cspModCommon
             Return SeekScalar("SELECT cc_myung FROM cc WHERE cc_gubun = @gubun AND cc_code = @code " &
                               If(ownFirst, "ORDER BY cc_username = @usr DESC ", "") & "LIMIT 1",
                               New With {gubun, .code = Trim(code), .usr = USERNAME})
+        End Function
+
+        ''' <summary>The rich text of a plain text.</summary>
+        Public Function GetRtf(text As String) As String
+            Using rb As New RichTextBox
+                rb.Text = If(text, "")
+                Return rb.Rtf
+            End Using
+        End Function
+
+        ''' <summary>The rich text without its closing paragraph mark, so that pasting it adds no line after it.</summary>
+        Public Function GetRTF_RemoveLastVbCrLf(rtf As String) As String
+            Dim s = If(rtf, "")
+            Dim i = s.LastIndexOf("\par", StringComparison.Ordinal)
+            If i < 0 OrElse s.Substring(i + 4).Trim({"}"c, " "c, ControlChars.Cr, ControlChars.Lf}) <> "" Then Return s
+            Return s.Remove(i, 4)
+        End Function
+
+        ''' <summary>The same for a rich text that keeps its own colours.</summary>
+        Public Function GetRTFwithColor_RemoveLastVbCrLf(rtf As String) As String
+            Return GetRTF_RemoveLastVbCrLf(rtf)
         End Function
     End Module
 End Namespace

@@ -19,6 +19,11 @@ Namespace cspModCommon
             Return String.Join(",", dt.Rows.Cast(Of DataRow).Select(Function(r) $"'{MySqlHelper.EscapeString(Trim(r(0) & ""))}'"))
         End Function
 
+        ''' <summary>The station whose room codes start with the prefix ("" when none).</summary>
+        Public Function bsStationSeek(prefix As Object) As String
+            Return SeekScalar("SELECT bsb_station FROM bsbase WHERE bsb_index = '2' AND bsb_bscode = @p LIMIT 1", New With {.p = Trim(ReadString(prefix))})
+        End Function
+
         ''' <summary>A server setting: the baselist row bl_gubun = "server" + group, bl_code = number.</summary>
         Public Function ServerSetupRead(group As String, number As String) As String
             Return BaseListValue("server" & group, number)

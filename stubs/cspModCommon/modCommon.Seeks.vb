@@ -67,6 +67,21 @@ Namespace cspModCommon
             End With
         End Function
 
+        ''' <summary>The name of the doctor room jinchal in office on ymd; gives back the doctor's name, licence kind and
+        ''' number and department.</summary>
+        Public Function jinchalMyungSeek2(jinchal As Object, ymd As Object, ByRef doctorName As String, ByRef licenceKind As String,
+                                          ByRef licenceNo As String, ByRef kwamok As String) As String
+            If JinchalCheck2(jinchal, ymd, licenceKind, licenceNo, doctorName, kwamok) = "" Then Return ""
+            Return jinchalMyungSeek(jinchal, ymd)
+        End Function
+
+        ''' <summary>The name of the doctor jinchal in office on ymd; licenceNo gets the licence number.</summary>
+        Public Function doctorMeonheoSeek(jinchal As Object, ymd As Object, ByRef licenceNo As String) As String
+            Dim doctorName = ""
+            JinchalCheck2(jinchal, ymd, "", licenceNo, doctorName)
+            Return doctorName
+        End Function
+
 
         ''' <summary>The sites (two-digit 사업장 numbers) that have doctors, 한방 ones (kSetup11 = "Y") or the others.</summary>
         Public Function GetSaups(hanbang As Boolean) As List(Of String)

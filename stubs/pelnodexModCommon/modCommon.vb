@@ -110,5 +110,18 @@ Namespace pelnodexModCommon
                 Return C.BaseListR
             End Get
         End Property
+        Public Function jinchalMyungSeek2(jinchal As Object, ymd As Object, ByRef doctorName As String, ByRef licenceKind As String,
+                                          ByRef licenceNo As String, ByRef kwamok As String) As String
+            Return C.jinchalMyungSeek2(jinchal, ymd, doctorName, licenceKind, licenceNo, kwamok)
+        End Function
+        Public Function GetRtf(text As String) As String
+            Return C.GetRtf(text)
+        End Function
+        Public Function GetRTF_RemoveLastVbCrLf(rtf As String) As String
+            Return C.GetRTF_RemoveLastVbCrLf(rtf)
+        End Function
+        Public Function GetRTFwithColor_RemoveLastVbCrLf(rtf As String) As String
+            Return C.GetRTFwithColor_RemoveLastVbCrLf(rtf)
+        End Function
     End Module
 End Namespace
