@@ -582,6 +582,11 @@ ALTER TABLE dementiaresultlist ADD COLUMN IF NOT EXISTS drl_itauto INT DEFAULT 0
   ADD COLUMN IF NOT EXISTS drl_etc1 VARCHAR(40) DEFAULT '', ADD COLUMN IF NOT EXISTS drl_etc2 VARCHAR(40) DEFAULT '', ADD COLUMN IF NOT EXISTS drl_etc3 VARCHAR(40) DEFAULT '',
   ADD COLUMN IF NOT EXISTS drl_etc4 VARCHAR(40) DEFAULT '', ADD COLUMN IF NOT EXISTS drl_etc5 VARCHAR(40) DEFAULT '';
 
+-- the ward's message left when a doctor's note is saved (frmDoctorRecords)
+CREATE TABLE IF NOT EXISTS me (me_neyong VARCHAR(200) DEFAULT '');
+ALTER TABLE me ADD COLUMN IF NOT EXISTS me_ymd VARCHAR(8) DEFAULT '', ADD COLUMN IF NOT EXISTS me_bu VARCHAR(4) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS me_station VARCHAR(4) DEFAULT '', ADD COLUMN IF NOT EXISTS me_gubun VARCHAR(4) DEFAULT '';
+
 -- P7 nursing notes ---------------------------------------------------------------------------------------------
 -- nursing notes (ns) with the sign and change columns the screens write; check records (nsdrg) and the
 -- long-term-care classification list (ltcdrglist) of InspectionForm; admission (it) and nursing setup (gh)
