@@ -14,6 +14,8 @@ Public Class P6DoctorNotesTests
         Public HanBang As Boolean = False
         Public Schedule As Date = #2026-12-10#
         Public txt_Chart As New TextBox
+        Public EMRSignAuto As String = "0"
+        Public EMRDocSignAuto As String = "0"
     End Class
 
     Private Shared Function Visit(chart As String) As Host
@@ -93,4 +95,32 @@ Public Class P6DoctorNotesTests
             Assert.Contains(Enumerable.Range(0, s.ColumnCount).Select(Function(c) s.Cells(0, c).Text), Function(x) x = "24")
         End Using
     End Sub
+#If DoctorRecordsBuilt Then
+    Private Shared Function Notes(h As Host) As ComPublic.frmDoctorRecords
+        Dim f As New ComPublic.frmDoctorRecords With {.Public_Main = h}
+        f.Environment_Setting()
+        f.mSearch("A")
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub DoctorRecords_NoteIsSaved_ShowsAgainOnReopening_AndItsChangeLogKeepsBothVersions()
+        Dim h = Visit("P6T006")
+        h.PJINCHAL = "01"
+        Exec("DELETE FROM progressnotelog WHERE prog_chart = 'P6T006';" &
+             "INSERT INTO doctor (doctor_code, doctor_myung, doctor_ymd, doctor_jungji, doctor_kwamok) SELECT 'P6', '내과1', '20200101', '', '01' FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM doctor WHERE doctor_code = 'P6')")
+        Dim f = Notes(h)
+        CType(f.Controls.Find("txtProgress", True)(0), RichTextBox).Text = "cough 3 days"
+        Assert.True(f.mSave(h.JR, False))
+        Dim again = Notes(h)
+        Dim editor = CType(again.Controls.Find("txtProgress", True)(0), RichTextBox)
+        Assert.Equal("cough 3 days", editor.Text.TrimEnd())
+        Dim list = CType(again.Controls.Find("sprHis", True)(0), FarPoint.Win.Spread.FpSpread).Sheets(0)
+        Dim note = CType(list.Cells(0, 1).Tag, ProgressNoteModel)
+        Assert.Equal("cough 3 days", note.progress.TrimEnd())
+        editor.Text = "cough better"
+        Assert.True(again.mSave(h.JR, False))
+        Assert.Equal({"cough 3 days", "cough better"}, ComPublic.frmProgressNoteLog.GetPnList(note).Select(Function(x) x.progress.TrimEnd()).OrderBy(Function(x) x).ToArray())
+    End Sub
+#End If
 End Class
