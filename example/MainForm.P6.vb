@@ -1,8 +1,10 @@
 Imports System.Reflection
 
 ''' <summary>What the doctor-note and chart screens (P6) read of the main window: the visit (JR), the admission (IT,
-''' MainForm.P9), the user's room (PJINCHAL) and the chart box; and how each is opened.</summary>
+''' MainForm.P9), the user's room (PJINCHAL), the chart box and the doctor's sign; and how each is opened.</summary>
 Partial Public Class MainForm
+    Public EMRDocSignAuto As String = "0"
+
     ''' <summary>Opens a screen of the doctor-note part the way the host (or clsComPublic) opens it.</summary>
     Public Function OpenP6(name As String) As Form
         LoadWardPatient()
@@ -32,6 +34,16 @@ Partial Public Class MainForm
                 ' As clsComPublic.DementiaLoad: a blank chart opens nothing.
                 If Trim(JR.Chart) = "" Then Return Nothing
                 Return New ComPublic.frmDementialLoad With {.mUsrR = mUsrR, .JR = JR, .IT = IT}
+            Case "frmDoctorRecords"
+#If DoctorRecordsBuilt Then
+                ' As the doctor-room host: its progress-note panel (frmPrescriptions finds it through frmDoctorRecord).
+                PGNAME = "진료실"
+                Dim d As New ComPublic.frmDoctorRecords With {.Public_Main = Me}
+                frmDoctorRecord = d
+                d.Environment_Setting()
+                d.mSearch("A")
+                Return Program.Docked(d)
+#End If
             Case "frmFirstChart", "frmFirstChart_"
                 ' As clsComPublic.FirstChartLoad: the form's Friend fields, then the day and the load.
                 If Trim(JR.Chart) = "" Then Return Nothing

@@ -53,6 +53,9 @@ Public Module Program
         Screens("frmDementialLoad") = Function() MainWindow.OpenP6("frmDementialLoad")
         Screens("frmFirstChart") = Function() MainWindow.OpenP6("frmFirstChart")
         Screens("frmFirstChart_") = Function() MainWindow.OpenP6("frmFirstChart_")
+#If DoctorRecordsBuilt Then
+        Screens("frmDoctorRecords") = Function() MainWindow.OpenP6("frmDoctorRecords")
+#End If
 
         ' P7 nursing notes
         Screens("InspectionForm") = Function() Docked(New ComPublic.InspectionForm(MainWindow.WardLoaded().cmbNShift) With {.Public_Main = MainWindow})
