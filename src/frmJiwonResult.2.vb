@@ -244,12 +244,15 @@ Partial Public Class frmJiwonResult
         End If
     End Sub
 
-    Private Sub btn_PanDokInput_Click(sender As Object, e As EventArgs)
+    Private Sub btn_PanDokInput_Click(sender As Object, e As EventArgs) Handles btn_PanDokInput.Click
         Dim j As Integer
         Dim c As String = ""
         Dim p As String
 
         p = ""
+        ' Each input starts from an empty queue (the sheet is laid out with blank rows), so the
+        ' checks below see only the rows queued now.
+        spr_Reading.Sheets(0).RowCount = 0
 
         ' With any selection, every row with a column 5 code is queued, not only the selected
         ' rows.
