@@ -8,10 +8,6 @@ Public Module SpreadXExtensionMethods
         Return sheet.Cells(row, sheet.Columns(label).Index)
     End Function
     <Extension()>
-    Public Function CellX(sheet As SheetView, row As Integer, label As String, row2 As Integer, label2 As String) As Cell
-        Return sheet.Cells(row, sheet.Columns(label).Index, row2, sheet.Columns(label2).Index)
-    End Function
-    <Extension()>
     Public Function CellX(sheet As SheetView, row As Integer, column As Integer) As Cell
         Return sheet.Cells(row, column)
     End Function
