@@ -1,7 +1,7 @@
 Imports System.Runtime.CompilerServices
 Imports FarPoint.Win.Spread
 
-''' <summary>Sheet helpers called as members of the sheet: a cell by its column's label.</summary>
+''' <summary>Sheet helpers called as members of the sheet: a cell by its column's label, or the cells between two.</summary>
 Public Module SpreadXExtensionMethods
     <Extension()>
     Public Function CellX(sheet As SheetView, row As Integer, label As String) As Cell

@@ -119,5 +119,14 @@ Namespace pelnodexModCommon
                 Return C.BaseListR
             End Get
         End Property
+        Public Function GetRtf(text As String) As String
+            Return C.GetRtf(text)
+        End Function
+        Public Function GetRTF_RemoveLastVbCrLf(rtf As String) As String
+            Return C.GetRTF_RemoveLastVbCrLf(rtf)
+        End Function
+        Public Function GetRTFwithColor_RemoveLastVbCrLf(rtf As String) As String
+            Return C.GetRTFwithColor_RemoveLastVbCrLf(rtf)
+        End Function
     End Module
 End Namespace
