@@ -35,7 +35,6 @@ Partial Public Class MainForm
                 If Trim(JR.Chart) = "" Then Return Nothing
                 Return New ComPublic.frmDementialLoad With {.mUsrR = mUsrR, .JR = JR, .IT = IT}
             Case "frmDoctorRecords"
-#If DoctorRecordsBuilt Then
                 ' As the doctor-room host: its progress-note panel (frmPrescriptions finds it through frmDoctorRecord).
                 PGNAME = "진료실"
                 Dim d As New ComPublic.frmDoctorRecords With {.Public_Main = Me}
@@ -43,7 +42,6 @@ Partial Public Class MainForm
                 d.Environment_Setting()
                 d.mSearch("A")
                 Return Program.Docked(d)
-#End If
             Case "frmFirstChart", "frmFirstChart_"
                 ' As clsComPublic.FirstChartLoad: the form's Friend fields, then the day and the load.
                 If Trim(JR.Chart) = "" Then Return Nothing

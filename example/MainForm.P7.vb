@@ -9,7 +9,6 @@ Partial Public Class MainForm
         LoadWardPatient()
         Return Me
     End Function
-#If JdIbFormBuilt Then
 
     ''' <summary>Opens a nursing-note screen the way the ward host does, for the patient of the chart and day.</summary>
     Public Function OpenP7(name As String) As Form
@@ -42,5 +41,4 @@ Partial Public Class MainForm
         End Select
         Return Nothing
     End Function
-#End If
 End Class

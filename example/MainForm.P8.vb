@@ -19,14 +19,12 @@ Partial Public Class MainForm
                 Dim f = Program.Docked(ins)
                 AddHandler f.Shown, Sub() ins.ListLoad()
                 Return f
-#If JdIbFormBuilt Then
             Case "frmVital"
                 Dim vt As New ComPublic.frmVital
                 vt.Environment_Setting(mUsrR, CInt(Val(EMRSIGN)), EMRSignAuto, Gan.Saup, Gan.Ymd, Gan.Chart, Gan.Suname, Gan.Yuhyung, Gan.Jinchal, Gan.Ibymd, Gan.bsCode, Gan.Nai, Gan.Sex, PGNAME)
                 Dim f = Program.Docked(vt)
                 AddHandler f.Shown, Sub() vt.mSearch()
                 Return f
-#End If
         End Select
         Return Nothing
     End Function

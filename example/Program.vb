@@ -53,27 +53,21 @@ Public Module Program
         Screens("frmDementialLoad") = Function() MainWindow.OpenP6("frmDementialLoad")
         Screens("frmFirstChart") = Function() MainWindow.OpenP6("frmFirstChart")
         Screens("frmFirstChart_") = Function() MainWindow.OpenP6("frmFirstChart_")
-#If DoctorRecordsBuilt Then
         Screens("frmDoctorRecords") = Function() MainWindow.OpenP6("frmDoctorRecords")
-#End If
 
         ' P7 nursing notes
         Screens("InspectionForm") = Function() Docked(New ComPublic.InspectionForm(MainWindow.WardLoaded().cmbNShift) With {.Public_Main = MainWindow})
-#If JdIbFormBuilt Then
         Screens("frmNurseRecords") = Function() MainWindow.OpenP7("frmNurseRecords")
         Screens("frmNurseRecords2") = Function() MainWindow.OpenP7("frmNurseRecords2")
         Screens("frmNurseRecordLoad") = Function() MainWindow.OpenP7("frmNurseRecordLoad")
         Screens("frmNsBatchAdd") = Function() MainWindow.OpenP7("frmNsBatchAdd")
-#End If
 
         ' P8 vitals and nursing flowsheets
         Screens("frmIOSheet") = Function() MainWindow.OpenP8("frmIOSheet")
         Screens("TprVitalsForm") = Function() MainWindow.OpenP8("TprVitalsForm")
         Screens("frmInsulin") = Function() New ComPublic.frmInsulin With {.Public_Main = MainWindow}
         Screens("frmInsulinData") = Function() MainWindow.OpenP8("frmInsulinData")
-#If JdIbFormBuilt Then
         Screens("frmVital") = Function() MainWindow.OpenP8("frmVital")
-#End If
 
         ' P9 treatment, medication and meals
         Screens("frmTreatment") = Function() MainWindow.OpenP9("frmTreatment")

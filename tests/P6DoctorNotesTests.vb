@@ -95,7 +95,6 @@ Public Class P6DoctorNotesTests
             Assert.Contains(Enumerable.Range(0, s.ColumnCount).Select(Function(c) s.Cells(0, c).Text), Function(x) x = "24")
         End Using
     End Sub
-#If DoctorRecordsBuilt Then
     Private Shared Function Notes(h As Host) As ComPublic.frmDoctorRecords
         Dim f As New ComPublic.frmDoctorRecords With {.Public_Main = h}
         f.Environment_Setting()
@@ -122,5 +121,4 @@ Public Class P6DoctorNotesTests
         Assert.True(again.mSave(h.JR, False))
         Assert.Equal({"cough 3 days", "cough better"}, ComPublic.frmProgressNoteLog.GetPnList(note).Select(Function(x) x.progress.TrimEnd()).OrderBy(Function(x) x).ToArray())
     End Sub
-#End If
 End Class

@@ -73,7 +73,6 @@ Public Class P7NursingTests
         Assert.Equal({"낙상", "욕창"}, DirectCast(got(2), List(Of String)).ToArray())
         owner.Close()
     End Sub
-#If JdIbFormBuilt Then
 
     Private Shared Function Notes(f As Control) As FarPoint.Win.Spread.FpSpread
         Return Find(Of FarPoint.Win.Spread.FpSpread)(f, "sprNurseRecord")
@@ -186,5 +185,4 @@ Public Class P7NursingTests
         Assert.Equal("수면 양호", ns.Rows(1)("ns_neyong1") & "")
         w.Close()
     End Sub
-#End If
 End Class

@@ -1,4 +1,3 @@
-#If JdIbFormBuilt Then
 Imports Xunit
 Imports cspModCommon
 Imports FarPoint.Win.Spread
@@ -185,4 +184,3 @@ Public Class P8VitalSignTests
         Assert.Equal(text, Rows("SELECT ns_neyong2 FROM ns WHERE ns_chart = 'P8VS07'").Rows(0)(0) & "")
     End Sub
 End Class
-#End If
