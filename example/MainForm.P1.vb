@@ -4,9 +4,28 @@ Imports cspModCommon
 ''' the psychotropic day list for the ingredient of the day's outpatient drug, the substitute-name list and the
 ''' vaccine dose number for the day's vaccination line (항 13).</summary>
 Partial Public Class MainForm
+    ''' <summary>What the prescription screen reads of the host: the site database and the month tables' stems, the visit's
+    ''' order lines (JY) and the last order numbers of the visit (MAXJYSEQ, MAXJISEQ), kept as the screen sets them.</summary>
+    Public DBNAME As String = WSREC.JinryoDir
+    Public JYTABLE As String = "jy", JITABLE As String = "ji", SYTABLE As String = "sy", CHTABLE As String = "ch"
+    Public JCTABLE As String = "jc", JNTABLE As String = "jn", KBTABLE As String = "kb", JITEM As String = "jy"
+    Public JY() As cspCalculateStructure.clsCalculateStructure.jyRecord
+    Public MAXJYSEQ As Integer, MAXJISEQ As Integer, SCHONGTO As Integer, SHAESU As Integer
+    Public EMRJINSU As Integer = 0
+    Public FromEntry As Boolean = False
+    Public SUJUNGJI As String = ""
+    Public ReadOnly txt_Yewe As New TextBox
+
     Public Function OpenP1(name As String) As Form
         Dim saup = If(JR.Saup, "01")
         Select Case name
+            Case "frmPrescriptions"
+                Dim p As New ComPublic.frmPrescriptions With {.Public_Main = Me}
+                frmPrescription = p
+                Dim f = Program.Docked(p)
+                f.Show(Me)
+                p.mSearch(JR, New cspCalculateStructure.clsCalculateStructure.kibonRecord, JR.Ymd)
+                Return f
             Case "frmEMRHYDayList"
                 Dim sungbun = "", chongto = 0, wYmd = Date.ParseExact(JR.Ymd, "yyyyMMdd", Nothing)
                 Using r = Query(WSREC.DBDir, "SELECT ys_sungbun, dd_chongto FROM dd, ys WHERE dd_code = ys_code AND dd_saup = @p0 AND dd_chart = @p1 AND dd_ymd = @p2 AND dd_weibgu = '2' AND dd_gubun = 'B' LIMIT 1", saup, JR.Chart, JR.Ymd)

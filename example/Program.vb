@@ -16,6 +16,7 @@ Public Module Program
         Screens("FrmSplash") = Function() New ComPublic.FrmSplash With {.Public_Main = MainWindow}
 
         ' P1 prescription entry
+        Screens("frmPrescriptions") = Function() MainWindow.OpenP1("frmPrescriptions")
         Screens("frmEMRHYDayList") = Function() MainWindow.OpenP1("frmEMRHYDayList")
         Screens("frmJunYongName") = Function() MainWindow.OpenP1("frmJunYongName")
         Screens("frmYeChasu") = Function() MainWindow.OpenP1("frmYeChasu")

@@ -321,7 +321,7 @@ Partial Class frmPrescriptions
         '
         Me.PrescriptionSpread.Dock = System.Windows.Forms.DockStyle.Fill
         Me.PrescriptionSpread.TabStripPolicy = FarPoint.Win.Spread.TabStripPolicy.Always
-        Me.PrescriptionSpread.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprCb_진료내역, Me.sprCb_처치및수술, Me.sprCb_검사, Me.sprCb_방사선, Me.sprCb_PRN, Me.sprCb_인슐린처방, Me.sprCb_Acting, Me.sprCb_한방투약처방, Me.sprCb_한방시술료, Me.sprCb_한방검사료, Me.SheetView3, Me.SheetView1, Me.sprCb_OrderDay, Me.sprCb_타과오더, Me.sprCb_Sheet1, Me.sprCb_Sheet2})
+        Me.PrescriptionSpread.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprCb_진료내역, Me.sprCb_처치및수술, Me.sprCb_검사, Me.sprCb_방사선, New FarPoint.Win.Spread.SheetView() With {.SheetName = "투석", .RowCount = 0}, Me.sprCb_PRN, Me.sprCb_인슐린처방, Me.sprCb_Acting, Me.sprCb_한방투약처방, Me.sprCb_한방시술료, Me.sprCb_한방검사료, Me.SheetView3, Me.SheetView1, Me.sprCb_OrderDay, Me.sprCb_타과오더, Me.sprCb_Sheet1, Me.sprCb_Sheet2})
         Me.PrescriptionSpread.Name = "PrescriptionSpread"
         Me.PrescriptionSpread.TabIndex = 1
         '
@@ -884,7 +884,8 @@ Partial Class frmPrescriptions
             "증가용량", "오더번호", "DUR교부번호", "향정구분", "의원야간", "신경", "입원총투풀림x", "변경오더", "pNotPulv", "oNotPulv", "JGubun",  _
             "NPNot", "HemoNot", "14일초과", "공상수가", "간호전송", "재입원", "병원점수당단가사용", "index", "auto", "dup", "jyr", "처방의",  _
             "DC일시", "특정기호", "Time2", "Time3", "Time4", "Time5", "Time6", "Nurse2", "Nurse3", "Nurse4", "Nurse5",  _
-            "Nurse6", "C1", "C2", "C3", "C4", "C5", "C6"}
+            "Nurse6", "C1", "C2", "C3", "C4", "C5", "C6", "간호사1", "간호사2", "간호사3", "간호사4", "간호사5", "간호사6",  _
+            "시간1", "시간2", "시간3", "시간4", "시간5", "시간6"}
         sv.ColumnCount = names.Length
         For i As Integer = 0 To names.Length - 1
             sv.Columns(i).Label = names(i)
