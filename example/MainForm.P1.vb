@@ -20,10 +20,14 @@ Partial Public Class MainForm
         Dim saup = If(JR.Saup, "01")
         Select Case name
             Case "frmPrescriptions"
-                Dim p As New ComPublic.frmPrescriptions With {.Public_Main = Me}
-                frmPrescription = p
+                ' The doctor room holds the diagnosis panel above the order sheets and hands it to the prescription screen.
+                Dim sk As New ComPublic.frmSkCodes With {.Public_Main = Me, .DBNAME = WSREC.JinryoDir, .JRTABLE = JRTABLE, .JSTABLE = "js", .Dock = DockStyle.Top, .Height = 220}
+                Dim p As New ComPublic.frmPrescriptions With {.Public_Main = Me, .frmSkCodes = sk}
+                frmPrescription = p : frmSkcodes = sk
                 Dim f = Program.Docked(p)
+                f.Controls.Add(sk)
                 f.Show(Me)
+                sk.mSearch(JR.Ymd)
                 p.mSearch(JR, New cspCalculateStructure.clsCalculateStructure.kibonRecord, JR.Ymd)
                 Return f
             Case "frmEMRHYDayList"

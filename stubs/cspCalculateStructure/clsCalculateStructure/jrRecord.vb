@@ -41,7 +41,7 @@ Namespace cspCalculateStructure
             Public Chong As String
             Public Chung As String
             Public Etc12 As String
-            Public Etc14 As Integer
+            Public Etc14 As String
             Public Jongbl As String
             Public Jr1 As String
             Public Stat As String

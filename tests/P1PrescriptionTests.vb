@@ -1,0 +1,49 @@
+Imports Xunit
+Imports cspModCommon
+
+''' <summary>The prescription screen (frmPrescriptions) as the host joins it: opened for the chart and day, fed codes through
+''' the host interfaces, saved and read again.</summary>
+Public Class P1PrescriptionTests
+    Private Shared Sub Site(sql As String)
+        Db.Connect()
+        My_EXECUTE(DbConnection, sql, WSREC.JinryoDir & "01")
+    End Sub
+
+    ''' <summary>A visit of the day (outpatient, type 01) and the fee codes T1A (drug: 1 x 3, TID) and T1B.</summary>
+    Private Shared Function Open(chart As String, ymd As String) As ComPublicStart.MainForm
+        Dim m = Left(ymd, 6)
+        Dim month = $"CREATE TABLE IF NOT EXISTS jr{m} LIKE jr; CREATE TABLE IF NOT EXISTS jy{m} LIKE jy; CREATE TABLE IF NOT EXISTS ji{m} LIKE jy;" &
+                    $"CREATE TABLE IF NOT EXISTS sy{m} LIKE jy; CREATE TABLE IF NOT EXISTS ch{m} LIKE ch;"
+        Db.Exec(month & "DELETE FROM ys WHERE ys_code IN ('T1A', 'T1B'); DELETE FROM jk WHERE jk_code IN ('T1A', 'T1B');" &
+                "INSERT INTO ys (ys_code, ys_hcode, ys_mcode, ys_ilto, ys_haesu, ys_yongbup) VALUES ('T1A', '02', '01', 1, 3, 'TID'), ('T1B', '03', '01', 2, 1, '');" &
+                "INSERT INTO jk (jk_code, jk_ymd, jk_kormyung, jk_bodanga, jk_ycode) VALUES ('T1A', '20200101', '시험정', 120, 'Y1A'), ('T1B', '20200101', '시험주', 900, 'Y1B');" &
+                $"DELETE FROM wj WHERE wj_chart = '{chart}'; INSERT INTO wj (wj_chart, wj_suname) VALUES ('{chart}', '시험환자')")
+        Site(month & $"DELETE FROM jr{m} WHERE jr_chart = '{chart}'; DELETE FROM jy{m} WHERE jy_chart = '{chart}';" &
+             $"INSERT INTO jr{m} (jr_saup, jr_chart, jr_ymd, jr_weibgu, jr_yuhyung, jr_jinchal, jr_suname, jr_dc) VALUES ('01', '{chart}', '{ymd}', '2', '01', '01', '시험환자', '0')")
+        Dim host As New ComPublicStart.MainForm
+        host.LoadPatient("p1", chart, ymd)
+        host.OpenP1("frmPrescriptions")
+        Return host
+    End Function
+
+    Private Shared Function Sheet(host As ComPublicStart.MainForm) As FarPoint.Win.Spread.SheetView
+        Return CType(host.frmPrescription, ComPublic.frmPrescriptions).PrescriptionSpread.Sheets("진료내역")
+    End Function
+
+    Private Shared Function Cell(host As ComPublicStart.MainForm, row As Integer, col As String) As String
+        Dim sv = Sheet(host)
+        Return Trim(sv.Cells(row, sv.Columns(col).Index).Value & "")
+    End Function
+
+    <Fact>
+    Public Sub PickedCode_FromTheCodeBrowser_FillsAnOrderLineFromTheFeeTables()
+        Dim host = Open("P1R001", "20261203")
+        host.YakCodeString = "T1A" & vbTab & "Y1A"
+        host.Read_YakCode()
+        Assert.Equal("T1A", Cell(host, 0, "코드"))
+        Assert.Equal("시험정", Cell(host, 0, "명칭"))
+        Assert.Equal("3", Cell(host, 0, "D"))
+        Assert.Equal("TID", Cell(host, 0, "용법"))
+        Assert.Equal("120", Cell(host, 0, "단가"))
+    End Sub
+End Class
