@@ -1,6 +1,7 @@
 Imports Xunit
 Imports cspModCommon
 Imports cspCalculateStructure.clsCalculateStructure
+Imports cspVarSetup.clsVarSetup
 Imports ComPublic
 Imports ComPublic.modEMRWardRecord
 
@@ -161,5 +162,59 @@ Public Class SharedCodeTests
         Finally
             WSREC.KichoGum0 = g0 : WSREC.KichoGum1 = g1
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub jiTableInsert_WritesTheRecordLineThat_jiAutoSeekFinds()
+        Site("CREATE TABLE IF NOT EXISTS ji202612 LIKE ji; DELETE FROM ji202612 WHERE ji_chart = 'T6JI01'")
+        Dim jr As New jrRecord With {.Auto = 960101, .Saup = "01", .Weibgu = "1", .Chart = "T6JI01", .Yuhyung = "11", .Jinchal = "D1", .Ymd = "20261211"}
+        Dim jy As New jyRecord With {.Auto = 960201, .ysCode = "T6YS1", .Myung = "수액", .Ilto = 1, .Haesu = 2, .Chongto = 1}
+        jiTableInsert(WSREC.JinryoDir, jr, jy, "ji202612", "D1", 4, "", "", "nurseA")
+        Dim code = ""
+        Dim auto = jiAutoSeek(WSREC.JinryoDir & "01", "ji202612", 960101, "01", "20261211", "T6YS1", 960201, code)
+        Assert.True(auto > 0)
+        Assert.Equal("T6YS1", code)
+        Assert.Equal(4, jyMaxSeqSeek(WSREC.JinryoDir, "ji202612", "01", 960101))
+        Assert.Equal(0L, jiAutoSeek(WSREC.JinryoDir, "ji202612", 960101, "01", "20261211", "T6YS1", 960202, code))
+    End Sub
+
+    <Fact>
+    Public Sub gdSave_OneRequestForTheDaysLiveLabOrders_LinkedToThem()
+        Exec("CREATE TABLE IF NOT EXISTS ch202612 LIKE ch; DELETE FROM ch202612 WHERE ch_chart = 'T6GD01'; DELETE FROM gd09 WHERE gd_chart = 'T6GD01';" &
+             "INSERT INTO ch202612 (ch_saup, ch_weibgu, ch_chart, ch_yuhyung, ch_jinchal, ch_ymd, ch_gubun, ch_sebugubun, ch_yscode, ch_dc) VALUES " &
+             "('01', '2', 'T6GD01', '11', 'D1', '20261212', '09', '1', 'L1', '0'), ('01', '2', 'T6GD01', '11', 'D1', '20261212', '09', '1', 'L2', '0')," &
+             "('01', '2', 'T6GD01', '11', 'D1', '20261212', '09', '1', 'L3', '1')")
+        Dim jr As New jrRecord With {.Auto = 960301, .Saup = "01", .Weibgu = "2", .Chart = "T6GD01", .Yuhyung = "11", .Jinchal = "D1", .Suname = "검사", .Sex = "M", .Age = 40}
+        Assert.False(JiwonAllExists("01", "2", "T6GD01", "검사", "11", "D1", "20261212", False))
+        For i = 1 To 2
+            gdSave(Nothing, jr, False, Nothing, New userRecord With {.ID = "docA"}, "20261212", "ch202612", "", "19861212", "", 0, "la202612")
+        Next
+        Dim gd = gdAutoSeek("gd09", "01", "2", "T6GD01", "11", "D1", "20261212", "09", "1")
+        Assert.Equal("1", Value("SELECT COUNT(*) FROM gd09 WHERE gd_chart = 'T6GD01'"))
+        Assert.Equal($"L1={gd},L2={gd},L3=0", Value("SELECT GROUP_CONCAT(CONCAT(ch_yscode, '=', ch_gdauto) ORDER BY ch_yscode) FROM ch202612 WHERE ch_chart = 'T6GD01'"))
+        Assert.True(JiwonAllExists("01", "2", "T6GD01", "검사", "11", "D1", "20261212", False))
+    End Sub
+
+    <Fact>
+    Public Sub abNormalCheck_RangeBySexAndChildAge_ElseTheSavedFlag()
+        Exec("DELETE FROM kgs WHERE gs_code = 'T6GS1'; INSERT INTO kgs (gs_code, gs_subcode, gs_malehigh, gs_malelow, gs_femalehigh, gs_femalelow, gs_childhigh, gs_childlow) " &
+             "VALUES ('T6GS1', 'A', '17', '13', '16', '12', '14', '10')")
+        Dim sign = ""
+        Assert.True(abNormalCheck("M", "40", "T6GS1", "A", "12.5", sign))
+        Assert.Equal("↓", sign)
+        Assert.False(abNormalCheck("F", "40", "T6GS1", "A", "12.5"))
+        Assert.True(abNormalCheck("F", "5", "T6GS1", "A", "15", sign))
+        Assert.Equal("↑", sign)
+        Assert.False(abNormalCheck("M", "40", "T6GS1", "B", "99"))
+        Assert.True(abNormalCheck("M", "40", "T6GS1", "B", "99", "", "1"))
+    End Sub
+
+    <Fact>
+    Public Sub EMRSignRequest_SignsForAUserWithAnIdOnly()
+        Connect()
+        Dim text = "", auto = ""
+        Assert.True(EMRSignRequest(New userRecord With {.ID = "t6sign"}, text, "간호기록지", "20261213", "D1", auto))
+        Assert.Equal(text, Value($"SELECT es_signtext FROM emrsign2026 WHERE es_auto = {Val(auto)} AND es_userid = 't6sign'"))
+        Assert.False(EMRSignRequest(New userRecord With {.ID = ""}, text, "간호기록지", "20261213", "D1", auto))
     End Sub
 End Class
