@@ -16,6 +16,12 @@ Partial Public Class MainForm
     Public SUJUNGJI As String = ""
     Public ReadOnly txt_Yewe As New TextBox
 
+    ''' <summary>The host's recalculation after an order line changes: the visit's total of the lines on the sheet, in the title.</summary>
+    Public Sub Read_JinryoGaesan()
+        Dim total = If(JY, {}).Sum(Function(j) j.Kumak)
+        Text = $"ComPublic - {JR.Chart} {JR.Suname} {JR.Ymd} 진료비 {total:#,##0}"
+    End Sub
+
     Public Function OpenP1(name As String) As Form
         Dim saup = If(JR.Saup, "01")
         Select Case name
@@ -26,6 +32,10 @@ Partial Public Class MainForm
                 frmPrescription = p : frmSkcodes = sk
                 Dim f = Program.Docked(p)
                 f.Controls.Add(sk)
+                ' and the day's patient list (frmJd_ib) on its left, whose tab the order sheets read.
+                Dim list = PatientList()
+                list.Dock = DockStyle.Left : list.Width = 320
+                f.Controls.Add(list)
                 f.Show(Me)
                 sk.mSearch(JR.Ymd)
                 p.mSearch(JR, New cspCalculateStructure.clsCalculateStructure.kibonRecord, JR.Ymd)

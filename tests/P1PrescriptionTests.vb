@@ -12,14 +12,16 @@ Public Class P1PrescriptionTests
     ''' <summary>A visit of the day (outpatient, type 01) and the fee codes T1A (drug: 1 x 3, TID) and T1B.</summary>
     Private Shared Function Open(chart As String, ymd As String) As ComPublicStart.MainForm
         Dim m = Left(ymd, 6)
-        Dim month = $"CREATE TABLE IF NOT EXISTS jr{m} LIKE jr; CREATE TABLE IF NOT EXISTS jy{m} LIKE jy; CREATE TABLE IF NOT EXISTS ji{m} LIKE jy;" &
-                    $"CREATE TABLE IF NOT EXISTS sy{m} LIKE jy; CREATE TABLE IF NOT EXISTS ch{m} LIKE ch;"
+        Dim month = $"CREATE TABLE IF NOT EXISTS jr{m} LIKE jr; CREATE TABLE IF NOT EXISTS jy{m} LIKE jy; CREATE TABLE IF NOT EXISTS ji{m} LIKE ji;" &
+                    $"CREATE TABLE IF NOT EXISTS sy{m} LIKE sy; CREATE TABLE IF NOT EXISTS ch{m} LIKE ch; CREATE TABLE IF NOT EXISTS jc{m} LIKE jc;"
         Db.Exec(month & "DELETE FROM ys WHERE ys_code IN ('T1A', 'T1B'); DELETE FROM jk WHERE jk_code IN ('T1A', 'T1B');" &
                 "INSERT INTO ys (ys_code, ys_hcode, ys_mcode, ys_ilto, ys_haesu, ys_yongbup) VALUES ('T1A', '02', '01', 1, 3, 'TID'), ('T1B', '03', '01', 2, 1, '');" &
                 "INSERT INTO jk (jk_code, jk_ymd, jk_kormyung, jk_bodanga, jk_ycode) VALUES ('T1A', '20200101', '시험정', 120, 'Y1A'), ('T1B', '20200101', '시험주', 900, 'Y1B');" &
-                $"DELETE FROM wj WHERE wj_chart = '{chart}'; INSERT INTO wj (wj_chart, wj_suname) VALUES ('{chart}', '시험환자')")
+                $"DELETE FROM wj WHERE wj_chart = '{chart}'; INSERT INTO wj (wj_chart, wj_suname) VALUES ('{chart}', '시험환자');" &
+                "DELETE FROM member WHERE user_id = 'p1'; INSERT INTO member (user_id, user_name, user_bu, user_jinchal) VALUES ('p1', 'P1', '06', '01');" &
+                "DELETE FROM doctor WHERE doctor_code = '01'; INSERT INTO doctor (doctor_code, doctor_myung, doctor_ymd, doctor_jungji, doctor_saup, doctor_kwamok) VALUES ('01', '김의사', '20000101', '', '01', '01')")
         Site(month & $"DELETE FROM jr{m} WHERE jr_chart = '{chart}'; DELETE FROM jy{m} WHERE jy_chart = '{chart}';" &
-             $"INSERT INTO jr{m} (jr_saup, jr_chart, jr_ymd, jr_weibgu, jr_yuhyung, jr_jinchal, jr_suname, jr_dc) VALUES ('01', '{chart}', '{ymd}', '2', '01', '01', '시험환자', '0')")
+             $"INSERT INTO jr{m} (jr_saup, jr_chart, jr_ymd, jr_weibgu, jr_yuhyung, jr_jinchal, jr_kwamok, jr_suname, jr_dc) VALUES ('01', '{chart}', '{ymd}', '2', '01', '01', '01', '시험환자', '0')")
         Dim host As New ComPublicStart.MainForm
         host.LoadPatient("p1", chart, ymd)
         host.OpenP1("frmPrescriptions")
@@ -45,5 +47,27 @@ Public Class P1PrescriptionTests
         Assert.Equal("3", Cell(host, 0, "D"))
         Assert.Equal("TID", Cell(host, 0, "용법"))
         Assert.Equal("120", Cell(host, 0, "단가"))
+    End Sub
+
+    ''' <summary>Picks codes through the host and saves the visit as the host's save button does.</summary>
+    Private Shared Function Saved(host As ComPublicStart.MainForm, ParamArray codes As String()) As Boolean
+        For Each c In codes
+            host.YakCodeString = c : host.Read_YakCode()
+        Next
+        Dim p = CType(host.frmPrescription, ComPublic.frmPrescriptions)
+        Return p.JrSave(Nothing, Nothing, Nothing, host.JR, host.JS, host.JR.Ymd, host.JR.Jinchal, "")
+    End Function
+
+    Private Shared Function Rows(sql As String) As String
+        Db.Connect()
+        Dim t = My_SELECT(DbConnection, sql, WSREC.JinryoDir & "01")
+        Return String.Join("|", t.Rows.Cast(Of DataRow).Select(Function(r) String.Join(",", r.ItemArray.Select(Function(v) Trim(v & "")))))
+    End Function
+
+    <Fact>
+    Public Sub Saving_WritesTheOrderLinesOfTheVisit()
+        Dim host = Open("P1R002", "20261204")
+        Assert.True(Saved(host, "T1A", "T1B"))
+        Assert.Equal("T1A,시험정,1,3,TID|T1B,시험주,2,1,", Rows("SELECT jy_yscode, jy_myung, ROUND(jy_ilto), jy_haesu, jy_yongbup FROM jy202612 WHERE jy_chart = 'P1R002' ORDER BY jy_auto"))
     End Sub
 End Class
