@@ -22,6 +22,21 @@ Partial Public Class MainForm
             Case "frmJyUpdateChk" : Return New ComPublic.frmJyUpdateChk With {.jyDic = New Dictionary(Of Integer, List(Of String))}
             Case "frmDuplicationChk" : Return New ComPublic.frmDuplicationChk(FirstOrderLine().code)
             Case "frmCuppingCodeSave" : Return New ComPublic.frmCuppingCodeSave
+            Case "frmHistorys"
+                ' The history panel beside the prescription: the visits of the chart up to the day.
+                Dim f As New ComPublic.frmHistorys With {.Public_Main = Me}
+                f.Environment_Setting()
+                f.mSearch()
+                Return Program.Docked(f)
+            Case "frmHsubOrder" : Return Program.Docked(New ComPublic.frmHsubOrder With {.Public_Main = Me})
+            Case "DoctorOrderPrint"
+                ' The ward's order sheet of the day for the admitted patient, in the print preview.
+                LoadWardPatient()
+                Dim adm = IT
+                adm.Yuhyung = JR.Yuhyung : adm.Jinchal = JR.Jinchal : adm.Startymd = adm.Ibymd
+                Dim p As New ComPublic.DoctorOrderPrint(JR, adm, WJ, CBool(Val(Hanbang))) With {.Preview = True}
+                p.OrderPrintReady(JR.Ymd)
+                Return Nothing
         End Select
         Return Nothing
     End Function

@@ -105,6 +105,9 @@ Public Module Program
         Screens("frmJyUpdateChk") = Function() MainWindow.OpenP12("frmJyUpdateChk")
         Screens("frmDuplicationChk") = Function() MainWindow.OpenP12("frmDuplicationChk")
         Screens("frmCuppingCodeSave") = Function() MainWindow.OpenP12("frmCuppingCodeSave")
+        Screens("frmHistorys") = Function() MainWindow.OpenP12("frmHistorys")
+        Screens("frmHsubOrder") = Function() MainWindow.OpenP12("frmHsubOrder")
+        Screens("DoctorOrderPrint") = Function() MainWindow.OpenP12("DoctorOrderPrint")
 
         ' clsComPublic calls
 
