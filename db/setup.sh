@@ -27,7 +27,7 @@ sql() { mariadb --socket="$SOCK" -uroot "$@"; }
 sql -e "CREATE USER IF NOT EXISTS '$DB_USER'@'%'; CREATE USER IF NOT EXISTS '$DB_USER'@'localhost';
         GRANT ALL ON *.* TO '$DB_USER'@'%'; GRANT ALL ON *.* TO '$DB_USER'@'localhost';"
 # The server's scratch database: the order sheet print rebuilds its per-workstation work table (rejy...) there.
-sql -e "CREATE DATABASE IF NOT EXISTS test CHARACTER SET utf8mb4"
+sql -e "CREATE DATABASE IF NOT EXISTS test; ALTER DATABASE test CHARACTER SET utf8mb4"
 # The shared database $1 (WSREC.DBDir) and the site database ${1}01 (WSREC.JinryoDir & saup "01") get the same tables.
 load_db() {
   for d in "$1" "${1}01"; do

@@ -5,9 +5,8 @@ Namespace ConvenientLib.Common.Sqls
     Public Module DataReaderExtensions
         <Extension>
         Public Sub SetFieldsFromStruct(Of T As Structure)(ByRef target As T, row As Object)
-            Dim boxed As Object = target
-            DataReaderEx.SetProperties(boxed, row)
-            target = CType(boxed, T)
+            ' Handing a boxed record on as Object fills a copy: take back the box that was filled.
+            DataReaderEx.SetFieldsFromStruct(target, row)
         End Sub
     End Module
 End Namespace
