@@ -1706,6 +1706,8 @@ CREATE TABLE IF NOT EXISTS po (po_chart VARCHAR(20));
 ALTER TABLE po ADD COLUMN IF NOT EXISTS po_ibymd VARCHAR(8) DEFAULT '', ADD COLUMN IF NOT EXISTS po_susulymd VARCHAR(8) DEFAULT '';
 CREATE TABLE IF NOT EXISTS mce (mce_code VARCHAR(20));
 ALTER TABLE mce ADD COLUMN IF NOT EXISTS mce_yscode VARCHAR(20) DEFAULT '';
+-- a usage's dosing times (KtRepository.GetToyakGubunByYongbup reads br_username)
+ALTER TABLE br ADD COLUMN IF NOT EXISTS br_username VARCHAR(40) DEFAULT '';
 
 -- clsComPublic -------------------------------------------------------------------------------------------------
 
