@@ -231,6 +231,26 @@ ALTER TABLE nmsgdis ADD COLUMN IF NOT EXISTS ndis_index VARCHAR(2) DEFAULT '', A
 CREATE TABLE IF NOT EXISTS skduplicate (skd_gubun VARCHAR(1));
 ALTER TABLE skduplicate ADD COLUMN IF NOT EXISTS skd_skcode1 VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS skd_skcode2 VARCHAR(20) DEFAULT '';
 
+-- the month's inpatients of the batch notes (it, ich by ch_itauto) and their latest ward/doctor (bsh): the latest bsh row
+-- of the admission on or before the day, packed as bscode padded to 9 and jinchal, as the patient list packs it
+CREATE TABLE IF NOT EXISTS it (it_auto INT AUTO_INCREMENT PRIMARY KEY);
+ALTER TABLE it ADD COLUMN IF NOT EXISTS it_chart VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS it_suname VARCHAR(40) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS it_sex VARCHAR(1) DEFAULT '', ADD COLUMN IF NOT EXISTS it_birthday VARCHAR(8) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS it_ibymd VARCHAR(8) DEFAULT '';
+CREATE TABLE IF NOT EXISTS ich (ch_chart VARCHAR(20) DEFAULT '');
+ALTER TABLE ich ADD COLUMN IF NOT EXISTS ch_itauto INT DEFAULT 0, ADD COLUMN IF NOT EXISTS ch_saup VARCHAR(4) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS ch_yuhyung VARCHAR(4) DEFAULT '', ADD COLUMN IF NOT EXISTS ch_startymd VARCHAR(8) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS ch_endymd VARCHAR(8) DEFAULT '', ADD COLUMN IF NOT EXISTS ch_etc4 VARCHAR(1) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS ch_jabo VARCHAR(1) DEFAULT '0';
+CREATE TABLE IF NOT EXISTS bsh (bsh_bscode VARCHAR(20) DEFAULT '');
+ALTER TABLE bsh ADD COLUMN IF NOT EXISTS bsh_chart VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS bsh_ibymd VARCHAR(8) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS bsh_ymd VARCHAR(8) DEFAULT '', ADD COLUMN IF NOT EXISTS bsh_jinchal VARCHAR(10) DEFAULT '';
+CREATE FUNCTION IF NOT EXISTS usf_bsh_latestdata(chart VARCHAR(20), ymd VARCHAR(8), ibymd VARCHAR(8)) RETURNS VARCHAR(40)
+  READS SQL DATA RETURN (SELECT CONCAT(RPAD(bsh_bscode, 9, ' '), bsh_jinchal) FROM bsh
+  WHERE bsh_chart = chart AND bsh_ibymd = ibymd AND bsh_ymd <= ymd ORDER BY bsh_ymd DESC LIMIT 1);
+CREATE FUNCTION IF NOT EXISTS usf_bsh_conv(kind VARCHAR(20), data VARCHAR(40)) RETURNS VARCHAR(20)
+  DETERMINISTIC RETURN IFNULL(TRIM(IF(kind = 'bscode', LEFT(data, 9), SUBSTRING(data, 10))), '');
+
 -- P3 patient list and visit calendar ---------------------------------------------------------------------------
 -- diagnoses of the claim statement (js + yyyyMM in the site database, made from js) with their special codes (br 06 + code)
 CREATE TABLE IF NOT EXISTS js (js_auto INT AUTO_INCREMENT PRIMARY KEY);

@@ -28,6 +28,11 @@ Partial Public Class MainForm
                                         If name = "frmKichoGumsa" Then Call New ComPublic.frmKichoGumsa(JR, mUsrR, AddressOf sk.KcRead).Show()
                                     End Sub
                 Return f
+            Case "frmBatchChamgo"
+                ' As clsComPublic.ShowBatchChamgo opens it: the form with its presenter for the signed-in user.
+                Dim frm As New ComPublic.frmBatchChamgo
+                Dim presenter As New ComPublic.BatchChamgoPresenter(frm, mUsrR)
+                Return frm
         End Select
         Return Nothing
     End Function

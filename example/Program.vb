@@ -24,6 +24,7 @@ Public Module Program
         Screens("frmConsultation") = Function() MainWindow.OpenP2("frmConsultation")
         Screens("frmSkCodes") = Function() MainWindow.OpenP2("frmSkCodes")
         Screens("frmKichoGumsa") = Function() MainWindow.OpenP2("frmKichoGumsa")
+        Screens("frmBatchChamgo") = Function() MainWindow.OpenP2("frmBatchChamgo")
 
         ' P3 patient list and visit calendar
         Screens("frmSpecialCodeList") = Function() New ComPublic.frmSpecialCodeList
