@@ -178,6 +178,8 @@ ALTER TABLE jc ADD COLUMN IF NOT EXISTS jc_jrauto DOUBLE DEFAULT 0, ADD COLUMN I
   ADD COLUMN IF NOT EXISTS jc_spcode VARCHAR(20), ADD COLUMN IF NOT EXISTS jc_yscode VARCHAR(20), ADD COLUMN IF NOT EXISTS jc_jydup INT DEFAULT 0,
   ADD COLUMN IF NOT EXISTS jc_chamgo TEXT, ADD COLUMN IF NOT EXISTS jc_etc1 VARCHAR(20), ADD COLUMN IF NOT EXISTS jc_username VARCHAR(20),
   ADD COLUMN IF NOT EXISTS jc_indate VARCHAR(14);
+-- one note a place of the day (REPLACE INTO a jc table writes over the note of the same place)
+ALTER TABLE jc ADD UNIQUE KEY IF NOT EXISTS jc_place (jc_saup, jc_weibgu, jc_chart, jc_yuhyung, jc_jinchal, jc_ymd, jc_jrauto, jc_dup);
 -- remark codes of the claim statement (br_code 70 + code)
 CREATE TABLE IF NOT EXISTS br (br_code VARCHAR(20));
 ALTER TABLE br ADD COLUMN IF NOT EXISTS br_myung VARCHAR(200);
@@ -245,6 +247,10 @@ ALTER TABLE ich ADD COLUMN IF NOT EXISTS ch_itauto INT DEFAULT 0, ADD COLUMN IF 
 CREATE TABLE IF NOT EXISTS bsh (bsh_bscode VARCHAR(20) DEFAULT '');
 ALTER TABLE bsh ADD COLUMN IF NOT EXISTS bsh_chart VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS bsh_ibymd VARCHAR(8) DEFAULT '',
   ADD COLUMN IF NOT EXISTS bsh_ymd VARCHAR(8) DEFAULT '', ADD COLUMN IF NOT EXISTS bsh_jinchal VARCHAR(10) DEFAULT '';
+-- the order-history line each batch note also writes (dd; DdRepository quotes the amounts as text)
+CREATE TABLE IF NOT EXISTS dd (dd_auto INT AUTO_INCREMENT PRIMARY KEY);
+ALTER TABLE dd ADD COLUMN IF NOT EXISTS dd_ilto VARCHAR(10) DEFAULT '', ADD COLUMN IF NOT EXISTS dd_haesu VARCHAR(10) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS dd_chongto VARCHAR(10) DEFAULT '';
 CREATE FUNCTION IF NOT EXISTS usf_bsh_latestdata(chart VARCHAR(20), ymd VARCHAR(8), ibymd VARCHAR(8)) RETURNS VARCHAR(40)
   READS SQL DATA RETURN (SELECT CONCAT(RPAD(bsh_bscode, 9, ' '), bsh_jinchal) FROM bsh
   WHERE bsh_chart = chart AND bsh_ibymd = ibymd AND bsh_ymd <= ymd ORDER BY bsh_ymd DESC LIMIT 1);

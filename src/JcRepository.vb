@@ -68,14 +68,14 @@ AND jc_chgubun = '1' "
 
     ''' <summary>
     ''' Adding puts the note after the day's other notes (next jc_dup); otherwise it takes the
-    ''' first place. The entry time is now.
+    ''' place of the day's note with the same code (the next place when there is none). The entry time is now.
     ''' </summary>
     Public Sub SetJcModelDataBySetting(jc As JcModel, isAdd As Boolean)
         jc.Dup = 1
         jc.Indate = Format(Now, "yyyyMMddHHmmss")
-        If Not isAdd OrElse Not TableManagement.Instance.Exists(_database, MonthTable(jc.Ymd)) Then Return
-        Dim sql = $"SELECT IFNULL(MAX(jc_dup), 0) FROM {MonthTable(jc.Ymd)} WHERE jc_saup = @Saup AND jc_weibgu = @Weibgu AND jc_chart = @Chart AND jc_yuhyung = @Yuhyung AND jc_ymd = @Ymd "
-        jc.Dup = DpQuery(Of Integer)(DbConnection, sql, New With {jc.Saup, jc.Weibgu, jc.Chart, jc.Yuhyung, jc.Ymd}, _database).FirstOrDefault() + 1
+        If Not TableManagement.Instance.Exists(_database, MonthTable(jc.Ymd)) Then Return
+        Dim sql = $"SELECT IF(@Replace AND MIN(IF(jc_spcode = @Spcode AND jc_jinchal = @Jinchal, jc_dup, NULL)) IS NOT NULL, MIN(IF(jc_spcode = @Spcode AND jc_jinchal = @Jinchal, jc_dup, NULL)), IFNULL(MAX(jc_dup), 0) + 1) FROM {MonthTable(jc.Ymd)} WHERE jc_saup = @Saup AND jc_weibgu = @Weibgu AND jc_chart = @Chart AND jc_yuhyung = @Yuhyung AND jc_ymd = @Ymd "
+        jc.Dup = DpQuery(Of Integer)(DbConnection, sql, New With {jc.Saup, jc.Weibgu, jc.Chart, jc.Yuhyung, jc.Ymd, jc.Spcode, jc.Jinchal, .Replace = Not isAdd}, _database).FirstOrDefault()
     End Sub
 
     ''' <summary>Writes the note (a row of the same day, kind and place is replaced).</summary>

@@ -29,7 +29,7 @@ Public Class P2ChamgoTests
     End Sub
 
     <Fact>
-    Public Sub JcRepository_AddingTakesTheNextPlaceOfTheDay_ReplacingTakesTheFirst()
+    Public Sub JcRepository_AddingTakesTheNextPlaceOfTheDay_ReplacingTakesThePlaceOfTheSameCode()
         NewMonth("P2T0002")
         Dim repo As New JcRepository("01")
         Dim first = Note("P2T0002", "20261206", "MT056", "a")
@@ -37,9 +37,14 @@ Public Class P2ChamgoTests
         Dim added = Note("P2T0002", "20261206", "MT057", "b")
         repo.SetJcModelDataBySetting(added, True)
         Assert.Equal(2, added.Dup)
-        Dim replaced = Note("P2T0002", "20261206", "MT057", "c")
+        Dim replaced = Note("P2T0002", "20261206", "MT056", "c")
         repo.SetJcModelDataBySetting(replaced, False)
         Assert.Equal(1, replaced.Dup)
+        repo.Save(replaced)
+        Assert.Equal("c", repo.GetMChamgos("20261206", "20261206", "P2T0002", "1", "11", "", False).Single().Chamgo)
+        Dim newCode = Note("P2T0002", "20261206", "MT058", "e")
+        repo.SetJcModelDataBySetting(newCode, False)
+        Assert.Equal(2, newCode.Dup)
         ' Batch notes only unless all kinds are asked for; the last day alone when asked.
         Dim other = Note("P2T0002", "20261207", "MT001", "d") : other.Spgubun = "2"
         repo.SetJcModelDataBySetting(other, True) : repo.Save(other)
