@@ -42,14 +42,13 @@ Partial Public Class MainForm
                 d.Environment_Setting()
                 d.mSearch("A")
                 Return Program.Docked(d)
-            Case "frmFirstChart", "frmFirstChart_"
-                ' As clsComPublic.FirstChartLoad: the form's Friend fields, then the day and the load.
+            Case "frmFirstChart_"
+                ' As clsComPublic.FirstChartLoad opens frmFirstChart: the form's Friend fields, then the day and the load.
                 If Trim(JR.Chart) = "" Then Return Nothing
                 Dim fc = CType(Activator.CreateInstance(GetType(ComPublic.frmPsyList).Assembly.GetType("ComPublic." & name)), Form)
-                Dim first = name = "frmFirstChart"
                 SetMember(fc, "EMRSignAuto", EMRSignAuto)
-                SetMember(fc, If(first, "mUsrR", "UserRecord"), mUsrR)
-                SetMember(fc, If(first, "ChartRecord", "CalculationRecord"), JR)
+                SetMember(fc, "UserRecord", mUsrR)
+                SetMember(fc, "CalculationRecord", JR)
                 SetMember(fc, "PGName", PGNAME)
                 Dim d = Format(Val(JR.Ymd), "0000-00-00")
                 CallByName(GetMember(fc, "dtpFirstYmd"), "Value", CallType.Let, If(IsDate(d), CDate(d), Date.Now))

@@ -33,8 +33,8 @@ Public Module Program
         Screens("frmCheopData") = Function() New ComPublic.frmCheopData(MainWindow.mUsrR, MainWindow.JR, MainWindow.WJ, New cspCalculateStructure.clsCalculateStructure.ittRecord, New List(Of cspCalculateStructure.clsCalculateStructure.hCheopDataRecord), New cspCalculateStructure.clsCalculateStructure.jsRecord() {})
         Screens("FrmCheopGetCode") = Function() (Function(f As ComPublic.FrmCheopGetCode) If(New ComPublic.CheopGetCodeController(f, MainWindow.mUsrR) Is Nothing, Nothing, f))(New ComPublic.FrmCheopGetCode)
         Screens("frmHerbsCarCodes") = Function() (Function(f As ComPublic.frmHerbsCarCodes) If(f.firstSetting(), f, f))(New ComPublic.frmHerbsCarCodes)
-        Screens("frmHerbsCarConsent") = Function() If(ComPublic.frmCheopData.herbsCarContentShow(Chart, Ymd, MainWindow.mUsrR), Nothing, Nothing)
-        Screens("frmHerbsCarConsentList") = Function() If(ComPublic.frmCheopData.herbsCarContentListShow(MainWindow.mUsrR), Nothing, Nothing)
+        Screens("frmHerbsCarConsent") = Function() MainWindow.CallComPublic("herbsCarContent")
+        Screens("frmHerbsCarConsentList") = Function() MainWindow.CallComPublic("herbsCarContentList")
         Screens("frmHerbsCarReasons") = Function() (Function(f As ComPublic.frmHerbsCarReasons) If(f.firstSetting(), f, f))(New ComPublic.frmHerbsCarReasons)
 
         ' P5 code search and pickers
@@ -51,7 +51,7 @@ Public Module Program
         Screens("frmPsyList") = Function() MainWindow.OpenP6("frmPsyList")
         Screens("frmElapsedRecord") = Function() MainWindow.OpenP6("frmElapsedRecord")
         Screens("frmDementialLoad") = Function() MainWindow.OpenP6("frmDementialLoad")
-        Screens("frmFirstChart") = Function() MainWindow.OpenP6("frmFirstChart")
+        Screens("frmFirstChart") = Function() MainWindow.CallComPublic("FirstChartLoad")
         Screens("frmFirstChart_") = Function() MainWindow.OpenP6("frmFirstChart_")
         Screens("frmDoctorRecords") = Function() MainWindow.OpenP6("frmDoctorRecords")
 
@@ -107,7 +107,20 @@ Public Module Program
         Screens("frmCuppingCodeSave") = Function() MainWindow.OpenP12("frmCuppingCodeSave")
 
         ' clsComPublic calls
-
+        Screens("FirstChartLoad") = Function() MainWindow.CallComPublic("FirstChartLoad")
+        Screens("FirstChartLoadByEntry") = Function() MainWindow.CallComPublic("FirstChartLoadByEntry")
+        Screens("DementiaLoad") = Function() MainWindow.CallComPublic("DementiaLoad")
+        Screens("NurseRecordLoad") = Function() MainWindow.CallComPublic("NurseRecordLoad")
+        Screens("SaveLog_ProgressNote") = Function() MainWindow.CallComPublic("SaveLog_ProgressNote")
+        Screens("Get_QuickTime") = Function() MainWindow.CallComPublic("Get_QuickTime")
+        Screens("YongbupLoad") = Function() MainWindow.CallComPublic("YongbupLoad")
+        Screens("ColorSave") = Function() MainWindow.CallComPublic("ColorSave")
+        Screens("PandokShow") = Function() MainWindow.CallComPublic("PandokShow")
+        Screens("ShowBatchChamgo") = Function() MainWindow.CallComPublic("ShowBatchChamgo")
+        Screens("ShowChamgoInput") = Function() MainWindow.CallComPublic("ShowChamgoInput")
+        Screens("Show고혈압당뇨병참고사항입력") = Function() MainWindow.CallComPublic("Show고혈압당뇨병참고사항입력")
+        Screens("herbsCarContent") = Function() MainWindow.CallComPublic("herbsCarContent")
+        Screens("herbsCarContentList") = Function() MainWindow.CallComPublic("herbsCarContentList")
     End Sub
 
     ''' <summary>Shows a user control docked in a plain Form, as the host's tab would hold it.</summary>
