@@ -37,8 +37,8 @@ Partial Public Class MainForm
             Case "YongbupLoad"
                 ' The day's first order line of the visit, as the order sheet hands it over.
                 If o Is Nothing Then ShowArrived("용법", "no order line") : Exit Select
-                ShowArrived("용법", c.YongbupLoad(o("jy_yscode"), o("jy_myung"), o("jy_gu"), CInt(Val(o("jy_haesu"))), o("jy_yongbup"), o("jy_chamgo"),
-                                                o("jy_hcode"), o("jy_mcode"), o("jy_wecode"), o("jy_bcode"), Hanbang = "1") & "")
+                ShowArrived("용법", (c.YongbupLoad(o("jy_yscode"), o("jy_myung"), o("jy_gu"), CInt(Val(o("jy_haesu"))), o("jy_yongbup"), o("jy_chamgo"),
+                                                o("jy_hcode"), o("jy_mcode"), o("jy_wecode"), o("jy_bcode"), Hanbang = "1") & "").Replace(Chr(1), " | "))
             Case "ColorSave"
                 If o Is Nothing Then ShowArrived("색", "no order line") : Exit Select
                 Dim color As Color
