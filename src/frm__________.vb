@@ -63,9 +63,8 @@ Public Class frm고혈압당뇨병참고사항
             exist = baseListLoad(Symd, Eymd)
         End If
 
-        ' When both flags are set, the value returned is the lab load's result alone.
         If 당뇨병 = True Then
-            exist = labListLoad(Symd, Eymd)
+            If labListLoad(Symd, Eymd) Then exist = True
         End If
 
         Return exist
@@ -79,10 +78,10 @@ Public Class frm고혈압당뇨병참고사항
         ' A position below 1 means no blood-pressure column is configured, and nothing is queried.
         If BaseListR.고혈압당뇨병.혈압위치1 < 1 Then Return False
 
-        Dim Tbln1 As String = "kc_" & BaseListR.고혈압당뇨병.혈압위치1
+        Dim Tbln1 As String = "kc_kc" & BaseListR.고혈압당뇨병.혈압위치1
         Dim Tbln2 As String = ""
 
-        If BaseListR.고혈압당뇨병.혈압위치2 > 0 Then Tbln2 = "kc_" & BaseListR.고혈압당뇨병.혈압위치2
+        If BaseListR.고혈압당뇨병.혈압위치2 > 0 Then Tbln2 = "kc_kc" & BaseListR.고혈압당뇨병.혈압위치2
 
         Dim Tbls As String = Tbln1 & IIf(Trim(Tbln2) <> "", ", " & Tbln2, "")
         Dim Row As Integer = -1
