@@ -158,11 +158,11 @@ Partial Public Class MainForm
     End Sub
 
     Public Sub Read_Nurse(chk As String, nurseString As String) Implements IPublicMainBy.Read_Nurse
-        ShowArrived("간호" & chk, nurseString)
+        If frmNurseRecord Is Nothing Then ShowArrived("간호" & chk, nurseString) Else frmNurseRecord.CodeRecord(chk, nurseString)
     End Sub
 
     Public Sub Read_Nurse(chk As String, nurseString1 As String, nurseString2 As String) Implements IPublicMainBy.Read_Nurse
-        ShowArrived("간호" & chk, nurseString1 & " / " & nurseString2)
+        If frmNurseRecord Is Nothing Then ShowArrived("간호" & chk, nurseString1 & " / " & nurseString2) Else frmNurseRecord.CodeRecord2(chk, nurseString1, nurseString2)
     End Sub
 
     ''' <summary>False: a past order is read as an order (the ward's nursing screen takes none here).</summary>

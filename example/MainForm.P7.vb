@@ -1,3 +1,5 @@
+Imports cspModCommon
+
 ''' <summary>What the nursing screens (P7) read of the main window besides the ward patient (MainForm.P9): the shift.</summary>
 Partial Public Class MainForm
     Public cmbNShift As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
@@ -14,13 +16,16 @@ Partial Public Class MainForm
     Public Function OpenP7(name As String) As Form
         WardLoaded()
         PGNAME = "병동기록지"
+        ' The workstation's nursing-note layout (0 grid, 1 line entry), as the host reads it from its settings.
+        WSREC.GanhoGubun = If(Environment.GetEnvironmentVariable("GANHOGUBUN"), Configuration.ConfigurationManager.AppSettings("ganhogubun") & "")
         Dim wbg = If(Weibgu = "2", "2", "1")
         Select Case name
             Case "frmNurseRecords"
                 Dim n As New ComPublic.frmNurseRecords With {.Public_Main = Me}
+                frmNurseRecord = n
                 n.Environment_Setting(False, mUsrR, CInt(Val(EMRSIGN)), EMRSignFile, EMRSignAuto, cmbNShift, Gan.Saup, wbg, Gan.Chart, Gan.Suname,
                                       Gan.Yuhyung, Gan.Ymd, Gan.Jinchal, Gan.Sex, JR.Age & "", Gan.Ibymd, Gan.Teymd, Gan.bsCode, Gan.Jumin)
-                Dim f = Program.Docked(n)
+                Dim f = Tools(Program.Docked(n), n)
                 AddHandler f.Shown, Sub() n.mSearch()
                 Return f
             Case "frmNurseRecords2"
@@ -40,5 +45,16 @@ Partial Public Class MainForm
                 Return Program.Docked(b)
         End Select
         Return Nothing
+    End Function
+
+    ''' <summary>The host's toolbar above a ward screen: each button calls the screen's own 조회, 저장, 삭제, 인쇄.</summary>
+    Public Shared Function Tools(f As Form, screen As Object) As Form
+        Dim bar As New ToolStrip With {.Dock = DockStyle.Top}
+        For Each t In {"조회:mSearch", "저장:mSave", "삭제:mDelete", "인쇄:mPrint"}
+            Dim p = t.Split(":"c)
+            bar.Items.Add(p(0), Nothing, Sub() CallByName(screen, p(1), CallType.Method))
+        Next
+        f.Controls.Add(bar)
+        Return f
     End Function
 End Class

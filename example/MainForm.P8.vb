@@ -22,7 +22,7 @@ Partial Public Class MainForm
             Case "frmVital"
                 Dim vt As New ComPublic.frmVital
                 vt.Environment_Setting(mUsrR, CInt(Val(EMRSIGN)), EMRSignAuto, Gan.Saup, Gan.Ymd, Gan.Chart, Gan.Suname, Gan.Yuhyung, Gan.Jinchal, Gan.Ibymd, Gan.bsCode, Gan.Nai, Gan.Sex, PGNAME)
-                Dim f = Program.Docked(vt)
+                Dim f = Tools(Program.Docked(vt), vt)
                 AddHandler f.Shown, Sub() vt.mSearch()
                 Return f
         End Select
