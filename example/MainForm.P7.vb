@@ -52,9 +52,22 @@ Partial Public Class MainForm
         Dim bar As New ToolStrip With {.Dock = DockStyle.Top}
         For Each t In {"조회:mSearch", "저장:mSave", "삭제:mDelete", "인쇄:mPrint"}
             Dim p = t.Split(":"c)
-            bar.Items.Add(p(0), Nothing, Sub() CallByName(screen, p(1), CallType.Method))
+            bar.Items.Add(p(0), Nothing, Sub()
+                                             ' a cell being typed in is ended, as a host button taking the focus ends it
+                                             For Each sp In All(f).OfType(Of FarPoint.Win.Spread.FpSpread)().Where(Function(x) x.EditMode)
+                                                 sp.EditMode = False
+                                             Next
+                                             CallByName(screen, p(1), CallType.Method)
+                                         End Sub)
         Next
         f.Controls.Add(bar)
         Return f
+    End Function
+
+    Private Shared Iterator Function All(c As Control) As IEnumerable(Of Control)
+        For Each x As Control In c.Controls
+            Yield x
+            For Each y In All(x) : Yield y : Next
+        Next
     End Function
 End Class

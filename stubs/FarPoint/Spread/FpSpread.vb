@@ -708,6 +708,14 @@ Namespace FarPoint.Win.Spread
             RaiseEvent CellClick(Me, ClickArgs(e))
         End Sub
 
+        ''' <summary>Mono's grid raises no CellMouseClick on a row header (the .NET one does): there it is raised here.</summary>
+        Private Sub Grid_MouseClick(sender As Object, e As MouseEventArgs)
+            Dim hit = _grid.HitTest(e.X, e.Y)
+            If hit.Type = DataGridViewHitTestType.RowHeader AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then
+                RaiseEvent CellClick(Me, New CellClickEventArgs(View, hit.RowIndex, 0, e.X, e.Y, e.Button, False, True))
+            End If
+        End Sub
+
         Private Sub Grid_CellMouseDoubleClick(sender As Object, e As DataGridViewCellMouseEventArgs)
             RaiseEvent CellDoubleClick(Me, ClickArgs(e))
         End Sub
@@ -822,6 +830,7 @@ Namespace FarPoint.Win.Spread
                 AddHandler CurrentCellDirtyStateChanged, AddressOf owner.Grid_CurrentCellDirtyStateChanged
                 AddHandler CellContentClick, AddressOf owner.Grid_CellContentClick
                 AddHandler CellMouseClick, AddressOf owner.Grid_CellMouseClick
+                AddHandler MouseClick, AddressOf owner.Grid_MouseClick
                 AddHandler CellMouseDoubleClick, AddressOf owner.Grid_CellMouseDoubleClick
                 AddHandler CurrentCellChanged, AddressOf owner.Grid_CurrentCellChanged
                 AddHandler SelectionChanged, AddressOf owner.Grid_SelectionChanged
