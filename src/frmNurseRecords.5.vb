@@ -189,6 +189,7 @@ Partial Public Class frmNurseRecords
         ' The bundle list sends the chosen text through the host (IPublicMainBy.Read_Nurse), which hands it to CodeRecord.
         Dim frm As New frmNurseCode With {.Public_Main = Public_Main}
         frm.Show()
+        frm.nurseSoLoad()
     End Sub
 
     Private Sub mnuCodeAdd_Click(sender As Object, e As EventArgs) Handles mnuCodeAdd.Click

@@ -186,3 +186,58 @@ Public Class P7NursingTests
         w.Close()
     End Sub
 End Class
+
+Public Class P7NursingEntryTests
+    Private Shared Function Find(Of T As Control)(parent As Control, name As String) As T
+        Return CType(parent.Controls.Find(name, True)(0), T)
+    End Function
+
+    <Fact>
+    Public Sub BundleButton_OpensTheNursingCodeListWithTheBundles()
+        Exec("DELETE FROM cc WHERE cc_gubun = '07' AND cc_code = '7901'")
+        Exec("INSERT INTO cc (cc_gubun, cc_code, cc_myung, cc_myung2, cc_etc1, cc_jinchal) VALUES ('07', '7901', '욕창 관찰', '', '욕창 관찰', '')")
+        Dim f As New frmNurseRecords(1) With {.Public_Main = New P7Host}
+        Dim w As New Form : w.Controls.Add(f) : w.Show()
+        Find(Of Button)(f, "btnCC").PerformClick()
+        Dim code = Application.OpenForms.OfType(Of frmNurseCode).Last()
+        Dim texts As New Text.StringBuilder
+        For Each sh As FarPoint.Win.Spread.SheetView In Find(Of FarPoint.Win.Spread.FpSpread)(code, "sprCode").Sheets
+            For r = 0 To sh.RowCount - 1
+                For c = 0 To sh.ColumnCount - 1
+                    texts.Append(sh.Cells(r, c).Text).Append("|")
+                Next
+            Next
+        Next
+        Assert.Contains("욕창 관찰", texts.ToString())
+        code.Close() : w.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PhraseHandedBackByTheHost_GoesToANewTimedRowAfterTheLastNote()
+        Exec("DELETE FROM ns WHERE ns_chart = 'T7NS05'")
+        Exec("INSERT INTO ns (ns_saup, ns_chart, ns_ymd, ns_time, ns_neyong1, ns_dc, ns_etc4) VALUES ('01', 'T7NS05', '20261210', '0800', '기존 기록', '0', '')")
+        Dim f As New frmNurseRecords(0) With {.Public_Main = New P7Host}
+        Dim w As New Form : w.Controls.Add(f) : w.Show()
+        f.Environment_Setting(False, New P7Host().mUsrR, 0, "", "", New ComboBox With {.Text = "D"}, "01", "1", "T7NS05", "간호환자", "", "20261210", "", "1", "80", "20261201", "", "", "")
+        f.mSearch()
+        f.CodeRecord2("1", "낙상 위험", "침상 난간 올림")
+        With CType(f.Controls.Find("sprNurseRecord", True)(0), FarPoint.Win.Spread.FpSpread).Sheets(0)
+            Assert.Equal("기존 기록", .Cells(0, .Columns("간호문제").Index).Text)
+            Assert.Equal("낙상 위험|침상 난간 올림", .Cells(1, .Columns("간호문제").Index).Text & "|" & .Cells(1, .Columns("간호활동").Index).Text)
+            Assert.NotEqual("", .Cells(1, .Columns("시간").Index).Text)
+        End With
+        w.Close()
+    End Sub
+
+    <Fact>
+    Public Sub QuickTime_HourThenMinuteHandsTheTimeToTheCaller()
+        Dim got As String = Nothing
+        Call New clsComPublic().Get_QuickTime("간호기록시간", Sub(t) got = t, New Point(10, 10))
+        Dim q = Application.OpenForms.OfType(Of frmQuickTime).Last()
+        Dim press = Sub(text As String) q.Controls.OfType(Of FlowLayoutPanel)().SelectMany(Function(p) p.Controls.OfType(Of Button)()).First(Function(b) b.Text = text).PerformClick()
+        press("30") ' a minute before any hour gives nothing
+        Assert.Null(got)
+        press("09") : press("30")
+        Assert.Equal("09:30", got)
+    End Sub
+End Class

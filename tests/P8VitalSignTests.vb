@@ -178,7 +178,7 @@ Public Class P8VitalSignTests
         Dim text = CStr(GetType(ComPublic.frmVital).GetMethod("GetVitalText", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(v, Nothing))
         Assert.Equal("[혈압(고)]: 130" & vbCrLf & "[맥박]: 72" & vbCrLf & "[비고]: 안정", text)
         ' what the menu item 간호기록으로저장 hands to the nursing records once confirmed
-        WSREC.GanhoDESC = "0"
+        WSREC.GanhoDESC = False
         Assert.True(ComPublic.frmNurseRecords.nsSave_inTime(Nurse, 0, "0", "01", "P8VS07", "11", "01", "바환자", "M", "60", "20261214", "0800", "20261201", "W1",
                                                             Nurse.Name, Nurse.ID, Nothing, text, "", "ns"))
         Assert.Equal(text, Rows("SELECT ns_neyong2 FROM ns WHERE ns_chart = 'P8VS07'").Rows(0)(0) & "")
