@@ -1770,12 +1770,5 @@ CREATE TABLE IF NOT EXISTS yeolram (yr_auto INT AUTO_INCREMENT PRIMARY KEY, yr_u
 -- clsComPublic.ColorSave: REPLACE INTO keeps one colour a room and code
 ALTER TABLE yscolor ADD UNIQUE INDEX IF NOT EXISTS yc_key (yc_jinchal, yc_code);
 ALTER TABLE hyscolor ADD UNIQUE INDEX IF NOT EXISTS yc_key (yc_jinchal, yc_code);
--- clsComPublic.ShowBatchChamgo (frmBatchChamgo): the month's inpatient insurance periods (ich) with the doctor room and
--- bed of the patient's latest bed move (bsh) on or before the period's start, packed by usf_bsh_latestdata as
--- "jinchal|bscode" and read back by usf_bsh_conv
+-- clsComPublic.ShowBatchChamgo (frmBatchChamgo): the month's inpatient insurance periods (ich; usf_bsh_* in the P2 block)
 ALTER TABLE ich ADD COLUMN IF NOT EXISTS ch_saup VARCHAR(4) DEFAULT '', ADD COLUMN IF NOT EXISTS ch_jabo VARCHAR(1) DEFAULT '';
-CREATE OR REPLACE FUNCTION usf_bsh_latestdata(pchart VARCHAR(20), pymd VARCHAR(8), pibymd VARCHAR(8)) RETURNS VARCHAR(200) READS SQL DATA
-  RETURN (SELECT CONCAT(bsh_jinchal, '|', bsh_bscode) FROM bsh WHERE bsh_chart = pchart AND bsh_ibymd = pibymd AND bsh_ymd <= pymd
-          ORDER BY bsh_ymd DESC LIMIT 1);
-CREATE OR REPLACE FUNCTION usf_bsh_conv(pkind VARCHAR(20), pdata VARCHAR(200)) RETURNS VARCHAR(100) DETERMINISTIC
-  RETURN CASE pkind WHEN 'jinchal' THEN SUBSTRING_INDEX(pdata, '|', 1) WHEN 'bscode' THEN SUBSTRING_INDEX(pdata, '|', -1) END;
