@@ -28,6 +28,8 @@ Public Module Program
         ' P3 patient list and visit calendar
         Screens("frmSpecialCodeList") = Function() New ComPublic.frmSpecialCodeList
         Screens("JdIbForm") = Function() Docked(MainWindow.PatientList())
+        Screens("frmCalendar") = Function() MainWindow.Calendar()
+        Screens("frmCalendarList") = Function() MainWindow.CalendarList()
 
         ' P4 herbal decoction and auto-insurance herbal
         Screens("frmCheopData") = Function() New ComPublic.frmCheopData(MainWindow.mUsrR, MainWindow.JR, MainWindow.WJ, New cspCalculateStructure.clsCalculateStructure.ittRecord, New List(Of cspCalculateStructure.clsCalculateStructure.hCheopDataRecord), New cspCalculateStructure.clsCalculateStructure.jsRecord() {})

@@ -263,7 +263,8 @@ AND jr_auto = {pxAuto} "
                                                                             btn_ChojaeG6.Click,
                                                                             btn_ChojaeG7.Click,
                                                                             btn_ChojaeG8.Click,
-                                                                            btn_ChojaeG9.Click
+                                                                            btn_ChojaeG9.Click,
+                                                                            btn_ChojaeG10.Click, btnChojaeC.Click, btnChojaeD.Click, btnChojaeE.Click
 
         ' Each button passes its own Tag and Text.
         Chojae_Gubun(sender.tag, sender.text)

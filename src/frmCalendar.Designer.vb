@@ -204,6 +204,7 @@ Partial Class frmCalendar
         Me.CalendarSpread.HorizontalScrollBarPolicy = FarPoint.Win.Spread.ScrollBarPolicy.Never
         Me.CalendarSpread.Location = New System.Drawing.Point(0, 60)
         Me.CalendarSpread.Name = "CalendarSpread"
+        Me.ContextMenuBar1.SetContextMenuEx(Me.CalendarSpread, Me.ButtonItem1)
         NamedStyle1.BackColor = System.Drawing.Color.FromArgb(CType(CType(211, Byte), Integer), CType(CType(220, Byte), Integer), CType(CType(233, Byte), Integer))
         NamedStyle1.ForeColor = System.Drawing.SystemColors.ControlText
         NamedStyle1.HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Center
