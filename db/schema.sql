@@ -342,7 +342,7 @@ ALTER TABLE jr ADD COLUMN IF NOT EXISTS jr_chong DOUBLE DEFAULT 0,
   ADD COLUMN IF NOT EXISTS jr_etc10 VARCHAR(20) DEFAULT '',
   ADD COLUMN IF NOT EXISTS jr_etc11 VARCHAR(20) DEFAULT '',
   ADD COLUMN IF NOT EXISTS jr_etc13 VARCHAR(20) DEFAULT '',
-  ADD COLUMN IF NOT EXISTS jr_etc14 INT DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS jr_etc14 VARCHAR(20) DEFAULT '',
   ADD COLUMN IF NOT EXISTS jr_etc15 VARCHAR(20) DEFAULT '',
   ADD COLUMN IF NOT EXISTS jr_enctype VARCHAR(20) DEFAULT '',
   ADD COLUMN IF NOT EXISTS jr_etc23 VARCHAR(20) DEFAULT '',
@@ -353,6 +353,10 @@ ALTER TABLE gd01 ADD COLUMN IF NOT EXISTS gd_saup VARCHAR(4) DEFAULT '', ADD COL
   ADD COLUMN IF NOT EXISTS gd_ymd VARCHAR(8) DEFAULT '', ADD COLUMN IF NOT EXISTS gd_dc VARCHAR(1) DEFAULT '0', ADD COLUMN IF NOT EXISTS gd_etc11 VARCHAR(20) DEFAULT '';
 CREATE TABLE IF NOT EXISTS gh (gh_saup VARCHAR(4));
 ALTER TABLE gh ADD COLUMN IF NOT EXISTS gh_ymd VARCHAR(8) DEFAULT '';
+-- the lab bookings the three-month strip offers on a day (labbase S, gubun 0)
+CREATE TABLE IF NOT EXISTS labbase (lb_index VARCHAR(2));
+ALTER TABLE labbase ADD COLUMN IF NOT EXISTS lb_gubun VARCHAR(1) DEFAULT '0', ADD COLUMN IF NOT EXISTS lb_code VARCHAR(20) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS lb_myung VARCHAR(100) DEFAULT '';
 
 -- P4 herbal decoction and auto-insurance herbal ----------------------------------------------------------------
 -- herbal prescriptions: prescription books (hcheop*), saved prescriptions and user templates (hcheopdata, cd_index

@@ -47,6 +47,8 @@ Namespace ConvenientLib.Common.Sqls
         Private Shared Function Conv(v As Object, t As Type) As Object
             If t Is GetType(Object) OrElse t.IsInstanceOfType(v) Then Return v
             If t Is GetType(String) Then Return CStr(v)
+            ' A blank text column read into a number field (jr_etc14 into Etc14) reads as 0.
+            If t.IsPrimitive AndAlso TypeOf v Is String AndAlso Trim(CStr(v)) = "" Then Return Activator.CreateInstance(t)
             Return CTypeDynamic(v, t)
         End Function
     End Class
