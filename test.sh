@@ -10,7 +10,7 @@ RUNNER="$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48)/xunit.
 rm -f tests/bin/results.xml
 set +e
 # One test at a time: Windows Forms under Mono draws through a library that is not thread-safe.
-timeout 1200 xvfb-run -a mono "$RUNNER" tests/bin/Release/ComPublic.Tests.dll -noshadow -noappdomain -parallel none -xml tests/bin/results.xml
+timeout 900 xvfb-run -a mono "$RUNNER" tests/bin/Release/ComPublic.Tests.dll -noshadow -noappdomain -parallel none -xml tests/bin/results.xml
 code=$?
 set -e
 python3 - <<'PY' || exit 1

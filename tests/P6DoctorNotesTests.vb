@@ -107,7 +107,7 @@ Public Class P6DoctorNotesTests
         Dim h = Visit("P6T006")
         h.PJINCHAL = "01"
         Exec("DELETE FROM progressnotelog WHERE prog_chart = 'P6T006';" &
-             "INSERT INTO doctor (doctor_code, doctor_myung, doctor_ymd, doctor_jungji, doctor_kwamok) SELECT 'P6', '내과1', '20200101', '', '01' FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM doctor WHERE doctor_code = 'P6')")
+             "INSERT INTO doctor (doctor_code, doctor_myung, doctor_ymd, doctor_jungji, doctor_kwamok, doctor_saup) SELECT 'P6', '내과1', '20200101', '', '01', '01' FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM doctor WHERE doctor_code = 'P6')")
         Dim f = Notes(h)
         CType(f.Controls.Find("txtProgress", True)(0), RichTextBox).Text = "cough 3 days"
         Assert.True(f.mSave(h.JR, False))
