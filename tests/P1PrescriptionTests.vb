@@ -70,4 +70,41 @@ Public Class P1PrescriptionTests
         Assert.True(Saved(host, "T1A", "T1B"))
         Assert.Equal("T1A,시험정,1,3,TID|T1B,시험주,2,1,", Rows("SELECT jy_yscode, jy_myung, ROUND(jy_ilto), jy_haesu, jy_yongbup FROM jy202612 WHERE jy_chart = 'P1R002' ORDER BY jy_auto"))
     End Sub
+
+    ''' <summary>A fresh screen for the same chart and day, opened as the host does (reads the saved lines).</summary>
+    Private Shared Function Reopen(chart As String, ymd As String) As ComPublicStart.MainForm
+        Dim host As New ComPublicStart.MainForm
+        host.LoadPatient("p1", chart, ymd)
+        host.OpenP1("frmPrescriptions")
+        Return host
+    End Function
+
+    <Fact>
+    Public Sub Reopening_ShowsTheSavedLines()
+        Dim host = Open("P1R003", "20261205")
+        Assert.True(Saved(host, "T1A", "T1B"))
+        Dim again = Reopen("P1R003", "20261205")
+        Assert.Equal({"T1A", "시험정", "T1B", "시험주"}, {Cell(again, 0, "코드"), Cell(again, 0, "명칭"), Cell(again, 1, "코드"), Cell(again, 1, "명칭")})
+    End Sub
+
+    <Fact>
+    Public Sub DeletingASavedLine_IsGoneOnReopening()
+        Dim host = Open("P1R004", "20261206")
+        Assert.True(Saved(host, "T1A", "T1B"))
+        Dim again = Reopen("P1R004", "20261206")
+        Assert.True(CType(again.frmPrescription, ComPublic.frmPrescriptions).DeletedCode("20261206", again.JR, 0))
+        Dim third = Reopen("P1R004", "20261206")
+        Assert.Equal({"T1B", ""}, {Cell(third, 0, "코드"), Cell(third, 1, "코드")})
+    End Sub
+
+    ''' <summary>The stopped-code check SprInput runs first (its message left out): refused from the stop day on, with the replacement code.</summary>
+    <Fact>
+    Public Sub StoppedCode_IsRefused_FromTheDayItStops()
+        Open("P1R005", "20261207")
+        Db.Exec("UPDATE ys SET ys_jungji = '20261207', ys_dcode = 'T1A' WHERE ys_code = 'T1B'")
+        Dim rep = ""
+        Assert.True(ysRepSeek(False, "T1B", "20261206", True, True, rep))
+        Assert.False(ysRepSeek(False, "T1B", "20261207", True, True, rep))
+        Assert.Equal("T1A", rep)
+    End Sub
 End Class
