@@ -881,7 +881,7 @@ Partial Class frmPrescriptions
             "oWecode", "oIlto", "oChongto", "oSimya", "oGonghyu", "oStat", "oGschk", "oExtendcode", "oChamgo", "oGiwang",  _
             "odpGubun", "odpCode", "oSend", "Changed", "일", "흉", "최대일투", "수정유저", "수정일시", "docDate", "상한단가", "완화",  _
             "계산식사용여부", "계산식", "규격", "기본용량", "100/100", "진찰", "면허종류", "면허번호", "적용일자", "성형", "계산식(시간체크)", "ER", "응급수가여부",  _
-            "증가용량", "오더번호", "DUR교부번호", "향정구분", "의원야간", "신경", "입원총투풀림x", "변경오더", "pNotPulv", "oNotPulv", "JGubun",  _
+            "증가용량", "오더번호", "DUR교부번호", "향정구분", "의원야간", "신경", "입원총투풀림x", "변경오더", "pNotPulv", "oNotPulv", "JGubun", "pJGubun",  _
             "NPNot", "HemoNot", "14일초과", "공상수가", "간호전송", "재입원", "병원점수당단가사용", "index", "auto", "dup", "jyr", "처방의",  _
             "DC일시", "특정기호", "Time2", "Time3", "Time4", "Time5", "Time6", "Nurse2", "Nurse3", "Nurse4", "Nurse5",  _
             "Nurse6", "C1", "C2", "C3", "C4", "C5", "C6", "간호사1", "간호사2", "간호사3", "간호사4", "간호사5", "간호사6",  _
