@@ -16,7 +16,10 @@ Partial Public Class MainForm
                     .DBNAME = WSREC.JinryoDir, .JRTABLE = JRTABLE, .JCTABLE = "jc", .JITEM = "jc"}
                 frmChamgo.Environment_Setting()
                 Return frmChamgo
-            Case "frmSkCodes", "frmKichoGumsa"
+            Case "frmSkCodes"
+                ' The diagnosis panel sits in the doctor room above the order sheets, which take each code it looks up.
+                Return OpenP1("frmPrescriptions")
+            Case "frmKichoGumsa"
                 ' The diagnosis panel of the 진료실 program, kept as Public_Main.frmSkcodes and loaded with the visit's diagnoses.
                 PGNAME = "진료실"
                 Dim sk As New ComPublic.frmSkCodes With {.Public_Main = Me, .DBNAME = WSREC.JinryoDir, .JRTABLE = JRTABLE, .JSTABLE = "js"}
