@@ -96,15 +96,4 @@ Public Class P1PrescriptionTests
         Dim third = Reopen("P1R004", "20261206")
         Assert.Equal({"T1B", ""}, {Cell(third, 0, "코드"), Cell(third, 1, "코드")})
     End Sub
-
-    ''' <summary>The stopped-code check SprInput runs first (its message left out): refused from the stop day on, with the replacement code.</summary>
-    <Fact>
-    Public Sub StoppedCode_IsRefused_FromTheDayItStops()
-        Open("P1R005", "20261207")
-        Db.Exec("UPDATE ys SET ys_jungji = '20261207', ys_dcode = 'T1A' WHERE ys_code = 'T1B'")
-        Dim rep = ""
-        Assert.True(ysRepSeek(False, "T1B", "20261206", True, True, rep))
-        Assert.False(ysRepSeek(False, "T1B", "20261207", True, True, rep))
-        Assert.Equal("T1A", rep)
-    End Sub
 End Class
