@@ -4,7 +4,8 @@ Namespace FarPoint.Win.Spread
         Friend ReadOnly Grid As CellGrid
         Private _visible As Boolean = True
 
-        Friend Sub New(sheet As SheetView, sheetColumns As List(Of Column))
+        Friend Sub New(sheet As SheetView, sheetColumns As List(Of Column), Optional visible As Boolean = True)
+            _visible = visible
             Grid = New CellGrid(sheet, False, False, Nothing, sheetColumns)
             Grid.SetRowCount(1)
             Cells = New Cells(Grid) : Rows = New Rows(Grid) : Columns = New Columns(Grid)
