@@ -45,7 +45,7 @@ Partial Class frmCalendarList
         Me.PanelEx1.Controls.Add(Me.lbl_Previous)
         Me.PanelEx1.Controls.Add(Me.btn_Previous)
         Me.PanelEx1.Dock = System.Windows.Forms.DockStyle.Top
-        Me.PanelEx1.Size = New System.Drawing.Size(960, 56)
+        Me.PanelEx1.Size = New System.Drawing.Size(1100, 56)
         Me.PanelEx1.Name = "PanelEx1"
         Me.PanelEx1.TabIndex = 0
         '
@@ -74,7 +74,7 @@ Partial Class frmCalendarList
         '
         'LabelX2
         '
-        Me.LabelX2.Location = New System.Drawing.Point(350, 4)
+        Me.LabelX2.Location = New System.Drawing.Point(396, 4)
         Me.LabelX2.Size = New System.Drawing.Size(260, 22)
         Me.LabelX2.Text = "이번 달"
         Me.LabelX2.Name = "LabelX2"
@@ -82,14 +82,14 @@ Partial Class frmCalendarList
         '
         'lbl_NowYM
         '
-        Me.lbl_NowYM.Location = New System.Drawing.Point(350, 28)
+        Me.lbl_NowYM.Location = New System.Drawing.Point(396, 28)
         Me.lbl_NowYM.Size = New System.Drawing.Size(260, 22)
         Me.lbl_NowYM.Name = "lbl_NowYM"
         Me.lbl_NowYM.TabIndex = 4
         '
         'lbl_Next
         '
-        Me.lbl_Next.Location = New System.Drawing.Point(648, 4)
+        Me.lbl_Next.Location = New System.Drawing.Point(740, 4)
         Me.lbl_Next.Size = New System.Drawing.Size(260, 22)
         Me.lbl_Next.Text = "다음 달"
         Me.lbl_Next.Name = "lbl_Next"
@@ -97,14 +97,14 @@ Partial Class frmCalendarList
         '
         'lbl_NextYM
         '
-        Me.lbl_NextYM.Location = New System.Drawing.Point(648, 28)
+        Me.lbl_NextYM.Location = New System.Drawing.Point(740, 28)
         Me.lbl_NextYM.Size = New System.Drawing.Size(260, 22)
         Me.lbl_NextYM.Name = "lbl_NextYM"
         Me.lbl_NextYM.TabIndex = 6
         '
         'btn_Next
         '
-        Me.btn_Next.Location = New System.Drawing.Point(914, 6)
+        Me.btn_Next.Location = New System.Drawing.Point(1050, 6)
         Me.btn_Next.Size = New System.Drawing.Size(40, 44)
         Me.btn_Next.Text = "▶"
         Me.btn_Next.Name = "btn_Next"
@@ -116,14 +116,14 @@ Partial Class frmCalendarList
         Me.PanelEx2.Controls.Add(Me.spr_Now)
         Me.PanelEx2.Controls.Add(Me.spr_Previous)
         Me.PanelEx2.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.PanelEx2.Size = New System.Drawing.Size(960, 260)
+        Me.PanelEx2.Size = New System.Drawing.Size(1100, 260)
         Me.PanelEx2.Name = "PanelEx2"
         Me.PanelEx2.TabIndex = 1
         '
         'spr_Previous
         '
         Me.spr_Previous.Location = New System.Drawing.Point(4, 4)
-        Me.spr_Previous.Size = New System.Drawing.Size(310, 250)
+        Me.spr_Previous.Size = New System.Drawing.Size(360, 250)
         Me.spr_Previous.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.spr_Previous_Sheet1})
         Me.spr_Previous.Name = "spr_Previous"
         Me.spr_Previous.TabIndex = 0
@@ -134,11 +134,13 @@ Partial Class frmCalendarList
         Me.spr_Previous_Sheet1.SheetName = "Sheet1"
         Me.spr_Previous_Sheet1.RowCount = 6
         Me.spr_Previous_Sheet1.ColumnCount = 15
+        Me.spr_Previous_Sheet1.Columns.Default.Width = 22.0!
+        Me.spr_Previous_Sheet1.Columns.Get(0).Width = 0.0!
         '
         'spr_Now
         '
-        Me.spr_Now.Location = New System.Drawing.Point(324, 4)
-        Me.spr_Now.Size = New System.Drawing.Size(310, 250)
+        Me.spr_Now.Location = New System.Drawing.Point(370, 4)
+        Me.spr_Now.Size = New System.Drawing.Size(360, 250)
         Me.spr_Now.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.spr_Now_Sheet1})
         Me.spr_Now.Name = "spr_Now"
         Me.spr_Now.TabIndex = 1
@@ -149,11 +151,13 @@ Partial Class frmCalendarList
         Me.spr_Now_Sheet1.SheetName = "Sheet1"
         Me.spr_Now_Sheet1.RowCount = 6
         Me.spr_Now_Sheet1.ColumnCount = 15
+        Me.spr_Now_Sheet1.Columns.Default.Width = 22.0!
+        Me.spr_Now_Sheet1.Columns.Get(0).Width = 0.0!
         '
         'spr_Next
         '
-        Me.spr_Next.Location = New System.Drawing.Point(644, 4)
-        Me.spr_Next.Size = New System.Drawing.Size(310, 250)
+        Me.spr_Next.Location = New System.Drawing.Point(736, 4)
+        Me.spr_Next.Size = New System.Drawing.Size(360, 250)
         Me.spr_Next.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.spr_Next_Sheet1})
         Me.spr_Next.Name = "spr_Next"
         Me.spr_Next.TabIndex = 2
@@ -164,6 +168,8 @@ Partial Class frmCalendarList
         Me.spr_Next_Sheet1.SheetName = "Sheet1"
         Me.spr_Next_Sheet1.RowCount = 6
         Me.spr_Next_Sheet1.ColumnCount = 15
+        Me.spr_Next_Sheet1.Columns.Default.Width = 22.0!
+        Me.spr_Next_Sheet1.Columns.Get(0).Width = 0.0!
         '
         'ContextMenuBar1
         '
@@ -193,7 +199,7 @@ Partial Class frmCalendarList
         Me.Controls.Add(Me.PanelEx1)
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 12.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(960, 316)
+        Me.ClientSize = New System.Drawing.Size(1100, 316)
         Me.Text = "진료달력"
         Me.Name = "frmCalendarList"
         Me.PanelEx2.ResumeLayout(False)
