@@ -41,8 +41,6 @@ Partial Public Class MainForm
     ''' <summary>The visit type box: the loaded visit's type; choosing another loads that visit of the calendar's day.</summary>
     Public ReadOnly com_Yuhyung As New YuhyungBox(Me)
     Public ReadOnly txt_tdbTime As New TextBox
-    Public ReadOnly txt_Yewe As New TextBox
-    Public FromEntry As Boolean = False
 
     Public Class YuhyungBox
         Private ReadOnly Main As MainForm
