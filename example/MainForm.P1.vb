@@ -22,10 +22,17 @@ Partial Public Class MainForm
         Text = $"ComPublic - {JR.Chart} {JR.Suname} {JR.Ymd} 진료비 {total:#,##0}"
     End Sub
 
+    ''' <summary>The host's save of the visit, which the order sheet asks for with the code ".": its order lines.</summary>
+    Public Sub saveClicked()
+        frmPrescription.JrSave(Nothing, Nothing, Nothing, JR, JS, JR.Ymd, JR.Jinchal, "")
+    End Sub
+
     Public Function OpenP1(name As String) As Form
         Dim saup = If(JR.Saup, "01")
         Select Case name
             Case "frmPrescriptions"
+                ' The workstation's order-entry flags, as the host reads them from its settings (3rd Y: duplicate code check).
+                WSREC.Setup2 = If(Environment.GetEnvironmentVariable("SETUP2"), Configuration.ConfigurationManager.AppSettings("setup2") & "")
                 ' The doctor room holds the diagnosis panel above the order sheets and hands it to the prescription screen.
                 Dim sk As New ComPublic.frmSkCodes With {.Public_Main = Me, .DBNAME = WSREC.JinryoDir, .JRTABLE = JRTABLE, .JSTABLE = "js", .Dock = DockStyle.Top, .Height = 220}
                 Dim p As New ComPublic.frmPrescriptions With {.Public_Main = Me, .frmSkCodes = sk}

@@ -163,6 +163,8 @@ Public Module modDataSeek
             {p & "_chongto", jy.Chongto}, {p & "_yongbup", jy.Yongbup}, {p & "_chamgo", jy.Chamgo},
             {p & "_wecode", jy.Wecode}, {p & "_gyobu", jy.Gyobu}, {p & "_username", userId}}
         d(p & "_indate") = If(Trim(dateText) = "", Format(Now, "yyyyMMddHHmmss"), dateText)
+        ' The unit price of the line (the sheet's 점수) goes with the order and its change log; the record line (ji) has none.
+        If p <> "ji" Then d(p & "_danga") = jy.Danga
         Return d
     End Function
 
