@@ -457,7 +457,7 @@ Partial Public Class frmPrescriptions
                                     If Not Hanbang AndAlso Trim(.hCode) = "13" Then
                                         Dim fp = New frmYeChasu()
                                         fp.TitleText = .mCode
-                                        fp.Show()
+                                        fp.ShowDialog()
                                         .ybChasu = Mid(Trim(fp.com_Chasu.Text), 1, 2)
                                         fp = Nothing
 

@@ -163,8 +163,9 @@ Public Module modDataSeek
             {p & "_chongto", jy.Chongto}, {p & "_yongbup", jy.Yongbup}, {p & "_chamgo", jy.Chamgo},
             {p & "_wecode", jy.Wecode}, {p & "_gyobu", jy.Gyobu}, {p & "_username", userId}}
         d(p & "_indate") = If(Trim(dateText) = "", Format(Now, "yyyyMMddHHmmss"), dateText)
-        ' The unit price of the line (the sheet's 점수) goes with the order and its change log; the record line (ji) has none.
-        If p <> "ji" Then d(p & "_danga") = jy.Danga
+        ' The unit price (the sheet's 점수) and the vaccination round of the line go with the order and its change log; the
+        ' record line (ji) has neither.
+        If p <> "ji" Then d(p & "_danga") = jy.Danga : d(p & "_ybchasu") = jy.ybChasu
         Return d
     End Function
 
