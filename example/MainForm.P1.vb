@@ -33,6 +33,8 @@ Partial Public Class MainForm
             Case "frmPrescriptions"
                 ' The workstation's order-entry flags, as the host reads them from its settings (3rd Y: duplicate code check).
                 WSREC.Setup2 = If(Environment.GetEnvironmentVariable("SETUP2"), Configuration.ConfigurationManager.AppSettings("setup2") & "")
+                ' Y: the past lines added together are checked against the sheet in one list (the duplicate-check window).
+                WSREC.cs20_2_중복체크 = If(Environment.GetEnvironmentVariable("DUPCHECKLIST"), Configuration.ConfigurationManager.AppSettings("dupchecklist") & "") = "Y"
                 ' The doctor room holds the diagnosis panel above the order sheets and hands it to the prescription screen.
                 Dim sk As New ComPublic.frmSkCodes With {.Public_Main = Me, .DBNAME = WSREC.JinryoDir, .JRTABLE = JRTABLE, .JSTABLE = "js", .Dock = DockStyle.Top, .Height = 220}
                 Dim p As New ComPublic.frmPrescriptions With {.Public_Main = Me, .frmSkCodes = sk}
@@ -43,6 +45,10 @@ Partial Public Class MainForm
                 Dim list = PatientList()
                 list.Dock = DockStyle.Left : list.Width = 320
                 f.Controls.Add(list)
+                ' and the chart's past orders (frmHistorys) on its right, from which past lines are added.
+                Dim his As New ComPublic.frmHistorys With {.Public_Main = Me, .Dock = DockStyle.Right, .Width = 420}
+                f.Controls.Add(his)
+                his.Environment_Setting() : his.mSearch()
                 f.Show(Me)
                 sk.mSearch(JR.Ymd)
                 p.mSearch(JR, New cspCalculateStructure.clsCalculateStructure.kibonRecord, JR.Ymd)

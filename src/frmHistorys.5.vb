@@ -47,9 +47,16 @@ Partial Public Class frmHistorys
         Dim preMcSeq As Integer = 0
         Dim ddRecordList As List(Of ddRecord) = GetMultiDdRecordList(Rows, Gubun)
         Dim pts As frmPrescriptions = Public_Main.frmPrescription
+        ' 중복체크창: the chosen codes already on today's order sheet are listed once; each line then asks the helper.
+        Dim dupHelper As DuplicateHelper = Nothing
+        If WSREC.cs20_2_중복체크 Then
+            dupHelper = New DuplicateHelper(pts.PrescriptionSpread, ddRecordList.Select(Function(x) x.Code), JR.Ymd)
+            dupHelper.ShowChecking()
+        End If
         Dim ptExecuted = False
         For Each ddR In ddRecordList
             Dim eMsg As Boolean
+            ddR.ObjectData = dupHelper
             HisDataRead(ddR, eMsg, True, ptExecuted)
             If eMsg Then Exit Sub
             ' The new row joins the group of the row above it only when this record and the one

@@ -147,10 +147,10 @@ Partial Public Class frmPrescriptions
             End If
         End If
 
-        '줄 자리: -1은 마지막 줄 다음, 정해진 줄은 다시읽기(reRead)가 아니면 비워서 끼워 넣는다.
+        '줄 자리: -1은 마지막 줄 다음, 정해진 줄은 다시읽기(reRead)가 아니면 비워서 끼워 넣는다. 코드만 쳐 넣은 줄(명칭 없음)은 그 줄에 채운다.
         If dto.row < 0 Then
             dto.row = sv.GetLastNonEmptyRow(NonEmptyItemFlag.Data) + 1
-        ElseIf Not dto.reRead AndAlso Not dto.mcYes Then
+        ElseIf Not dto.reRead AndAlso Not dto.mcYes AndAlso Not (UCase(Trim(CellX(sv, dto.row, "코드").Value & "")) = ysCode AndAlso Trim(CellX(sv, dto.row, "명칭").Value & "") = "") Then
             InsertCheck(dto.row)
         End If
         If dto.row >= sv.RowCount Then sv.RowCount = dto.row + 100

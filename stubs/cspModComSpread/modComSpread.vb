@@ -28,9 +28,10 @@ Namespace cspModComSpread
             Next
         End Sub
 
-        ''' <summary>Makes the right-clicked cell the active cell.</summary>
+        ''' <summary>Makes the right-clicked cell the active cell, unless it lies in the selected block (which its callers then act on).</summary>
         Public Sub SetActiveCell_RClick(spread As FpSpread, e As CellClickEventArgs)
             If e.Button <> MouseButtons.Right OrElse e.ColumnHeader OrElse e.RowHeader OrElse e.Row < 0 Then Return
+            If spread.ActiveSheet.IsSelected(e.Row, e.Column) Then Return
             spread.ActiveSheet.SetActiveCell(e.Row, e.Column)
         End Sub
 

@@ -846,6 +846,16 @@ Namespace FarPoint.Win.Spread
                 AddHandler DataError, Sub(s, e) e.ThrowException = False
             End Sub
 
+            ''' <summary>A right press inside the selected block keeps the block (the spread's menus act on it).</summary>
+            Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
+                Dim hit = HitTest(e.X, e.Y), s = _owner.ActiveSheet
+                If e.Button = MouseButtons.Right AndAlso s IsNot Nothing AndAlso hit.RowIndex >= 0 AndAlso s.IsSelected(hit.RowIndex, Math.Max(0, hit.ColumnIndex)) Then
+                    _owner.OnMouseDown(e)
+                    Return
+                End If
+                MyBase.OnMouseDown(e)
+            End Sub
+
             Protected Overrides Function ProcessDialogKey(keyData As Keys) As Boolean
                 If _owner.RaiseDialogKey(keyData) Then Return True
                 Return MyBase.ProcessDialogKey(keyData)
