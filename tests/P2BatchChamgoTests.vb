@@ -47,19 +47,7 @@ INSERT INTO {site}.jr202612 (jr_saup, jr_weibgu, jr_chart, jr_yuhyung, jr_jincha
 
     ''' <summary>Answers the dialogs that the save path asks (agree, yes, ok) while the action runs.</summary>
     Private Shared Sub Answering(action As Action)
-        Dim t As New Windows.Forms.Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               For Each d In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
-                                   Dim b = d.Controls.OfType(Of Button).FirstOrDefault(Function(x) {"동의", "Yes", "OK", "확인"}.Contains(x.Text))
-                                   b?.PerformClick()
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            action()
-        Finally
-            t.Stop() : t.Dispose()
-        End Try
+        Dialogs.Answering(action, Press("동의", "Yes", "OK", "확인"))
     End Sub
 
     Private Shared Function NotesOf(chart As String) As List(Of JcModel)
