@@ -15,6 +15,8 @@ Partial Public Class MainForm
     Public FromEntry As Boolean = False
     Public SUJUNGJI As String = ""
     Public ReadOnly txt_Yewe As New TextBox
+    ''' <summary>The doctor room's STAT (응급) mark of the order, read by the narcotics report check.</summary>
+    Public ReadOnly chk_Stat As New CheckBox
 
     ''' <summary>The host's recalculation after an order line changes: the visit's total of the lines on the sheet, in the title.</summary>
     Public Sub Read_JinryoGaesan()
@@ -31,6 +33,7 @@ Partial Public Class MainForm
         Dim saup = If(JR.Saup, "01")
         Select Case name
             Case "frmPrescriptions"
+                PGNAME = "진료실"
                 ' The workstation's order-entry flags, as the host reads them from its settings (3rd Y: duplicate code check).
                 WSREC.Setup2 = If(Environment.GetEnvironmentVariable("SETUP2"), Configuration.ConfigurationManager.AppSettings("setup2") & "")
                 ' Y: the past lines added together are checked against the sheet in one list (the duplicate-check window).

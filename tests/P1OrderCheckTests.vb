@@ -82,6 +82,22 @@ Public Class P1OrderCheckTests
         Assert.Equal("T1B", P.Cell(host, 1, "코드"))
     End Sub
 
+    <Fact>
+    Public Sub ADrugToReport_WithTheSitesNarcoticsKey_TellsTheModuleCannotBeReached()
+        Dim host = P.Open("P1C014", "20261207")
+        Db.Exec("DELETE FROM drugrequiredcheck WHERE drc_edicd = 'Y1A'; INSERT INTO drugrequiredcheck (drc_edicd, drc_etc2) VALUES ('Y1A', '1')")
+        Dim before = BaseListR.마약류투약내역조회(0)
+        BaseListR.마약류투약내역조회(0) = New BaseListRecord.마약류투약Record With {.인증키 = "P1KEY", .IP주소 = "127.0.0.1"}
+        Try
+            ' The note the drug needs, then the report module (a plain stand-in, never reachable), asked for the
+            ' prescribing doctor's own-use rule and again for the drug.
+            Assert.Equal({"MessageBoxForm", "MessageBoxForm", "MessageBoxForm"}, Answering(Sub() Pick(host, "T1A"), Press("OK")))
+        Finally
+            BaseListR.마약류투약내역조회(0) = before
+            Db.Exec("DELETE FROM drugrequiredcheck WHERE drc_edicd = 'Y1A'")
+        End Try
+    End Sub
+
     ''' <summary>Past outpatient days of a psychotropic ingredient (ys_sungbun 2481001TB) for the chart: (day, days).</summary>
     Private Shared Sub PastDays(chart As String, ParamArray rows As (ymd As String, days As Integer)())
         Db.Exec($"DELETE FROM dd WHERE dd_chart = '{chart}'; DELETE FROM ys WHERE ys_code = 'P1Z'; INSERT INTO ys (ys_code, ys_myung, ys_sungbun) VALUES ('P1Z', '졸피뎀정', '2481001TB');" &
