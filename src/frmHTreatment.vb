@@ -79,55 +79,55 @@ Public Class frmHTreatment
                 End If
 
                 '//시행체크와 시간 처리
-                iColumnCount = spr_HTreatment.Sheets(2).ColumnCount
+                iColumnCount = spr_HTreatment.Sheets(1).ColumnCount
                 ' Checkboxes sit at offsets 0, 2, 4 and 6, and the time for each shift sits just
                 ' after its checkbox.
-                spr_HTreatment.Sheets(2).ColumnCount += 8 'M,D,E,N 8칸만큼
-                spr_HTreatment.Sheets(2).Columns(0 + iColumnCount).CellType = chk
-                spr_HTreatment.Sheets(2).Columns(0 + iColumnCount).Width = 19
-                spr_HTreatment.Sheets(2).Columns(0 + iColumnCount).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Center
-                spr_HTreatment.Sheets(2).Columns(0 + iColumnCount).VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
-                spr_HTreatment.Sheets(2).Columns(2 + iColumnCount).CellType = chk
-                spr_HTreatment.Sheets(2).Columns(2 + iColumnCount).Width = 19
-                spr_HTreatment.Sheets(2).Columns(2 + iColumnCount).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Center
-                spr_HTreatment.Sheets(2).Columns(2 + iColumnCount).VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
-                spr_HTreatment.Sheets(2).Columns(4 + iColumnCount).CellType = chk
-                spr_HTreatment.Sheets(2).Columns(4 + iColumnCount).Width = 19
-                spr_HTreatment.Sheets(2).Columns(4 + iColumnCount).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Center
-                spr_HTreatment.Sheets(2).Columns(4 + iColumnCount).VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
-                spr_HTreatment.Sheets(2).Columns(6 + iColumnCount).CellType = chk
-                spr_HTreatment.Sheets(2).Columns(6 + iColumnCount).Width = 19
-                spr_HTreatment.Sheets(2).Columns(6 + iColumnCount).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Center
-                spr_HTreatment.Sheets(2).Columns(6 + iColumnCount).VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
+                spr_HTreatment.Sheets(1).ColumnCount += 8 'M,D,E,N 8칸만큼
+                spr_HTreatment.Sheets(1).Columns(0 + iColumnCount).CellType = chk
+                spr_HTreatment.Sheets(1).Columns(0 + iColumnCount).Width = 19
+                spr_HTreatment.Sheets(1).Columns(0 + iColumnCount).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Center
+                spr_HTreatment.Sheets(1).Columns(0 + iColumnCount).VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
+                spr_HTreatment.Sheets(1).Columns(2 + iColumnCount).CellType = chk
+                spr_HTreatment.Sheets(1).Columns(2 + iColumnCount).Width = 19
+                spr_HTreatment.Sheets(1).Columns(2 + iColumnCount).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Center
+                spr_HTreatment.Sheets(1).Columns(2 + iColumnCount).VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
+                spr_HTreatment.Sheets(1).Columns(4 + iColumnCount).CellType = chk
+                spr_HTreatment.Sheets(1).Columns(4 + iColumnCount).Width = 19
+                spr_HTreatment.Sheets(1).Columns(4 + iColumnCount).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Center
+                spr_HTreatment.Sheets(1).Columns(4 + iColumnCount).VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
+                spr_HTreatment.Sheets(1).Columns(6 + iColumnCount).CellType = chk
+                spr_HTreatment.Sheets(1).Columns(6 + iColumnCount).Width = 19
+                spr_HTreatment.Sheets(1).Columns(6 + iColumnCount).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Center
+                spr_HTreatment.Sheets(1).Columns(6 + iColumnCount).VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
 
                 '//시행체크과 시간 특정행에 값주기
                 For j = 0 To DtLoop.Rows.Count - 1
                     Dim k As Integer
                     ' Starts at row 2 to skip the two title rows for date and category. Rows match
                     ' on columns 4 and 5 against section and code.
-                    For k = 2 To spr_HTreatment.Sheets(2).RowCount - 2
-                        If spr_HTreatment.Sheets(2).Cells(k, 4).Value = DtLoop.Rows(j)("ntps_section") And spr_HTreatment.Sheets(2).Cells(k, 5).Value = DtLoop.Rows(j)("ntps_code") Then
+                    For k = 2 To spr_HTreatment.Sheets(1).RowCount - 2
+                        If spr_HTreatment.Sheets(1).Cells(k, 4).Value = DtLoop.Rows(j)("ntps_section") And spr_HTreatment.Sheets(1).Cells(k, 5).Value = DtLoop.Rows(j)("ntps_code") Then
                             ' M and D are written as 1 or 0, while E and N copy the check value as
                             ' returned.
                             If DtLoop.Rows(j).Item("MCheck") = 1 Then
-                                spr_HTreatment.Sheets(2).Cells(k, 0 + iColumnCount).Value = 1
+                                spr_HTreatment.Sheets(1).Cells(k, 0 + iColumnCount).Value = 1
                             Else
-                                spr_HTreatment.Sheets(2).Cells(k, 0 + iColumnCount).Value = 0
+                                spr_HTreatment.Sheets(1).Cells(k, 0 + iColumnCount).Value = 0
                             End If
-                            spr_HTreatment.Sheets(2).Cells(k, 1 + iColumnCount).Value = DtLoop.Rows(j).Item("MTime")
+                            spr_HTreatment.Sheets(1).Cells(k, 1 + iColumnCount).Value = DtLoop.Rows(j).Item("MTime")
 
                             If DtLoop.Rows(j).Item("DCheck") = 1 Then
-                                spr_HTreatment.Sheets(2).Cells(k, 2 + iColumnCount).Value = 1
+                                spr_HTreatment.Sheets(1).Cells(k, 2 + iColumnCount).Value = 1
                             Else
-                                spr_HTreatment.Sheets(2).Cells(k, 2 + iColumnCount).Value = 0
+                                spr_HTreatment.Sheets(1).Cells(k, 2 + iColumnCount).Value = 0
                             End If
-                            spr_HTreatment.Sheets(2).Cells(k, 3 + iColumnCount).Value = DtLoop.Rows(j).Item("DTime")
+                            spr_HTreatment.Sheets(1).Cells(k, 3 + iColumnCount).Value = DtLoop.Rows(j).Item("DTime")
 
-                            spr_HTreatment.Sheets(2).Cells(k, 4 + iColumnCount).Value = DtLoop.Rows(j).Item("ECheck")
-                            spr_HTreatment.Sheets(2).Cells(k, 5 + iColumnCount).Value = DtLoop.Rows(j).Item("ETime")
+                            spr_HTreatment.Sheets(1).Cells(k, 4 + iColumnCount).Value = DtLoop.Rows(j).Item("ECheck")
+                            spr_HTreatment.Sheets(1).Cells(k, 5 + iColumnCount).Value = DtLoop.Rows(j).Item("ETime")
 
-                            spr_HTreatment.Sheets(2).Cells(k, 6 + iColumnCount).Value = DtLoop.Rows(j).Item("NCheck")
-                            spr_HTreatment.Sheets(2).Cells(k, 7 + iColumnCount).Value = DtLoop.Rows(j).Item("NTime")
+                            spr_HTreatment.Sheets(1).Cells(k, 6 + iColumnCount).Value = DtLoop.Rows(j).Item("NCheck")
+                            spr_HTreatment.Sheets(1).Cells(k, 7 + iColumnCount).Value = DtLoop.Rows(j).Item("NTime")
                         End If
                     Next
                 Next

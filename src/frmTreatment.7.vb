@@ -288,16 +288,17 @@ Partial Public Class frmTreatment
                                       nCell.VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
                                   End Sub
 
+                ' Each shift takes two columns, a check and a time. The blank entries hold the
+                ' time slots, so a shift's index is its column offset. For example, "E" gives
+                ' offset 4, with the check at nCol + 4 and the time at nCol + 5.
+                Dim ShiftArray As String() = {"M", "", "D", "", "E", "", "N"}
+                Dim nIndex As Integer
+                Dim nCol As Integer = .ColumnCount - 8
                 ' The columns for a date are built once, when the date first appears. Rows are
                 ' ordered by date, so later rows for that date reach this test with Ymd already
-                ' set.
+                ' set and fill their own shift in the columns of that date.
                 If Ymd <> nYmd Then
-                    Dim nCol As Integer = .ColumnCount
-                    ' Each shift takes two columns, a check and a time. The blank entries hold the
-                    ' time slots, so a shift's index is its column offset. For example, "E" gives
-                    ' offset 4, with the check at nCol + 4 and the time at nCol + 5.
-                    Dim ShiftArray As String() = {"M", "", "D", "", "E", "", "N"}
-                    Dim nIndex As Integer
+                    nCol = .ColumnCount
 
                     .ColumnCount = .ColumnCount + 8
                     .Columns(nCol, nCol + 7).Locked = True
@@ -322,15 +323,15 @@ Partial Public Class frmTreatment
                         columnMerge(.Cells(1, i, .RowCount - 2, i))
                         columnMerge(.Cells(1, i + 1, .RowCount - 2, i + 1))
                     Next
-                    ' A shift not in the list gives -1 from IndexOf, which points at the column
-                    ' before nCol.
-                    nIndex = Array.IndexOf(ShiftArray, nShift)
-                    HistoryDataLoad(nAuto, nYmd, nShift, nCol + nIndex)
-                    .Cells(.RowCount - 1, nCol + nIndex).Value = nNurse
-                    ' The nurse name spans both columns of the shift in the sign row.
-                    .AddSpanCell(.RowCount - 1, nCol + nIndex, 1, 2)
                     Ymd = Trim(nYmd)
                 End If
+                ' A shift not in the list gives -1 from IndexOf, which points at the column
+                ' before nCol.
+                nIndex = Array.IndexOf(ShiftArray, nShift)
+                HistoryDataLoad(nAuto, nYmd, nShift, nCol + nIndex)
+                .Cells(.RowCount - 1, nCol + nIndex).Value = nNurse
+                ' The nurse name spans both columns of the shift in the sign row.
+                .AddSpanCell(.RowCount - 1, nCol + nIndex, 1, 2)
 
             Next
             ' Row heights are fitted from row 2, leaving the two header rows as they are.

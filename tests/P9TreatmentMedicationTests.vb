@@ -109,6 +109,32 @@ Public Class P9TreatmentMedicationTests
     End Sub
 
     <Fact>
+    Public Sub Treatment_PastRecordsShowEveryShiftOfADay_EachWithItsTimeAndNurse()
+        Dim today = Format(Now, "yyyyMMdd")
+        Exec("DELETE FROM ntps WHERE ntps_ntpauto IN (SELECT ntp_auto FROM ntp WHERE ntp_chart = 'P9T104'); DELETE FROM ntp WHERE ntp_chart = 'P9T104';" &
+             "DELETE FROM ntpcode WHERE ntpc_code = 'P9T4'; INSERT INTO ntpcode (ntpc_section, ntpc_sectionname, ntpc_dup, ntpc_code, ntpc_myung, ntpc_count) VALUES ('P9', '드레싱', 1, 'P9T4', '욕창 드레싱', 1)")
+        For Each v In {({"D", "0900", "김간호"}), ({"E", "1830", "박간호"})}
+            Exec($"INSERT INTO ntp (ntp_chart, ntp_ibymd, ntp_ymd, ntp_shift, ntp_nurse) VALUES ('P9T104', '20261201', '{today}', '{v(0)}', '{v(2)}');" &
+                 $"INSERT INTO ntps (ntps_ntpauto, ntps_shift, ntps_code, ntps_dup, ntps_check, ntps_time) VALUES (LAST_INSERT_ID(), '{v(0)}', 'P9T1', 1, '1', '{v(1)}')")
+        Next
+        Dim f = Treatment(Patient("P9T104", today))
+        f.HistoryLoad()
+        Dim h = Sheet(f, 1), sign = h.RowCount - 1
+        Assert.Equal("09:00|김간호|18:30|박간호", $"{h.Cells(2, 3).Value}|{h.Cells(sign, 2).Value}|{h.Cells(2, 5).Value}|{h.Cells(sign, 4).Value}")
+    End Sub
+
+    <Fact>
+    Public Sub HerbalTreatment_TheHistoryTabAddsABlockOfEightColumnsForEachRecordWithEntries()
+        Exec("DELETE FROM ntps WHERE ntps_ntpauto IN (SELECT ntp_auto FROM ntp WHERE ntp_chart = 'P9T105'); DELETE FROM ntp WHERE ntp_chart = 'P9T105';" &
+             "INSERT INTO ntp (ntp_chart, ntp_ymd, ntp_shift) VALUES ('P9T105', '20261209', 'D'); INSERT INTO ntps (ntps_ntpauto, ntps_shift, ntps_code, ntps_check, ntps_time) VALUES (LAST_INSERT_ID(), 'D', 'H1', '1', '0930');" &
+             "INSERT INTO ntp (ntp_chart, ntp_ymd, ntp_shift) VALUES ('P9T105', '20261210', 'D')")
+        Dim f As New ComPublic.frmHTreatment With {.Public_Main = Patient("P9T105", "20261210")}
+        Dim spr = CType(f.Controls.Find("spr_HTreatment", True)(0), FarPoint.Win.Spread.FpSpread)
+        f.mSearch()
+        Assert.Equal(10, spr.Sheets(1).ColumnCount)
+    End Sub
+
+    <Fact>
     Public Sub HerbalMedication_TodaysRecordShowsEachDoseWithItsTimeAndResponsibleNurse()
         Db.Connect()
         Dim today = Format(Now, "yyyyMMdd")
