@@ -51,12 +51,12 @@ Partial Public Class MainForm
                 Dim m As New ComPublic.frmMedication
                 m.Environment_Setting(Hanbang = "1", mUsrR, Gan.Saup, Gan.Chart, Gan.Suname, Gan.Yuhyung, Gan.Jinchal, Gan.Ymd, Gan.Ibymd, Gan.bsCode, Gan.Teymd)
                 AddHandler m.Shown, Sub() m.mSearch()
-                Return m
+                Return Tools(m, m)
             Case "frmHMedication"
                 Dim h As New ComPublic.frmHMedication With {.Public_Main = Me}
                 h.Environment_Setting()
                 AddHandler h.Shown, Sub() h.mSearch()
-                Return h
+                Return Tools(h, h)
             Case "frmFoods"
                 Dim fd As New ComPublic.frmFoods With {.Public_Main = Me}
                 fd.Environment_Setting()

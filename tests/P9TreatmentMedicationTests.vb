@@ -37,8 +37,19 @@ Public Class P9TreatmentMedicationTests
         Assert.Equal("김간호", again.Cells(r2, again.Columns("Nurse1").Index).Value & "")
     End Sub
 
+    <Fact>
+    Public Sub Medication_DeletingTheDaysRecordCancelsItsSlots_AndTheOrderShowsUncheckedAgain()
+        Dim f = Medication("P9T106"), s = Sheet(f)
+        s.Cells(Enumerable.Range(0, s.RowCount).First(Function(r) s.Cells(r, 0).Value & "" = "AMOX"), s.Columns("T1").Index).Value = 1
+        f.mSave(False)
+        P2BatchChamgoTests.Answering(Sub() f.mDelete())
+        Assert.Equal("1", My_SELECT(DbConnection, "SELECT md_dc FROM md WHERE md_chart = 'P9T106'", WSREC.DBDir).Rows(0)(0) & "")
+        Dim again = Sheet(Reopen("P9T106"))
+        Assert.Equal(0, CInt(again.Cells(Enumerable.Range(0, again.RowCount).First(Function(r) again.Cells(r, 0).Value & "" = "AMOX"), again.Columns("T1").Index).Value))
+    End Sub
+
     Private Shared Function Reopen(chart As String) As ComPublic.frmMedication
-        Dim user As New clsVarSetup.userRecord With {.ID = "n1", .Name = "김간호", .aSelect = "1", .aInsert = "1"}
+        Dim user As New clsVarSetup.userRecord With {.ID = "n1", .Name = "김간호", .aSelect = "1", .aInsert = "1", .aDelete = "1"}
         Dim f As New ComPublic.frmMedication
         f.Environment_Setting(False, user, "01", chart, "이환자", "11", "D01", "20261210", "20261201", "301", "")
         f.mSearch()

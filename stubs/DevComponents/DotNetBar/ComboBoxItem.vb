@@ -1,9 +1,9 @@
-' Stand-in for DevComponents.DotNetBar.ComboBoxItem: a drop-down list within a bar, kept on one ToolStripComboBox.
+' Stand-in for DevComponents.DotNetBar.ComboBoxItem: a drop-down box within a bar (its text typed or picked from the list), kept on one ToolStripComboBox.
 Namespace DevComponents.DotNetBar
     Public Class ComboBoxItem
         Inherits BaseItem
 
-        Private WithEvents box As New ToolStripComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
+        Private WithEvents box As New ToolStripComboBox With {.DropDownStyle = ComboBoxStyle.DropDown}
         Private mFontCombo As Boolean
 
         ''' <summary>The box is released with its bar; left to the finalizer, Mono's host would lay out a bar already gone.</summary>

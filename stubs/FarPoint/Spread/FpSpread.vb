@@ -708,11 +708,14 @@ Namespace FarPoint.Win.Spread
             RaiseEvent CellClick(Me, ClickArgs(e))
         End Sub
 
-        ''' <summary>Mono's grid raises no CellMouseClick on a row header (the .NET one does): there it is raised here.</summary>
+        ''' <summary>Mono's grid raises no CellMouseClick on a row or column header (the .NET one does): there it is raised here.</summary>
         Private Sub Grid_MouseClick(sender As Object, e As MouseEventArgs)
             Dim hit = _grid.HitTest(e.X, e.Y)
-            If hit.Type = DataGridViewHitTestType.RowHeader AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then
+            If Type.GetType("Mono.Runtime") Is Nothing Then Return
+            If hit.Type = DataGridViewHitTestType.RowHeader Then
                 RaiseEvent CellClick(Me, New CellClickEventArgs(View, hit.RowIndex, 0, e.X, e.Y, e.Button, False, True))
+            ElseIf hit.Type = DataGridViewHitTestType.ColumnHeader Then
+                RaiseEvent CellClick(Me, New CellClickEventArgs(View, 0, hit.ColumnIndex, e.X, e.Y, e.Button, True, False))
             End If
         End Sub
 
