@@ -309,22 +309,22 @@ Public Class frmHMedication
                     If IsNumeric(.Cells(i, .Columns("일투").Index).Value) = True Then
                         strIlto = CDbl(.Cells(i, .Columns("일투").Index).Value)
                     End If
-                    strChk1 = .Cells(i, .Columns("c1").Index).Value
+                    strChk1 = IIf(CBool(.Cells(i, .Columns("c1").Index).Value), "1", "0")
                     strUser1 = .Cells(i, .Columns("간호사1").Index).Value
                     strTime1 = Replace(.Cells(i, .Columns("시간1").Index).Value, ":", "")
-                    strChk2 = .Cells(i, .Columns("c2").Index).Value
+                    strChk2 = IIf(CBool(.Cells(i, .Columns("c2").Index).Value), "1", "0")
                     strUser2 = .Cells(i, .Columns("간호사2").Index).Value
                     strTime2 = Replace(.Cells(i, .Columns("시간2").Index).Value, ":", "")
-                    strChk3 = .Cells(i, .Columns("c3").Index).Value
+                    strChk3 = IIf(CBool(.Cells(i, .Columns("c3").Index).Value), "1", "0")
                     strUser3 = .Cells(i, .Columns("간호사3").Index).Value
                     strTime3 = Replace(.Cells(i, .Columns("시간3").Index).Value, ":", "")
-                    strChk4 = .Cells(i, .Columns("c4").Index).Value
+                    strChk4 = IIf(CBool(.Cells(i, .Columns("c4").Index).Value), "1", "0")
                     strUser4 = .Cells(i, .Columns("간호사4").Index).Value
                     strTime4 = Replace(.Cells(i, .Columns("시간4").Index).Value, ":", "")
-                    strChk5 = .Cells(i, .Columns("c5").Index).Value
+                    strChk5 = IIf(CBool(.Cells(i, .Columns("c5").Index).Value), "1", "0")
                     strUser5 = .Cells(i, .Columns("간호사5").Index).Value
                     strTime5 = Replace(.Cells(i, .Columns("시간5").Index).Value, ":", "")
-                    strChk6 = .Cells(i, .Columns("c6").Index).Value
+                    strChk6 = IIf(CBool(.Cells(i, .Columns("c6").Index).Value), "1", "0")
                     strUser6 = .Cells(i, .Columns("간호사6").Index).Value
                     strTime6 = Replace(.Cells(i, .Columns("시간6").Index).Value, ":", "")
 
@@ -342,6 +342,7 @@ Public Class frmHMedication
                     If IsNumeric(.Cells(i, 27).Value) = True Then    '//JRAuto
                         dblJrauto = CDbl(.Cells(i, 27).Value)
                     End If
+                    mdAuto = Val(.Cells(i, .Columns("mdauto").Index).Value & "")
                     tempUser = Trim(.Cells(i, 28).Value)              '//사용자 id
                     If Trim(tempUser) = "" Then
                         tempUser = Trim(Public_Main.mUsrR.ID)

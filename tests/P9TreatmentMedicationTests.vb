@@ -149,8 +149,8 @@ Public Class P9TreatmentMedicationTests
     Public Sub HerbalMedication_TodaysRecordShowsEachDoseWithItsTimeAndResponsibleNurse()
         Db.Connect()
         Dim today = Format(Now, "yyyyMMdd")
-        Exec($"DELETE FROM hmd WHERE md_chart = 'P9T103'; INSERT INTO hmd (md_saup, md_chart, md_ibymd, md_ymd, md_dup, md_yscode, md_etc1, md_yongbup, md_ilto, md_chk1, md_user1, md_time1, md_chk2, md_user2, md_time2, md_chk3, md_user3, md_time3, md_chk4, md_user4, md_time4, md_chk5, md_user5, md_time5, md_chk6, md_user6, md_time6, md_jyauto) " &
-             $"VALUES ('01', 'P9T103', '20261201', '{today}', 1, 'H001', '보중익기탕', 'TID', 3, '1', '박간호', '0930', '0', '', '', '0', '', '', '0', '', '', '0', '', '', '0', '', '', 0)")
+        Exec($"DELETE FROM hmd WHERE md_chart = 'P9T103'; INSERT INTO hmd (md_saup, md_chart, md_ibymd, md_ymd, md_dup, md_yscode, md_etc1, md_yongbup, md_chamgo, md_ilto, md_chk1, md_user1, md_time1, md_chk2, md_user2, md_time2, md_chk3, md_user3, md_time3, md_chk4, md_user4, md_time4, md_chk5, md_user5, md_time5, md_chk6, md_user6, md_time6, md_jyauto) " &
+             $"VALUES ('01', 'P9T103', '20261201', '{today}', 1, 'H001', '보중익기탕', 'TID', '', 3, '1', '박간호', '0930', '0', '', '', '0', '', '', '0', '', '', '0', '', '', '0', '', '', 0)")
         Dim f As New ComPublic.frmHMedication With {.Public_Main = Patient("P9T103", today)}
         f.Environment_Setting()
         f.mSearch()
@@ -159,6 +159,13 @@ Public Class P9TreatmentMedicationTests
         Assert.True(CBool(s.Cells(0, s.Columns("c1").Index).Value))
         Assert.Equal("박간호|09:30", $"{s.Cells(0, s.Columns("간호사1").Index).Value}|{s.Cells(0, s.Columns("시간1").Index).Value}")
         Assert.False(CBool(s.Cells(0, s.Columns("c2").Index).Value))
+        ' the responsible nurse signs the dose checked now, and the record is updated, not doubled
+        s.Cells(0, s.Columns("c2").Index).Value = True
+        s.Cells(0, s.Columns("시간2").Index).Value = "14:00"
+        f.GetType().GetProperty("com_mNurse", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f).Text = "최간호"
+        P2BatchChamgoTests.Answering(Sub() f.mSave())
+        Dim row = My_SELECT(DbConnection, "SELECT md_chk1, md_chk2, md_user2, md_time2 FROM hmd WHERE md_chart = 'P9T103'", WSREC.DBDir).Rows.Cast(Of DataRow).Single()
+        Assert.Equal("1|1|최간호|1400", $"{row(0)}|{row(1)}|{row(2)}|{row(3)}")
     End Sub
 
 End Class
