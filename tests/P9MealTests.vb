@@ -95,4 +95,35 @@ Public Class P9MealTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Foods_ADietPickedFromTheListIsSavedForItsMeal_AndShowsAgainOnReopening()
+        MealDay("P9F005")
+        Dim f As New ComPublic.frmFoods With {.Public_Main = New Host With {
+            .JR = New jrRecord With {.Saup = "01", .Chart = "P9F005", .Ymd = "20261212", .Suname = "이환자"},
+            .IT = New cspCalculateStructure.clsCalculateStructure.ittRecord With {.Chart = "P9F005", .Ibymd = "20261201"}}}
+        f.Environment_Setting()
+        Dim spr = CType(f.Controls.Find("sprFood", True)(0), FarPoint.Win.Spread.FpSpread), col = spr.Sheets(0).Columns("식이").Index
+        Dim ct = clsSpread.GcCombo.GetCellType_Food("20261212", "11", False, False)
+        Dim ed = CType(ct.CreateEditingControl(), GrapeCity.Win.Spread.InputMan.CellType.GcComboBoxEditingControl)
+        ed.SelectedIndex = ed.FindStringExact("일반식")
+        spr.Sheets(0).Cells(1, col).Value = ed.Text
+        f.GetType().GetMethod("sprFood_ComboCloseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {spr, New FarPoint.Win.Spread.EditorNotifyEventArgs(spr.GetRootWorkbook(), ed, 1, col)})
+        P2BatchChamgoTests.Answering(Sub() CType(f.Controls.Find("btnSave", True)(0), Button).PerformClick())
+        Dim row = My_SELECT(DbConnection, "SELECT bl_l_gubun, bl_l_name, bl_l_calory FROM besiklist WHERE bl_chart = 'P9F005' AND bl_ymd = '20261212'", WSREC.DBDir).Rows(0)
+        Assert.Equal("01-01|일반식|1800", $"{row(0)}|{row(1)}|{row(2)}")
+        Assert.Equal("일반식", Foods("P9F005", "20261212").Cells(1, col).Value & "")
+    End Sub
+
+    <Fact>
+    Public Sub FoodHistory_TheKitchenMarksAMealServed_AndTheRowShowsItsServingTime()
+        MealDay("P9F006")
+        Dim f As New ComPublic.frmFoodHistory
+        f.foodList("P9F006", "20261201", "20261231", New cspVarSetup.clsVarSetup.userRecord With {.ID = "k1", .Part = "9"}, "01", "20261201", "이환자", "F", "40")
+        Dim spr = CType(f.Controls.Find("sprFoodHistory", True)(0), FarPoint.Win.Spread.FpSpread), s = spr.Sheets(0)
+        s.Cells(0, s.Columns("점심C").Index).Value = True
+        P2BatchChamgoTests.Answering(Sub() f.GetType().GetMethod("sprFoodHistory_ButtonClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {spr, New FarPoint.Win.Spread.EditorNotifyEventArgs(spr.GetRootWorkbook(), Nothing, 0, s.Columns("점심C").Index)}))
+        Assert.Equal("1|k1", My_SELECT(DbConnection, "SELECT CONCAT(bl_l_chk, '|', bl_l_upuser) FROM besiklist WHERE bl_chart = 'P9F006'", WSREC.DBDir).Rows(0)(0) & "")
+        Assert.Equal("12:00", s.Cells(0, s.Columns("점심시간").Index).Value & "")
+    End Sub
+
 End Class
