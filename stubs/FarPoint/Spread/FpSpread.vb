@@ -716,6 +716,8 @@ Namespace FarPoint.Win.Spread
 
         Private Sub Grid_CellContentClick(sender As Object, e As DataGridViewCellEventArgs)
             If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
+            ' A check box clicked is set at once (Mono's grid tells of no dirty cell for it), as the spread's own is.
+            If TypeOf _grid.CurrentCell Is DataGridViewCheckBoxCell AndAlso _grid.IsCurrentCellInEditMode Then _grid.CommitEdit(DataGridViewDataErrorContexts.Commit)
             If KindAt(e.RowIndex, e.ColumnIndex) = CellEditKind.Button AndAlso ActiveSheet IsNot Nothing AndAlso
                Not (ActiveSheet.Protect AndAlso ActiveSheet.Data.LockedAt(e.RowIndex, e.ColumnIndex)) Then
                 RaiseEvent ButtonClicked(Me, New EditorNotifyEventArgs(View, _grid, e.RowIndex, e.ColumnIndex))
