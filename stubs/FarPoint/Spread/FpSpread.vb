@@ -71,6 +71,7 @@ Namespace FarPoint.Win.Spread
                 Return _active
             End Get
             Set(value As Integer)
+                value = ShownSheet(value)
                 If value = _active Then Return
                 Dim e As New ActiveSheetChangingEventArgs(value, _active)
                 RaiseEvent ActiveSheetChanging(Me, e)
@@ -91,6 +92,13 @@ Namespace FarPoint.Win.Spread
                 If i >= 0 Then ActiveSheetIndex = i
             End Set
         End Property
+
+        ''' <summary>A hidden sheet is not shown: the first visible sheet after it (else before it) is shown in its place.</summary>
+        Private Function ShownSheet(i As Integer) As Integer
+            If i < 0 OrElse i >= Sheets.Count OrElse Sheets(i).Visible Then Return i
+            Dim v = Enumerable.Range(i, Sheets.Count - i).Concat(Enumerable.Range(0, i)).Where(Function(k) Sheets(k).Visible)
+            Return If(v.Any(), v.First(), i)
+        End Function
 
         Public Function GetRootWorkbook() As SpreadView
             Return New SpreadView(Me)
@@ -361,6 +369,7 @@ Namespace FarPoint.Win.Spread
         ' ---- model to view
         Friend Sub SheetsChanged()
             If _active >= Sheets.Count Then _active = Math.Max(0, Sheets.Count - 1)
+            If ShownSheet(_active) <> _active Then ActiveSheetIndex = _active
             RequestSync()
         End Sub
 
@@ -623,9 +632,16 @@ Namespace FarPoint.Win.Spread
                 e.Handled = True
             ElseIf e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso e.RowIndex < s.RowCount Then
                 Dim b = s.Data.GetData(e.RowIndex, e.ColumnIndex, False)?.Border
-                If b Is Nothing Then Return
-                e.Paint(e.ClipBounds, DataGridViewPaintParts.All)
-                b.Paint(e.Graphics, e.CellBounds)
+                ' Mono's grid draws no text in a row lower than a line and its margins (9 pt text in a 16 px row): drawn here.
+                Dim f = If(e.CellStyle.Font, Font), own = e.CellBounds.Height < f.Height + 5 AndAlso TypeOf e.FormattedValue Is String
+                If b Is Nothing AndAlso Not own Then Return
+                e.Paint(e.ClipBounds, If(own, DataGridViewPaintParts.All And Not DataGridViewPaintParts.ContentForeground, DataGridViewPaintParts.All))
+                Dim al = e.CellStyle.Alignment.ToString()
+                If own Then TextRenderer.DrawText(e.Graphics, CStr(e.FormattedValue), f, e.CellBounds,
+                                                  If((e.State And DataGridViewElementStates.Selected) <> 0, e.CellStyle.SelectionForeColor, e.CellStyle.ForeColor),
+                                                  If(al.EndsWith("Center"), TextFormatFlags.HorizontalCenter, If(al.EndsWith("Right"), TextFormatFlags.Right, TextFormatFlags.Left)) Or
+                                                  TextFormatFlags.VerticalCenter Or TextFormatFlags.SingleLine Or TextFormatFlags.EndEllipsis)
+                b?.Paint(e.Graphics, e.CellBounds)
                 e.Handled = True
             End If
         End Sub
