@@ -17,6 +17,7 @@ Partial Public Class MainForm
         If Trim(JR.Yuhyung & "") = "" Then JR.Yuhyung = yuhyung
         Text = $"ComPublic - {chart} {WJ.Suname} {ymd}"
         txt_chart.Text = chart
+        If frmNsBatch IsNot Nothing Then LoadWardPatient() : BatchAdd()
         If frmCalendar.Public_Main Is Nothing Then Return
         If IsDate(Format(Val(ymd), "0000-00-00")) Then frmCalendar.DateSelector.Value = CDate(Format(Val(ymd), "0000-00-00"))
         frmCalendar.CalendarSetting(JR.Jinchal, "")

@@ -40,12 +40,29 @@ Partial Public Class MainForm
                 Return Nothing
             Case "frmNsBatchAdd"
                 Dim b As New ComPublic.frmNsBatchAdd
+                frmNsBatch = b
                 b.BaseSetting(mUsrR, CInt(Val(EMRSIGN)), EMRSignAuto, EMRSignFile)
-                If Gan.Chart <> "" Then b.pListAdd(Gan.Saup, Gan.Ymd, Gan.Chart, Gan.Suname, Gan.Yuhyung, Gan.Jinchal, Gan.Sex, JR.Age & "", Gan.Ibymd, Gan.Teymd, Gan.bsCode)
-                Return Program.Docked(b)
+                BatchAdd()
+                ' The ward's patient list beside it: a patient chosen there (JrSet) joins the batch list.
+                Weibgu = "1"
+                Dim list = PatientList()
+                PGNAME = "병동기록지"
+                list.Dock = DockStyle.Left : list.Width = 520
+                Dim f = Program.Docked(b)
+                f.Controls.Add(list)
+                Return f
         End Select
         Return Nothing
     End Function
+
+    ''' <summary>The open batch-note screen, which takes each ward patient chosen.</summary>
+    Public frmNsBatch As ComPublic.frmNsBatchAdd
+
+    ''' <summary>Hands the admitted patient of the chart and day to the open batch-note screen.</summary>
+    Public Sub BatchAdd()
+        If frmNsBatch Is Nothing OrElse Gan.Chart = "" Then Return
+        frmNsBatch.pListAdd(Gan.Saup, Gan.Ymd, Gan.Chart, Gan.Suname, Gan.Yuhyung, Gan.Jinchal, Gan.Sex, JR.Age & "", Gan.Ibymd, Gan.Teymd, Gan.bsCode)
+    End Sub
 
     ''' <summary>The host's toolbar above a ward screen: each button calls the screen's own 조회, 저장, 삭제, 인쇄.</summary>
     Public Shared Function Tools(f As Form, screen As Object) As Form
