@@ -14,6 +14,25 @@ Public Class P7Host
     Public PGNAME As String = "병동기록지"
 End Class
 
+''' <summary>The main window as the line-entry notes see it: what the bundle list sends (IPublicMainBy) goes to the open notes.</summary>
+Public Class P7NotesHost
+    Inherits P7Host
+    Implements IPublicMainBy
+    Public Notes As frmNurseRecords
+
+    Public Sub Read_Nurse(chk As String, nurseString As String) Implements IPublicMainBy.Read_Nurse
+        Notes.CodeRecord(chk, nurseString)
+    End Sub
+
+    Public Sub Read_Nurse(chk As String, nurseString1 As String, nurseString2 As String) Implements IPublicMainBy.Read_Nurse
+        Notes.CodeRecord2(chk, nurseString1, nurseString2)
+    End Sub
+
+    Public Function Read_HistoryToNurse(ddR As cspCalculateStructure.clsCalculateStructure.ddRecord) As Boolean Implements IPublicMainBy.Read_HistoryToNurse
+        Return False
+    End Function
+End Class
+
 Public Class P7NursingTests
     Private Shared Function Find(Of T As Control)(parent As Control, name As String) As T
         Return CType(parent.Controls.Find(name, True)(0), T)
@@ -136,10 +155,11 @@ Public Class P7NursingTests
         w.Close()
     End Sub
 
+    ''' <summary>The text of the sheets shown (the active sheet of each note grid).</summary>
     Private Shared Function TextOf(f As Control) As String
         Dim sb As New Text.StringBuilder
         For Each sp In f.Controls.Find("sprNurseRecord", True).Concat(f.Controls.Find("sprNurseRecord1", True)).Cast(Of FarPoint.Win.Spread.FpSpread)()
-            For Each sh As FarPoint.Win.Spread.SheetView In sp.Sheets
+            For Each sh In {sp.ActiveSheet}
                 For r = 0 To sh.RowCount - 1
                     For c = 0 To sh.ColumnCount - 1
                         sb.Append(sh.Cells(r, c).Text).Append("|")
@@ -209,6 +229,28 @@ Public Class P7NursingEntryTests
             Next
         Next
         Assert.Contains("욕창 관찰", texts.ToString())
+        code.Close() : w.Close()
+    End Sub
+
+    <Fact>
+    Public Sub BundlePhraseDoubleClicked_GoesToTheEntryLines()
+        Exec("DELETE FROM cc WHERE cc_gubun = '07' AND cc_code = '7902'")
+        Exec("INSERT INTO cc (cc_gubun, cc_code, cc_myung, cc_myung2, cc_etc1, cc_jinchal) VALUES ('07', '7902', '체위 변경', '', '체위변경', '')")
+        Dim host As New P7NotesHost
+        Dim f As New frmNurseRecords(1) With {.Public_Main = host}
+        host.Notes = f
+        Dim w As New Form : w.Controls.Add(f) : w.Show()
+        Find(Of Button)(f, "btnCC").PerformClick()
+        Dim code = Application.OpenForms.OfType(Of frmNurseCode).Last()
+        Dim spr = Find(Of FarPoint.Win.Spread.FpSpread)(code, "sprCode"), sh = spr.ActiveSheet
+        sh.SetActiveCell(Enumerable.Range(0, sh.RowCount).First(Function(r) sh.Cells(r, sh.Columns("코드").Index).Text = "7902"), 0)
+        ' the user's double-click on that row
+        Application.DoEvents()
+        Dim grid = spr.Controls.OfType(Of DataGridView)().First()
+        grid.GetType().GetMethod("OnCellMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid,
+            {New DataGridViewCellMouseEventArgs(0, sh.ActiveRowIndex, 0, 0, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))})
+
+        Assert.Equal("체위 변경", Find(Of FarPoint.Win.Spread.FpSpread)(f, "sprNeyong1").Sheets(0).Cells(0, 0).Text)
         code.Close() : w.Close()
     End Sub
 
