@@ -291,7 +291,7 @@ Public Class frmFoods
 
     Private Function blAutoSeek(ByVal Saup As String, ByVal Chart As String, ByVal Ymd As String) As Integer
         Dim Sql As String = " SELECT bl_auto FROM besiklist WHERE bl_saup = @Saup AND bl_chart = @Chart AND bl_ymd = @Ymd LIMIT 1 "
-        blAutoSeek = CInt(Val(DpQueryFirst(Of Object)(DbConnection, Sql, New With {Saup, Chart, Ymd}, WSREC.DBDir) & ""))
+        blAutoSeek = DpQueryFirst(Of Integer)(DbConnection, Sql, New With {Saup, Chart, Ymd}, WSREC.DBDir)
     End Function
 
     Private Sub btnAll_Click(sender As Object, e As EventArgs) Handles btnAll.Click

@@ -95,23 +95,37 @@ Public Class P9MealTests
         End Try
     End Sub
 
-    <Fact>
-    Public Sub Foods_ADietPickedFromTheListIsSavedForItsMeal_AndShowsAgainOnReopening()
-        MealDay("P9F005")
+    ''' <summary>Picks the diet from the list of the lunch row, as the user does, and saves.</summary>
+    Private Shared Sub PickLunchAndSave(chart As String, ymd As String, diet As String)
         Dim f As New ComPublic.frmFoods With {.Public_Main = New Host With {
-            .JR = New jrRecord With {.Saup = "01", .Chart = "P9F005", .Ymd = "20261212", .Suname = "이환자"},
-            .IT = New cspCalculateStructure.clsCalculateStructure.ittRecord With {.Chart = "P9F005", .Ibymd = "20261201"}}}
+            .JR = New jrRecord With {.Saup = "01", .Chart = chart, .Ymd = ymd, .Suname = "이환자"},
+            .IT = New cspCalculateStructure.clsCalculateStructure.ittRecord With {.Chart = chart, .Ibymd = "20261201"}}}
         f.Environment_Setting()
         Dim spr = CType(f.Controls.Find("sprFood", True)(0), FarPoint.Win.Spread.FpSpread), col = spr.Sheets(0).Columns("식이").Index
-        Dim ct = clsSpread.GcCombo.GetCellType_Food("20261212", "11", False, False)
-        Dim ed = CType(ct.CreateEditingControl(), GrapeCity.Win.Spread.InputMan.CellType.GcComboBoxEditingControl)
-        ed.SelectedIndex = ed.FindStringExact("일반식")
+        Dim ed = CType(clsSpread.GcCombo.GetCellType_Food(ymd, "11", False, False).CreateEditingControl(), GrapeCity.Win.Spread.InputMan.CellType.GcComboBoxEditingControl)
+        ed.SelectedIndex = ed.FindStringExact(diet)
         spr.Sheets(0).Cells(1, col).Value = ed.Text
         f.GetType().GetMethod("sprFood_ComboCloseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {spr, New FarPoint.Win.Spread.EditorNotifyEventArgs(spr.GetRootWorkbook(), ed, 1, col)})
         P2BatchChamgoTests.Answering(Sub() CType(f.Controls.Find("btnSave", True)(0), Button).PerformClick())
+    End Sub
+
+    <Fact>
+    Public Sub Foods_ADietPickedFromTheListIsSavedForItsMeal_AndShowsAgainOnReopening()
+        MealDay("P9F005")
+        PickLunchAndSave("P9F005", "20261212", "일반식")
         Dim row = My_SELECT(DbConnection, "SELECT bl_l_gubun, bl_l_name, bl_l_calory FROM besiklist WHERE bl_chart = 'P9F005' AND bl_ymd = '20261212'", WSREC.DBDir).Rows(0)
         Assert.Equal("01-01|일반식|1800", $"{row(0)}|{row(1)}|{row(2)}")
-        Assert.Equal("일반식", Foods("P9F005", "20261212").Cells(1, col).Value & "")
+        Dim s = Foods("P9F005", "20261212")
+        Assert.Equal("일반식", s.Cells(1, s.Columns("식이").Index).Value & "")
+    End Sub
+
+    <Fact>
+    Public Sub Foods_ChangingADayAlreadyOrdered_UpdatesItsRow_WithTheMealsChangeMark()
+        MealDay("P9F007")
+        PickLunchAndSave("P9F007", "20261210", "일반식")
+        Dim row = My_SELECT(DbConnection, "SELECT COUNT(*), MAX(bl_l_name), MAX(bl_etc2), MAX(bl_etc6) FROM besiklist WHERE bl_chart = 'P9F007'", WSREC.DBDir).Rows(0)
+        Assert.Equal("1|일반식|1", $"{row(0)}|{row(1)}|{row(2)}")
+        Assert.StartsWith("식이 : 당뇨식", row(3) & "")
     End Sub
 
     <Fact>

@@ -657,13 +657,14 @@ Namespace FarPoint.Win.Spread
             Return TryCast(ActiveSheet?.Data.CellTypeAt(r, c)?.CreateEditingControl(), ComboBox)
         End Function
 
-        ''' <summary>Drops the cell type's own combo over the cell: the item chosen is the cell's value, and its editor is the one ComboCloseUp hands on.</summary>
+        ''' <summary>Drops the cell type's own combo over the cell: the item chosen is the cell's value, and its editor is the one ComboSelChange and ComboCloseUp hand on.</summary>
         Private Sub ShowOwnEditor(r As Integer, c As Integer)
             Dim cb = OwnEditor(r, c), s = ActiveSheet
             If cb Is Nothing Then Return
             Dim ct = s.Data.CellTypeAt(r, c)
             cb.Bounds = _grid.GetCellDisplayRectangle(c, r, False)
             cb.Text = s.Data.TextAt(r, c)
+            AddHandler cb.SelectionChangeCommitted, Sub() RaiseEvent ComboSelChange(Me, New EditorNotifyEventArgs(View, cb, r, c))
             AddHandler cb.DropDownClosed, Sub()
                                               s.Data.SetValue(r, c, ct.ParseText(cb.Text))
                                               RaiseEvent ComboCloseUp(Me, New EditorNotifyEventArgs(View, cb, r, c))
