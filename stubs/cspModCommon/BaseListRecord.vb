@@ -1,6 +1,6 @@
 ' Stand-in for the maker's cspModCommon.BaseListRecord: the settings tree (modCommon.BaseListR) read from the
 ' baselist table of the shared database. A setting is the row bl_gubun = group, bl_code = name; its value is
-' bl_myung ("1"/"Y"/"True" for a switch); the top-level settings are in group 기본. Settings with no row keep their type's default.
+' bl_myung ("1"/"Y"/"True" for a switch, or none: a switch stored by its row alone is on); the top-level settings are in group 기본. Settings with no row keep their type's default.
 Imports System.Reflection
 
 Namespace cspModCommon
@@ -140,7 +140,7 @@ Namespace cspModCommon
                 If row Is Nothing Then Continue For
                 Dim s = modCommon.ReadString(row("bl_myung")).Trim()
                 If t Is GetType(Boolean) Then
-                    f.SetValue(target, s = "1" OrElse s.ToUpper() = "Y" OrElse s.ToUpper() = "TRUE")
+                    f.SetValue(target, s = "" OrElse s = "1" OrElse s.ToUpper() = "Y" OrElse s.ToUpper() = "TRUE")
                 ElseIf t Is GetType(Integer) Then
                     f.SetValue(target, CInt(Val(s)))
                 ElseIf t Is GetType(String) Then

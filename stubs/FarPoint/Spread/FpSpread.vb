@@ -559,9 +559,7 @@ Namespace FarPoint.Win.Spread
             If kind = CellEditKind.Check Then
                 d.Value = ToBool(e.Value)
             Else
-                Dim ct = s.Data.CellTypeAt(e.RowIndex, e.ColumnIndex)
-                Dim t = If(e.Value Is Nothing, "", e.Value.ToString())
-                d.Value = If(ct Is Nothing, CObj(t), ct.ParseText(t))
+                PutText(s, e.RowIndex, e.ColumnIndex, If(e.Value Is Nothing, "", e.Value.ToString()))
             End If
             d.Formula = Nothing
             RaiseEvent Change(Me, New ChangeEventArgs(View, e.RowIndex, e.ColumnIndex))
@@ -669,7 +667,16 @@ Namespace FarPoint.Win.Spread
             Return New EditorNotifyEventArgs(View, _editor, p.Y, p.X)
         End Function
 
+        ''' <summary>A cell's text as its cell type reads it.</summary>
+        Private Shared Sub PutText(s As SheetView, r As Integer, c As Integer, t As String)
+            Dim ct = s.Data.CellTypeAt(r, c)
+            s.Data.GetData(r, c, True).Value = If(ct Is Nothing, CObj(t), ct.ParseText(t))
+        End Sub
+
+        ''' <summary>The text being typed is the cell's value as it changes: the handlers of EditChange read the cell.</summary>
         Private Sub Editor_TextChanged(sender As Object, e As EventArgs)
+            Dim p = _grid.CurrentCellAddress, s = ActiveSheet
+            If s IsNot Nothing AndAlso TypeOf _editor IsNot ComboBox AndAlso KindAt(p.Y, p.X) <> CellEditKind.Check Then PutText(s, p.Y, p.X, _editor.Text)
             RaiseEvent EditChange(Me, EditorArgs())
         End Sub
 
