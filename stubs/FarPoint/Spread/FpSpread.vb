@@ -857,6 +857,13 @@ Namespace FarPoint.Win.Spread
                 If _owner.RaiseDialogKey(keyData) Then Return True
                 Return MyBase.ProcessDialogKey(keyData)
             End Function
+
+            ''' <summary>Mono makes the form's binding context on first use and then rebinds the grid, ending an edit under way
+            ''' (a combo cell asks for it while its editor is set up): it is made here, before any edit.</summary>
+            Protected Overrides Sub OnHandleCreated(e As EventArgs)
+                MyBase.OnHandleCreated(e)
+                Dim made = BindingContext
+            End Sub
         End Class
     End Class
 End Namespace
