@@ -664,7 +664,18 @@ Namespace FarPoint.Win.Spread
 
         Private Function EditorArgs() As EditorNotifyEventArgs
             Dim p = _grid.CurrentCellAddress
-            Return New EditorNotifyEventArgs(View, _editor, p.Y, p.X)
+            Return New EditorNotifyEventArgs(View, EditorOf(p.Y, p.X), p.Y, p.X)
+        End Function
+
+        ''' <summary>The editor handed to the events: the cell type's own combo (an InputMan one) where it has one, showing
+        ''' the choice and text of the grid's combo; else the grid's editor.</summary>
+        Private Function EditorOf(r As Integer, c As Integer) As Control
+            Dim cb = TryCast(_editor, ComboBox), ct = If(ActiveSheet Is Nothing, Nothing, ActiveSheet.Data.CellTypeAt(r, c))
+            Dim own = If(cb Is Nothing OrElse ct Is Nothing, Nothing, TryCast(ct.CreateEditingControl(), ComboBox))
+            If own Is Nothing Then Return _editor
+            If cb.SelectedIndex < own.Items.Count Then own.SelectedIndex = cb.SelectedIndex
+            own.Text = cb.Text
+            Return own
         End Function
 
         ''' <summary>A cell's text as its cell type reads it.</summary>
