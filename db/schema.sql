@@ -1177,10 +1177,12 @@ ALTER TABLE vs ADD COLUMN IF NOT EXISTS vs_teymd VARCHAR(50) DEFAULT '', ADD COL
   ADD COLUMN IF NOT EXISTS vs_dcuser VARCHAR(50) DEFAULT '', ADD COLUMN IF NOT EXISTS vs_incert VARCHAR(50) DEFAULT '',
   ADD COLUMN IF NOT EXISTS vs_upcert VARCHAR(50) DEFAULT '', ADD COLUMN IF NOT EXISTS vs_dccert VARCHAR(50) DEFAULT '',
   ADD COLUMN IF NOT EXISTS vs_shift VARCHAR(50) DEFAULT '';
--- the normal ranges of the vital signs (baselist VSS: code BloodPressureHighMin ..., name the value)
+-- the normal ranges of the vital signs (baselist VSS: code BloodPressureHighMin ..., name the value) and the insulin
+-- screen's frequent times (group 12, written by REPLACE INTO: a group's code, of one computer, is one row)
 CREATE TABLE IF NOT EXISTS baselist (bl_auto INT AUTO_INCREMENT PRIMARY KEY);
 ALTER TABLE baselist ADD COLUMN IF NOT EXISTS bl_gubun VARCHAR(50) NOT NULL DEFAULT '', ADD COLUMN IF NOT EXISTS bl_code VARCHAR(100) NOT NULL DEFAULT '',
-  ADD COLUMN IF NOT EXISTS bl_myung TEXT;
+  ADD COLUMN IF NOT EXISTS bl_myung TEXT, ADD COLUMN IF NOT EXISTS bl_etc1 VARCHAR(255) NOT NULL DEFAULT '';
+ALTER TABLE baselist ADD UNIQUE KEY IF NOT EXISTS bl_key (bl_gubun, bl_code, bl_etc1);
 
 -- P9 treatment, medication and meals ---------------------------------------------------------------------------
 -- treatment plan (ntp/ntps/ntpcode), medication records (md, hmd for herbal, and logs), the order tables they read

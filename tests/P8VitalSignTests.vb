@@ -3,7 +3,8 @@ Imports cspModCommon
 Imports FarPoint.Win.Spread
 Imports System.Windows.Forms.DataVisualization.Charting
 
-''' <summary>frmVital (vital signs by time) opened as the ward host opens it; builds with the nursing notes it saves to.</summary>
+''' <summary>frmVital (vital signs by time) opened as the ward host opens it; builds with the nursing notes it saves to; and
+''' frmInsulinData, whose glucose readings go to the same vital signs.</summary>
 Public Class P8VitalSignTests
     Implements IDisposable
     Private ReadOnly Opened As New List(Of Control)
@@ -103,6 +104,31 @@ Public Class P8VitalSignTests
     End Sub
 
     <Fact>
+    Public Sub Vital_TypingWeightAndHeight_FillsTheBmi_WhichIsSavedWithTheRow()
+        Clean("P8VS08")
+        Dim v = Vital("P8VS08", "20261214")
+        Dim f As New Form
+        f.Controls.Add(v)
+        f.Show()
+        Try
+            Dim s = Grid(v, "sprVital"), g = CType(Find(v, "sprVital"), FpSpread).Controls.OfType(Of DataGridView)().First()
+            Put(s, 0, "시간=09:00")
+            For Each kv In {"체중=70", "신장=175"}
+                g.CurrentCell = g(s.Columns(kv.Split("="c)(0)).Index, 0)
+                g.BeginEdit(True)
+                g.EditingControl.Text = kv.Split("="c)(1)
+                g.EndEdit()
+            Next
+            Assert.Equal("22.9", Cell(s, 0, "BMI"))
+            v.mSave(True)
+            Assert.Equal("0900|70|175|22.9", String.Join("|", Rows("SELECT vs_time, vs_weight, vs_height, vs_bmi FROM vs WHERE vs_chart = 'P8VS08'").Rows(0).ItemArray))
+        Finally
+            f.Controls.Remove(v)
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Vital_History_ListsTheDaysNewestFirst_DateOnTheFirstRowOfEachDay_LeavingOutDeletedRows()
         Clean("P8VS03")
         VsRow("P8VS03", "20261212", "0800", "120", "70")
@@ -182,5 +208,83 @@ Public Class P8VitalSignTests
         Assert.True(ComPublic.frmNurseRecords.nsSave_inTime(Nurse, 0, "0", "01", "P8VS07", "11", "01", "바환자", "M", "60", "20261214", "0800", "20261201", "W1",
                                                             Nurse.Name, Nurse.ID, Nothing, text, "", "ns"))
         Assert.Equal(text, Rows("SELECT ns_neyong2 FROM ns WHERE ns_chart = 'P8VS07'").Rows(0)(0) & "")
+    End Sub
+
+    ''' <summary>frmInsulinData (insulin doses and glucose readings) opened as the ward host opens it.</summary>
+    Private Function Insulin(chart As String) As ComPublic.frmInsulinData
+        Db.Connect()
+        My_EXECUTE(DbConnection, "CREATE TABLE IF NOT EXISTS jy202612 LIKE jy", WSREC.JinryoDir & "01")
+        Dim d As New ComPublic.frmInsulinData
+        d.FirstSetting(Nurse, "01", chart, "20261214", "사환자", "11", "01", "20261201", "W1", "60", "F", 0, "0", "")
+        d.ListLoad()
+        Opened.Add(d)
+        Return d
+    End Function
+
+    ''' <summary>A grid of the insulin screen by its control name.</summary>
+    Private Shared Function Named(c As Control, name As String) As SheetView
+        Return CType(c.Controls.Find(name, True)(0), FpSpread).Sheets(0)
+    End Function
+
+    Private Shared Sub Click(c As Control, name As String)
+        CType(c.Controls.Find(name, True)(0), Button).PerformClick()
+    End Sub
+
+    Private Shared Function Row(sql As String) As String
+        Dim t = Rows(sql)
+        Return If(t.Rows.Count = 0, "(none)", String.Join("|", t.Rows(0).ItemArray))
+    End Function
+
+    <Fact>
+    Public Sub InsulinData_SavesAnEnteredDose_WithItsGlucoseOnTheVitalsAndTpr_AndShowsItAgainOnReopening()
+        Db.Exec("DELETE FROM insulin WHERE is_chart = 'P8IN01'; DELETE FROM vs WHERE vs_chart = 'P8IN01'; DELETE FROM nstpr WHERE ntpr_chart = 'P8IN01'")
+        Dim s = Named(Insulin("P8IN01"), "sprInsulin")
+        For Each kv In {"시간=07:00", "Blood=140", "코드=INS02", "명칭=란투스", "용량=10", "부위=5"}
+            s.Cells(0, s.Columns(kv.Split("="c)(0)).Index).Value = kv.Split("="c)(1)
+        Next
+        Click(Opened(0), "btnSave")
+        Assert.Equal("20261214|0700|140|INS02|란투스|10|5|n8v|0", Row("SELECT is_ymd, is_time, is_blood, is_yscode, is_myung, is_volume, is_part, is_inuser, is_dc FROM insulin WHERE is_chart = 'P8IN01'"))
+        Assert.Equal("0700|140", Row("SELECT vs_time, vs_glucose FROM vs WHERE vs_chart = 'P8IN01' AND vs_dc <> '1'"))
+        Assert.Equal("0700|란투스|10|0700|140", Row("SELECT ntpr_insulintime1, ntpr_ninsulin1, ntpr_insulin1, ntpr_glucosetime1, ntpr_glucose1 FROM nstpr WHERE ntpr_chart = 'P8IN01'"))
+        Dim h = Named(Insulin("P8IN01"), "sprInsulinHistory")
+        Assert.Equal("2026-12-14", h.Cells(0, 0).Value & "")
+        Assert.Equal("07:00|INS02|10|5", $"{h.Cells(1, h.Columns("시간").Index).Value}|{h.Cells(1, h.Columns("코드").Index).Value}|{h.Cells(1, h.Columns("용량").Index).Value}|{h.Cells(1, h.Columns("부위").Index).Value}")
+    End Sub
+
+    <Fact>
+    Public Sub InsulinData_ARowWithoutItsSite_IsLeftOut_WhenTheNurseSavesTheRestAnyway()
+        Db.Exec("DELETE FROM insulin WHERE is_chart = 'P8IN02'")
+        Dim d = Insulin("P8IN02")
+        Dim s = Named(d, "sprInsulin")
+        For Each r In {0, 1}
+            s.Cells(r, s.Columns("시간").Index).Value = If(r = 0, "08:00", "12:00")
+            s.Cells(r, s.Columns("코드").Index).Value = "INS01"
+            s.Cells(r, s.Columns("용량").Index).Value = "4"
+        Next
+        s.Cells(0, s.Columns("부위").Index).Value = "65"
+        s.Cells(1, s.Columns("부위").Index).Value = "64"
+        P2BatchChamgoTests.Answering(Sub() Click(d, "btnSave"))
+        Assert.Equal("1200|64", Row("SELECT GROUP_CONCAT(is_time), GROUP_CONCAT(is_part) FROM insulin WHERE is_chart = 'P8IN02'"))
+    End Sub
+
+    <Fact>
+    Public Sub InsulinData_FrequentTimes_AreRegisteredOnceEach_AndListedInTimeOrder()
+        Db.Exec("DELETE FROM baselist WHERE bl_gubun = '12'; INSERT INTO baselist (bl_gubun, bl_code) VALUES ('12', '1130')")
+        Dim d = Insulin("P8IN03")
+        Using f As New Form
+            f.Controls.Add(d)
+            f.Show()
+            Click(d, "btnTime")
+            Dim t = CType(d.Controls.Find("dtiTime", True)(0), DevComponents.Editors.DateTimeAdv.DateTimeInput)
+            For Each hm In {"21:30", "07:00", "21:30"}
+                t.Value = CDate("2026-12-14 " & hm)
+                P2BatchChamgoTests.Answering(Sub() Click(d, "btnTimeSave"))
+            Next
+            f.Controls.Remove(d)
+        End Using
+        Dim again = Insulin("P8IN03")
+        Click(again, "btnTime")
+        Dim l = CType(again.Controls.Find("lbTime", True)(0), DevComponents.DotNetBar.ListBoxAdv)
+        Assert.Equal({"07:00", "11:30", "21:30"}, l.Items.Cast(Of Object).Select(Function(x) x.ToString()).ToArray())
     End Sub
 End Class
