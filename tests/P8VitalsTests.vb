@@ -74,6 +74,29 @@ Public Class P8VitalsTests
         Assert.Equal(250.0, CDbl(h.Cells(totalOf13, h.Columns("Fluidkcal").Index).Value))
     End Sub
 
+    <Fact>
+    Public Sub IOSheet_PickingAKindFromItsList_FillsTheNewRowWithThatKindsLatestEntry()
+        Db.Exec("DELETE FROM nsiosheet WHERE io_chart = 'P8IO03'")
+        IORow("P8IO03", "20261212", "F", 0, 0, 0, 300, 100)
+        IORow("P8IO03", "20261213", "F", 0, 0, 0, 500, 200)
+        IORow("P8IO03", "20261213", "O", 0, 700, 0, 0, 0)
+        Dim io = IOSheet("P8IO03", "20261214")
+        Using f As New Form
+            f.Controls.Add(io)
+            f.Show()
+            Dim s = Grid(io, "sprIO"), g = io.Controls.Find("sprIO", True)(0).Controls.OfType(Of DataGridView)().First()
+            s.Cells(0, s.Columns("구분").Index).Value = "D"
+            s.Cells(0, s.Columns("종류").Index).Value = "F"
+            g.CurrentCell = g(s.Columns("종류").Index, 0)
+            g.BeginEdit(True)
+            Dim list = CType(g.EditingControl, ComboBox)
+            list.DroppedDown = True
+            list.DroppedDown = False
+            Assert.Equal("500|200", $"{s.Cells(0, s.Columns("Fluidcc").Index).Value}|{s.Cells(0, s.Columns("Fluidkcal").Index).Value}")
+            f.Controls.Remove(io)
+        End Using
+    End Sub
+
     ''' <summary>What the TPR sheet reads of the host's main window.</summary>
     Public Class TprHost
         Public Gan As ComPublic.modEMRWardRecord.GanhoRec
