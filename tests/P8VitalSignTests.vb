@@ -252,6 +252,23 @@ Public Class P8VitalSignTests
     End Sub
 
     <Fact>
+    Public Sub InsulinData_ClosingTheSiteList_MovesOnToTheMemo()
+        Dim d = Insulin("P8IN04")
+        Using f As New Form
+            f.Controls.Add(d)
+            f.Show()
+            Dim s = Named(d, "sprInsulin"), g = d.Controls.Find("sprInsulin", True)(0).Controls.OfType(Of DataGridView)().First()
+            g.CurrentCell = g(s.Columns("부위").Index, 0)
+            g.BeginEdit(True)
+            Dim list = CType(g.EditingControl, ComboBox)
+            list.DroppedDown = True
+            list.DroppedDown = False
+            Assert.Equal(s.Columns("메모").Index, s.ActiveColumnIndex)
+            f.Controls.Remove(d)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub InsulinData_ARowWithoutItsSite_IsLeftOut_WhenTheNurseSavesTheRestAnyway()
         Db.Exec("DELETE FROM insulin WHERE is_chart = 'P8IN02'")
         Dim d = Insulin("P8IN02")
