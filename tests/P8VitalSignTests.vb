@@ -210,6 +210,20 @@ Public Class P8VitalSignTests
         Assert.Equal(text, Rows("SELECT ns_neyong2 FROM ns WHERE ns_chart = 'P8VS07'").Rows(0)(0) & "")
     End Sub
 
+    <Fact>
+    Public Sub Vital_SavingARowAsANursingNoteFromTheMenu_DatesARowWithoutItsDayByTheScreensDay()
+        Clean("P8VS09")
+        Db.Exec("DELETE FROM ns WHERE ns_chart = 'P8VS09'")
+        Dim v = Vital("P8VS09", "20261214")
+        Dim s = Grid(v, "sprVital")
+        Put(s, 1, "시간=14:30;맥박=88")
+        s.SetActiveCell(1, 0)
+        Find(v, "CellContextMenu").Tag = Find(v, "sprVital")
+        WSREC.GanhoDESC = False
+        P2BatchChamgoTests.Answering(Sub() CType(Find(v, "간호기록으로저장"), ToolStripMenuItem).PerformClick())
+        Assert.Equal("20261214|1430|[맥박]: 88", String.Join("|", Rows("SELECT ns_ymd, ns_time, ns_neyong2 FROM ns WHERE ns_chart = 'P8VS09'").Rows(0).ItemArray))
+    End Sub
+
     ''' <summary>frmInsulinData (insulin doses and glucose readings) opened as the ward host opens it.</summary>
     Private Function Insulin(chart As String) As ComPublic.frmInsulinData
         Db.Connect()
