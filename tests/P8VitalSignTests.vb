@@ -203,25 +203,10 @@ Public Class P8VitalSignTests
         Find(v, "CellContextMenu").Tag = Find(v, "sprVital")
         Dim text = CStr(GetType(ComPublic.frmVital).GetMethod("GetVitalText", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(v, Nothing))
         Assert.Equal("[혈압(고)]: 130" & vbCrLf & "[맥박]: 72" & vbCrLf & "[비고]: 안정", text)
-        ' what the menu item 간호기록으로저장 hands to the nursing records once confirmed
-        WSREC.GanhoDESC = False
-        Assert.True(ComPublic.frmNurseRecords.nsSave_inTime(Nurse, 0, "0", "01", "P8VS07", "11", "01", "바환자", "M", "60", "20261214", "0800", "20261201", "W1",
-                                                            Nurse.Name, Nurse.ID, Nothing, text, "", "ns"))
-        Assert.Equal(text, Rows("SELECT ns_neyong2 FROM ns WHERE ns_chart = 'P8VS07'").Rows(0)(0) & "")
-    End Sub
-
-    <Fact>
-    Public Sub Vital_SavingARowAsANursingNoteFromTheMenu_DatesARowWithoutItsDayByTheScreensDay()
-        Clean("P8VS09")
-        Db.Exec("DELETE FROM ns WHERE ns_chart = 'P8VS09'")
-        Dim v = Vital("P8VS09", "20261214")
-        Dim s = Grid(v, "sprVital")
-        Put(s, 1, "시간=14:30;맥박=88")
-        s.SetActiveCell(1, 0)
-        Find(v, "CellContextMenu").Tag = Find(v, "sprVital")
+        ' the menu item 간호기록으로저장, once confirmed, hands it to the nursing records; a row without its day takes the screen's
         WSREC.GanhoDESC = False
         P2BatchChamgoTests.Answering(Sub() CType(Find(v, "간호기록으로저장"), ToolStripMenuItem).PerformClick())
-        Assert.Equal("20261214|1430|[맥박]: 88", String.Join("|", Rows("SELECT ns_ymd, ns_time, ns_neyong2 FROM ns WHERE ns_chart = 'P8VS09'").Rows(0).ItemArray))
+        Assert.Equal("20261214|0800|" & text, String.Join("|", Rows("SELECT ns_ymd, ns_time, ns_neyong2 FROM ns WHERE ns_chart = 'P8VS07'").Rows(0).ItemArray))
     End Sub
 
     ''' <summary>frmInsulinData (insulin doses and glucose readings) opened as the ward host opens it.</summary>
