@@ -469,6 +469,7 @@ Namespace FarPoint.Win.Spread
                 _grid.MultiSelect = om <> OperationMode.SingleSelect AndAlso s.SelectionPolicy <> SelectionPolicy.Single
                 _grid.BackgroundColor = s.GrayAreaBackColor
                 _grid.GridColor = s.HorizontalGridLine.Color
+                FitCells(s, nr, nc)
                 ' active cell and selection from the model
                 Dim ar = s.ActiveRowIndex, ac = s.ActiveColumnIndex
                 If ar >= 0 AndAlso ar < nr AndAlso ac >= 0 AndAlso ac < nc AndAlso _grid.Columns(ac).Visible AndAlso _grid.Rows(ar).Visible Then
@@ -491,6 +492,35 @@ Namespace FarPoint.Win.Spread
                 _syncing = False
                 _grid.Invalidate()
             End Try
+        End Sub
+
+        ''' <summary>A combo cell type set on a cell of a column of another kind (a list offered in that cell alone) shows a combo
+        ''' cell there with its items; once the type is taken off, the column's own cell again. The cell being typed in stays.</summary>
+        Private Sub FitCells(s As SheetView, nr As Integer, nc As Integer)
+            Dim p = _grid.CurrentCellAddress
+            For r = 0 To nr - 1
+                If _grid.Rows.SharedRow(r).Index < 0 AndAlso r <> s.ActiveRowIndex Then Continue For
+                For c = 0 To nc - 1
+                    If _kinds(c) = CellEditKind.Combo OrElse (_grid.IsCurrentCellInEditMode AndAlso p = New Point(c, r)) Then Continue For
+                    Dim ct = s.Data.CellTypeAt(r, c), combo = TryCast(_grid.Rows(r).Cells(c), DataGridViewComboBoxCell)
+                    Dim items = If(KindOf(ct) = CellEditKind.Combo, ct.EditItems, Nothing)
+                    If items Is Nothing AndAlso combo Is Nothing Then Continue For
+                    If p = New Point(c, r) Then _grid.CurrentCell = Nothing
+                    If items Is Nothing Then
+                        PutCell(r, c, CType(_grid.Columns(c).CellTemplate.Clone(), DataGridViewCell))
+                    ElseIf combo Is Nothing OrElse Not combo.Items.Cast(Of Object).Select(Function(o) CStr(o)).SequenceEqual(items) Then
+                        combo = New DataGridViewComboBoxCell With {.DisplayStyle = DataGridViewComboBoxDisplayStyle.Nothing}
+                        combo.Items.AddRange(items.Cast(Of Object).ToArray())
+                        PutCell(r, c, combo)
+                    End If
+                Next
+            Next
+        End Sub
+
+        ''' <summary>Puts a cell in the grid's row (Mono's cell collection inserts on a set, so the old one is taken out first).</summary>
+        Private Sub PutCell(r As Integer, c As Integer, cell As DataGridViewCell)
+            _grid.Rows(r).Cells.RemoveAt(c)
+            _grid.Rows(r).Cells.Insert(c, cell)
         End Sub
 
         Private Shared Function ColumnLetters(c As Integer) As String
