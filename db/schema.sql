@@ -1150,6 +1150,12 @@ ALTER TABLE insulin ADD COLUMN IF NOT EXISTS is_blood VARCHAR(100) DEFAULT '',
   ADD COLUMN IF NOT EXISTS is_urine VARCHAR(100) DEFAULT '',
   ADD COLUMN IF NOT EXISTS is_volume VARCHAR(100) DEFAULT '',
   ADD COLUMN IF NOT EXISTS is_ymd VARCHAR(100) DEFAULT '', ADD COLUMN IF NOT EXISTS is_yscode VARCHAR(100) DEFAULT '';
+-- the patient's injection orders (odr, gubun R) that the insulin code list offers
+CREATE TABLE IF NOT EXISTS odr (or_auto INT AUTO_INCREMENT PRIMARY KEY);
+ALTER TABLE odr ADD COLUMN IF NOT EXISTS or_saup VARCHAR(4) DEFAULT '', ADD COLUMN IF NOT EXISTS or_chart VARCHAR(20) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS or_ymd VARCHAR(8) DEFAULT '', ADD COLUMN IF NOT EXISTS or_eymd VARCHAR(8) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS or_gubun VARCHAR(2) DEFAULT '', ADD COLUMN IF NOT EXISTS or_code VARCHAR(20) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS or_myung VARCHAR(200) DEFAULT '', ADD COLUMN IF NOT EXISTS or_dc VARCHAR(1) DEFAULT '';
 CREATE TABLE IF NOT EXISTS vs (vs_auto INT AUTO_INCREMENT PRIMARY KEY);
 ALTER TABLE vs ADD COLUMN IF NOT EXISTS vs_aspiration VARCHAR(50) DEFAULT '',
   ADD COLUMN IF NOT EXISTS vs_blood VARCHAR(50) DEFAULT '', ADD COLUMN IF NOT EXISTS vs_bmi VARCHAR(50) DEFAULT '',
@@ -1191,10 +1197,12 @@ ALTER TABLE vs ADD COLUMN IF NOT EXISTS vs_teymd VARCHAR(50) DEFAULT '', ADD COL
   ADD COLUMN IF NOT EXISTS vs_dcuser VARCHAR(50) DEFAULT '', ADD COLUMN IF NOT EXISTS vs_incert VARCHAR(50) DEFAULT '',
   ADD COLUMN IF NOT EXISTS vs_upcert VARCHAR(50) DEFAULT '', ADD COLUMN IF NOT EXISTS vs_dccert VARCHAR(50) DEFAULT '',
   ADD COLUMN IF NOT EXISTS vs_shift VARCHAR(50) DEFAULT '';
--- the normal ranges of the vital signs (baselist VSS: code BloodPressureHighMin ..., name the value)
+-- the normal ranges of the vital signs (baselist VSS: code BloodPressureHighMin ..., name the value) and the insulin
+-- screen's frequent times (group 12, written by REPLACE INTO: a group's code, of one computer, is one row)
 CREATE TABLE IF NOT EXISTS baselist (bl_auto INT AUTO_INCREMENT PRIMARY KEY);
 ALTER TABLE baselist ADD COLUMN IF NOT EXISTS bl_gubun VARCHAR(50) NOT NULL DEFAULT '', ADD COLUMN IF NOT EXISTS bl_code VARCHAR(100) NOT NULL DEFAULT '',
-  ADD COLUMN IF NOT EXISTS bl_myung TEXT;
+  ADD COLUMN IF NOT EXISTS bl_myung TEXT, ADD COLUMN IF NOT EXISTS bl_etc1 VARCHAR(255) NOT NULL DEFAULT '';
+ALTER TABLE baselist ADD UNIQUE KEY IF NOT EXISTS bl_key (bl_gubun, bl_code, bl_etc1);
 
 -- P9 treatment, medication and meals ---------------------------------------------------------------------------
 -- treatment plan (ntp/ntps/ntpcode), medication records (md, hmd for herbal, and logs), the order tables they read

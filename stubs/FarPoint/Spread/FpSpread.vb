@@ -469,6 +469,7 @@ Namespace FarPoint.Win.Spread
                 _grid.MultiSelect = om <> OperationMode.SingleSelect AndAlso s.SelectionPolicy <> SelectionPolicy.Single
                 _grid.BackgroundColor = s.GrayAreaBackColor
                 _grid.GridColor = s.HorizontalGridLine.Color
+                FitCells(s, nr, nc)
                 ' active cell and selection from the model
                 Dim ar = s.ActiveRowIndex, ac = s.ActiveColumnIndex
                 If ar >= 0 AndAlso ar < nr AndAlso ac >= 0 AndAlso ac < nc AndAlso _grid.Columns(ac).Visible AndAlso _grid.Rows(ar).Visible Then
@@ -491,6 +492,35 @@ Namespace FarPoint.Win.Spread
                 _syncing = False
                 _grid.Invalidate()
             End Try
+        End Sub
+
+        ''' <summary>A combo cell type set on a cell of a column of another kind (a list offered in that cell alone) shows a combo
+        ''' cell there with its items; once the type is taken off, the column's own cell again. The cell being typed in stays.</summary>
+        Private Sub FitCells(s As SheetView, nr As Integer, nc As Integer)
+            Dim p = _grid.CurrentCellAddress
+            For r = 0 To nr - 1
+                If _grid.Rows.SharedRow(r).Index < 0 AndAlso r <> s.ActiveRowIndex Then Continue For
+                For c = 0 To nc - 1
+                    If _kinds(c) = CellEditKind.Combo OrElse (_grid.IsCurrentCellInEditMode AndAlso p = New Point(c, r)) Then Continue For
+                    Dim ct = s.Data.CellTypeAt(r, c), combo = TryCast(_grid.Rows(r).Cells(c), DataGridViewComboBoxCell)
+                    Dim items = If(KindOf(ct) = CellEditKind.Combo, ct.EditItems, Nothing)
+                    If items Is Nothing AndAlso combo Is Nothing Then Continue For
+                    If p = New Point(c, r) Then _grid.CurrentCell = Nothing
+                    If items Is Nothing Then
+                        PutCell(r, c, CType(_grid.Columns(c).CellTemplate.Clone(), DataGridViewCell))
+                    ElseIf combo Is Nothing OrElse Not combo.Items.Cast(Of Object).Select(Function(o) CStr(o)).SequenceEqual(items) Then
+                        combo = New DataGridViewComboBoxCell With {.DisplayStyle = DataGridViewComboBoxDisplayStyle.Nothing}
+                        combo.Items.AddRange(items.Cast(Of Object).ToArray())
+                        PutCell(r, c, combo)
+                    End If
+                Next
+            Next
+        End Sub
+
+        ''' <summary>Puts a cell in the grid's row (Mono's cell collection inserts on a set, so the old one is taken out first).</summary>
+        Private Sub PutCell(r As Integer, c As Integer, cell As DataGridViewCell)
+            _grid.Rows(r).Cells.RemoveAt(c)
+            _grid.Rows(r).Cells.Insert(c, cell)
         End Sub
 
         Private Shared Function ColumnLetters(c As Integer) As String
@@ -568,9 +598,7 @@ Namespace FarPoint.Win.Spread
             If kind = CellEditKind.Check Then
                 d.Value = ToBool(e.Value)
             Else
-                Dim ct = s.Data.CellTypeAt(e.RowIndex, e.ColumnIndex)
-                Dim t = If(e.Value Is Nothing, "", e.Value.ToString())
-                d.Value = If(ct Is Nothing, CObj(t), ct.ParseText(t))
+                PutText(s, e.RowIndex, e.ColumnIndex, If(e.Value Is Nothing, "", e.Value.ToString()))
             End If
             d.Formula = Nothing
             RaiseEvent Change(Me, New ChangeEventArgs(View, e.RowIndex, e.ColumnIndex))
@@ -707,10 +735,30 @@ Namespace FarPoint.Win.Spread
 
         Private Function EditorArgs() As EditorNotifyEventArgs
             Dim p = _grid.CurrentCellAddress
-            Return New EditorNotifyEventArgs(View, _editor, p.Y, p.X)
+            Return New EditorNotifyEventArgs(View, EditorOf(p.Y, p.X), p.Y, p.X)
         End Function
 
+        ''' <summary>The editor handed to the events: the cell type's own combo (an InputMan one) where it has one, showing
+        ''' the choice and text of the grid's combo; else the grid's editor.</summary>
+        Private Function EditorOf(r As Integer, c As Integer) As Control
+            Dim cb = TryCast(_editor, ComboBox), ct = If(ActiveSheet Is Nothing, Nothing, ActiveSheet.Data.CellTypeAt(r, c))
+            Dim own = If(cb Is Nothing OrElse ct Is Nothing, Nothing, TryCast(ct.CreateEditingControl(), ComboBox))
+            If own Is Nothing Then Return _editor
+            If cb.SelectedIndex < own.Items.Count Then own.SelectedIndex = cb.SelectedIndex
+            own.Text = cb.Text
+            Return own
+        End Function
+
+        ''' <summary>A cell's text as its cell type reads it.</summary>
+        Private Shared Sub PutText(s As SheetView, r As Integer, c As Integer, t As String)
+            Dim ct = s.Data.CellTypeAt(r, c)
+            s.Data.GetData(r, c, True).Value = If(ct Is Nothing, CObj(t), ct.ParseText(t))
+        End Sub
+
+        ''' <summary>The text being typed is the cell's value as it changes: the handlers of EditChange read the cell.</summary>
         Private Sub Editor_TextChanged(sender As Object, e As EventArgs)
+            Dim p = _grid.CurrentCellAddress, s = ActiveSheet
+            If s IsNot Nothing AndAlso TypeOf _editor IsNot ComboBox AndAlso KindAt(p.Y, p.X) <> CellEditKind.Check Then PutText(s, p.Y, p.X, _editor.Text)
             RaiseEvent EditChange(Me, EditorArgs())
         End Sub
 
@@ -897,6 +945,13 @@ Namespace FarPoint.Win.Spread
                 If _owner.RaiseDialogKey(keyData) Then Return True
                 Return MyBase.ProcessDialogKey(keyData)
             End Function
+
+            ''' <summary>Mono makes the form's binding context on first use and then rebinds the grid, ending an edit under way
+            ''' (a combo cell asks for it while its editor is set up): it is made here, before any edit.</summary>
+            Protected Overrides Sub OnHandleCreated(e As EventArgs)
+                MyBase.OnHandleCreated(e)
+                Dim made = BindingContext
+            End Sub
         End Class
     End Class
 End Namespace
