@@ -71,6 +71,7 @@ Namespace FarPoint.Win.Spread
                 Return _active
             End Get
             Set(value As Integer)
+                value = ShownSheet(value)
                 If value = _active Then Return
                 Dim e As New ActiveSheetChangingEventArgs(value, _active)
                 RaiseEvent ActiveSheetChanging(Me, e)
@@ -91,6 +92,13 @@ Namespace FarPoint.Win.Spread
                 If i >= 0 Then ActiveSheetIndex = i
             End Set
         End Property
+
+        ''' <summary>A hidden sheet is not shown: the first visible sheet after it (else before it) is shown in its place.</summary>
+        Private Function ShownSheet(i As Integer) As Integer
+            If i < 0 OrElse i >= Sheets.Count OrElse Sheets(i).Visible Then Return i
+            Dim v = Enumerable.Range(i, Sheets.Count - i).Concat(Enumerable.Range(0, i)).Where(Function(k) Sheets(k).Visible)
+            Return If(v.Any(), v.First(), i)
+        End Function
 
         Public Function GetRootWorkbook() As SpreadView
             Return New SpreadView(Me)
@@ -361,6 +369,7 @@ Namespace FarPoint.Win.Spread
         ' ---- model to view
         Friend Sub SheetsChanged()
             If _active >= Sheets.Count Then _active = Math.Max(0, Sheets.Count - 1)
+            If ShownSheet(_active) <> _active Then ActiveSheetIndex = _active
             RequestSync()
         End Sub
 
@@ -403,7 +412,7 @@ Namespace FarPoint.Win.Spread
                     Return
                 End If
                 Dim nc = s.ColumnCount
-                Dim kinds = Enumerable.Range(0, nc).Select(Function(c) KindOf(If(s.Columns(c).CellType, s.DefaultStyle.CellType))).ToArray()
+                Dim kinds = Enumerable.Range(0, nc).Select(Function(c) KindOf(If(If(s.Columns(c).CellType, NamedStyles(If(s.Columns(c).StyleName, ""))?.CellType), s.DefaultStyle.CellType))).ToArray()
                 If Not kinds.SequenceEqual(_kinds) Then
                     _grid.RowCount = 0
                     _grid.Columns.Clear()
@@ -460,6 +469,7 @@ Namespace FarPoint.Win.Spread
                 _grid.MultiSelect = om <> OperationMode.SingleSelect AndAlso s.SelectionPolicy <> SelectionPolicy.Single
                 _grid.BackgroundColor = s.GrayAreaBackColor
                 _grid.GridColor = s.HorizontalGridLine.Color
+                FitCells(s, nr, nc)
                 ' active cell and selection from the model
                 Dim ar = s.ActiveRowIndex, ac = s.ActiveColumnIndex
                 If ar >= 0 AndAlso ar < nr AndAlso ac >= 0 AndAlso ac < nc AndAlso _grid.Columns(ac).Visible AndAlso _grid.Rows(ar).Visible Then
@@ -482,6 +492,35 @@ Namespace FarPoint.Win.Spread
                 _syncing = False
                 _grid.Invalidate()
             End Try
+        End Sub
+
+        ''' <summary>A combo cell type set on a cell of a column of another kind (a list offered in that cell alone) shows a combo
+        ''' cell there with its items; once the type is taken off, the column's own cell again. The cell being typed in stays.</summary>
+        Private Sub FitCells(s As SheetView, nr As Integer, nc As Integer)
+            Dim p = _grid.CurrentCellAddress
+            For r = 0 To nr - 1
+                If _grid.Rows.SharedRow(r).Index < 0 AndAlso r <> s.ActiveRowIndex Then Continue For
+                For c = 0 To nc - 1
+                    If _kinds(c) = CellEditKind.Combo OrElse (_grid.IsCurrentCellInEditMode AndAlso p = New Point(c, r)) Then Continue For
+                    Dim ct = s.Data.CellTypeAt(r, c), combo = TryCast(_grid.Rows(r).Cells(c), DataGridViewComboBoxCell)
+                    Dim items = If(KindOf(ct) = CellEditKind.Combo, ct.EditItems, Nothing)
+                    If items Is Nothing AndAlso combo Is Nothing Then Continue For
+                    If p = New Point(c, r) Then _grid.CurrentCell = Nothing
+                    If items Is Nothing Then
+                        PutCell(r, c, CType(_grid.Columns(c).CellTemplate.Clone(), DataGridViewCell))
+                    ElseIf combo Is Nothing OrElse Not combo.Items.Cast(Of Object).Select(Function(o) CStr(o)).SequenceEqual(items) Then
+                        combo = New DataGridViewComboBoxCell With {.DisplayStyle = DataGridViewComboBoxDisplayStyle.Nothing}
+                        combo.Items.AddRange(items.Cast(Of Object).ToArray())
+                        PutCell(r, c, combo)
+                    End If
+                Next
+            Next
+        End Sub
+
+        ''' <summary>Puts a cell in the grid's row (Mono's cell collection inserts on a set, so the old one is taken out first).</summary>
+        Private Sub PutCell(r As Integer, c As Integer, cell As DataGridViewCell)
+            _grid.Rows(r).Cells.RemoveAt(c)
+            _grid.Rows(r).Cells.Insert(c, cell)
         End Sub
 
         Private Shared Function ColumnLetters(c As Integer) As String
@@ -559,9 +598,7 @@ Namespace FarPoint.Win.Spread
             If kind = CellEditKind.Check Then
                 d.Value = ToBool(e.Value)
             Else
-                Dim ct = s.Data.CellTypeAt(e.RowIndex, e.ColumnIndex)
-                Dim t = If(e.Value Is Nothing, "", e.Value.ToString())
-                d.Value = If(ct Is Nothing, CObj(t), ct.ParseText(t))
+                PutText(s, e.RowIndex, e.ColumnIndex, If(e.Value Is Nothing, "", e.Value.ToString()))
             End If
             d.Formula = Nothing
             RaiseEvent Change(Me, New ChangeEventArgs(View, e.RowIndex, e.ColumnIndex))
@@ -623,16 +660,47 @@ Namespace FarPoint.Win.Spread
                 e.Handled = True
             ElseIf e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso e.RowIndex < s.RowCount Then
                 Dim b = s.Data.GetData(e.RowIndex, e.ColumnIndex, False)?.Border
-                If b Is Nothing Then Return
-                e.Paint(e.ClipBounds, DataGridViewPaintParts.All)
-                b.Paint(e.Graphics, e.CellBounds)
+                ' Mono's grid draws no text in a row lower than a line and its margins (9 pt text in a 16 px row): drawn here.
+                Dim f = If(e.CellStyle.Font, Font), own = e.CellBounds.Height < f.Height + 5 AndAlso TypeOf e.FormattedValue Is String
+                If b Is Nothing AndAlso Not own Then Return
+                e.Paint(e.ClipBounds, If(own, DataGridViewPaintParts.All And Not DataGridViewPaintParts.ContentForeground, DataGridViewPaintParts.All))
+                Dim al = e.CellStyle.Alignment.ToString()
+                If own Then TextRenderer.DrawText(e.Graphics, CStr(e.FormattedValue), f, e.CellBounds,
+                                                  If((e.State And DataGridViewElementStates.Selected) <> 0, e.CellStyle.SelectionForeColor, e.CellStyle.ForeColor),
+                                                  If(al.EndsWith("Center"), TextFormatFlags.HorizontalCenter, If(al.EndsWith("Right"), TextFormatFlags.Right, TextFormatFlags.Left)) Or
+                                                  TextFormatFlags.VerticalCenter Or TextFormatFlags.SingleLine Or TextFormatFlags.EndEllipsis)
+                b?.Paint(e.Graphics, e.CellBounds)
                 e.Handled = True
             End If
         End Sub
 
         Private Sub Grid_CellBeginEdit(sender As Object, e As DataGridViewCellCancelEventArgs)
             If Not CanEdit(e.RowIndex, e.ColumnIndex) Then e.Cancel = True : Return
+            ' A cell type with an editor of its own (an InputMan combo) is edited on that, shown over the cell on its click.
+            If OwnEditor(e.RowIndex, e.ColumnIndex) IsNot Nothing Then e.Cancel = True : Return
             RaiseEvent EditModeOn(Me, EventArgs.Empty)
+        End Sub
+
+        Private Function OwnEditor(r As Integer, c As Integer) As ComboBox
+            Return TryCast(ActiveSheet?.Data.CellTypeAt(r, c)?.CreateEditingControl(), ComboBox)
+        End Function
+
+        ''' <summary>Drops the cell type's own combo over the cell: the item chosen is the cell's value, and its editor is the one ComboSelChange and ComboCloseUp hand on.</summary>
+        Private Sub ShowOwnEditor(r As Integer, c As Integer)
+            Dim cb = OwnEditor(r, c), s = ActiveSheet
+            If cb Is Nothing Then Return
+            Dim ct = s.Data.CellTypeAt(r, c)
+            cb.Bounds = _grid.GetCellDisplayRectangle(c, r, False)
+            cb.Text = s.Data.TextAt(r, c)
+            AddHandler cb.SelectionChangeCommitted, Sub() RaiseEvent ComboSelChange(Me, New EditorNotifyEventArgs(View, cb, r, c))
+            AddHandler cb.DropDownClosed, Sub()
+                                              s.Data.SetValue(r, c, ct.ParseText(cb.Text))
+                                              RaiseEvent ComboCloseUp(Me, New EditorNotifyEventArgs(View, cb, r, c))
+                                          End Sub
+            AddHandler cb.Leave, Sub() BeginInvoke(Sub() cb.Dispose())
+            _grid.Controls.Add(cb)
+            cb.Focus()
+            cb.DroppedDown = True
         End Sub
 
         Private Sub Grid_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs)
@@ -642,6 +710,7 @@ Namespace FarPoint.Win.Spread
 
         Private Sub Grid_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs)
             UnhookEditor()
+            If e.Control Is Nothing Then Return
             _editor = e.Control
             AddHandler _editor.TextChanged, AddressOf Editor_TextChanged
             Dim cb = TryCast(_editor, ComboBox)
@@ -666,10 +735,30 @@ Namespace FarPoint.Win.Spread
 
         Private Function EditorArgs() As EditorNotifyEventArgs
             Dim p = _grid.CurrentCellAddress
-            Return New EditorNotifyEventArgs(View, _editor, p.Y, p.X)
+            Return New EditorNotifyEventArgs(View, EditorOf(p.Y, p.X), p.Y, p.X)
         End Function
 
+        ''' <summary>The editor handed to the events: the cell type's own combo (an InputMan one) where it has one, showing
+        ''' the choice and text of the grid's combo; else the grid's editor.</summary>
+        Private Function EditorOf(r As Integer, c As Integer) As Control
+            Dim cb = TryCast(_editor, ComboBox), ct = If(ActiveSheet Is Nothing, Nothing, ActiveSheet.Data.CellTypeAt(r, c))
+            Dim own = If(cb Is Nothing OrElse ct Is Nothing, Nothing, TryCast(ct.CreateEditingControl(), ComboBox))
+            If own Is Nothing Then Return _editor
+            If cb.SelectedIndex < own.Items.Count Then own.SelectedIndex = cb.SelectedIndex
+            own.Text = cb.Text
+            Return own
+        End Function
+
+        ''' <summary>A cell's text as its cell type reads it.</summary>
+        Private Shared Sub PutText(s As SheetView, r As Integer, c As Integer, t As String)
+            Dim ct = s.Data.CellTypeAt(r, c)
+            s.Data.GetData(r, c, True).Value = If(ct Is Nothing, CObj(t), ct.ParseText(t))
+        End Sub
+
+        ''' <summary>The text being typed is the cell's value as it changes: the handlers of EditChange read the cell.</summary>
         Private Sub Editor_TextChanged(sender As Object, e As EventArgs)
+            Dim p = _grid.CurrentCellAddress, s = ActiveSheet
+            If s IsNot Nothing AndAlso TypeOf _editor IsNot ComboBox AndAlso KindAt(p.Y, p.X) <> CellEditKind.Check Then PutText(s, p.Y, p.X, _editor.Text)
             RaiseEvent EditChange(Me, EditorArgs())
         End Sub
 
@@ -692,6 +781,8 @@ Namespace FarPoint.Win.Spread
 
         Private Sub Grid_CellContentClick(sender As Object, e As DataGridViewCellEventArgs)
             If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
+            ' A check box clicked is set at once (Mono's grid tells of no dirty cell for it), as the spread's own is.
+            If TypeOf _grid.CurrentCell Is DataGridViewCheckBoxCell AndAlso _grid.IsCurrentCellInEditMode Then _grid.CommitEdit(DataGridViewDataErrorContexts.Commit)
             If KindAt(e.RowIndex, e.ColumnIndex) = CellEditKind.Button AndAlso ActiveSheet IsNot Nothing AndAlso
                Not (ActiveSheet.Protect AndAlso ActiveSheet.Data.LockedAt(e.RowIndex, e.ColumnIndex)) Then
                 RaiseEvent ButtonClicked(Me, New EditorNotifyEventArgs(View, _grid, e.RowIndex, e.ColumnIndex))
@@ -706,13 +797,17 @@ Namespace FarPoint.Win.Spread
 
         Private Sub Grid_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs)
             RaiseEvent CellClick(Me, ClickArgs(e))
+            If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso e.Button = MouseButtons.Left AndAlso CanEdit(e.RowIndex, e.ColumnIndex) Then ShowOwnEditor(e.RowIndex, e.ColumnIndex)
         End Sub
 
-        ''' <summary>Mono's grid raises no CellMouseClick on a row header (the .NET one does): there it is raised here.</summary>
+        ''' <summary>Mono's grid raises no CellMouseClick on a row or column header (the .NET one does): there it is raised here.</summary>
         Private Sub Grid_MouseClick(sender As Object, e As MouseEventArgs)
             Dim hit = _grid.HitTest(e.X, e.Y)
-            If hit.Type = DataGridViewHitTestType.RowHeader AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then
+            If Type.GetType("Mono.Runtime") Is Nothing Then Return
+            If hit.Type = DataGridViewHitTestType.RowHeader Then
                 RaiseEvent CellClick(Me, New CellClickEventArgs(View, hit.RowIndex, 0, e.X, e.Y, e.Button, False, True))
+            ElseIf hit.Type = DataGridViewHitTestType.ColumnHeader Then
+                RaiseEvent CellClick(Me, New CellClickEventArgs(View, 0, hit.ColumnIndex, e.X, e.Y, e.Button, True, False))
             End If
         End Sub
 
@@ -860,6 +955,13 @@ Namespace FarPoint.Win.Spread
                 If _owner.RaiseDialogKey(keyData) Then Return True
                 Return MyBase.ProcessDialogKey(keyData)
             End Function
+
+            ''' <summary>Mono makes the form's binding context on first use and then rebinds the grid, ending an edit under way
+            ''' (a combo cell asks for it while its editor is set up): it is made here, before any edit.</summary>
+            Protected Overrides Sub OnHandleCreated(e As EventArgs)
+                MyBase.OnHandleCreated(e)
+                Dim made = BindingContext
+            End Sub
         End Class
     End Class
 End Namespace
