@@ -676,31 +676,7 @@ Namespace FarPoint.Win.Spread
 
         Private Sub Grid_CellBeginEdit(sender As Object, e As DataGridViewCellCancelEventArgs)
             If Not CanEdit(e.RowIndex, e.ColumnIndex) Then e.Cancel = True : Return
-            ' A cell type with an editor of its own (an InputMan combo) is edited on that, shown over the cell on its click.
-            If OwnEditor(e.RowIndex, e.ColumnIndex) IsNot Nothing Then e.Cancel = True : Return
             RaiseEvent EditModeOn(Me, EventArgs.Empty)
-        End Sub
-
-        Private Function OwnEditor(r As Integer, c As Integer) As ComboBox
-            Return TryCast(ActiveSheet?.Data.CellTypeAt(r, c)?.CreateEditingControl(), ComboBox)
-        End Function
-
-        ''' <summary>Drops the cell type's own combo over the cell: the item chosen is the cell's value, and its editor is the one ComboSelChange and ComboCloseUp hand on.</summary>
-        Private Sub ShowOwnEditor(r As Integer, c As Integer)
-            Dim cb = OwnEditor(r, c), s = ActiveSheet
-            If cb Is Nothing Then Return
-            Dim ct = s.Data.CellTypeAt(r, c)
-            cb.Bounds = _grid.GetCellDisplayRectangle(c, r, False)
-            cb.Text = s.Data.TextAt(r, c)
-            AddHandler cb.SelectionChangeCommitted, Sub() RaiseEvent ComboSelChange(Me, New EditorNotifyEventArgs(View, cb, r, c))
-            AddHandler cb.DropDownClosed, Sub()
-                                              s.Data.SetValue(r, c, ct.ParseText(cb.Text))
-                                              RaiseEvent ComboCloseUp(Me, New EditorNotifyEventArgs(View, cb, r, c))
-                                          End Sub
-            AddHandler cb.Leave, Sub() BeginInvoke(Sub() cb.Dispose())
-            _grid.Controls.Add(cb)
-            cb.Focus()
-            cb.DroppedDown = True
         End Sub
 
         Private Sub Grid_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs)
@@ -797,7 +773,6 @@ Namespace FarPoint.Win.Spread
 
         Private Sub Grid_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs)
             RaiseEvent CellClick(Me, ClickArgs(e))
-            If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso e.Button = MouseButtons.Left AndAlso CanEdit(e.RowIndex, e.ColumnIndex) Then ShowOwnEditor(e.RowIndex, e.ColumnIndex)
         End Sub
 
         ''' <summary>Mono's grid raises no CellMouseClick on a row or column header (the .NET one does): there it is raised here.</summary>
