@@ -22,10 +22,12 @@ Partial Public Class MainForm
         frmCalendar.CalendarSetting(JR.Jinchal, "")
     End Sub
 
-    ''' <summary>The patient list as the host opens it on its doctor-room page: Public_Main, then Environment_Setting and a search.</summary>
-    Public Function PatientList() As Control
+    ''' <summary>The patient list as the host opens it on its doctor-room page (or its ward page, 병동등록, whose Pickup, Acting
+    ''' and End tabs the workstation's setting 153 shows): Public_Main, then Environment_Setting and a search.</summary>
+    Public Function PatientList(Optional page As String = "진료실") As Control
         If Weibgu = "" Then Weibgu = "2"
-        PGNAME = "진료실"
+        PGNAME = page
+        If page = "병동등록" Then Weibgu = "1" : WSREC.Setup153 = If(Environment.GetEnvironmentVariable("SETUP153"), Configuration.ConfigurationManager.AppSettings("setup153") & "")
         If com_Jinchal.BindingContext Is Nothing Then com_Jinchal.BindingContext = New BindingContext
         If com_Jinchal.DataSource Is Nothing Then P5_Load(Me, EventArgs.Empty)
         sTab_Main.TabPages.Add("진료내역")

@@ -30,6 +30,7 @@ Public Module Program
         ' P3 patient list and visit calendar
         Screens("frmSpecialCodeList") = Function() New ComPublic.frmSpecialCodeList
         Screens("JdIbForm") = Function() Docked(MainWindow.PatientList())
+        Screens("JdIbFormWard") = Function() Docked(MainWindow.PatientList("병동등록"))
         Screens("frmCalendar") = Function() MainWindow.Calendar()
         Screens("frmCalendarList") = Function() MainWindow.CalendarList()
 

@@ -143,7 +143,7 @@ Partial Public Class JdIbForm
         End With
     End Sub
 
-    Private Sub frmJdIb_Load(sender As Object, e As EventArgs)
+    Private Sub frmJdIb_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         SheetsColumnsVisible()
 
         pStateLoad()
@@ -178,6 +178,13 @@ Partial Public Class JdIbForm
 
     Public Sub Environment_Setting()
         Tab_Display()
+    End Sub
+
+    ''' <summary>Choosing another tab lists its patients (the rows' place is not kept across tabs).</summary>
+    Private Sub Tab_Main_SelectedTabChanged(sender As Object, e As DevComponents.DotNetBar.TabStripTabChangedEventArgs) Handles Tab_Main.SelectedTabChanged
+        _isTabChanged = True
+        mSearch()
+        _isTabChanged = False
     End Sub
 
     Public Sub Tab_Display() '초기화 - 1. Public_Sub
