@@ -8,7 +8,7 @@ Partial Public Class MainForm
     ''' order lines (JY) and the last order numbers of the visit (MAXJYSEQ, MAXJISEQ), kept as the screen sets them.</summary>
     Public DBNAME As String = WSREC.JinryoDir
     Public JYTABLE As String = "jy", JITABLE As String = "ji", SYTABLE As String = "sy", CHTABLE As String = "ch"
-    Public JCTABLE As String = "jc", JNTABLE As String = "jn", KBTABLE As String = "kb", JITEM As String = "jy"
+    Public JCTABLE As String = "jc", JNTABLE As String = "jn", KBTABLE As String = "kb", JSTABLE As String = "js", JITEM As String = "jy"
     Public JY() As cspCalculateStructure.clsCalculateStructure.jyRecord
     Public MAXJYSEQ As Integer, MAXJISEQ As Integer, SCHONGTO As Integer, SHAESU As Integer
     Public EMRJINSU As Integer = 0

@@ -65,14 +65,10 @@ Partial Public Class MainForm
     Public Sub User_Setting()
     End Sub
 
-    ''' <summary>The visit calendar as the host keeps it beside the patient list: its tables, then the patient's month.</summary>
+    ''' <summary>The visit calendar as the host keeps it beside the prescription screen and the patient list (a day is
+    ''' deleted through the prescription screen): its tables, then the patient's month.</summary>
     Public Function Calendar() As Form
-        If frmJd_ib Is Nothing Then
-            Dim list = PatientList()
-            list.Dock = DockStyle.Fill
-            Controls.Add(list)
-            list.BringToFront()
-        End If
+        If frmPrescription Is Nothing Then OpenP1("frmPrescriptions")
         txt_chart.Text = JR.Chart & ""
         txt_tdbTime.Text = Format(Now, "HH:mm")
         With frmCalendar

@@ -81,6 +81,14 @@ Public Class P3CalendarTests
         Return My_SELECT(DbConnection, $"SELECT {col} FROM jr202703 WHERE jr_chart = '{chart}' AND jr_ymd = '202703{day}'", WSREC.JinryoDir & "01").Rows(0)(0) & ""
     End Function
 
+    ''' <summary>Selects the day in the month shown and clicks the calendar's menu item on it, answering its questions.</summary>
+    Private Shared Function OnDay(f As ComPublic.frmCalendar, d As Integer, item As DevComponents.DotNetBar.BaseItem) As (r As Integer, c As Integer)
+        Dim s = Sheet(f, "CalendarSpread"), cell = Day(s, d)
+        s.ClearSelection() : s.AddSelection(cell.r, cell.c, 1, 1)
+        P2BatchChamgoTests.Answering(Sub() item.RaiseClick())
+        Return cell
+    End Function
+
     <Fact>
     Public Sub Calendar_MonthShowsTheVisitsOfTheChart_OtherWardGreyed_HolidayRed()
         Dim s = Sheet(Calendar(Visits("P3C001", "03|2|1|I", "10|2|2|P", "21|1|1|", "24|2|2|")), "CalendarSpread")
@@ -113,6 +121,32 @@ Public Class P3CalendarTests
         Assert.Equal("", Column("P3C003", "jr_pulv", "11"))
         Assert.Equal("1", Column("P3C003", "jr_etc25", "11"))
         Assert.Equal("", Column("P3C003", "jr_etc25", "10"))
+    End Sub
+
+    <Fact>
+    Public Sub Calendar_DeletingADay_CancelsThatDaysVisit_ThroughTheHostsPrescriptionScreen()
+        Visits("P3C005", "10|2|2|", "12|2|2|")
+        My_EXECUTE(DbConnection, "UPDATE jr202703 SET jr_kwamok = '01' WHERE jr_chart = 'P3C005';" &
+                   String.Concat({"jy", "js", "jc", "kb", "jn", "sy"}.Select(Function(t) $"CREATE TABLE IF NOT EXISTS {t}202703 LIKE {t};")), WSREC.JinryoDir & "01")
+        Exec("CREATE TABLE IF NOT EXISTS ch202703 LIKE ch; CREATE TABLE IF NOT EXISTS la202703 LIKE la;")
+        Dim host As New ComPublicStart.MainForm
+        host.LoadPatient("cal1", "P3C005", "20270310")
+        Dim f = CType(host.Calendar(), ComPublic.frmCalendar)
+        OnDay(f, 12, f.btn_DayDelete)
+        Assert.Equal("1|cal1", Column("P3C005", "CONCAT(jr_dc, '|', jr_dcuser)", "12"))
+        Assert.Equal("0", Column("P3C005", "jr_dc", "10"))
+    End Sub
+
+    <Fact>
+    Public Sub Calendar_WardFeeTypeChosenForADay_IsSavedAndShownInThatDaysTipOnReopening()
+        Dim h = Visits("P3C006", "10|1|1|", "11|1|1|")
+        h.Weibgu = "1" : h.JR.Weibgu = "1"
+        Exec("DELETE FROM baselist WHERE bl_gubun = '초재진' AND bl_code = '3'; INSERT INTO baselist (bl_gubun, bl_code, bl_myung) VALUES ('초재진', '3', 'ICU 평시')")
+        Dim f = Calendar(h), d11 = OnDay(f, 11, f.btn_ChojaeG3)
+        Assert.Equal("3|1", Column("P3C006", "jr_chojae", "11") & "|" & Column("P3C006", "jr_chojae", "10"))
+        Dim tip As New FarPoint.Win.Spread.TextTipFetchEventArgs(Nothing, False, False, d11.r, d11.c)
+        Run(Calendar(h), "spr_Cal_TextTipFetch", Nothing, tip)
+        Assert.Equal("초재진구분 : ICU평시", tip.TipText)
     End Sub
 
     <Fact>

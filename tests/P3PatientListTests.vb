@@ -60,11 +60,12 @@ Public Class P3PatientListTests
         Next
     End Sub
 
-    ''' <summary>The patient list as the host opens it on its doctor-room page for the day, shown (which runs its search).</summary>
-    Private Shared Function PatientList(ymd As String, ByRef host As ComPublicStart.MainForm) As ComPublic.JdIbForm
+    ''' <summary>The patient list as the host opens it on its doctor-room page (or another page) for the day and chart,
+    ''' shown (which runs its search).</summary>
+    Private Shared Function PatientList(ymd As String, ByRef host As ComPublicStart.MainForm, Optional page As String = "진료실", Optional chart As String = "") As ComPublic.JdIbForm
         host = New ComPublicStart.MainForm
-        host.LoadPatient("p3", "", ymd)
-        Dim f = ComPublicStart.Program.Docked(host.PatientList())
+        host.LoadPatient("p3", chart, ymd)
+        Dim f = ComPublicStart.Program.Docked(host.PatientList(page))
         f.Show()
         Return CType(f.Controls(0), ComPublic.JdIbForm)
     End Function
@@ -87,6 +88,68 @@ Public Class P3PatientListTests
         Dim dt = My_SELECT(DbConnection, sql, WSREC.DBDir)
         Return If(dt.Rows.Count = 0, "", dt.Rows(0)(0) & "")
     End Function
+
+    ''' <summary>Admissions to room 01 (chart|admitted|discharged|ch_gubun) with their ward, and the day's inpatient visits
+    ''' in the site database with their pickup and acting marks (chart|jr_etc3|jr_etc4).</summary>
+    Private Shared Sub Admissions(ymd As String, admitted As String(), Optional visits As String() = Nothing)
+        JdRows(ymd)
+        Dim site = WSREC.JinryoDir & "01", jr = "jr" & Left(ymd, 6)
+        My_EXECUTE(DbConnection, $"CREATE TABLE IF NOT EXISTS {jr} LIKE jr; DELETE FROM {jr} WHERE jr_ymd = '{ymd}'", site)
+        For Each a In admitted
+            Dim v = a.Split("|"c)
+            Exec($"DELETE FROM it WHERE it_chart = '{v(0)}'; DELETE FROM ich WHERE ch_chart = '{v(0)}'; DELETE FROM bsh WHERE bsh_chart = '{v(0)}';" &
+                 $"INSERT INTO it (it_chart, it_ibymd, it_teymd, it_suname, it_birthday, it_gubun) VALUES ('{v(0)}', '{v(1)}', '{v(2)}', '환자{v(0)}', '19600101', '{If(v(2) = "", "1", "2")}');" &
+                 "INSERT INTO ich (ch_chart, ch_itauto, ch_saup, ch_yuhyung, ch_startymd, ch_endymd, ch_jabo, ch_ibymd, ch_kwamok, ch_gubun) " &
+                 $"SELECT it_chart, it_auto, '01', '11', it_ibymd, it_teymd, '0', it_ibymd, '01', '{v(3)}' FROM it WHERE it_chart = '{v(0)}';" &
+                 $"INSERT INTO bsh (bsh_bscode, bsh_chart, bsh_ibymd, bsh_ymd, bsh_jinchal) VALUES ('101', '{v(0)}', '{v(1)}', '{v(1)}', '01')")
+        Next
+        For Each x In If(visits, {})
+            Dim v = x.Split("|"c)
+            My_EXECUTE(DbConnection, $"INSERT INTO {jr} (jr_saup, jr_weibgu, jr_chart, jr_yuhyung, jr_jinchal, jr_ymd, jr_dc, jr_etc3, jr_etc4) VALUES ('01', '1', '{v(0)}', '11', '01', '{ymd}', '0', '{v(1)}', '{v(2)}')", site)
+        Next
+    End Sub
+
+    Private Shared Sub SelectTab(l As ComPublic.JdIbForm, i As Integer)
+        l.Tab_Main.SelectedTab = CType(l.Tab_Main.Tabs(i), DevComponents.DotNetBar.TabItem)
+    End Sub
+
+    <Fact>
+    Public Sub WardList_PickupActingAndEndTabs_TakeTheDaysVisitsByTheirMarks_AndTheListMarksThem()
+        Admissions("20290420", {"P3K001|20290401||", "P3K002|20290402||", "P3K003|20290403||"}, {"P3K001|1|0", "P3K002|2|1", "P3K003|2|2"})
+        Dim host As ComPublicStart.MainForm = Nothing, setup = WSREC.Setup153
+        Environment.SetEnvironmentVariable("SETUP153", "Y")
+        Try
+            Dim l = PatientList("20290420", host, "병동등록")
+            Assert.Equal("Pickup (1)|Acting (2)|End (1)", String.Join("|", TabText(l, 2), TabText(l, 3), TabText(l, 4)))
+            SelectTab(l, 3)
+            Assert.Equal("P3K001,P3K002", String.Join(",", ListCharts(l).Split(","c).OrderBy(Function(c) c)))
+            SelectTab(l, 4)
+            Assert.Equal("P3K003", ListCharts(l))
+            SelectTab(l, 0)
+            Dim s = Sheet(l), r = ListCharts(l).Split(","c).ToList().IndexOf("P3K002")
+            Assert.Equal(Color.FromArgb(255, 128, 128).ToArgb(), s.Cells(r, s.Columns("P").Index).BackColor.ToArgb())
+            Assert.Equal(Color.FromArgb(253, 191, 130).ToArgb(), s.Cells(r, s.Columns("A").Index).BackColor.ToArgb())
+        Finally
+            Environment.SetEnvironmentVariable("SETUP153", Nothing) : WSREC.Setup153 = setup
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub InpatientRoom_DoneTabCountsTheMonthsDischargesByKind_AndTheWaitingTabListsTheDaysAdmissionWaits()
+        Admissions("20290515", {"P3K011|20290510||", "P3K012|20290501|20290512|2", "P3K013|20290502|20290513|1", "P3K014|20290503|20290514|2", "P3K018|20290515||"}, {"P3K011|0|0"})
+        Exec("DELETE FROM jsd WHERE jsd_ymd = '20290515';" &
+             "INSERT INTO jsd (jsd_chart, jsd_saup, jsd_ymd, jsd_time, jsd_yuhyung, jsd_jinchal, jsd_suname, jsd_gubun, jsd_chk) VALUES " &
+             "('P3K015', '01', '20290515', '1000', '11', '01', '대기', '1', '0'), ('P3K016', '01', '20290515', '1100', '11', '01', '대기', '1', '0'), ('P3K017', '01', '20290515', '1200', '11', '01', '취소', '1', '1'), " &
+             "('P3K018', '01', '20290515', '0900', '11', '01', '입원함', '1', '0')")
+        Dim host As ComPublicStart.MainForm = Nothing
+        Dim l = PatientList("20290515", host, chart:="P3K011")
+        Assert.Equal("완료(분리-1,퇴원-2)", TabText(l, 2))
+        Assert.Equal("입원대기(2)", TabText(l, 9))
+        SelectTab(l, 9)
+        Assert.Equal("P3K015,P3K016", ListCharts(l))
+        SelectTab(l, 2)
+        Assert.Equal("P3K012,P3K013,P3K014", String.Join(",", ListCharts(l).Split(","c).Where(Function(c) c.StartsWith("P3K01")).OrderBy(Function(c) c)))
+    End Sub
 
     <Fact>
     Public Sub PatientList_WaitingTab_ShowsTheDaysRegistrations_CountingWaitingAndOnHold()
