@@ -71,6 +71,7 @@ Namespace FarPoint.Win.Spread
                 Return _active
             End Get
             Set(value As Integer)
+                value = ShownSheet(value)
                 If value = _active Then Return
                 Dim e As New ActiveSheetChangingEventArgs(value, _active)
                 RaiseEvent ActiveSheetChanging(Me, e)
@@ -91,6 +92,13 @@ Namespace FarPoint.Win.Spread
                 If i >= 0 Then ActiveSheetIndex = i
             End Set
         End Property
+
+        ''' <summary>A hidden sheet is not shown: the first visible sheet after it (else before it) is shown in its place.</summary>
+        Private Function ShownSheet(i As Integer) As Integer
+            If i < 0 OrElse i >= Sheets.Count OrElse Sheets(i).Visible Then Return i
+            Dim v = Enumerable.Range(i, Sheets.Count - i).Concat(Enumerable.Range(0, i)).Where(Function(k) Sheets(k).Visible)
+            Return If(v.Any(), v.First(), i)
+        End Function
 
         Public Function GetRootWorkbook() As SpreadView
             Return New SpreadView(Me)
@@ -361,6 +369,7 @@ Namespace FarPoint.Win.Spread
         ' ---- model to view
         Friend Sub SheetsChanged()
             If _active >= Sheets.Count Then _active = Math.Max(0, Sheets.Count - 1)
+            If ShownSheet(_active) <> _active Then ActiveSheetIndex = _active
             RequestSync()
         End Sub
 
@@ -403,7 +412,7 @@ Namespace FarPoint.Win.Spread
                     Return
                 End If
                 Dim nc = s.ColumnCount
-                Dim kinds = Enumerable.Range(0, nc).Select(Function(c) KindOf(If(s.Columns(c).CellType, s.DefaultStyle.CellType))).ToArray()
+                Dim kinds = Enumerable.Range(0, nc).Select(Function(c) KindOf(If(If(s.Columns(c).CellType, NamedStyles(If(s.Columns(c).StyleName, ""))?.CellType), s.DefaultStyle.CellType))).ToArray()
                 If Not kinds.SequenceEqual(_kinds) Then
                     _grid.RowCount = 0
                     _grid.Columns.Clear()
@@ -623,16 +632,47 @@ Namespace FarPoint.Win.Spread
                 e.Handled = True
             ElseIf e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso e.RowIndex < s.RowCount Then
                 Dim b = s.Data.GetData(e.RowIndex, e.ColumnIndex, False)?.Border
-                If b Is Nothing Then Return
-                e.Paint(e.ClipBounds, DataGridViewPaintParts.All)
-                b.Paint(e.Graphics, e.CellBounds)
+                ' Mono's grid draws no text in a row lower than a line and its margins (9 pt text in a 16 px row): drawn here.
+                Dim f = If(e.CellStyle.Font, Font), own = e.CellBounds.Height < f.Height + 5 AndAlso TypeOf e.FormattedValue Is String
+                If b Is Nothing AndAlso Not own Then Return
+                e.Paint(e.ClipBounds, If(own, DataGridViewPaintParts.All And Not DataGridViewPaintParts.ContentForeground, DataGridViewPaintParts.All))
+                Dim al = e.CellStyle.Alignment.ToString()
+                If own Then TextRenderer.DrawText(e.Graphics, CStr(e.FormattedValue), f, e.CellBounds,
+                                                  If((e.State And DataGridViewElementStates.Selected) <> 0, e.CellStyle.SelectionForeColor, e.CellStyle.ForeColor),
+                                                  If(al.EndsWith("Center"), TextFormatFlags.HorizontalCenter, If(al.EndsWith("Right"), TextFormatFlags.Right, TextFormatFlags.Left)) Or
+                                                  TextFormatFlags.VerticalCenter Or TextFormatFlags.SingleLine Or TextFormatFlags.EndEllipsis)
+                b?.Paint(e.Graphics, e.CellBounds)
                 e.Handled = True
             End If
         End Sub
 
         Private Sub Grid_CellBeginEdit(sender As Object, e As DataGridViewCellCancelEventArgs)
             If Not CanEdit(e.RowIndex, e.ColumnIndex) Then e.Cancel = True : Return
+            ' A cell type with an editor of its own (an InputMan combo) is edited on that, shown over the cell on its click.
+            If OwnEditor(e.RowIndex, e.ColumnIndex) IsNot Nothing Then e.Cancel = True : Return
             RaiseEvent EditModeOn(Me, EventArgs.Empty)
+        End Sub
+
+        Private Function OwnEditor(r As Integer, c As Integer) As ComboBox
+            Return TryCast(ActiveSheet?.Data.CellTypeAt(r, c)?.CreateEditingControl(), ComboBox)
+        End Function
+
+        ''' <summary>Drops the cell type's own combo over the cell: the item chosen is the cell's value, and its editor is the one ComboSelChange and ComboCloseUp hand on.</summary>
+        Private Sub ShowOwnEditor(r As Integer, c As Integer)
+            Dim cb = OwnEditor(r, c), s = ActiveSheet
+            If cb Is Nothing Then Return
+            Dim ct = s.Data.CellTypeAt(r, c)
+            cb.Bounds = _grid.GetCellDisplayRectangle(c, r, False)
+            cb.Text = s.Data.TextAt(r, c)
+            AddHandler cb.SelectionChangeCommitted, Sub() RaiseEvent ComboSelChange(Me, New EditorNotifyEventArgs(View, cb, r, c))
+            AddHandler cb.DropDownClosed, Sub()
+                                              s.Data.SetValue(r, c, ct.ParseText(cb.Text))
+                                              RaiseEvent ComboCloseUp(Me, New EditorNotifyEventArgs(View, cb, r, c))
+                                          End Sub
+            AddHandler cb.Leave, Sub() BeginInvoke(Sub() cb.Dispose())
+            _grid.Controls.Add(cb)
+            cb.Focus()
+            cb.DroppedDown = True
         End Sub
 
         Private Sub Grid_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs)
@@ -642,6 +682,7 @@ Namespace FarPoint.Win.Spread
 
         Private Sub Grid_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs)
             UnhookEditor()
+            If e.Control Is Nothing Then Return
             _editor = e.Control
             AddHandler _editor.TextChanged, AddressOf Editor_TextChanged
             Dim cb = TryCast(_editor, ComboBox)
@@ -692,6 +733,8 @@ Namespace FarPoint.Win.Spread
 
         Private Sub Grid_CellContentClick(sender As Object, e As DataGridViewCellEventArgs)
             If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
+            ' A check box clicked is set at once (Mono's grid tells of no dirty cell for it), as the spread's own is.
+            If TypeOf _grid.CurrentCell Is DataGridViewCheckBoxCell AndAlso _grid.IsCurrentCellInEditMode Then _grid.CommitEdit(DataGridViewDataErrorContexts.Commit)
             If KindAt(e.RowIndex, e.ColumnIndex) = CellEditKind.Button AndAlso ActiveSheet IsNot Nothing AndAlso
                Not (ActiveSheet.Protect AndAlso ActiveSheet.Data.LockedAt(e.RowIndex, e.ColumnIndex)) Then
                 RaiseEvent ButtonClicked(Me, New EditorNotifyEventArgs(View, _grid, e.RowIndex, e.ColumnIndex))
@@ -706,13 +749,17 @@ Namespace FarPoint.Win.Spread
 
         Private Sub Grid_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs)
             RaiseEvent CellClick(Me, ClickArgs(e))
+            If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso e.Button = MouseButtons.Left AndAlso CanEdit(e.RowIndex, e.ColumnIndex) Then ShowOwnEditor(e.RowIndex, e.ColumnIndex)
         End Sub
 
-        ''' <summary>Mono's grid raises no CellMouseClick on a row header (the .NET one does): there it is raised here.</summary>
+        ''' <summary>Mono's grid raises no CellMouseClick on a row or column header (the .NET one does): there it is raised here.</summary>
         Private Sub Grid_MouseClick(sender As Object, e As MouseEventArgs)
             Dim hit = _grid.HitTest(e.X, e.Y)
-            If hit.Type = DataGridViewHitTestType.RowHeader AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then
+            If Type.GetType("Mono.Runtime") Is Nothing Then Return
+            If hit.Type = DataGridViewHitTestType.RowHeader Then
                 RaiseEvent CellClick(Me, New CellClickEventArgs(View, hit.RowIndex, 0, e.X, e.Y, e.Button, False, True))
+            ElseIf hit.Type = DataGridViewHitTestType.ColumnHeader Then
+                RaiseEvent CellClick(Me, New CellClickEventArgs(View, 0, hit.ColumnIndex, e.X, e.Y, e.Button, True, False))
             End If
         End Sub
 
