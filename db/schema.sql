@@ -221,6 +221,19 @@ CREATE TABLE IF NOT EXISTS medindate (mid_saup VARCHAR(4), mid_weibgu VARCHAR(1)
 ALTER TABLE medindate ADD COLUMN IF NOT EXISTS mid_sungtoyeo VARCHAR(1) DEFAULT '', ADD COLUMN IF NOT EXISTS mid_chongto INT DEFAULT 0, ADD COLUMN IF NOT EXISTS mid_eymd VARCHAR(8) DEFAULT '',
   ADD COLUMN IF NOT EXISTS mid_etc1 VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS mid_etc2 VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS mid_etc3 VARCHAR(20) DEFAULT '';
 
+-- typed order codes, bundles and repeats: the patient's own drug mark (ys_jobang '지참'), and what a repeat reads of a
+-- code: the child dose table (ys_minwg... ys_etc22), the support room (ys_etc6) and the multiple flag (jk_multiple)
+ALTER TABLE ys ADD COLUMN IF NOT EXISTS ys_jobang VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS ys_minwg DOUBLE DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS ys_maxwg DOUBLE DEFAULT 0, ADD COLUMN IF NOT EXISTS ys_addwg DOUBLE DEFAULT 0, ADD COLUMN IF NOT EXISTS ys_minilto DOUBLE DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS ys_addilto DOUBLE DEFAULT 0, ADD COLUMN IF NOT EXISTS ys_etc22 VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS ys_etc6 VARCHAR(20) DEFAULT '';
+ALTER TABLE jk ADD COLUMN IF NOT EXISTS jk_multiple VARCHAR(20) DEFAULT '';
+-- a bundle's note lines (mcc, hmcc for 한방: cc_gubun the item set A/B/C) and its items' test kind and content (mce_etc2, mce_etc3)
+CREATE TABLE IF NOT EXISTS mcc (cc_mccode VARCHAR(20));
+ALTER TABLE mcc ADD COLUMN IF NOT EXISTS cc_gubun VARCHAR(1) DEFAULT '', ADD COLUMN IF NOT EXISTS cc_myung VARCHAR(200) DEFAULT '', ADD COLUMN IF NOT EXISTS cc_dup INT DEFAULT 0;
+CREATE TABLE IF NOT EXISTS hmcc LIKE mcc;
+CREATE TABLE IF NOT EXISTS mce (mce_code VARCHAR(20));
+ALTER TABLE mce ADD COLUMN IF NOT EXISTS mce_etc2 VARCHAR(200) DEFAULT '', ADD COLUMN IF NOT EXISTS mce_etc3 VARCHAR(200) DEFAULT '';
+
 -- P2 diagnoses and claim notes ---------------------------------------------------------------------------------
 -- claim-statement notes (jc + yyyyMM in the site database, made from jc)
 CREATE TABLE IF NOT EXISTS jc (jc_saup VARCHAR(4));

@@ -22,6 +22,11 @@ Partial Public Class MainForm
         Text = $"ComPublic - {JR.Chart} {JR.Suname} {JR.Ymd} 진료비 {total:#,##0}"
     End Sub
 
+    ''' <summary>The host's save button, which the order sheet presses when "." is entered as a code: saves the visit's orders.</summary>
+    Public Sub saveClicked()
+        frmPrescription.JrSave(Nothing, Nothing, Nothing, JR, JS, JR.Ymd, JR.Jinchal, "")
+    End Sub
+
     Public Function OpenP1(name As String) As Form
         Dim saup = If(JR.Saup, "01")
         Select Case name

@@ -147,10 +147,10 @@ Partial Public Class frmPrescriptions
             End If
         End If
 
-        '줄 자리: -1은 마지막 줄 다음, 정해진 줄은 다시읽기(reRead)가 아니면 비워서 끼워 넣는다.
+        '줄 자리: -1은 마지막 줄 다음, 정해진 줄은 다시읽기(reRead)나 그 코드를 입력한 줄이 아니면 비워서 끼워 넣는다.
         If dto.row < 0 Then
             dto.row = sv.GetLastNonEmptyRow(NonEmptyItemFlag.Data) + 1
-        ElseIf Not dto.reRead AndAlso Not dto.mcYes Then
+        ElseIf Not dto.reRead AndAlso Not dto.mcYes AndAlso UCase(Trim(sv.Cells(dto.row, sv.Columns("코드").Index).Value & "")) <> ysCode Then
             InsertCheck(dto.row)
         End If
         If dto.row >= sv.RowCount Then sv.RowCount = dto.row + 100

@@ -184,6 +184,7 @@ Public Module modDataSeek
                                   Hanbang As Boolean, Optional dateText As String = "") As Double
         db = SaupDb(db, jr.Saup)
         Dim d = OrderValues("jy", jr, jy, userId, dateText)
+        d("jy_milto") = jy.mIlto : d("jy_mcauto") = jy.mcAuto
         d("jy_dc") = "0"
         d("jy_insign") = EMRSignAuto
         If newAuto > 0 Then d("jy_auto") = newAuto
@@ -200,6 +201,7 @@ Public Module modDataSeek
         db = SaupDb(db, jr.Saup)
         Dim d = OrderValues("jy", jr, jy, user.ID, "")
         d.Remove("jy_indate")
+        d("jy_milto") = jy.mIlto : d("jy_mcauto") = jy.mcAuto
         d("jy_update") = Format(Now, "yyyyMMddHHmmss")
         d("jy_upsign") = EMRSignAuto
         UpdateRow(db, table, d, "jy_auto", jy.Auto)

@@ -799,8 +799,10 @@ Namespace FarPoint.Win.Spread
 
         Friend Function RaiseDialogKey(keyData As Keys) As Boolean
             Dim e As New DialogKeyEventArgs(keyData)
+            Dim s = ActiveSheet, row = s?.ActiveRowIndex, col = s?.ActiveColumnIndex
             RaiseEvent DialogKey(Me, e)
-            Return e.Handled
+            ' A handler that set the active cell itself has placed the cursor: the key's own move is not made after it.
+            Return e.Handled OrElse (s IsNot Nothing AndAlso ActiveSheet Is s AndAlso (s.ActiveRowIndex <> row OrElse s.ActiveColumnIndex <> col))
         End Function
 
         ''' <summary>The inner grid: a DataGridView in virtual mode wired to the spread.</summary>

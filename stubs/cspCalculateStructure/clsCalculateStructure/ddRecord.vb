@@ -10,7 +10,7 @@ Namespace cspCalculateStructure
                 Chart = t("chart") : Chamgo = t("chamgo") : Etc3 = t("etc3") : Haesu = t("haesu") : Ilto = t("ilto") : Chongto = t("chongto")
                 Etc2 = t("etc2") : Yongbup = t("yongbup") : Basis = t("basis") : Chim = t("chim") : Hyul1 = t("hyul1") : Hyul2 = t("hyul2")
                 Hyul3 = t("hyul3") : Seq = t("seq") : Chojae = t("chojae") : Etc4 = t("etc4") : junyongMyung = t("junyongmyung") : seCode = t("secode")
-                Etc1 = t("etc1") : Etc5 = t("etc5") : hCode = t("hcode") : mCode = t("mcode")
+                Etc1 = t("etc1") : Etc5 = t("etc5") : hCode = t("hcode") : mCode = t("mcode") : mcSeq = CInt(Val(t("mcseq")))
             End Sub
             Public Ymd As String
             Public Code As String
