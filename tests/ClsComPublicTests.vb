@@ -15,7 +15,7 @@ Public Class ClsComPublicTests
     End Function
 
     ''' <summary>Runs act on the first shown form of type T once it opens (inside a modal dialog's own loop).</summary>
-    Private Shared Sub WhenOpen(Of T As Form)(act As Action(Of T))
+    Friend Shared Sub WhenOpen(Of T As Form)(act As Action(Of T))
         Dim tm As New Timer With {.Interval = 100}
         AddHandler tm.Tick, Sub()
                                 Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)

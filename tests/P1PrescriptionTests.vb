@@ -10,7 +10,7 @@ Public Class P1PrescriptionTests
     End Sub
 
     ''' <summary>A visit of the day (outpatient, type 01) and the fee codes T1A (drug: 1 x 3, TID) and T1B.</summary>
-    Private Shared Function Open(chart As String, ymd As String) As ComPublicStart.MainForm
+    Friend Shared Function Open(chart As String, ymd As String) As ComPublicStart.MainForm
         Dim m = Left(ymd, 6)
         Dim month = $"CREATE TABLE IF NOT EXISTS jr{m} LIKE jr; CREATE TABLE IF NOT EXISTS jy{m} LIKE jy; CREATE TABLE IF NOT EXISTS ji{m} LIKE ji;" &
                     $"CREATE TABLE IF NOT EXISTS sy{m} LIKE sy; CREATE TABLE IF NOT EXISTS ch{m} LIKE ch; CREATE TABLE IF NOT EXISTS jc{m} LIKE jc;"
@@ -28,11 +28,11 @@ Public Class P1PrescriptionTests
         Return host
     End Function
 
-    Private Shared Function Sheet(host As ComPublicStart.MainForm) As FarPoint.Win.Spread.SheetView
+    Friend Shared Function Sheet(host As ComPublicStart.MainForm) As FarPoint.Win.Spread.SheetView
         Return CType(host.frmPrescription, ComPublic.frmPrescriptions).PrescriptionSpread.Sheets("진료내역")
     End Function
 
-    Private Shared Function Cell(host As ComPublicStart.MainForm, row As Integer, col As String) As String
+    Friend Shared Function Cell(host As ComPublicStart.MainForm, row As Integer, col As String) As String
         Dim sv = Sheet(host)
         Return Trim(sv.Cells(row, sv.Columns(col).Index).Value & "")
     End Function
@@ -50,7 +50,7 @@ Public Class P1PrescriptionTests
     End Sub
 
     ''' <summary>Picks codes through the host and saves the visit as the host's save button does.</summary>
-    Private Shared Function Saved(host As ComPublicStart.MainForm, ParamArray codes As String()) As Boolean
+    Friend Shared Function Saved(host As ComPublicStart.MainForm, ParamArray codes As String()) As Boolean
         For Each c In codes
             host.YakCodeString = c : host.Read_YakCode()
         Next
@@ -58,7 +58,7 @@ Public Class P1PrescriptionTests
         Return p.JrSave(Nothing, Nothing, Nothing, host.JR, host.JS, host.JR.Ymd, host.JR.Jinchal, "")
     End Function
 
-    Private Shared Function Rows(sql As String) As String
+    Friend Shared Function Rows(sql As String) As String
         Db.Connect()
         Dim t = My_SELECT(DbConnection, sql, WSREC.JinryoDir & "01")
         Return String.Join("|", t.Rows.Cast(Of DataRow).Select(Function(r) String.Join(",", r.ItemArray.Select(Function(v) Trim(v & "")))))
@@ -72,7 +72,7 @@ Public Class P1PrescriptionTests
     End Sub
 
     ''' <summary>A fresh screen for the same chart and day, opened as the host does (reads the saved lines).</summary>
-    Private Shared Function Reopen(chart As String, ymd As String) As ComPublicStart.MainForm
+    Friend Shared Function Reopen(chart As String, ymd As String) As ComPublicStart.MainForm
         Dim host As New ComPublicStart.MainForm
         host.LoadPatient("p1", chart, ymd)
         host.OpenP1("frmPrescriptions")

@@ -46,7 +46,7 @@ INSERT INTO {site}.jr202612 (jr_saup, jr_weibgu, jr_chart, jr_yuhyung, jr_jincha
     End Function
 
     ''' <summary>Answers the dialogs that the save path asks (agree, yes, ok) while the action runs.</summary>
-    Private Shared Sub Answering(action As Action)
+    Friend Shared Sub Answering(action As Action)
         Dim t As New Windows.Forms.Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                For Each d In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()

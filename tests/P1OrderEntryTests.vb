@@ -1,0 +1,158 @@
+Imports System.Reflection
+Imports Xunit
+Imports cspModCommon
+Imports FarPoint.Win.Spread
+Imports P1 = ComPublic.Tests.P1PrescriptionTests
+
+''' <summary>The order sheet as the doctor works it: a right click on a line's usage, a repeat code or a bundle code typed
+''' and entered (the sheet's own key and click handlers, as the grid raises them), the host's save and a reopening.</summary>
+Public Class P1OrderEntryTests
+    Private Shared Function Screen(host As ComPublicStart.MainForm) As ComPublic.frmPrescriptions
+        Return CType(host.frmPrescription, ComPublic.frmPrescriptions)
+    End Function
+
+    Private Shared Sub Raise(host As ComPublicStart.MainForm, handler As String, e As Object)
+        GetType(ComPublic.frmPrescriptions).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Screen(host), {Screen(host).PrescriptionSpread, e})
+    End Sub
+
+    ''' <summary>Enter in the sheet's active cell, after typing text there when given.</summary>
+    Private Shared Sub Enter(host As ComPublicStart.MainForm, Optional text As String = Nothing)
+        Dim sv = P1.Sheet(host)
+        If text IsNot Nothing Then sv.Cells(sv.ActiveRowIndex, sv.ActiveColumnIndex).Value = text
+        Raise(host, "sprCb_DialogKey", New DialogKeyEventArgs(Keys.Return))
+    End Sub
+
+    ''' <summary>Types a code in the code cell of the row and enters it.</summary>
+    Private Shared Sub Code(host As ComPublicStart.MainForm, row As Integer, text As String)
+        Dim sv = P1.Sheet(host)
+        sv.SetActiveCell(row, sv.Columns("코드").Index)
+        Enter(host, text)
+    End Sub
+
+    Private Shared Function Find(Of T As Control)(f As Control, name As String) As T
+        Return CType(f.Controls.Find(name, True)(0), T)
+    End Function
+
+    Private Shared Sub RightClick(host As ComPublicStart.MainForm, row As Integer, col As String)
+        Raise(host, "sprCb_CellClick", New CellClickEventArgs(Nothing, row, P1.Sheet(host).Columns(col).Index, 0, 0, MouseButtons.Right, False, False))
+    End Sub
+
+    ''' <summary>The usage codes of the group external-use patient's oral drug (br 12 + code) that the usage dialog lists.</summary>
+    Private Shared Sub Usages()
+        Exec("DELETE FROM br WHERE br_code LIKE '12%'; INSERT INTO br (br_code, br_myung, br_toyak) VALUES ('1201', '1일 1회 바름', '1'), ('1202', '1일 2회 바름', '11')")
+    End Sub
+
+    ''' <summary>A line of T1A (group 02: the usage dialog) whose usage cell is right-clicked; dialog acts on the dialog.</summary>
+    Private Shared Function UsageClicked(chart As String, dialog As Action(Of ComPublic.frmYongbupChamgo)) As ComPublicStart.MainForm
+        Usages()
+        Dim host = P1.Open(chart, "20261207")
+        host.YakCodeString = "T1A" : host.Read_YakCode()
+        ClsComPublicTests.WhenOpen(dialog)
+        RightClick(host, 0, "용법")
+        Return host
+    End Function
+
+    <Fact>
+    Public Sub Usage_ChosenInTheDialogFromTheUsageCell_IsSavedAndShownOnReopening()
+        Dim host = UsageClicked("P1O001", Sub(d)
+                                                Dim usage = Find(Of ComboBox)(d, "cmbYongbup")
+                                                usage.SelectedIndex = usage.FindString("02 |")
+                                                Find(Of Control)(d, "txtChamgo").Text = "취침전"
+                                                Find(Of Button)(d, "btnOK").PerformClick()
+                                            End Sub)
+        Assert.Equal({"02", "-취침전"}, {P1.Cell(host, 0, "용법"), P1.Cell(host, 0, "참고사항")})
+        host.saveClicked()
+        Dim again = P1.Reopen("P1O001", "20261207")
+        Assert.Equal({"T1A", "02", "-취침전"}, {P1.Cell(again, 0, "코드"), P1.Cell(again, 0, "용법"), P1.Cell(again, 0, "참고사항")})
+    End Sub
+
+    <Fact>
+    Public Sub Usage_DialogClosedWithoutChoosing_LeavesTheLineAsItWas()
+        Dim host = UsageClicked("P1O002", Sub(d) d.Close())
+        Assert.Equal({"TID", ""}, {P1.Cell(host, 0, "용법"), P1.Cell(host, 0, "참고사항")})
+    End Sub
+
+    <Fact>
+    Public Sub Usage_ARateBeforeTheNote_OpensInItsOwnBox()
+        Usages()
+        Dim cc = "", note = ""
+        ClsComPublicTests.WhenOpen(Of ComPublic.frmYongbupChamgo)(Sub(d)
+                                                                       cc = Find(Of Control)(d, "txtCc").Text : note = Find(Of Control)(d, "txtChamgo").Text
+                                                                       d.Close()
+                                                                   End Sub)
+        Assert.Null(New ComPublic.clsComPublic().YongbupLoad("T1A", "시험정", "", 1, "", "60cc/hr-slow", "02", "01", "", ""))
+        Assert.Equal({"60", "slow"}, {cc, note})
+    End Sub
+
+    <Fact>
+    Public Sub Repeat_AllOfTheLastVisit_EntersItsLines_AndTheyAreSaved()
+        Dim first = P1.Open("P1O003", "20261208")
+        Assert.True(P1.Saved(first, "T1A", "T1B"))
+        Dim host = P1.Open("P1O003", "20261209")
+        Code(host, 0, "*6")
+        Assert.Equal("전체 반복", P1.Cell(host, 0, "명칭"))
+        Enter(host)
+        Assert.Equal({"T1A", "T1B", ""}, {P1.Cell(host, 0, "코드"), P1.Cell(host, 1, "코드"), P1.Cell(host, 2, "코드")})
+        host.saveClicked()
+        Assert.Equal("T1A,TID|T1B,", P1.Rows("SELECT jy_yscode, jy_yongbup FROM jy202612 WHERE jy_chart = 'P1O003' AND jy_ymd = '20261209' ORDER BY jy_dup"))
+    End Sub
+
+    <Fact>
+    Public Sub Repeat_WithoutAnEarlierVisit_DropsTheRepeatLine()
+        Dim host = P1.Open("P1O004", "20261209")
+        Code(host, 0, "*6")
+        P2BatchChamgoTests.Answering(Sub() Enter(host))
+        Assert.Equal({"", ""}, {P1.Cell(host, 0, "코드"), P1.Cell(host, 0, "명칭")})
+    End Sub
+
+    ''' <summary>Bundle P1SET (support group 03, room 01): T1A 2 x 3 for 5 days, T1B and a note line.</summary>
+    Private Shared Sub Bundle(Optional stopped As String = "")
+        Exec($"DELETE FROM mc WHERE mc_code = 'P1SET'; INSERT INTO mc (mc_code, mc_myung, mc_hmcode, mc_jungji) VALUES ('P1SET', '시험세트', '0301', '{stopped}');" &
+             "DELETE FROM kt WHERE kt_code = '1903'; INSERT INTO kt (kt_code, kt_myung, kt_kita) VALUES ('1903', '약제', '01');" &
+             "DELETE FROM mce WHERE mce_code = 'P1SET'; INSERT INTO mce (mce_code, mce_index, mce_dup, mce_yscode, mce_ilto, mce_haesu, mce_chongto, mce_chamgo) VALUES " &
+             "('P1SET', 'A', '1', 'T1A', '2', '3', '5', ''), ('P1SET', 'A', '2', 'T1B', '', '', '', ''), ('P1SET', 'A', '3', '', '', '', '', '물 많이')")
+    End Sub
+
+    <Fact>
+    Public Sub Bundle_CodeEntered_ExpandsIntoItsLines_WhichAreSavedUnderIt()
+        Bundle()
+        Dim host = P1.Open("P1O005", "20261210")
+        Code(host, 0, "P1SET")
+        Assert.Equal({"P1SET", "시험세트", "M"}, {P1.Cell(host, 0, "코드"), P1.Cell(host, 0, "명칭"), P1.Cell(host, 0, "G")})
+        Enter(host) : Enter(host)
+        Assert.Equal({"T1A", "3", "5", "T1B", "", "물 많이"},
+                     {P1.Cell(host, 1, "코드"), P1.Cell(host, 1, "D"), P1.Cell(host, 1, "총"), P1.Cell(host, 2, "코드"), P1.Cell(host, 3, "코드"), P1.Cell(host, 3, "명칭")})
+        host.saveClicked()
+        Assert.Equal("P1SET,M,1|T1A,,1|T1B,,1", P1.Rows("SELECT jy_yscode, jy_gu, jy_mcauto FROM jy202612 WHERE jy_chart = 'P1O005' ORDER BY jy_dup"))
+    End Sub
+
+    <Fact>
+    Public Sub Bundle_RepeatedFromTheLastVisit_KeepsItsLinesUnderIt()
+        Bundle()
+        Dim first = P1.Open("P1O006", "20261210")
+        Code(first, 0, "P1SET") : Enter(first) : Enter(first)
+        first.saveClicked()
+        Dim host = P1.Open("P1O006", "20261211")
+        Code(host, 0, "*6") : Enter(host)
+        host.saveClicked()
+        Assert.Equal("P1SET,1,1|T1A,2,1|T1B,3,1", P1.Rows("SELECT jy_yscode, jy_milto, jy_mcauto FROM jy202612 WHERE jy_chart = 'P1O006' AND jy_ymd = '20261211' ORDER BY jy_dup"))
+    End Sub
+
+    <Fact>
+    Public Sub Bundle_Stopped_IsNotTakenAsABundle()
+        Bundle("20261201")
+        Dim host = P1.Open("P1O007", "20261210")
+        P2BatchChamgoTests.Answering(Sub() Code(host, 0, "P1SET"))
+        Assert.NotEqual("M", P1.Cell(host, 0, "G"))
+        Assert.Equal("", P1.Cell(host, 1, "코드"))
+    End Sub
+
+    <Fact>
+    Public Sub Bundle_OfAGroupWithoutItsSupportRoom_EntersNothing()
+        Bundle()
+        Exec("DELETE FROM kt WHERE kt_code = '1903'")
+        Dim host = P1.Open("P1O008", "20261210")
+        P2BatchChamgoTests.Answering(Sub() Code(host, 0, "P1SET"))
+        Assert.NotEqual("M", P1.Cell(host, 0, "G"))
+    End Sub
+End Class
