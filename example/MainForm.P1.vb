@@ -31,6 +31,8 @@ Partial Public Class MainForm
         Dim saup = If(JR.Saup, "01")
         Select Case name
             Case "frmPrescriptions"
+                ' A Korean-medicine doctor room (hanbang 1 in the settings, or HANBANG) orders from its own code tables.
+                Hanbang = If(Environment.GetEnvironmentVariable("HANBANG"), If(Configuration.ConfigurationManager.AppSettings("hanbang"), Hanbang))
                 ' The doctor room holds the diagnosis panel above the order sheets and hands it to the prescription screen.
                 Dim sk As New ComPublic.frmSkCodes With {.Public_Main = Me, .DBNAME = WSREC.JinryoDir, .JRTABLE = JRTABLE, .JSTABLE = "js", .Dock = DockStyle.Top, .Height = 220}
                 Dim p As New ComPublic.frmPrescriptions With {.Public_Main = Me, .frmSkCodes = sk}

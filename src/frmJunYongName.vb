@@ -98,8 +98,8 @@ Public Class frmJunYongName
 
         End With
         ' JunyongMyung stays readable by the caller after Dispose. btnCancel clears it first so
-        ' the caller sees "".
-        Me.Dispose()
+        ' the caller sees "". Closed first: a modal form only disposed leaves its owner disabled under Mono.
+        Me.Close() : Me.Dispose()
 
     End Sub
 
@@ -176,7 +176,7 @@ Public Class frmJunYongName
     End Function
 
     Private Sub btnExit_Click(sender As Object, e As EventArgs) Handles btnExit.Click
-        Me.Dispose()
+        Me.Close() : Me.Dispose()
     End Sub
 
     Private Sub sprList_KeyDown(sender As Object, e As KeyEventArgs) Handles sprList.KeyDown
@@ -319,7 +319,7 @@ Public Class frmJunYongName
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
         JunyongMyung = ""
-        Me.Dispose()
+        Me.Close() : Me.Dispose()
     End Sub
 
     Private Sub sprList_ButtonClicked(sender As Object, e As FarPoint.Win.Spread.EditorNotifyEventArgs) Handles sprList.ButtonClicked

@@ -185,6 +185,7 @@ Public Module modDataSeek
         db = SaupDb(db, jr.Saup)
         Dim d = OrderValues("jy", jr, jy, userId, dateText)
         d("jy_milto") = jy.mIlto : d("jy_mcauto") = jy.mcAuto
+        If Hanbang Then d("jy_etc23") = jy.JunyongMyung
         d("jy_dc") = "0"
         d("jy_insign") = EMRSignAuto
         If newAuto > 0 Then d("jy_auto") = newAuto
@@ -202,6 +203,7 @@ Public Module modDataSeek
         Dim d = OrderValues("jy", jr, jy, user.ID, "")
         d.Remove("jy_indate")
         d("jy_milto") = jy.mIlto : d("jy_mcauto") = jy.mcAuto
+        If Hanbang Then d("jy_etc23") = jy.JunyongMyung
         d("jy_update") = Format(Now, "yyyyMMddHHmmss")
         d("jy_upsign") = EMRSignAuto
         UpdateRow(db, table, d, "jy_auto", jy.Auto)

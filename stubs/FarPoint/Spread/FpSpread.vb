@@ -801,6 +801,11 @@ Namespace FarPoint.Win.Spread
             Dim e As New DialogKeyEventArgs(keyData)
             Dim s = ActiveSheet, row = s?.ActiveRowIndex, col = s?.ActiveColumnIndex
             RaiseEvent DialogKey(Me, e)
+            ' Where no one takes DialogKey, Enter typed into a cell ends the edit and comes to KeyDown.
+            If DialogKeyEvent Is Nothing AndAlso (keyData And Keys.KeyCode) = Keys.Enter AndAlso _grid.IsCurrentCellInEditMode Then
+                _grid.EndEdit()
+                OnKeyDown(New KeyEventArgs(keyData))
+            End If
             ' A handler that set the active cell itself has placed the cursor: the key's own move is not made after it.
             Return e.Handled OrElse (s IsNot Nothing AndAlso ActiveSheet Is s AndAlso (s.ActiveRowIndex <> row OrElse s.ActiveColumnIndex <> col))
         End Function
