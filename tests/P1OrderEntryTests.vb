@@ -155,4 +155,65 @@ Public Class P1OrderEntryTests
         P2BatchChamgoTests.Answering(Sub() Code(host, 0, "P1SET"))
         Assert.NotEqual("M", P1.Cell(host, 0, "G"))
     End Sub
+
+    ''' <summary>A Korean-medicine doctor room's visit with a line of pharmacopuncture for multiple minor injuries (04 52),
+    ''' whose substitute names come from the presets (baselist 약침술).</summary>
+    Private Shared Function Pharmacopuncture(chart As String) As ComPublicStart.MainForm
+        P1.Open(chart, "20261212")
+        Exec("DELETE FROM hys WHERE ys_code = 'P1YAK'; DELETE FROM hjk WHERE jk_code = 'P1YAK';" &
+             "INSERT INTO hys (ys_code, ys_hcode, ys_mcode, ys_hmcode, ys_ilto, ys_haesu) VALUES ('P1YAK', '04', '52', '0452', '1', '1');" &
+             "INSERT INTO hjk (jk_code, jk_ymd, jk_kormyung, jk_bodanga, jk_ycode) VALUES ('P1YAK', '20200101', '약침술', 5000, 'Y1YAK');" &
+             "DELETE FROM baselist WHERE bl_gubun = '약침술'; INSERT INTO baselist (bl_gubun, bl_code, bl_myung) VALUES ('약침술', '1', '12345678/중성어혈/요추부/2cc')")
+        Dim host = P1.Reopen(chart, "20261212", "1")
+        host.YakCodeString = "P1YAK" : host.Read_YakCode()
+        P1.Sheet(host).SetActiveCell(0, 0)
+        Return host
+    End Function
+
+    Private Shared Sub Run(o As Object, handler As String, ParamArray args As Object())
+        o.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(o, args)
+    End Sub
+
+    ''' <summary>The line's menu item 준용명칭등록, with the dialog handled by dialog.</summary>
+    Private Shared Sub SubstituteNames(host As ComPublicStart.MainForm, dialog As Action(Of ComPublic.frmJunYongName))
+        ClsComPublicTests.WhenOpen(dialog)
+        Run(Screen(host), "처방준용명칭등록_Click", Nothing, EventArgs.Empty)
+    End Sub
+
+    <Fact>
+    Public Sub SubstituteName_TakenFromAPreset_IsSavedWithTheLineAndShownOnReopening()
+        Dim host = Pharmacopuncture("P1O009")
+        SubstituteNames(host, Sub(d)
+                                  Run(d, "sprJY_CellDoubleClick", Nothing, New CellClickEventArgs(Nothing, 0, 0, 0, 0, MouseButtons.Left, False, False))
+                                  Run(d, "btnReg_Click", Nothing, EventArgs.Empty)
+                              End Sub)
+        Assert.Equal("12345678/중성어혈/요추부/2cc", P1.Cell(host, 0, "준용명칭"))
+        host.saveClicked()
+        Assert.Equal("P1YAK,12345678/중성어혈/요추부/2cc", P1.Rows("SELECT jy_yscode, jy_etc23 FROM jy202612 WHERE jy_chart = 'P1O009'"))
+        Assert.Equal("12345678/중성어혈/요추부/2cc", P1.Cell(P1.Reopen("P1O009", "20261212", "1"), 0, "준용명칭"))
+    End Sub
+
+    <Fact>
+    Public Sub SubstituteName_Cancelled_ClearsTheLinesName()
+        Dim host = Pharmacopuncture("P1O010")
+        P1.Sheet(host).Cells(0, P1.Sheet(host).Columns("준용명칭").Index).Value = "/a/b/c"
+        Dim shown = ""
+        SubstituteNames(host, Sub(d)
+                                  shown = CStr(Find(Of FpSpread)(d, "sprList").Sheets(0).Cells(0, 1).Value)
+                                  Run(d, "btnCancel_Click", Nothing, EventArgs.Empty)
+                              End Sub)
+        Assert.Equal("a", shown)
+        Assert.Equal("", P1.Cell(host, 0, "준용명칭"))
+    End Sub
+
+    <Fact>
+    Public Sub SubstituteName_SavedAgainAsAPreset_IsRefused()
+        Dim host = Pharmacopuncture("P1O011")
+        SubstituteNames(host, Sub(d)
+                                  Run(d, "sprJY_CellDoubleClick", Nothing, New CellClickEventArgs(Nothing, 0, 0, 0, 0, MouseButtons.Left, False, False))
+                                  P2BatchChamgoTests.Answering(Sub() Run(d, "sprList_ButtonClicked", Nothing, New EditorNotifyEventArgs(Nothing, Nothing, 0, 4)))
+                                  Run(d, "btnExit_Click", Nothing, EventArgs.Empty)
+                              End Sub)
+        Assert.Equal(1, CInt(My_SELECT(DbConnection, "SELECT COUNT(*) FROM baselist WHERE bl_gubun = '약침술'", WSREC.DBDir).Rows(0)(0)))
+    End Sub
 End Class

@@ -72,8 +72,8 @@ Public Class P1PrescriptionTests
     End Sub
 
     ''' <summary>A fresh screen for the same chart and day, opened as the host does (reads the saved lines).</summary>
-    Friend Shared Function Reopen(chart As String, ymd As String) As ComPublicStart.MainForm
-        Dim host As New ComPublicStart.MainForm
+    Friend Shared Function Reopen(chart As String, ymd As String, Optional hanbang As String = "0") As ComPublicStart.MainForm
+        Dim host As New ComPublicStart.MainForm With {.Hanbang = hanbang}
         host.LoadPatient("p1", chart, ymd)
         host.OpenP1("frmPrescriptions")
         Return host
