@@ -180,12 +180,16 @@ Public Class P1OrderEntryTests
         Run(Screen(host), "처방준용명칭등록_Click", Nothing, EventArgs.Empty)
     End Sub
 
+    ''' <summary>A double click on the first preset: it fills the first free row of the line's names.</summary>
+    Private Shared Sub TakePreset(d As ComPublic.frmJunYongName)
+        Run(d, "sprJY_CellDoubleClick", Nothing, New CellClickEventArgs(Nothing, 0, 0, 0, 0, MouseButtons.Left, False, False))
+    End Sub
+
     <Fact>
     Public Sub SubstituteName_TakenFromAPreset_IsSavedWithTheLineAndShownOnReopening()
         Dim host = Pharmacopuncture("P1O009")
         SubstituteNames(host, Sub(d)
-                                  Run(d, "sprJY_CellDoubleClick", Nothing, New CellClickEventArgs(Nothing, 0, 0, 0, 0, MouseButtons.Left, False, False))
-                                  Run(d, "btnReg_Click", Nothing, EventArgs.Empty)
+                                  TakePreset(d) : Run(d, "btnReg_Click", Nothing, EventArgs.Empty)
                               End Sub)
         Assert.Equal("12345678/중성어혈/요추부/2cc", P1.Cell(host, 0, "준용명칭"))
         host.saveClicked()
@@ -210,7 +214,7 @@ Public Class P1OrderEntryTests
     Public Sub SubstituteName_SavedAgainAsAPreset_IsRefused()
         Dim host = Pharmacopuncture("P1O011")
         SubstituteNames(host, Sub(d)
-                                  Run(d, "sprJY_CellDoubleClick", Nothing, New CellClickEventArgs(Nothing, 0, 0, 0, 0, MouseButtons.Left, False, False))
+                                  TakePreset(d)
                                   P2BatchChamgoTests.Answering(Sub() Run(d, "sprList_ButtonClicked", Nothing, New EditorNotifyEventArgs(Nothing, Nothing, 0, 4)))
                                   Run(d, "btnExit_Click", Nothing, EventArgs.Empty)
                               End Sub)
