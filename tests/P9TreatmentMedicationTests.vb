@@ -37,8 +37,19 @@ Public Class P9TreatmentMedicationTests
         Assert.Equal("김간호", again.Cells(r2, again.Columns("Nurse1").Index).Value & "")
     End Sub
 
+    <Fact>
+    Public Sub Medication_DeletingTheDaysRecordCancelsItsSlots_AndTheOrderShowsUncheckedAgain()
+        Dim f = Medication("P9T106"), s = Sheet(f)
+        s.Cells(Enumerable.Range(0, s.RowCount).First(Function(r) s.Cells(r, 0).Value & "" = "AMOX"), s.Columns("T1").Index).Value = 1
+        f.mSave(False)
+        P2BatchChamgoTests.Answering(Sub() f.mDelete())
+        Assert.Equal("1", My_SELECT(DbConnection, "SELECT md_dc FROM md WHERE md_chart = 'P9T106'", WSREC.DBDir).Rows(0)(0) & "")
+        Dim again = Sheet(Reopen("P9T106"))
+        Assert.Equal(0, CInt(again.Cells(Enumerable.Range(0, again.RowCount).First(Function(r) again.Cells(r, 0).Value & "" = "AMOX"), again.Columns("T1").Index).Value))
+    End Sub
+
     Private Shared Function Reopen(chart As String) As ComPublic.frmMedication
-        Dim user As New clsVarSetup.userRecord With {.ID = "n1", .Name = "김간호", .aSelect = "1", .aInsert = "1"}
+        Dim user As New clsVarSetup.userRecord With {.ID = "n1", .Name = "김간호", .aSelect = "1", .aInsert = "1", .aDelete = "1"}
         Dim f As New ComPublic.frmMedication
         f.Environment_Setting(False, user, "01", chart, "이환자", "11", "D01", "20261210", "20261201", "301", "")
         f.mSearch()
@@ -109,11 +120,37 @@ Public Class P9TreatmentMedicationTests
     End Sub
 
     <Fact>
+    Public Sub Treatment_PastRecordsShowEveryShiftOfADay_EachWithItsTimeAndNurse()
+        Dim today = Format(Now, "yyyyMMdd")
+        Exec("DELETE FROM ntps WHERE ntps_ntpauto IN (SELECT ntp_auto FROM ntp WHERE ntp_chart = 'P9T104'); DELETE FROM ntp WHERE ntp_chart = 'P9T104';" &
+             "DELETE FROM ntpcode WHERE ntpc_code = 'P9T4'; INSERT INTO ntpcode (ntpc_section, ntpc_sectionname, ntpc_dup, ntpc_code, ntpc_myung, ntpc_count) VALUES ('P9', '드레싱', 1, 'P9T4', '욕창 드레싱', 1)")
+        For Each v In {({"D", "0900", "김간호"}), ({"E", "1830", "박간호"})}
+            Exec($"INSERT INTO ntp (ntp_chart, ntp_ibymd, ntp_ymd, ntp_shift, ntp_nurse) VALUES ('P9T104', '20261201', '{today}', '{v(0)}', '{v(2)}');" &
+                 $"INSERT INTO ntps (ntps_ntpauto, ntps_shift, ntps_code, ntps_dup, ntps_check, ntps_time) VALUES (LAST_INSERT_ID(), '{v(0)}', 'P9T1', 1, '1', '{v(1)}')")
+        Next
+        Dim f = Treatment(Patient("P9T104", today))
+        f.HistoryLoad()
+        Dim h = Sheet(f, 1), sign = h.RowCount - 1
+        Assert.Equal("09:00|김간호|18:30|박간호", $"{h.Cells(2, 3).Value}|{h.Cells(sign, 2).Value}|{h.Cells(2, 5).Value}|{h.Cells(sign, 4).Value}")
+    End Sub
+
+    <Fact>
+    Public Sub HerbalTreatment_TheHistoryTabAddsABlockOfEightColumnsForEachRecordWithEntries()
+        Exec("DELETE FROM ntps WHERE ntps_ntpauto IN (SELECT ntp_auto FROM ntp WHERE ntp_chart = 'P9T105'); DELETE FROM ntp WHERE ntp_chart = 'P9T105';" &
+             "INSERT INTO ntp (ntp_chart, ntp_ymd, ntp_shift) VALUES ('P9T105', '20261209', 'D'); INSERT INTO ntps (ntps_ntpauto, ntps_shift, ntps_code, ntps_check, ntps_time) VALUES (LAST_INSERT_ID(), 'D', 'H1', '1', '0930');" &
+             "INSERT INTO ntp (ntp_chart, ntp_ymd, ntp_shift) VALUES ('P9T105', '20261210', 'D')")
+        Dim f As New ComPublic.frmHTreatment With {.Public_Main = Patient("P9T105", "20261210")}
+        Dim spr = CType(f.Controls.Find("spr_HTreatment", True)(0), FarPoint.Win.Spread.FpSpread)
+        f.mSearch()
+        Assert.Equal(10, spr.Sheets(1).ColumnCount)
+    End Sub
+
+    <Fact>
     Public Sub HerbalMedication_TodaysRecordShowsEachDoseWithItsTimeAndResponsibleNurse()
         Db.Connect()
         Dim today = Format(Now, "yyyyMMdd")
-        Exec($"DELETE FROM hmd WHERE md_chart = 'P9T103'; INSERT INTO hmd (md_saup, md_chart, md_ibymd, md_ymd, md_dup, md_yscode, md_etc1, md_yongbup, md_ilto, md_chk1, md_user1, md_time1, md_chk2, md_user2, md_time2, md_chk3, md_user3, md_time3, md_chk4, md_user4, md_time4, md_chk5, md_user5, md_time5, md_chk6, md_user6, md_time6, md_jyauto) " &
-             $"VALUES ('01', 'P9T103', '20261201', '{today}', 1, 'H001', '보중익기탕', 'TID', 3, '1', '박간호', '0930', '0', '', '', '0', '', '', '0', '', '', '0', '', '', '0', '', '', 0)")
+        Exec($"DELETE FROM hmd WHERE md_chart = 'P9T103'; INSERT INTO hmd (md_saup, md_chart, md_ibymd, md_ymd, md_dup, md_yscode, md_etc1, md_yongbup, md_chamgo, md_ilto, md_chk1, md_user1, md_time1, md_chk2, md_user2, md_time2, md_chk3, md_user3, md_time3, md_chk4, md_user4, md_time4, md_chk5, md_user5, md_time5, md_chk6, md_user6, md_time6, md_jyauto) " &
+             $"VALUES ('01', 'P9T103', '20261201', '{today}', 1, 'H001', '보중익기탕', 'TID', '', 3, '1', '박간호', '0930', '0', '', '', '0', '', '', '0', '', '', '0', '', '', '0', '', '', 0)")
         Dim f As New ComPublic.frmHMedication With {.Public_Main = Patient("P9T103", today)}
         f.Environment_Setting()
         f.mSearch()
@@ -122,6 +159,13 @@ Public Class P9TreatmentMedicationTests
         Assert.True(CBool(s.Cells(0, s.Columns("c1").Index).Value))
         Assert.Equal("박간호|09:30", $"{s.Cells(0, s.Columns("간호사1").Index).Value}|{s.Cells(0, s.Columns("시간1").Index).Value}")
         Assert.False(CBool(s.Cells(0, s.Columns("c2").Index).Value))
+        ' the responsible nurse signs the dose checked now, and the record is updated, not doubled
+        s.Cells(0, s.Columns("c2").Index).Value = True
+        s.Cells(0, s.Columns("시간2").Index).Value = "14:00"
+        f.GetType().GetProperty("com_mNurse", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f).Text = "최간호"
+        P2BatchChamgoTests.Answering(Sub() f.mSave())
+        Dim row = My_SELECT(DbConnection, "SELECT md_chk1, md_chk2, md_user2, md_time2 FROM hmd WHERE md_chart = 'P9T103'", WSREC.DBDir).Rows.Cast(Of DataRow).Single()
+        Assert.Equal("1|1|최간호|1400", $"{row(0)}|{row(1)}|{row(2)}|{row(3)}")
     End Sub
 
 End Class
