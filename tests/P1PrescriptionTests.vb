@@ -28,7 +28,7 @@ Public Class P1PrescriptionTests
         Return host
     End Function
 
-    Private Shared Function Sheet(host As ComPublicStart.MainForm) As FarPoint.Win.Spread.SheetView
+    Friend Shared Function Sheet(host As ComPublicStart.MainForm) As FarPoint.Win.Spread.SheetView
         Return CType(host.frmPrescription, ComPublic.frmPrescriptions).PrescriptionSpread.Sheets("진료내역")
     End Function
 
@@ -72,8 +72,8 @@ Public Class P1PrescriptionTests
     End Sub
 
     ''' <summary>A fresh screen for the same chart and day, opened as the host does (reads the saved lines).</summary>
-    Friend Shared Function Reopen(chart As String, ymd As String) As ComPublicStart.MainForm
-        Dim host As New ComPublicStart.MainForm
+    Friend Shared Function Reopen(chart As String, ymd As String, Optional hanbang As String = "0") As ComPublicStart.MainForm
+        Dim host As New ComPublicStart.MainForm With {.Hanbang = hanbang}
         host.LoadPatient("p1", chart, ymd)
         host.OpenP1("frmPrescriptions")
         Return host
