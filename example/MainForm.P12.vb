@@ -23,11 +23,14 @@ Partial Public Class MainForm
             Case "frmDuplicationChk" : Return New ComPublic.frmDuplicationChk(FirstOrderLine().code)
             Case "frmCuppingCodeSave" : Return New ComPublic.frmCuppingCodeSave
             Case "frmHistorys"
-                ' The history panel beside the prescription: the visits of the chart up to the day.
-                Dim f As New ComPublic.frmHistorys With {.Public_Main = Me}
+                ' The history panel beside the prescription screen (the host's frmPrescription), whose order sheet a
+                ' repeated visit goes to: the visits of the chart up to the day.
+                Dim p = OpenP1("frmPrescriptions")
+                Dim f As New ComPublic.frmHistorys With {.Public_Main = Me, .Dock = DockStyle.Right, .Width = 620}
+                p.Controls.Add(f)
                 f.Environment_Setting()
                 f.mSearch()
-                Return Program.Docked(f)
+                Return p
             Case "frmHsubOrder" : Return Program.Docked(New ComPublic.frmHsubOrder With {.Public_Main = Me})
             Case "DoctorOrderPrint"
                 ' The ward's order sheet of the day for the admitted patient, in the print preview.

@@ -130,7 +130,7 @@ Partial Public Class frmHistorys
     End Sub
 
     Private Sub RePeatPoP(ByVal Repeat As String, ByVal reMyung As String, ByVal ddYmd As String)
-        With CType(Public_Main.frmPrescription.sprCb, FarPoint.Win.Spread.FpSpread)
+        With CType(Public_Main.frmPrescription.PrescriptionSpread, FarPoint.Win.Spread.FpSpread)
             ' Repeating into the PRN sheet is refused. Rows are always written to the "진료내역"
             ' sheet.
             If .ActiveSheet.SheetName = "PRN" Then
