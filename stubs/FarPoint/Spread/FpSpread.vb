@@ -195,8 +195,16 @@ Namespace FarPoint.Win.Spread
             Return GetViewportTopRow(rowViewportIndex)
         End Function
 
+        ''' <summary>The last row that the viewport's height reaches, counted on the sheet's rows (the grid follows the sheet later).</summary>
         Public Function GetViewportBottomRow(rowViewportIndex As Integer) As Integer
-            Return GetViewportTopRow(rowViewportIndex) + Math.Max(0, _grid.DisplayedRowCount(False) - 1)
+            Dim s = ActiveSheet, row = GetViewportTopRow(rowViewportIndex)
+            Dim room = _grid.ClientSize.Height - If(_grid.ColumnHeadersVisible, _grid.ColumnHeadersHeight, 0)
+            While s IsNot Nothing AndAlso row < s.RowCount - 1
+                If s.Rows(row).Visible Then room -= CInt(s.Rows(row).Height)
+                If room <= 0 Then Exit While
+                row += 1
+            End While
+            Return row
         End Function
 
         Public Function GetViewportLeftColumn(columnViewportIndex As Integer) As Integer
@@ -623,9 +631,12 @@ Namespace FarPoint.Win.Spread
                 e.Handled = True
             ElseIf e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso e.RowIndex < s.RowCount Then
                 Dim b = s.Data.GetData(e.RowIndex, e.ColumnIndex, False)?.Border
-                If b Is Nothing Then Return
+                Dim img = TryCast(s.Data.GetValue(e.RowIndex, e.ColumnIndex), Image)
+                If b Is Nothing AndAlso img Is Nothing Then Return
                 e.Paint(e.ClipBounds, DataGridViewPaintParts.All)
-                b.Paint(e.Graphics, e.CellBounds)
+                ' An image value (ImageCellType) is drawn over the cell, stretched to it.
+                If img IsNot Nothing Then e.Graphics.DrawImage(img, Rectangle.Inflate(e.CellBounds, -1, -1))
+                b?.Paint(e.Graphics, e.CellBounds)
                 e.Handled = True
             End If
         End Sub
