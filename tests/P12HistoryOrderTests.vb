@@ -116,4 +116,105 @@ Public Class P12HistoryOrderTests
         Dim models = reJy.GetModels(jr, "20261201")
         Assert.Equal({"14 생리식염수 천천히", "13 타이레놀정 "}, models.Select(Function(m) $"{m.Hcode} {m.Myung} {m.ExtendCode}").ToArray())
     End Sub
+
+    ''' <summary>A visit of 2026-12-10 (outpatient, room 01) of chart, opened with the history beside the prescription as
+    ''' the example host does; the past visit of 2026-12-01 holds a diagnosis, a drug (0310), an injection (0401) and a PT
+    ''' order (0601).</summary>
+    Private Shared Function HistoryHostOf(chart As String) As (host As ComPublicStart.MainForm, f As ComPublic.frmHistorys)
+        Dim site = "CREATE TABLE IF NOT EXISTS jr202612 LIKE jr; CREATE TABLE IF NOT EXISTS jy202612 LIKE jy; CREATE TABLE IF NOT EXISTS ji202612 LIKE ji;" &
+                   "CREATE TABLE IF NOT EXISTS sy202612 LIKE sy; CREATE TABLE IF NOT EXISTS ch202612 LIKE ch; CREATE TABLE IF NOT EXISTS jc202612 LIKE jc;"
+        Exec("DELETE FROM ys WHERE ys_code LIKE 'P12R_'; DELETE FROM jk WHERE jk_code LIKE 'P12R_'; DELETE FROM sk WHERE sk_code = 'P12K';" &
+             "INSERT INTO ys (ys_code, ys_hmcode) VALUES ('P12R1', '0310'), ('P12R2', '0401'), ('P12R3', '0601');" &
+             "INSERT INTO jk (jk_code, jk_ymd, jk_kormyung, jk_bodanga, jk_ycode) VALUES ('P12R1', '20200101', '반복정', 100, 'Y12R1'), ('P12R2', '20200101', '반복주사', 800, 'Y12R2'), ('P12R3', '20200101', '반복물리', 500, 'Y12R3');" &
+             "INSERT INTO sk (sk_code, sk_ymd, sk_kormyung) VALUES ('P12K', '20200101', '반복상병');" &
+             "DELETE FROM member WHERE user_id = 'p12'; INSERT INTO member (user_id, user_name, user_bu, user_jinchal) VALUES ('p12', 'P12', '06', '01');" &
+             "DELETE FROM doctor WHERE doctor_code = '01'; INSERT INTO doctor (doctor_code, doctor_myung, doctor_ymd, doctor_jungji, doctor_saup, doctor_kwamok) VALUES ('01', '김의사', '20000101', '', '01', '01');" &
+             $"DELETE FROM dd WHERE dd_chart = '{chart}'; INSERT INTO dd (dd_saup, dd_weibgu, dd_chart, dd_yuhyung, dd_jinchal, dd_ymd, dd_dup, dd_chojae, dd_gubun, dd_code, dd_myung, dd_ilto, dd_haesu, dd_chongto, dd_gupyeo, dd_seq, dd_mcseq) VALUES " &
+             $"('01', '2', '{chart}', '01', '01', '20261201', 1, '1', 'C', 'P12K', '반복상병', 0, 1, 0, '', 1, 0), ('01', '2', '{chart}', '01', '01', '20261201', 2, '1', 'B', 'P12R1', '반복정', 1, 3, 3, '1', 2, 0)," &
+             $"('01', '2', '{chart}', '01', '01', '20261201', 3, '1', 'B', 'P12R2', '반복주사', 1, 1, 1, '1', 3, 0), ('01', '2', '{chart}', '01', '01', '20261201', 4, '1', 'B', 'P12R3', '반복물리', 1, 1, 1, '1', 4, 0)")
+        My_EXECUTE(DbConnection, site & $"DELETE FROM jr202612 WHERE jr_chart = '{chart}'; INSERT INTO jr202612 (jr_saup, jr_chart, jr_ymd, jr_weibgu, jr_yuhyung, jr_jinchal, jr_kwamok, jr_suname, jr_dc, jr_dd) VALUES ('01', '{chart}', '20261210', '2', '01', '01', '01', '반복', '0', '10')", WSREC.JinryoDir & "01")
+        Dim host As New ComPublicStart.MainForm
+        host.LoadPatient("p12", chart, "20261210")
+        Dim win = host.OpenP12("frmHistorys")
+        Return (host, win.Controls.OfType(Of ComPublic.frmHistorys).Single())
+    End Function
+
+    Private Shared Function Member(Of T)(o As Object, name As String) As T
+        Return CType(o.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).GetValue(o), T)
+    End Function
+
+    ''' <summary>A right click on a row of the history, as the user does to open its menu.</summary>
+    Private Shared Sub RightClick(f As ComPublic.frmHistorys, row As Integer)
+        Dim spr = Ctl(Of FarPoint.Win.Spread.FpSpread)(f, "sprHistory")
+        Run(f, "sprHis_CellClick", spr, New FarPoint.Win.Spread.CellClickEventArgs(Nothing, row, 2, 0, 0, MouseButtons.Right, False, False))
+    End Sub
+
+    <Fact>
+    Public Sub History_RepeatMode3_PutsThePastVisitsDrugAndInjectionOnThePrescription_WithItsDiagnosis()
+        Dim h = HistoryHostOf("P12R01")
+        RightClick(h.f, 0)                                    ' the visit's header row
+        Dim menu = Member(Of ContextMenuStrip)(h.f, "ctmsRepeat")
+        Assert.Equal("(★3) 내복+주사 반복", menu.Items(2).Text)
+        menu.Items(2).PerformClick() : menu.Close()
+        ' The repeat code waits in the order sheet's 총 column; Enter there reads the visit.
+        Dim p = CType(h.host.frmPrescription, ComPublic.frmPrescriptions)
+        Dim sv = p.PrescriptionSpread.Sheets("진료내역")
+        Assert.Equal("*32026120101", sv.Cells(0, sv.Columns("코드").Index).Text)
+        Run(p, "KeyDownEvent", New KeyEventArgs(Keys.Enter), False)
+        Assert.Equal({"P12R1", "P12R2", ""}, {0, 1, 2}.Select(Function(r) sv.Cells(r, sv.Columns("코드").Index).Text.Trim()).ToArray())
+        Dim sk = p.frmSkCodes.SkSpread.Sheets(0)
+        Assert.Equal("P12K", Replace(sk.Cells(0, sk.Columns("코드").Index).Text, ".", ""))
+    End Sub
+
+    <Fact>
+    Public Sub History_ColourMark_IsSavedForTheCode_PaintsItsRows_AndShowsAgainOnReopening()
+        Exec("DELETE FROM yscolor WHERE yc_code = 'P12R1'")
+        Dim h = HistoryHostOf("P12R02")
+        RightClick(h.f, 2)                                    ' the drug's row
+        Dim menu = Member(Of ContextMenuStrip)(h.f, "ctmsColor")
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim d = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Modal AndAlso x.Visible)
+                               If d Is Nothing Then Return
+                               t.Stop()
+                               CType(d.GetType().GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(d), ColorDialog).Color = Color.Yellow
+                               d.Close()
+                           End Sub
+        t.Start()
+        menu.Items.Cast(Of ToolStripItem).Single(Function(i) i.Text = "색지정").PerformClick() : menu.Close()
+        Dim sv = Ctl(Of FarPoint.Win.Spread.FpSpread)(h.f, "sprHistory").Sheets(0)
+        Assert.Equal(Color.Yellow.ToArgb(), sv.Cells(2, 1).BackColor.ToArgb())
+        Assert.NotEqual(Color.Yellow.ToArgb(), sv.Cells(3, 1).BackColor.ToArgb())
+        Assert.Equal("00 FFFF", String.Join(" ", My_SELECT(DbConnection, "SELECT yc_jinchal, yc_color FROM yscolor WHERE yc_code = 'P12R1'", WSREC.DBDir).Rows(0).ItemArray))
+        Dim again = HistoryHostOf("P12R02")
+        Assert.Equal(Color.Yellow.ToArgb(), Ctl(Of FarPoint.Win.Spread.FpSpread)(again.f, "sprHistory").Sheets(0).Cells(2, 1).BackColor.ToArgb())
+    End Sub
+
+    <Fact>
+    Public Sub History_ShowsTheTabletDrawingOfTheVisit_AndTheCaptureTabItsCapturedPicture()
+        Dim png = Function(c As Color)
+                      Using b As New Bitmap(8, 8), g = Graphics.FromImage(b), ms As New IO.MemoryStream
+                          g.Clear(c) : b.Save(ms, Imaging.ImageFormat.Png)
+                          Return CompressByte(ms.ToArray())
+                      End Using
+                  End Function
+        Exec("CREATE TABLE IF NOT EXISTS cap2026 LIKE cap; DELETE FROM tp WHERE tp_chart = 'P12R03'; DELETE FROM ca WHERE ca_chart = 'P12R03'")
+        Exec("INSERT INTO tp (tp_chart, tp_ymd, tp_kind) VALUES ('P12R03', '20261201', '1'); INSERT INTO ca (ca_chart, ca_ymd, ca_gubun, ca_etc) VALUES ('P12R03', '20261201', 'A', '흉부')")
+        Dim tp = CInt(My_SELECT(DbConnection, "SELECT MAX(tp_auto) FROM tp", WSREC.DBDir).Rows(0)(0)), ca = CInt(My_SELECT(DbConnection, "SELECT MAX(ca_auto) FROM ca", WSREC.DBDir).Rows(0)(0))
+        Using c As New MySql.Data.MySqlClient.MySqlConnection(DbConnection.ConnectionString)
+            c.Open()
+            Dim cmd As New MySql.Data.MySqlClient.MySqlCommand("DELETE FROM ti WHERE ti_tpauto = @t; INSERT INTO ti (ti_tpauto, ti_image) VALUES (@t, @a); DELETE FROM cap2026 WHERE cap_caauto = @c; INSERT INTO cap2026 (cap_caauto, cap_ymd, cap_no, cap_image) VALUES (@c, '20261201', 7, @b)", c)
+            cmd.Parameters.AddWithValue("@t", tp) : cmd.Parameters.AddWithValue("@c", ca)
+            cmd.Parameters.AddWithValue("@a", png(Color.Red)) : cmd.Parameters.AddWithValue("@b", png(Color.Blue))
+            cmd.ExecuteNonQuery()
+        End Using
+        Dim h = HistoryHostOf("P12R03")
+        Dim sv = Ctl(Of FarPoint.Win.Spread.FpSpread)(h.f, "sprHistory").Sheets(0)
+        Dim name = sv.Columns("명칭").Index
+        Assert.Equal({"Tablet", "경과"}, {sv.Cells(0, 1).Text, sv.Cells(1, 1).Text})
+        Assert.Equal(Color.Red.ToArgb(), CType(sv.Cells(1, name).Value, Bitmap).GetPixel(4, 4).ToArgb())
+        Ctl(Of ComboBox)(h.f, "cmbHistory").SelectedIndex = 5   ' 캡쳐
+        Assert.Equal({"Capture", "흉부", "007"}, {sv.Cells(0, 1).Text, sv.Cells(1, 1).Text, sv.Cells(1, sv.Columns("일투").Index).Text})
+        Assert.Equal(Color.Blue.ToArgb(), CType(sv.Cells(1, name).Value, Bitmap).GetPixel(100, 100).ToArgb())
+    End Sub
 End Class
