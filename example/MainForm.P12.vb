@@ -31,7 +31,13 @@ Partial Public Class MainForm
                 f.Environment_Setting()
                 f.mSearch()
                 Return p
-            Case "frmHsubOrder" : Return Program.Docked(New ComPublic.frmHsubOrder With {.Public_Main = Me})
+            Case "frmHsubOrder"
+                ' The sub-order panel of the Korean-medicine doctor room beside its prescription screen (the host's
+                ' frmPrescription), to which the picked codes go.
+                Hanbang = "1"
+                Dim p = OpenP1("frmPrescriptions")
+                p.Controls.Add(New ComPublic.frmHsubOrder With {.Public_Main = Me, .Dock = DockStyle.Right, .Width = 560})
+                Return p
             Case "DoctorOrderPrint"
                 ' The ward's order sheet of the day for the admitted patient, in the print preview.
                 LoadWardPatient()

@@ -98,7 +98,7 @@ Public Class frmCuppingCodeSave
         If Msg("부항술별 코드를 저장하시겠습니까?", MessageBoxButtons.YesNo, 1, "") = DialogResult.Yes Then
             Save_Data()
             DelBool = False
-            Dispose()
+            Close()
         End If
 
     End Sub
@@ -114,7 +114,7 @@ Public Class frmCuppingCodeSave
             txtJCup.Text = ""
             txtGCup.Text = ""
             DelBool = True
-            Dispose()
+            Close()
         End If
 
     End Sub
