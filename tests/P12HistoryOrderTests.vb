@@ -217,4 +217,56 @@ Public Class P12HistoryOrderTests
         Assert.Equal({"Capture", "흉부", "007"}, {sv.Cells(0, 1).Text, sv.Cells(1, 1).Text, sv.Cells(1, sv.Columns("일투").Index).Text})
         Assert.Equal(Color.Blue.ToArgb(), CType(sv.Cells(1, name).Value, Bitmap).GetPixel(100, 100).ToArgb())
     End Sub
+
+    ''' <summary>The sub-order panel beside the prescription screen of the Korean-medicine room, as the example host opens it,
+    ''' for a visit of 2026-12-10; the cupping method 40312 and the cup code P12B1 are herbal fee codes.</summary>
+    Private Shared Function SubOrderHostOf(chart As String) As (host As ComPublicStart.MainForm, f As ComPublic.frmHsubOrder)
+        Exec("DELETE FROM hys WHERE ys_code IN ('40312', 'P12B1'); DELETE FROM hjk WHERE jk_code IN ('40312', 'P12B1');" &
+             "INSERT INTO hys (ys_code, ys_hmcode) VALUES ('40312', '0404'), ('P12B1', '0402');" &
+             "INSERT INTO hjk (jk_code, jk_ymd, jk_kormyung, jk_bodanga) VALUES ('40312', '20200101', '자락관법-1부위', 3000), ('P12B1', '20200101', '부항컵', 500);" &
+             "DELETE FROM member WHERE user_id = 'p12'; INSERT INTO member (user_id, user_name, user_bu, user_jinchal) VALUES ('p12', 'P12', '06', '01')")
+        My_EXECUTE(DbConnection, "CREATE TABLE IF NOT EXISTS jr202612 LIKE jr; CREATE TABLE IF NOT EXISTS jy202612 LIKE jy;" &
+                   $"DELETE FROM jr202612 WHERE jr_chart = '{chart}'; INSERT INTO jr202612 (jr_saup, jr_chart, jr_ymd, jr_weibgu, jr_yuhyung, jr_jinchal, jr_kwamok, jr_suname, jr_dc, jr_dd) VALUES ('01', '{chart}', '20261210', '2', '01', '01', '01', '한방', '0', '10')", WSREC.JinryoDir & "01")
+        Dim host As New ComPublicStart.MainForm
+        host.LoadPatient("p12", chart, "20261210")
+        Dim win = host.OpenP12("frmHsubOrder")
+        Return (host, win.Controls.OfType(Of ComPublic.frmHsubOrder).Single())
+    End Function
+
+    <Fact>
+    Public Sub SubOrder_CuppingWithACupCode_GoesToThePrescriptionAsTwoLines_TheCupsAsTheDailyDose()
+        Dim h = SubOrderHostOf("P12H01")
+        Ctl(Of CheckBox)(h.f, "chkBuhang0").Checked = True
+        Ctl(Of Control)(h.f, "txtBuhangCode").Text = "P12B1"
+        Ctl(Of NumericUpDown)(h.f, "sebuhangCount").Value = 2
+        Ctl(Of Button)(h.f, "btn처방으로").PerformClick()
+        Dim sv = CType(h.host.frmPrescription, ComPublic.frmPrescriptions).PrescriptionSpread.Sheets("진료내역")
+        Dim line = Function(r As Integer) $"{sv.Cells(r, sv.Columns("코드").Index).Text} {sv.Cells(r, sv.Columns("일투").Index).Text}"
+        Assert.Equal({"40312 1", "P12B1 2"}, {line(0), line(1)})
+        Assert.False(Ctl(Of CheckBox)(h.f, "chkBuhang0").Checked)     ' the panel is cleared once the orders went
+    End Sub
+
+    <Fact>
+    Public Sub SubOrder_CuppingCodeDialog_DeleteClearsTheCupCode_AndGivesThePanelBackItsInput()
+        Exec("DELETE FROM baselist WHERE bl_gubun = '한방부항술코드'; INSERT INTO baselist (bl_gubun, bl_code, bl_myung, bl_etc1) VALUES ('한방부항술코드', '자락관법', 'P12B1', '2')")
+        Dim h = SubOrderHostOf("P12H02")
+        Ctl(Of Control)(h.f, "txtBuhangCode").Text = "P12B1"
+        Dim shown = "", clicked = False
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim box = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Modal AndAlso x.Visible AndAlso Not TypeOf x Is ComPublic.frmCuppingCodeSave)
+                               If box IsNot Nothing Then box.Controls.OfType(Of Button).First(Function(b) b.Text = "Yes").PerformClick() : Return
+                               Dim dlg = Application.OpenForms.OfType(Of ComPublic.frmCuppingCodeSave).FirstOrDefault(Function(x) x.Visible)
+                               If dlg Is Nothing OrElse clicked Then Return
+                               clicked = True : shown = Ctl(Of Control)(dlg, "txtJarak").Text & " " & Ctl(Of Control)(dlg, "txtJCup").Text
+                               dlg.BeginInvoke(New MethodInvoker(AddressOf Ctl(Of Button)(dlg, "btnDelete").PerformClick))   ' after this tick
+                           End Sub
+        t.Start()
+        Ctl(Of Button)(h.f, "btnCodeSave").PerformClick()
+        t.Stop()
+        Assert.Equal("P12B1 2", shown)
+        Assert.Equal("", Ctl(Of Control)(h.f, "txtBuhangCode").Text)
+        Assert.Equal(0, My_SELECT(DbConnection, "SELECT * FROM baselist WHERE bl_gubun = '한방부항술코드'", WSREC.DBDir).Rows.Count)
+        Assert.True(h.f.FindForm().Enabled)
+    End Sub
 End Class
