@@ -37,3 +37,16 @@ load_db() {
   # The log database (WSREC.DBDir & "log"): its tables are made by the code from the templates (nstprlog...).
   sql -e "DROP DATABASE IF EXISTS \`${1}log\`; CREATE DATABASE \`${1}log\` CHARACTER SET utf8mb4;"
 }
+# A printer for what prints through PrintDocument (Mono's print and print preview refuse to run without one; a printer
+# is a device): a private CUPS server on DB_PORT + 2000 whose default queue, ComPublic, takes the jobs and drops them.
+command -v cupsd >/dev/null || { apt-get update -qq && DEBIAN_FRONTEND=noninteractive apt-get install -y -qq --no-install-recommends cups-daemon cups-client >/dev/null; }
+export CUPS_SERVER="127.0.0.1:$((DB_PORT + 2000))"
+if ! lpstat -r 2>/dev/null | grep -q "is running"; then
+  CUPS="$DATA/cups"; mkdir -p "$CUPS/spool" "$CUPS/log"
+  printf 'Listen %s\n<Location />\n  Order allow,deny\n  Allow all\n</Location>\n<Location /admin>\n  Order allow,deny\n  Allow all\n</Location>\n<Policy default>\n  <Limit All>\n    Order deny,allow\n  </Limit>\n</Policy>\n' "$CUPS_SERVER" > "$CUPS/cupsd.conf"
+  printf 'ServerRoot %s\nRequestRoot %s/spool\nCacheDir %s/spool\nStateDir %s/spool\nTempDir %s/spool\nErrorLog %s/log/error_log\nServerBin /usr/lib/cups\nDataDir /usr/share/cups\nFileDevice Yes\n' \
+    "$CUPS" "$CUPS" "$CUPS" "$CUPS" "$CUPS" "$CUPS" > "$CUPS/cups-files.conf"
+  (cupsd -f -c "$CUPS/cupsd.conf" -s "$CUPS/cups-files.conf" >/dev/null 2>&1 &)
+  for i in $(seq 1 30); do lpstat -r 2>/dev/null | grep -q "is running" && break; sleep 1; done
+  lpadmin -p ComPublic -E -v file:/dev/null -m raw 2>/dev/null; lpadmin -d ComPublic
+fi

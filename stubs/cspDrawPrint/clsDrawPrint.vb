@@ -36,9 +36,10 @@ Namespace cspDrawPrint
             Dim t = If(text Is Nothing, "", text.ToString())
             Dim rc As New RectangleF(X(x1), Y(y1), X(x2) - X(x1), Y(y2) - Y(y1))
             If TypeOf backColor Is Color Then Using b As New SolidBrush(CType(backColor, Color)) : _e.Graphics.FillRectangle(b, rc) : End Using
-            Using sf As New StringFormat With {.LineAlignment = StringAlignment.Center, .Trimming = StringTrimming.Character}
+            ' A text line's box is one row high, lower than its font: the text is centred on it, not cut to it.
+            Using sf As New StringFormat With {.LineAlignment = StringAlignment.Center, .Trimming = StringTrimming.Character, .FormatFlags = StringFormatFlags.NoClip}
                 sf.Alignment = If(UCase(align) = "C", StringAlignment.Center, If(UCase(align) = "R", StringAlignment.Far, StringAlignment.Near))
-                If fit = 1 Then sf.FormatFlags = StringFormatFlags.NoWrap
+                If fit = 1 Then sf.FormatFlags = sf.FormatFlags Or StringFormatFlags.NoWrap
                 Dim f = _font
                 If fit = 1 Then
                     While f.Size > 5 AndAlso _e.Graphics.MeasureString(t, f).Width > rc.Width
