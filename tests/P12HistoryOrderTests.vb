@@ -285,4 +285,27 @@ Public Class P12HistoryOrderTests
         Assert.Equal(38, doR.Jys.Count)                               ' the group's title and its 37 lines
         Assert.Equal({2, 2}, {doR.AllPage, doR.Page})                 ' both pages went to the printer
     End Sub
+
+    <Fact>
+    Public Sub SubOrder_AcupunctureWithoutAnAcupoint_GetsTheCodesMessage_SendsNothing_AndKeepsTheChoice()
+        Dim h = SubOrderHostOf("P12H03")
+        Dim said As New List(Of String)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim box = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Modal AndAlso x.Visible)
+                               If box Is Nothing Then Return
+                               Dim text = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                               If text Is Nothing Then box.Close() : Return       ' the acupoint list: nothing picked
+                               said.Add(CStr(text.GetValue(box)))
+                               box.Controls.OfType(Of Button).First().PerformClick()
+                           End Sub
+        t.Start()
+        Ctl(Of CheckBox)(h.f, "chk_Ghyul0").Checked = True      ' its acupoint list is closed with none picked
+        Ctl(Of Button)(h.f, "btn처방으로").PerformClick()
+        t.Stop()
+        Assert.Equal("경혈침술에대한 혈자리를 선택하세요.!!", said.Last())
+        Dim sv = CType(h.host.frmPrescription, ComPublic.frmPrescriptions).PrescriptionSpread.Sheets("진료내역")
+        Assert.Equal("", sv.Cells(0, sv.Columns("코드").Index).Text)
+        Assert.True(Ctl(Of CheckBox)(h.f, "chk_Ghyul0").Checked)
+    End Sub
 End Class
