@@ -15,6 +15,8 @@ Partial Public Class MainForm
     Public FromEntry As Boolean = False
     Public SUJUNGJI As String = ""
     Public ReadOnly txt_Yewe As New TextBox
+    ''' <summary>The doctor room's STAT (응급) mark of the order, read by the narcotics report check.</summary>
+    Public ReadOnly chk_Stat As New CheckBox
 
     ''' <summary>The host's recalculation after an order line changes: the visit's total of the lines on the sheet, in the title.</summary>
     Public Sub Read_JinryoGaesan()
@@ -22,10 +24,22 @@ Partial Public Class MainForm
         Text = $"ComPublic - {JR.Chart} {JR.Suname} {JR.Ymd} 진료비 {total:#,##0}"
     End Sub
 
+    ''' <summary>The host's save of the visit, which the order sheet asks for with the code ".": its order lines.</summary>
+    Public Sub saveClicked()
+        frmPrescription.JrSave(Nothing, Nothing, Nothing, JR, JS, JR.Ymd, JR.Jinchal, "")
+    End Sub
+
     Public Function OpenP1(name As String) As Form
         Dim saup = If(JR.Saup, "01")
         Select Case name
             Case "frmPrescriptions"
+                PGNAME = "진료실"
+                ' The workstation's order-entry flags, as the host reads them from its settings (3rd Y: duplicate code check).
+                WSREC.Setup2 = If(Environment.GetEnvironmentVariable("SETUP2"), Configuration.ConfigurationManager.AppSettings("setup2") & "")
+                ' Y: the past lines added together are checked against the sheet in one list (the duplicate-check window).
+                WSREC.cs20_2_중복체크 = If(Environment.GetEnvironmentVariable("DUPCHECKLIST"), Configuration.ConfigurationManager.AppSettings("dupchecklist") & "") = "Y"
+                ' A Korean-medicine doctor room (hanbang 1 in the settings, or HANBANG) orders from its own code tables.
+                Hanbang = If(Environment.GetEnvironmentVariable("HANBANG"), If(Configuration.ConfigurationManager.AppSettings("hanbang"), Hanbang))
                 ' The doctor room holds the diagnosis panel above the order sheets and hands it to the prescription screen.
                 Dim sk As New ComPublic.frmSkCodes With {.Public_Main = Me, .DBNAME = WSREC.JinryoDir, .JRTABLE = JRTABLE, .JSTABLE = "js", .Dock = DockStyle.Top, .Height = 220}
                 Dim p As New ComPublic.frmPrescriptions With {.Public_Main = Me, .frmSkCodes = sk}
@@ -36,6 +50,10 @@ Partial Public Class MainForm
                 Dim list = PatientList()
                 list.Dock = DockStyle.Left : list.Width = 320
                 f.Controls.Add(list)
+                ' and the chart's past orders (frmHistorys) on its right, from which past lines are added.
+                Dim his As New ComPublic.frmHistorys With {.Public_Main = Me, .Dock = DockStyle.Right, .Width = 420}
+                f.Controls.Add(his)
+                his.Environment_Setting() : his.mSearch()
                 f.Show(Me)
                 sk.mSearch(JR.Ymd)
                 p.mSearch(JR, New cspCalculateStructure.clsCalculateStructure.kibonRecord, JR.Ymd)

@@ -163,6 +163,9 @@ Public Module modDataSeek
             {p & "_chongto", jy.Chongto}, {p & "_yongbup", jy.Yongbup}, {p & "_chamgo", jy.Chamgo},
             {p & "_wecode", jy.Wecode}, {p & "_gyobu", jy.Gyobu}, {p & "_username", userId}}
         d(p & "_indate") = If(Trim(dateText) = "", Format(Now, "yyyyMMddHHmmss"), dateText)
+        ' The unit price (the sheet's 점수) and the vaccination round of the line go with the order and its change log; the
+        ' record line (ji) has neither.
+        If p <> "ji" Then d(p & "_danga") = jy.Danga : d(p & "_ybchasu") = jy.ybChasu
         Return d
     End Function
 
@@ -184,6 +187,8 @@ Public Module modDataSeek
                                   Hanbang As Boolean, Optional dateText As String = "") As Double
         db = SaupDb(db, jr.Saup)
         Dim d = OrderValues("jy", jr, jy, userId, dateText)
+        d("jy_milto") = jy.mIlto : d("jy_mcauto") = jy.mcAuto
+        If Hanbang Then d("jy_etc23") = jy.JunyongMyung
         d("jy_dc") = "0"
         d("jy_insign") = EMRSignAuto
         If newAuto > 0 Then d("jy_auto") = newAuto
@@ -200,6 +205,8 @@ Public Module modDataSeek
         db = SaupDb(db, jr.Saup)
         Dim d = OrderValues("jy", jr, jy, user.ID, "")
         d.Remove("jy_indate")
+        d("jy_milto") = jy.mIlto : d("jy_mcauto") = jy.mcAuto
+        If Hanbang Then d("jy_etc23") = jy.JunyongMyung
         d("jy_update") = Format(Now, "yyyyMMddHHmmss")
         d("jy_upsign") = EMRSignAuto
         UpdateRow(db, table, d, "jy_auto", jy.Auto)

@@ -880,8 +880,15 @@ Namespace FarPoint.Win.Spread
 
         Friend Function RaiseDialogKey(keyData As Keys) As Boolean
             Dim e As New DialogKeyEventArgs(keyData)
+            Dim s = ActiveSheet, row = s?.ActiveRowIndex, col = s?.ActiveColumnIndex
             RaiseEvent DialogKey(Me, e)
-            Return e.Handled
+            ' Where no one takes DialogKey, Enter typed into a cell ends the edit and comes to KeyDown.
+            If DialogKeyEvent Is Nothing AndAlso (keyData And Keys.KeyCode) = Keys.Enter AndAlso _grid.IsCurrentCellInEditMode Then
+                _grid.EndEdit()
+                OnKeyDown(New KeyEventArgs(keyData))
+            End If
+            ' A handler that set the active cell itself has placed the cursor: the key's own move is not made after it.
+            Return e.Handled OrElse (s IsNot Nothing AndAlso ActiveSheet Is s AndAlso (s.ActiveRowIndex <> row OrElse s.ActiveColumnIndex <> col))
         End Function
 
         ''' <summary>The inner grid: a DataGridView in virtual mode wired to the spread.</summary>
@@ -925,6 +932,16 @@ Namespace FarPoint.Win.Spread
                 AddHandler MouseDown, Sub(s, e) owner.OnMouseDown(e)
                 AddHandler MouseUp, Sub(s, e) owner.OnMouseUp(e)
                 AddHandler DataError, Sub(s, e) e.ThrowException = False
+            End Sub
+
+            ''' <summary>A right press inside the selected block keeps the block (the spread's menus act on it).</summary>
+            Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
+                Dim hit = HitTest(e.X, e.Y), s = _owner.ActiveSheet
+                If e.Button = MouseButtons.Right AndAlso s IsNot Nothing AndAlso hit.RowIndex >= 0 AndAlso s.IsSelected(hit.RowIndex, Math.Max(0, hit.ColumnIndex)) Then
+                    _owner.OnMouseDown(e)
+                    Return
+                End If
+                MyBase.OnMouseDown(e)
             End Sub
 
             Protected Overrides Function ProcessDialogKey(keyData As Keys) As Boolean
