@@ -23,19 +23,16 @@ Partial Public Class MainForm
             Case "frmDuplicationChk" : Return New ComPublic.frmDuplicationChk(FirstOrderLine().code)
             Case "frmCuppingCodeSave" : Return New ComPublic.frmCuppingCodeSave
             Case "frmHistorys"
-                ' The history panel beside the prescription screen (the host's frmPrescription), whose order sheet a
+                ' The history panel sits beside the prescription screen (the host's frmPrescription), whose order sheet a
                 ' repeated visit goes to: the visits of the chart up to the day.
-                Dim p = OpenP1("frmPrescriptions")
-                Dim f As New ComPublic.frmHistorys With {.Public_Main = Me, .Dock = DockStyle.Right, .Width = 620}
-                p.Controls.Add(f)
-                f.Environment_Setting()
-                f.mSearch()
-                Return p
+                Return OpenP1("frmPrescriptions")
             Case "frmHsubOrder"
                 ' The sub-order panel of the Korean-medicine doctor room beside its prescription screen (the host's
                 ' frmPrescription), to which the picked codes go.
-                Hanbang = "1"
+                Dim room = Environment.GetEnvironmentVariable("HANBANG")
+                Environment.SetEnvironmentVariable("HANBANG", "1")     ' OpenP1 takes the room's kind from it
                 Dim p = OpenP1("frmPrescriptions")
+                Environment.SetEnvironmentVariable("HANBANG", room)
                 p.Controls.Add(New ComPublic.frmHsubOrder With {.Public_Main = Me, .Dock = DockStyle.Right, .Width = 560})
                 Return p
             Case "DoctorOrderPrint"

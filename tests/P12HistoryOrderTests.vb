@@ -123,14 +123,13 @@ Public Class P12HistoryOrderTests
     Private Shared Function HistoryHostOf(chart As String) As (host As ComPublicStart.MainForm, f As ComPublic.frmHistorys)
         Dim site = "CREATE TABLE IF NOT EXISTS jr202612 LIKE jr; CREATE TABLE IF NOT EXISTS jy202612 LIKE jy; CREATE TABLE IF NOT EXISTS ji202612 LIKE ji;" &
                    "CREATE TABLE IF NOT EXISTS sy202612 LIKE sy; CREATE TABLE IF NOT EXISTS ch202612 LIKE ch; CREATE TABLE IF NOT EXISTS jc202612 LIKE jc;"
-        Exec("DELETE FROM ys WHERE ys_code LIKE 'P12R_'; DELETE FROM jk WHERE jk_code LIKE 'P12R_'; DELETE FROM sk WHERE sk_code = 'P12K';" &
+        Exec("DELETE FROM ys WHERE ys_code LIKE 'P12R_'; DELETE FROM jk WHERE jk_code LIKE 'P12R_';" &
              "INSERT INTO ys (ys_code, ys_hmcode) VALUES ('P12R1', '0310'), ('P12R2', '0401'), ('P12R3', '0601');" &
              "INSERT INTO jk (jk_code, jk_ymd, jk_kormyung, jk_bodanga, jk_ycode) VALUES ('P12R1', '20200101', '반복정', 100, 'Y12R1'), ('P12R2', '20200101', '반복주사', 800, 'Y12R2'), ('P12R3', '20200101', '반복물리', 500, 'Y12R3');" &
-             "INSERT INTO sk (sk_code, sk_ymd, sk_kormyung) VALUES ('P12K', '20200101', '반복상병');" &
              "DELETE FROM member WHERE user_id = 'p12'; INSERT INTO member (user_id, user_name, user_bu, user_jinchal) VALUES ('p12', 'P12', '06', '01');" &
              "DELETE FROM doctor WHERE doctor_code = '01'; INSERT INTO doctor (doctor_code, doctor_myung, doctor_ymd, doctor_jungji, doctor_saup, doctor_kwamok) VALUES ('01', '김의사', '20000101', '', '01', '01');" &
              $"DELETE FROM dd WHERE dd_chart = '{chart}'; INSERT INTO dd (dd_saup, dd_weibgu, dd_chart, dd_yuhyung, dd_jinchal, dd_ymd, dd_dup, dd_chojae, dd_gubun, dd_code, dd_myung, dd_ilto, dd_haesu, dd_chongto, dd_gupyeo, dd_seq, dd_mcseq) VALUES " &
-             $"('01', '2', '{chart}', '01', '01', '20261201', 1, '1', 'C', 'P12K', '반복상병', 0, 1, 0, '', 1, 0), ('01', '2', '{chart}', '01', '01', '20261201', 2, '1', 'B', 'P12R1', '반복정', 1, 3, 3, '1', 2, 0)," &
+             $"('01', '2', '{chart}', '01', '01', '20261201', 1, '1', 'C', 'P12K', '반복염', 0, 1, 0, '', 1, 0), ('01', '2', '{chart}', '01', '01', '20261201', 2, '1', 'B', 'P12R1', '반복정', 1, 3, 3, '1', 2, 0)," &
              $"('01', '2', '{chart}', '01', '01', '20261201', 3, '1', 'B', 'P12R2', '반복주사', 1, 1, 1, '1', 3, 0), ('01', '2', '{chart}', '01', '01', '20261201', 4, '1', 'B', 'P12R3', '반복물리', 1, 1, 1, '1', 4, 0)")
         My_EXECUTE(DbConnection, site & $"DELETE FROM jr202612 WHERE jr_chart = '{chart}'; INSERT INTO jr202612 (jr_saup, jr_chart, jr_ymd, jr_weibgu, jr_yuhyung, jr_jinchal, jr_kwamok, jr_suname, jr_dc, jr_dd) VALUES ('01', '{chart}', '20261210', '2', '01', '01', '01', '반복', '0', '10')", WSREC.JinryoDir & "01")
         Dim host As New ComPublicStart.MainForm
@@ -151,6 +150,7 @@ Public Class P12HistoryOrderTests
 
     <Fact>
     Public Sub History_RepeatMode3_PutsThePastVisitsDrugAndInjectionOnThePrescription_WithItsDiagnosis()
+        Exec("DELETE FROM sk WHERE sk_code = 'P12K'; INSERT INTO sk (sk_code, sk_ymd, sk_kormyung) VALUES ('P12K', '20200101', '반복염')")
         Dim h = HistoryHostOf("P12R01")
         RightClick(h.f, 0)                                    ' the visit's header row
         Dim menu = Member(Of ContextMenuStrip)(h.f, "ctmsRepeat")
@@ -164,6 +164,7 @@ Public Class P12HistoryOrderTests
         Assert.Equal({"P12R1", "P12R2", ""}, {0, 1, 2}.Select(Function(r) sv.Cells(r, sv.Columns("코드").Index).Text.Trim()).ToArray())
         Dim sk = p.frmSkCodes.SkSpread.Sheets(0)
         Assert.Equal("P12K", Replace(sk.Cells(0, sk.Columns("코드").Index).Text, ".", ""))
+        Exec("DELETE FROM sk WHERE sk_code = 'P12K'")           ' other parts search the diagnosis list by name
     End Sub
 
     <Fact>

@@ -821,7 +821,8 @@ Namespace FarPoint.Win.Spread
         End Sub
 
         Private Sub Grid_SelectionChanged(sender As Object, e As EventArgs)
-            If _syncing Then Return
+            ' Only what the user selects on the grid is the sheet's selection (the grid also selects its first row on showing).
+            If _syncing OrElse Not _grid.ContainsFocus Then Return
             Dim s = ActiveSheet
             If s Is Nothing Then Return
             Dim ranges As New List(Of CellRange)
