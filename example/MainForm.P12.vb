@@ -33,7 +33,8 @@ Partial Public Class MainForm
                 Environment.SetEnvironmentVariable("HANBANG", "1")     ' OpenP1 takes the room's kind from it
                 Dim p = OpenP1("frmPrescriptions")
                 Environment.SetEnvironmentVariable("HANBANG", room)
-                p.Controls.Add(New ComPublic.frmHsubOrder With {.Public_Main = Me, .Dock = DockStyle.Right, .Width = 560})
+                p.Width = Math.Max(p.Width, 1600)
+                p.Controls.Add(New ComPublic.frmHsubOrder With {.Public_Main = Me, .Dock = DockStyle.Right, .Width = 420})
                 Return p
             Case "DoctorOrderPrint"
                 ' The ward's order sheet of the day for the admitted patient, in the print preview.
