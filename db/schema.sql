@@ -1968,6 +1968,10 @@ ALTER TABLE ca ADD COLUMN IF NOT EXISTS ca_chart VARCHAR(20) DEFAULT '', ADD COL
 CREATE TABLE IF NOT EXISTS tp (tp_auto INT AUTO_INCREMENT PRIMARY KEY);
 ALTER TABLE tp ADD COLUMN IF NOT EXISTS tp_chart VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS tp_ymd VARCHAR(8) DEFAULT '',
   ADD COLUMN IF NOT EXISTS tp_kind VARCHAR(2) DEFAULT '';
+-- the capture pictures of a year (cap + yyyy, made like this one), joined to ca by cap_caauto
+CREATE TABLE IF NOT EXISTS cap (cap_auto INT AUTO_INCREMENT PRIMARY KEY);
+ALTER TABLE cap ADD COLUMN IF NOT EXISTS cap_caauto INT DEFAULT 0, ADD COLUMN IF NOT EXISTS cap_ymd VARCHAR(8) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS cap_no INT DEFAULT 0, ADD COLUMN IF NOT EXISTS cap_image LONGBLOB;
 CREATE TABLE IF NOT EXISTS ti (ti_tpauto INT);
 ALTER TABLE ti ADD COLUMN IF NOT EXISTS ti_image LONGBLOB;
 CREATE TABLE IF NOT EXISTS bsh (bsh_bscode VARCHAR(100) DEFAULT '');
@@ -1986,6 +1990,12 @@ CREATE TABLE IF NOT EXISTS mce (mce_code VARCHAR(20));
 ALTER TABLE mce ADD COLUMN IF NOT EXISTS mce_yscode VARCHAR(20) DEFAULT '';
 -- a usage's dosing times (KtRepository.GetToyakGubunByYongbup reads br_username)
 ALTER TABLE br ADD COLUMN IF NOT EXISTS br_username VARCHAR(40) DEFAULT '';
+-- a past visit repeated into the prescription (frmHistorys → frmPrescriptions.HisYsRead): the fee code's limits and carry mark
+ALTER TABLE ys ADD COLUMN IF NOT EXISTS ys_minwg VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS ys_maxwg VARCHAR(20) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS ys_addwg VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS ys_minilto VARCHAR(20) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS ys_addilto VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS ys_etc22 VARCHAR(20) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS ys_jobang VARCHAR(100) DEFAULT '', ADD COLUMN IF NOT EXISTS ys_etc6 VARCHAR(100) DEFAULT '';
+ALTER TABLE jk ADD COLUMN IF NOT EXISTS jk_multiple VARCHAR(20) DEFAULT '';
 
 -- clsComPublic -------------------------------------------------------------------------------------------------
 

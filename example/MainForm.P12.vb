@@ -23,12 +23,19 @@ Partial Public Class MainForm
             Case "frmDuplicationChk" : Return New ComPublic.frmDuplicationChk(FirstOrderLine().code)
             Case "frmCuppingCodeSave" : Return New ComPublic.frmCuppingCodeSave
             Case "frmHistorys"
-                ' The history panel beside the prescription: the visits of the chart up to the day.
-                Dim f As New ComPublic.frmHistorys With {.Public_Main = Me}
-                f.Environment_Setting()
-                f.mSearch()
-                Return Program.Docked(f)
-            Case "frmHsubOrder" : Return Program.Docked(New ComPublic.frmHsubOrder With {.Public_Main = Me})
+                ' The history panel sits beside the prescription screen (the host's frmPrescription), whose order sheet a
+                ' repeated visit goes to: the visits of the chart up to the day.
+                Return OpenP1("frmPrescriptions")
+            Case "frmHsubOrder"
+                ' The sub-order panel of the Korean-medicine doctor room beside its prescription screen (the host's
+                ' frmPrescription), to which the picked codes go.
+                Dim room = Environment.GetEnvironmentVariable("HANBANG")
+                Environment.SetEnvironmentVariable("HANBANG", "1")     ' OpenP1 takes the room's kind from it
+                Dim p = OpenP1("frmPrescriptions")
+                Environment.SetEnvironmentVariable("HANBANG", room)
+                p.Width = Math.Max(p.Width, 1600)
+                p.Controls.Add(New ComPublic.frmHsubOrder With {.Public_Main = Me, .Dock = DockStyle.Right, .Width = 420})
+                Return p
             Case "DoctorOrderPrint"
                 ' The ward's order sheet of the day for the admitted patient, in the print preview.
                 LoadWardPatient()

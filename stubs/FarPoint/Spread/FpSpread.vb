@@ -203,8 +203,16 @@ Namespace FarPoint.Win.Spread
             Return GetViewportTopRow(rowViewportIndex)
         End Function
 
+        ''' <summary>The last row that the viewport's height reaches, counted on the sheet's rows (the grid follows the sheet later).</summary>
         Public Function GetViewportBottomRow(rowViewportIndex As Integer) As Integer
-            Return GetViewportTopRow(rowViewportIndex) + Math.Max(0, _grid.DisplayedRowCount(False) - 1)
+            Dim s = ActiveSheet, row = GetViewportTopRow(rowViewportIndex)
+            Dim room = _grid.ClientSize.Height - If(_grid.ColumnHeadersVisible, _grid.ColumnHeadersHeight, 0)
+            While s IsNot Nothing AndAlso row < s.RowCount - 1
+                If s.Rows(row).Visible Then room -= CInt(s.Rows(row).Height)
+                If room <= 0 Then Exit While
+                row += 1
+            End While
+            Return row
         End Function
 
         Public Function GetViewportLeftColumn(columnViewportIndex As Integer) As Integer
@@ -661,10 +669,13 @@ Namespace FarPoint.Win.Spread
                 e.Handled = True
             ElseIf e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso e.RowIndex < s.RowCount Then
                 Dim b = s.Data.GetData(e.RowIndex, e.ColumnIndex, False)?.Border
+                Dim img = TryCast(s.Data.GetValue(e.RowIndex, e.ColumnIndex), Image)
                 ' Mono's grid draws no text in a row lower than a line and its margins (9 pt text in a 16 px row): drawn here.
                 Dim f = If(e.CellStyle.Font, Font), own = e.CellBounds.Height < f.Height + 5 AndAlso TypeOf e.FormattedValue Is String
-                If b Is Nothing AndAlso Not own Then Return
+                If b Is Nothing AndAlso Not own AndAlso img Is Nothing Then Return
                 e.Paint(e.ClipBounds, If(own, DataGridViewPaintParts.All And Not DataGridViewPaintParts.ContentForeground, DataGridViewPaintParts.All))
+                ' An image value (ImageCellType) is drawn over the cell, stretched to it.
+                If img IsNot Nothing Then e.Graphics.DrawImage(img, Rectangle.Inflate(e.CellBounds, -1, -1))
                 Dim al = e.CellStyle.Alignment.ToString()
                 If own Then TextRenderer.DrawText(e.Graphics, CStr(e.FormattedValue), f, e.CellBounds,
                                                   If((e.State And DataGridViewElementStates.Selected) <> 0, e.CellStyle.SelectionForeColor, e.CellStyle.ForeColor),
@@ -811,7 +822,8 @@ Namespace FarPoint.Win.Spread
         End Sub
 
         Private Sub Grid_SelectionChanged(sender As Object, e As EventArgs)
-            If _syncing Then Return
+            ' Only what the user selects on the grid is the sheet's selection (the grid also selects its first row on showing).
+            If _syncing OrElse Not _grid.ContainsFocus Then Return
             Dim s = ActiveSheet
             If s Is Nothing Then Return
             Dim ranges As New List(Of CellRange)
