@@ -1990,12 +1990,6 @@ CREATE TABLE IF NOT EXISTS mce (mce_code VARCHAR(20));
 ALTER TABLE mce ADD COLUMN IF NOT EXISTS mce_yscode VARCHAR(20) DEFAULT '';
 -- a usage's dosing times (KtRepository.GetToyakGubunByYongbup reads br_username)
 ALTER TABLE br ADD COLUMN IF NOT EXISTS br_username VARCHAR(40) DEFAULT '';
--- a past visit repeated into the prescription (frmHistorys → frmPrescriptions.HisYsRead): the fee code's limits and carry mark
-ALTER TABLE ys ADD COLUMN IF NOT EXISTS ys_minwg VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS ys_maxwg VARCHAR(20) DEFAULT '',
-  ADD COLUMN IF NOT EXISTS ys_addwg VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS ys_minilto VARCHAR(20) DEFAULT '',
-  ADD COLUMN IF NOT EXISTS ys_addilto VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS ys_etc22 VARCHAR(20) DEFAULT '',
-  ADD COLUMN IF NOT EXISTS ys_jobang VARCHAR(100) DEFAULT '', ADD COLUMN IF NOT EXISTS ys_etc6 VARCHAR(100) DEFAULT '';
-ALTER TABLE jk ADD COLUMN IF NOT EXISTS jk_multiple VARCHAR(20) DEFAULT '';
 
 -- clsComPublic -------------------------------------------------------------------------------------------------
 
