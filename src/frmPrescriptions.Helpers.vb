@@ -82,14 +82,17 @@ Public Class HeaderRowState
     Public Sub AddColoredRow(text As String, foreColor As Color, backColor As Color)
         With Outer.StateOwner
             .ListIndex += 1
-            Dim sh = .OwnerSheet.Sheet
-            If sh.RowCount <= .ListIndex Then sh.RowCount += 100
-            sh.Cells(.ListIndex, 0).Value = "★…" & text
-            sh.Cells(.ListIndex, 0).Font = New Font("돋움", 10, FontStyle.Bold)
-            sh.Cells(.ListIndex, 0, .ListIndex, sh.ColumnCount - 1).ForeColor = foreColor
-            sh.Cells(.ListIndex, 0, .ListIndex, sh.ColumnCount - 1).BackColor = backColor
-            sh.AddSpanCell(.ListIndex, 0, 1, sh.ColumnCount - 1)
+            WriteHeaderRow(.OwnerSheet.Sheet, .ListIndex, text, foreColor, backColor)
         End With
+    End Sub
+    ''' <summary>A section's header row: "★…" and its text in bold across the row, on its colours.</summary>
+    Friend Shared Sub WriteHeaderRow(sh As SheetView, row As Integer, text As String, foreColor As Color, backColor As Color)
+        If sh.RowCount <= row Then sh.RowCount += 100
+        sh.Cells(row, 0).Value = "★…" & text
+        sh.Cells(row, 0).Font = New Font("돋움", 10, FontStyle.Bold)
+        sh.Cells(row, 0, row, sh.ColumnCount - 1).ForeColor = foreColor
+        sh.Cells(row, 0, row, sh.ColumnCount - 1).BackColor = backColor
+        sh.AddSpanCell(row, 0, 1, sh.ColumnCount - 1)
     End Sub
 End Class
 
@@ -192,13 +195,7 @@ Partial Public Class frmPrescriptions
     ''' <summary>A header row (text on the sheet's colours) below the last filled row of DC 처방.</summary>
     Private Sub AppendItemRow(text As String, foreColor As Color, backColor As Color)
         Dim sh = PrescriptionSpread.Sheets("DC 처방")
-        Dim row = sh.GetLastNonEmptyRow(NonEmptyItemFlag.Data) + 1
-        If sh.RowCount <= row Then sh.RowCount += 100
-        sh.Cells(row, 0).Value = "★…" & text
-        sh.Cells(row, 0).Font = New Font("돋움", 10, FontStyle.Bold)
-        sh.Cells(row, 0, row, sh.ColumnCount - 1).ForeColor = foreColor
-        sh.Cells(row, 0, row, sh.ColumnCount - 1).BackColor = backColor
-        sh.AddSpanCell(row, 0, 1, sh.ColumnCount - 1)
+        HeaderRowState.WriteHeaderRow(sh, sh.GetLastNonEmptyRow(NonEmptyItemFlag.Data) + 1, text, foreColor, backColor)
     End Sub
 End Class
 

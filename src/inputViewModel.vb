@@ -1,6 +1,5 @@
 Imports cspModCommon
 Imports cspModCommon.modCommon
-Imports MySql.Data.MySqlClient
 
 ''' <summary>
 ''' 사용자 입력 항목(input)의 읽기와 저장. 헤더 행(in_header "1" 항목명, "2" 너비)과 환자별 일자 행(in_header "0")이
@@ -14,32 +13,11 @@ Public Class inputViewModel
     End Sub
 
     Private Shared Function Query(sql As String, ParamArray values As Object()) As DataTable
-        Using c As New MySqlConnection(DbConnection.ConnectionString)
-            c.Open()
-            c.ChangeDatabase(WSREC.DBDir)
-            Using cmd As New MySqlCommand(sql, c), da As New MySqlDataAdapter(cmd)
-                For i = 0 To values.Length - 1
-                    cmd.Parameters.AddWithValue("@p" & i, values(i))
-                Next
-                Dim dt As New DataTable
-                da.Fill(dt)
-                Return dt
-            End Using
-        End Using
+        Return modDataSeek.SeekTable(WSREC.DBDir, sql, values)
     End Function
 
     Private Shared Function Execute(sql As String, ParamArray values As Object()) As Long
-        Using c As New MySqlConnection(DbConnection.ConnectionString)
-            c.Open()
-            c.ChangeDatabase(WSREC.DBDir)
-            Using cmd As New MySqlCommand(sql, c)
-                For i = 0 To values.Length - 1
-                    cmd.Parameters.AddWithValue("@p" & i, values(i))
-                Next
-                cmd.ExecuteNonQuery()
-                Return cmd.LastInsertedId
-            End Using
-        End Using
+        Return modDataSeek.SeekExecute(WSREC.DBDir, sql, values)
     End Function
 
     ''' <summary>Header "1" holds the 30 column names, "2" their widths. None stored gives a model with Auto 0.</summary>

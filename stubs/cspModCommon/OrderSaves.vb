@@ -8,15 +8,8 @@ Imports cspCalculateStructure.clsCalculateStructure
 Namespace cspModCommon
     Partial Public Module modCommon
         Friend Sub OrderExec(db As String, sql As String, ParamArray values As Object())
-            Using c As New MySqlConnection(DbConnection.ConnectionString)
-                c.Open()
-                c.ChangeDatabase(If(db = "", WSREC.DBDir, db))
-                Using cmd As New MySqlCommand(sql, c)
-                    For i = 0 To values.Length - 1
-                        cmd.Parameters.AddWithValue("@p" & i, values(i))
-                    Next
-                    cmd.ExecuteNonQuery()
-                End Using
+            Using cmd = ParamCommand(db, sql, values), c = cmd.Connection
+                cmd.ExecuteNonQuery()
             End Using
         End Sub
 

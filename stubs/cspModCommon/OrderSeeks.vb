@@ -7,19 +7,10 @@ Imports cspCalculateStructure.clsCalculateStructure
 Namespace cspModCommon
     Partial Public Module modCommon
         Private Function OrderSeekTable(db As String, sql As String, ParamArray values As Object()) As DataTable
-            Using c As New MySqlConnection(DbConnection.ConnectionString)
-                c.Open()
-                c.ChangeDatabase(If(db = "", WSREC.DBDir, db))
-                Using cmd As New MySqlCommand(sql, c)
-                    For i = 0 To values.Length - 1
-                        cmd.Parameters.AddWithValue("@p" & i, values(i))
-                    Next
-                    Dim dt As New DataTable
-                    Using da As New MySqlDataAdapter(cmd)
-                        da.Fill(dt)
-                    End Using
-                    Return dt
-                End Using
+            Using cmd = ParamCommand(db, sql, values), c = cmd.Connection, da As New MySqlDataAdapter(cmd)
+                Dim dt As New DataTable
+                da.Fill(dt)
+                Return dt
             End Using
         End Function
 

@@ -8,17 +8,22 @@ Namespace cspModCommon
         ''' <summary>A function that gives a value.</summary>
         Public Delegate Function ResultProvider(Of T)() As T
 
+        ''' <summary>A command over parameterised SQL (@p0, @p1...) on a connection of its own, open on db ("" the shared database).</summary>
+        Friend Function ParamCommand(db As String, sql As String, values As Object()) As MySqlCommand
+            Dim c As New MySqlConnection(DbConnection.ConnectionString)
+            c.Open()
+            c.ChangeDatabase(If(db = "", WSREC.DBDir, db))
+            Dim cmd As New MySqlCommand(sql, c)
+            For i = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            Return cmd
+        End Function
+
         ''' <summary>The first value of a parameterised query (@p0, @p1...) on the shared database ("" when no row).</summary>
         Friend Function CodeScalar(sql As String, ParamArray values As Object()) As String
-            Using c As New MySqlConnection(DbConnection.ConnectionString)
-                c.Open()
-                c.ChangeDatabase(WSREC.DBDir)
-                Using cmd As New MySqlCommand(sql, c)
-                    For i = 0 To values.Length - 1
-                        cmd.Parameters.AddWithValue("@p" & i, values(i))
-                    Next
-                    Return Trim(ReadString(cmd.ExecuteScalar()))
-                End Using
+            Using cmd = ParamCommand("", sql, values), c = cmd.Connection
+                Return Trim(ReadString(cmd.ExecuteScalar()))
             End Using
         End Function
 
@@ -88,14 +93,7 @@ Namespace cspModCommon
 
         ''' <summary>A reader over parameterised SQL on the shared database; closing it closes its connection.</summary>
         Friend Function MyReaderP(sql As String, ParamArray values As Object()) As MySqlDataReader
-            Dim c As New MySqlConnection(DbConnection.ConnectionString)
-            c.Open()
-            c.ChangeDatabase(WSREC.DBDir)
-            Dim cmd As New MySqlCommand(sql, c)
-            For i = 0 To values.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, values(i))
-            Next
-            Return cmd.ExecuteReader(CommandBehavior.CloseConnection)
+            Return ParamCommand("", sql, values).ExecuteReader(CommandBehavior.CloseConnection)
         End Function
     End Module
 End Namespace

@@ -13,7 +13,12 @@ Namespace cspChPrint
                 lines.AddRange(modCommon.DpQuery(Of String)(modCommon.DbConnection, $"SELECT CONCAT(jy_code, ' ', IFNULL(jy_myung, '')) FROM {db}.{tbl} WHERE jy_chart = @c AND jy_ymd = @y",
                                                            New With {.c = chart, .y = ymd}, modCommon.WSREC.DBDir))
             End If
-            Using doc As New PrintDocument With {.DocumentName = "처방전"}
+            PrintLines("처방전", lines)
+        End Sub
+
+        ''' <summary>Prints the lines plainly, one under another, on the default printer.</summary>
+        Friend Shared Sub PrintLines(name As String, lines As List(Of String))
+            Using doc As New PrintDocument With {.DocumentName = name}
                 AddHandler doc.PrintPage, Sub(sender, e)
                                               Using f As New Font("Gulim", 10)
                                                   Dim y = CSng(e.MarginBounds.Top)
