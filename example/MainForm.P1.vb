@@ -38,8 +38,6 @@ Partial Public Class MainForm
                 WSREC.Setup2 = If(Environment.GetEnvironmentVariable("SETUP2"), Configuration.ConfigurationManager.AppSettings("setup2") & "")
                 ' Y: the past lines added together are checked against the sheet in one list (the duplicate-check window).
                 WSREC.cs20_2_중복체크 = If(Environment.GetEnvironmentVariable("DUPCHECKLIST"), Configuration.ConfigurationManager.AppSettings("dupchecklist") & "") = "Y"
-                ' A Korean-medicine doctor room (hanbang 1 in the settings, or HANBANG) orders from its own code tables.
-                Hanbang = If(Environment.GetEnvironmentVariable("HANBANG"), If(Configuration.ConfigurationManager.AppSettings("hanbang"), Hanbang))
                 ' The doctor room holds the diagnosis panel above the order sheets and hands it to the prescription screen.
                 Dim sk As New ComPublic.frmSkCodes With {.Public_Main = Me, .DBNAME = WSREC.JinryoDir, .JRTABLE = JRTABLE, .JSTABLE = "js", .Dock = DockStyle.Top, .Height = 220}
                 Dim p As New ComPublic.frmPrescriptions With {.Public_Main = Me, .frmSkCodes = sk}

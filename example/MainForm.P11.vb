@@ -1,13 +1,10 @@
 Imports cspModCommon
 
-''' <summary>What the duty log, input and visit tool screens read from the host beyond the common members: the signed-in
-''' user's part (user_part; JINSU is in MainForm.P5).</summary>
+''' <summary>The duty log, input and visit tool screens, opened as the host opens them (the user's part, which they read,
+''' comes with the signed-in user; JINSU is in MainForm.P5).</summary>
 Partial Public Class MainForm
     ''' <summary>Opens a screen of the duty log and other tools the way the host does.</summary>
     Public Function OpenP11(name As String) As Form
-        Using r = Query(WSREC.DBDir, "SELECT user_part FROM member WHERE user_id = @p0", mUsrR.ID)
-            If r.Read() Then mUsrR.Part = r("user_part") & ""
-        End Using
         Select Case name
             Case "frm당직일지" : Call New ComPublic.clsOnDuty().ondutyLoad(mUsrR)
             Case "frm당직인계" : Call New ComPublic.clsOnDuty().ondutytoLoad(mUsrR)

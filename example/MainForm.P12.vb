@@ -29,10 +29,8 @@ Partial Public Class MainForm
             Case "frmHsubOrder"
                 ' The sub-order panel of the Korean-medicine doctor room beside its prescription screen (the host's
                 ' frmPrescription), to which the picked codes go.
-                Dim room = Environment.GetEnvironmentVariable("HANBANG")
-                Environment.SetEnvironmentVariable("HANBANG", "1")     ' OpenP1 takes the room's kind from it
+                Hanbang = "1"
                 Dim p = OpenP1("frmPrescriptions")
-                Environment.SetEnvironmentVariable("HANBANG", room)
                 p.Width = Math.Max(p.Width, 1600)
                 p.Controls.Add(New ComPublic.frmHsubOrder With {.Public_Main = Me, .Dock = DockStyle.Right, .Width = 420})
                 Return p

@@ -37,10 +37,6 @@ Partial Public Class MainForm
             Case "frmDoctorRecords"
                 ' As the doctor-room host: its progress-note panel (frmPrescriptions finds it through frmDoctorRecord).
                 PGNAME = "진료실"
-                ' The user's part: the note's change log is offered to part 9 only.
-                Using r = Query(cspModCommon.WSREC.DBDir, "SELECT user_part FROM member WHERE user_id = @p0", mUsrR.ID)
-                    If r.Read() Then mUsrR.Part = r("user_part") & ""
-                End Using
                 Dim d As New ComPublic.frmDoctorRecords With {.Public_Main = Me}
                 frmDoctorRecord = d
                 d.Environment_Setting()

@@ -12,16 +12,12 @@ Partial Public Class MainForm
     Public frmJd_ib As Object
     Public IT As cspCalculateStructure.clsCalculateStructure.ittRecord
 
-    ''' <summary>The admission of the chart covering the day (it, wj, bsh), as the ward host fills Gan on choosing a patient, and the user's part.</summary>
+    ''' <summary>The admission of the chart covering the day (it, wj, bsh), as the ward host fills Gan on choosing a patient.</summary>
     Public Sub LoadWardPatient()
         Gan = New ComPublic.modEMRWardRecord.GanhoRec With {.Saup = If(JR.Saup, "01"), .Chart = JR.Chart, .Ymd = JR.Ymd,
             .Suname = WJ.Suname, .Jumin = WJ.Jumin, .Sex = "", .Ibymd = "", .Teymd = "", .Yuhyung = "", .Jinchal = "", .bsCode = ""}
         txt_chart.Text = JR.Chart & ""
         PJINCHAL = mUsrR.Jinchal & ""
-        ' The user's part: the meal history lets part 9 (the kitchen) mark meals served.
-        Using r = Query(WSREC.DBDir, "SELECT user_part FROM member WHERE user_id = @p0", mUsrR.ID)
-            If r.Read() Then mUsrR.Part = r("user_part") & ""
-        End Using
         If JR.Chart = "" Then Return
         Using r = Query(WSREC.DBDir, "SELECT * FROM it WHERE it_chart = @p0 AND it_ibymd <= @p1 AND it_dc <> '1' ORDER BY it_ibymd DESC LIMIT 1", JR.Chart, JR.Ymd)
             If r.Read() Then

@@ -24,14 +24,17 @@ Partial Public Class MainForm
         Text = "ComPublic"
         Size = New Size(1400, 900)
         StartPosition = FormStartPosition.CenterScreen
+        ' A Korean-medicine room (hanbang 1 in the settings, or HANBANG) orders from its own code tables.
+        Hanbang = If(Environment.GetEnvironmentVariable("HANBANG"), If(Configuration.ConfigurationManager.AppSettings("hanbang"), Hanbang))
     End Sub
 
-    ''' <summary>Fills the signed-in user and the patient's visit of that day, as the host does on choosing a patient.</summary>
+    ''' <summary>Fills the signed-in user (with the part that some screens offer more to) and the patient's visit of that day, as the host does on choosing a patient.</summary>
     Public Sub LoadPatient(userId As String, chart As String, ymd As String)
         mUsrR = New userRecord With {.ID = userId, .aSelect = "1", .aInsert = "1", .aUpdate = "1", .aDelete = "1", .aPrint = "1"}
         Using r = Query(WSREC.DBDir, "SELECT * FROM member WHERE user_id = @p0", userId)
             If r.Read() Then
                 mUsrR.Name = r("user_name") & "" : mUsrR.Bu = r("user_bu") & "" : mUsrR.Jinchal = r("user_jinchal") & ""
+                mUsrR.Part = r("user_part") & ""
             End If
         End Using
         WJ = New wjtRecord : WJ.Initialize()

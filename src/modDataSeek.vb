@@ -166,6 +166,8 @@ Public Module modDataSeek
         ' The unit price (the sheet's 점수) and the vaccination round of the line go with the order and its change log; the
         ' record line (ji) has neither.
         If p <> "ji" Then d(p & "_danga") = jy.Danga : d(p & "_ybchasu") = jy.ybChasu
+        ' An order line's place in its bundle (the bundle's line number and its header's auto).
+        If p = "jy" Then d("jy_milto") = jy.mIlto : d("jy_mcauto") = jy.mcAuto
         Return d
     End Function
 
@@ -187,7 +189,6 @@ Public Module modDataSeek
                                   Hanbang As Boolean, Optional dateText As String = "") As Double
         db = SaupDb(db, jr.Saup)
         Dim d = OrderValues("jy", jr, jy, userId, dateText)
-        d("jy_milto") = jy.mIlto : d("jy_mcauto") = jy.mcAuto
         If Hanbang Then d("jy_etc23") = jy.JunyongMyung
         d("jy_dc") = "0"
         d("jy_insign") = EMRSignAuto
@@ -205,7 +206,6 @@ Public Module modDataSeek
         db = SaupDb(db, jr.Saup)
         Dim d = OrderValues("jy", jr, jy, user.ID, "")
         d.Remove("jy_indate")
-        d("jy_milto") = jy.mIlto : d("jy_mcauto") = jy.mcAuto
         If Hanbang Then d("jy_etc23") = jy.JunyongMyung
         d("jy_update") = Format(Now, "yyyyMMddHHmmss")
         d("jy_upsign") = EMRSignAuto
