@@ -10,20 +10,14 @@ Public Delegate Function ColHeaderTagFunc(Of T, TResult)(ColHeaderTag As T) As T
 ''' The sheet whose columns 주상병으로이동 looks up by tag.
 ''' </summary>
 Friend Class ColumnIndexLookup5
-    Public Sheet As SheetView
-    Public Function GetColumnIndex(ColHeaderTag As String) As Integer
-        Return Sheet.Columns(ColHeaderTag).Index
-    End Function
+    Inherits SheetColumnTagResolver
 End Class
 
 ''' <summary>
 ''' The sheet whose columns 면허변경 looks up by tag.
 ''' </summary>
 Friend Class ColumnIndexLookup6
-    Public Sheet As SheetView
-    Public Function GetColumnIndex(ColHeaderTag As String) As Integer
-        Return Sheet.Columns(ColHeaderTag).Index
-    End Function
+    Inherits SheetColumnTagResolver
 End Class
 
 ''' <summary>
