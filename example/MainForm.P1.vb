@@ -40,7 +40,9 @@ Partial Public Class MainForm
                 WSREC.cs20_2_중복체크 = If(Environment.GetEnvironmentVariable("DUPCHECKLIST"), Configuration.ConfigurationManager.AppSettings("dupchecklist") & "") = "Y"
                 ' The doctor room holds the diagnosis panel above the order sheets and hands it to the prescription screen.
                 Dim sk As New ComPublic.frmSkCodes With {.Public_Main = Me, .DBNAME = WSREC.JinryoDir, .JRTABLE = JRTABLE, .JSTABLE = "js", .Dock = DockStyle.Top, .Height = 220}
-                Dim p As New ComPublic.frmPrescriptions With {.Public_Main = Me, .frmSkCodes = sk}
+                ' and the note panel (frmChamgo) that the order lines add their notes to.
+                If frmChamgo Is Nothing Then OpenP2("frmConsultation")
+                Dim p As New ComPublic.frmPrescriptions With {.Public_Main = Me, .frmSkCodes = sk, .frmConsultation = frmChamgo}
                 frmPrescription = p : frmSkcodes = sk
                 Dim f = Program.Docked(p)
                 f.Controls.Add(sk)

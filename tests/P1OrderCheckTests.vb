@@ -99,7 +99,7 @@ Public Class P1OrderCheckTests
     End Sub
 
     ''' <summary>Past outpatient days of a psychotropic ingredient (ys_sungbun 2481001TB) for the chart: (day, days).</summary>
-    Private Shared Sub PastDays(chart As String, ParamArray rows As (ymd As String, days As Integer)())
+    Friend Shared Sub PastDays(chart As String, ParamArray rows As (ymd As String, days As Integer)())
         Db.Exec($"DELETE FROM dd WHERE dd_chart = '{chart}'; DELETE FROM ys WHERE ys_code = 'P1Z'; INSERT INTO ys (ys_code, ys_myung, ys_sungbun) VALUES ('P1Z', '졸피뎀정', '2481001TB');" &
                 String.Concat(rows.Select(Function(r) $"INSERT INTO dd (dd_saup, dd_weibgu, dd_chart, dd_gubun, dd_gupyeo, dd_ymd, dd_code, dd_chongto) VALUES ('01', '2', '{chart}', 'B', '0', '{r.ymd}', 'P1Z', {r.days});")))
     End Sub

@@ -156,6 +156,26 @@ Public Class P1OrderEntryTests
         Assert.NotEqual("M", P1.Cell(host, 0, "G"))
     End Sub
 
+    ''' <summary>A listed psychotropic drug (03 10, 약구 3, the ingredient of the chart's 190 past days) typed and its total of
+    ''' 60 entered: the line's note opens in the note panel the host handed over, and the day list is asked.</summary>
+    <Fact>
+    Public Sub Psychotropic_TotalEntered_OpensTheLinesNoteInTheNotePanel_AndTheDayList()
+        Exec("DELETE FROM ys WHERE ys_code = 'H23Y'; INSERT INTO ys (ys_code, ys_myung, ys_hcode, ys_mcode, ys_yakgu, ys_sungbun, ys_ilto, ys_haesu) VALUES ('H23Y', '시험수면정', '03', '10', '3', '2481001TB', 1, 1);" &
+             "DELETE FROM jk WHERE jk_code = 'H23Y'; INSERT INTO jk (jk_code, jk_ymd, jk_kormyung, jk_bodanga, jk_ycode) VALUES ('H23Y', '20200101', '시험수면정', 300, 'Y23Y');" &
+             "DELETE FROM medilist WHERE ml_code = 'Y23Y'; INSERT INTO medilist (ml_gubun, ml_code, ml_ymd, ml_flag) VALUES ('0', 'Y23Y', '20200101', '1')")
+        P1OrderCheckTests.PastDays("H23P01", ("20260801", 100), ("20261001", 90))
+        Dim host = P1.Open("H23P01", "20261214"), sv = P1.Sheet(host)
+        ' Typed into the line's cell as the grid hands it on: the edit, then Enter.
+        Dim typed = Sub(col As String, text As String)
+                        sv.SetActiveCell(0, sv.Columns(col).Index) : sv.Cells(0, sv.Columns(col).Index).Value = text
+                        Raise(host, "sprCb_EditChange", New EditorNotifyEventArgs(Nothing, Nothing, 0, sv.Columns(col).Index))
+                        Enter(host)
+                    End Sub
+        typed("코드", "H23Y")
+        Assert.Equal({"frmEMRHYDayList"}, Answering(Sub() typed("총", "60"), Press("확인")))
+        Assert.Equal({"True", "H23Y", "시험수면정"}, {host.frmChamgo.Visible.ToString(), host.frmChamgo.txt_Yscode.Text, host.frmChamgo.txt_Ysmyung.Text})
+    End Sub
+
     ''' <summary>A Korean-medicine doctor room's visit with a line of pharmacopuncture for multiple minor injuries (04 52),
     ''' whose substitute names come from the presets (baselist 약침술).</summary>
     Private Shared Function Pharmacopuncture(chart As String) As ComPublicStart.MainForm
