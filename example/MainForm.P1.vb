@@ -24,9 +24,11 @@ Partial Public Class MainForm
         Text = $"ComPublic - {JR.Chart} {JR.Suname} {JR.Ymd} 진료비 {total:#,##0}"
     End Sub
 
-    ''' <summary>The host's save of the visit, which the order sheet asks for with the code ".": its order lines.</summary>
+    ''' <summary>The host's save of the visit, which the order sheet asks for with the code ".": its order lines, then the
+    ''' visit sent to the payment desk (수납대기) with the payment panel's 수납금액.</summary>
     Public Sub saveClicked()
         frmPrescription.JrSave(Nothing, Nothing, Nothing, JR, JS, JR.Ymd, JR.Jinchal, "")
+        frmsprSunap.SunapDaegi()
     End Sub
 
     Public Function OpenP1(name As String) As Form
@@ -46,6 +48,8 @@ Partial Public Class MainForm
                 frmPrescription = p : frmSkcodes = sk
                 Dim f = Program.Docked(p)
                 f.Controls.Add(sk)
+                ' and the payment panel below the order sheets.
+                f.Controls.Add(SunapPanel())
                 ' and the day's patient list (frmJd_ib) on its left, whose tab the order sheets read.
                 Dim list = PatientList()
                 list.Dock = DockStyle.Left : list.Width = 320

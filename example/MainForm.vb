@@ -46,7 +46,8 @@ Partial Public Class MainForm
         Dim site = WSREC.JinryoDir & "01", table = JRTABLE & Strings.Left(ymd, 6)
         If TableManagement.Instance.Exists(site, table) Then
             Using r = Query(site, $"SELECT * FROM {table} WHERE jr_chart = @p0 AND jr_ymd = @p1 AND jr_dc <> '1' ORDER BY jr_auto", chart, ymd)
-                If r.Read() Then DataReaderEx.SetFieldsFromStruct(JR, r)
+                ' The visit's non-covered total (jr_bigupyeo) is the record's Bigub.
+                If r.Read() Then DataReaderEx.SetFieldsFromStruct(JR, r) : JR.Bigub = r("jr_bigupyeo") & ""
             End Using
         End If
         ' The patient chosen is known by name even where the visit row (or no visit that day) gives none.
