@@ -24,9 +24,10 @@ Partial Public Class MainForm
         Text = $"ComPublic - {JR.Chart} {JR.Suname} {JR.Ymd} 진료비 {total:#,##0}"
     End Sub
 
-    ''' <summary>The host's save of the visit, which the order sheet asks for with the code ".": its order lines, then the
-    ''' visit sent to the payment desk (수납대기) with the payment panel's 수납금액.</summary>
+    ''' <summary>The host's save of the visit, which the order sheet asks for with the code ".": the diagnosis panel's
+    ''' diagnoses, its order lines, then the visit sent to the payment desk (수납대기) with the payment panel's 수납금액.</summary>
     Public Sub saveClicked()
+        frmSkcodes.JsSave(JR, IT, WJ, JS)
         frmPrescription.JrSave(Nothing, Nothing, Nothing, JR, JS, JR.Ymd, JR.Jinchal, "")
         frmsprSunap.SunapDaegi()
     End Sub
