@@ -29,7 +29,25 @@ Partial Public Class MainForm
                 f.YongbupChamgoShow(line.code, line.myung, 0, line.hcode, line.mcode, line.yongbup, "", yongbup, extend, CBool(Val(Hanbang)), CInt(Val(line.haesu)))
                 Console.WriteLine($"용법: {yongbup}  참고: {extend}")
                 Return Nothing
-            Case "frmJyUpdateChk" : Return New ComPublic.frmJyUpdateChk With {.jyDic = New Dictionary(Of Integer, List(Of String))}
+            Case "frmJyUpdateChk"
+                ' The visit's order lines as the host hands them to the check: code, name, then "flag/value" of each column
+                ' shown, the flag 1 where the line differs from its original (jy_o...); a line with no change is left empty.
+                Dim jyDic As New Dictionary(Of Integer, List(Of String))
+                Using r = Query(WSREC.JinryoDir & JR.Saup, "SELECT jy_yscode, jy_myung, CONCAT(jy_gu <> jy_ogu, '/', jy_gu), CONCAT(jy_wecode <> jy_owecode, '/', jy_wecode), " &
+                    "CONCAT(jy_ilto <> jy_oilto, '/', jy_ilto + 0E0), CONCAT(jy_haesu <> jy_ohaesu, '/', jy_haesu), CONCAT(jy_chongto <> jy_ochongto, '/', jy_chongto), " &
+                    "CONCAT(jy_yongbup <> jy_oyongbup, '/', jy_yongbup), CONCAT(jy_dpgubun <> jy_odpgubun, '/', jy_dpgubun), CONCAT(jy_dpcode <> jy_odpcode, '/', jy_dpcode), " &
+                    "CONCAT('0/', jy_sutakkiho), CONCAT(jy_simya <> jy_osimya, '/', IF(jy_simya = '', 'N', jy_simya)), " &
+                    "CONCAT((MID(jy_etc4, 2, 1) = '1') <> (jy_ogonghyu = '1'), '/', IF(MID(jy_etc4, 2, 1) = '1', 'Y', 'N')), CONCAT((LEFT(jy_etc4, 1) = '1') <> (jy_ostat = '1'), '/', IF(LEFT(jy_etc4, 1) = '1', 'Y', 'N')), " &
+                    "CONCAT(jy_gschk <> jy_ogschk, '/', IF(jy_gschk = 'Y', 'Y', 'N')), CONCAT(jy_notpulv <> IFNULL(jy_onotpulv, ''), '/', IF(jy_notpulv = '1', 'Y', 'N')), " &
+                    $"CONCAT('0/', IF(jy_etc26 = '1', 'Y', 'N')) FROM jy{Strings.Left(JR.Ymd, 6)} WHERE jy_chart = @p0 AND jy_ymd = @p1 AND jy_dc <> '1' ORDER BY jy_auto", JR.Chart, JR.Ymd)
+                    While r.Read()
+                        Dim line = Enumerable.Range(0, r.FieldCount).Select(Function(i) CStr(r(i) & "")).ToList()
+                        jyDic(jyDic.Count) = If(line.Exists(Function(v) v.StartsWith("1/")), line, New List(Of String))
+                    End While
+                End Using
+                Dim f As New ComPublic.frmJyUpdateChk With {.jyDic = jyDic}
+                AddHandler f.Disposed, Sub() ShowArrived("변경확인", If(f.ContinueGo, "계속", "취소"))
+                Return f
             Case "frmDuplicationChk" : Return New ComPublic.frmDuplicationChk(FirstOrderLine().code)
             Case "frmCuppingCodeSave" : Return New ComPublic.frmCuppingCodeSave
             Case "frmHistorys"
