@@ -51,8 +51,10 @@ Partial Public Class MainForm
             Case "ShowChamgoInput"
                 c.ShowChamgoInput(Sub(t) ShowArrived("참고사항", t.Item1 & " " & t.Item2))
             Case "Show고혈압당뇨병참고사항입력"
-                OpenP2("frmConsultation")
+                ' The notes added go into the host's note window, shown with them.
+                Dim notes = OpenP2("frmConsultation")
                 c.Show고혈압당뇨병참고사항입력(frmChamgo, JR.Chart, JR.Ymd, True, True, False, False)
+                Return notes
             Case "herbsCarContent"
                 c.herbsCarContent(JR.Chart, JR.Ymd, mUsrR)
             Case "herbsCarContentList"
