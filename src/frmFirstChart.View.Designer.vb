@@ -363,7 +363,7 @@ Partial Class frmFirstChart
         Me.pnlDIAG.Controls.Add(Me.txtDIAG)
         Me.pnlDIAG.Controls.Add(Me.pnlDIAGTitle)
         Me.pnlDIAG.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.pnlDIAG.Size = New System.Drawing.Size(600, 90)
+        Me.pnlDIAG.Size = New System.Drawing.Size(600, 56)
         Me.pnlDIAG.Name = "pnlDIAG"
         Me.pnlDIAG.TabIndex = 1
         '
@@ -379,7 +379,7 @@ Partial Class frmFirstChart
         Me.pnlLAB.Controls.Add(Me.txtLAB)
         Me.pnlLAB.Controls.Add(Me.pnlLABTitle)
         Me.pnlLAB.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.pnlLAB.Size = New System.Drawing.Size(600, 90)
+        Me.pnlLAB.Size = New System.Drawing.Size(600, 56)
         Me.pnlLAB.Name = "pnlLAB"
         Me.pnlLAB.TabIndex = 3
         '
@@ -395,7 +395,7 @@ Partial Class frmFirstChart
         Me.pnlSE.Controls.Add(Me.txtSE)
         Me.pnlSE.Controls.Add(Me.pnlSETitle)
         Me.pnlSE.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.pnlSE.Size = New System.Drawing.Size(600, 90)
+        Me.pnlSE.Size = New System.Drawing.Size(600, 56)
         Me.pnlSE.Name = "pnlSE"
         Me.pnlSE.TabIndex = 5
         '
@@ -411,7 +411,7 @@ Partial Class frmFirstChart
         Me.pnlPLAN.Controls.Add(Me.txtPLAN)
         Me.pnlPLAN.Controls.Add(Me.pnlPLANTitle)
         Me.pnlPLAN.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.pnlPLAN.Size = New System.Drawing.Size(600, 90)
+        Me.pnlPLAN.Size = New System.Drawing.Size(600, 56)
         Me.pnlPLAN.Name = "pnlPLAN"
         Me.pnlPLAN.TabIndex = 7
         '
@@ -427,7 +427,7 @@ Partial Class frmFirstChart
         Me.pnlROS.Controls.Add(Me.txtROS)
         Me.pnlROS.Controls.Add(Me.pnlROSTitle)
         Me.pnlROS.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.pnlROS.Size = New System.Drawing.Size(600, 90)
+        Me.pnlROS.Size = New System.Drawing.Size(600, 56)
         Me.pnlROS.Name = "pnlROS"
         Me.pnlROS.TabIndex = 9
         '
@@ -443,7 +443,7 @@ Partial Class frmFirstChart
         Me.pnlFHX.Controls.Add(Me.txtFHX)
         Me.pnlFHX.Controls.Add(Me.pnlFHXTitle)
         Me.pnlFHX.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.pnlFHX.Size = New System.Drawing.Size(600, 90)
+        Me.pnlFHX.Size = New System.Drawing.Size(600, 56)
         Me.pnlFHX.Name = "pnlFHX"
         Me.pnlFHX.TabIndex = 11
         '
@@ -459,7 +459,7 @@ Partial Class frmFirstChart
         Me.pnlSHX.Controls.Add(Me.txtSHX)
         Me.pnlSHX.Controls.Add(Me.pnlSHXTitle)
         Me.pnlSHX.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.pnlSHX.Size = New System.Drawing.Size(600, 90)
+        Me.pnlSHX.Size = New System.Drawing.Size(600, 56)
         Me.pnlSHX.Name = "pnlSHX"
         Me.pnlSHX.TabIndex = 13
         '
@@ -475,7 +475,7 @@ Partial Class frmFirstChart
         Me.pnlPHX.Controls.Add(Me.txtPHX)
         Me.pnlPHX.Controls.Add(Me.pnlPHXTitle)
         Me.pnlPHX.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.pnlPHX.Size = New System.Drawing.Size(600, 90)
+        Me.pnlPHX.Size = New System.Drawing.Size(600, 56)
         Me.pnlPHX.Name = "pnlPHX"
         Me.pnlPHX.TabIndex = 15
         '
@@ -491,7 +491,7 @@ Partial Class frmFirstChart
         Me.pnlPI.Controls.Add(Me.txtPI)
         Me.pnlPI.Controls.Add(Me.pnlPITitle)
         Me.pnlPI.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.pnlPI.Size = New System.Drawing.Size(600, 90)
+        Me.pnlPI.Size = New System.Drawing.Size(600, 56)
         Me.pnlPI.Name = "pnlPI"
         Me.pnlPI.TabIndex = 17
         '
