@@ -132,6 +132,7 @@ Partial Class frmFirstChart_
         Me.pnl_Top.Controls.Add(Me.txtChart)
         Me.pnl_Top.Controls.Add(Me.LabelX1)
         Me.pnl_Top.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.pnl_Top.Size = New System.Drawing.Size(1000, 64)
         Me.pnl_Top.Name = "pnl_Top"
         Me.pnl_Top.TabIndex = 0
         '
