@@ -90,7 +90,7 @@ Partial Class frmFirstChart
         End If
     End Sub
 
-    Private Sub chkWe_CheckedChanged(sender As Object, e As EventArgs) Handles chkWe.CheckedChanged
+    Private Sub chkWe_CheckedChanged(sender As Object, e As EventArgs) Handles chkWe.CheckedChanged, chkAll.CheckedChanged
         If FormLoadChk = False Then Exit Sub
         HistoryLoad()
     End Sub

@@ -550,6 +550,7 @@ Partial Class frmFirstChart
         Me.chkAll.Location = New System.Drawing.Point(70, 4)
         Me.chkAll.Size = New System.Drawing.Size(60, 21)
         Me.chkAll.Text = "전체"
+        Me.chkAll.CheckBoxStyle = DevComponents.DotNetBar.eCheckBoxStyle.RadioButton
         Me.chkAll.Name = "chkAll"
         Me.chkAll.TabIndex = 1
         '
@@ -558,6 +559,7 @@ Partial Class frmFirstChart
         Me.chkWe.Location = New System.Drawing.Point(134, 4)
         Me.chkWe.Size = New System.Drawing.Size(60, 21)
         Me.chkWe.Text = "외래"
+        Me.chkWe.CheckBoxStyle = DevComponents.DotNetBar.eCheckBoxStyle.RadioButton
         Me.chkWe.Checked = True
         Me.chkWe.Name = "chkWe"
         Me.chkWe.TabIndex = 2
@@ -567,6 +569,7 @@ Partial Class frmFirstChart
         Me.chkIb.Location = New System.Drawing.Point(198, 4)
         Me.chkIb.Size = New System.Drawing.Size(60, 21)
         Me.chkIb.Text = "입원"
+        Me.chkIb.CheckBoxStyle = DevComponents.DotNetBar.eCheckBoxStyle.RadioButton
         Me.chkIb.Name = "chkIb"
         Me.chkIb.TabIndex = 3
         '

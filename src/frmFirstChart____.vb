@@ -198,7 +198,7 @@ Partial Public Class frmFirstChart_
         End If
     End Sub
 
-    Private Sub chkWe_CheckedChanged(sender As Object, e As EventArgs) Handles chkWe.CheckedChanged
+    Private Sub chkWe_CheckedChanged(sender As Object, e As EventArgs) Handles chkWe.CheckedChanged, chkAll.CheckedChanged
         ' FormLoadChk stops the list from reloading while the form is still being set up.
         If FormLoadChk = True Then HistoryLoad()
     End Sub
