@@ -146,13 +146,13 @@ WHERE fc_auto = {0}", fcAuto)
 
     ''' <summary>
     ''' Writes one firstchartlog row per call: the kind ("A", "U" or "D"), user, computer name and
-    ''' sign, followed by a copy of the stored row. Nothing is written when ValueChanged() is False
-    ''' or fcAuto is not positive.
+    ''' sign, followed by a copy of the stored row. Nothing is written when fcAuto is not positive,
+    ''' nor for a save ("A", "U") when ValueChanged() is False.
     ''' </summary>
     Private Sub Loginsert(fcAuto As Integer, Gubun As String)
         Dim Sql As String
 
-        If ValueChanged() = False Then Exit Sub
+        If Gubun <> "D" AndAlso ValueChanged() = False Then Exit Sub
         If fcAuto <= 0 Then Exit Sub
 
         Dim Cols As String

@@ -198,7 +198,7 @@ WHERE fc_auto = {fcAuto}"
         Dim mFld As String
 
         '변경된 내용이 없으면 Exit
-        If ValueChanged() = False Then Exit Sub
+        If Gubun <> "D" AndAlso ValueChanged() = False Then Exit Sub
 
         ' A key of 0 or less means no row was found, so there is nothing to copy.
         If fcAuto <= 0 Then Exit Sub
