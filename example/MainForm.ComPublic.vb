@@ -9,6 +9,7 @@ Partial Public Class MainForm
         Dim c As New clsComPublic, o = OrderLine()
         Select Case name
             Case "FirstChartLoad"
+                PGNAME = "진료실"
                 c.FirstChartLoad(Me, mUsrR, JR, PGNAME, EMRSignAuto)
             Case "FirstChartLoadByEntry"
                 c.FirstChartLoadByEntry(Me, mUsrR, JR, PGNAME, EMRSignAuto)

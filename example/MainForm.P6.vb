@@ -49,6 +49,7 @@ Partial Public Class MainForm
                 SetMember(fc, "EMRSignAuto", EMRSignAuto)
                 SetMember(fc, "UserRecord", mUsrR)
                 SetMember(fc, "CalculationRecord", JR)
+                PGNAME = "진료실"
                 SetMember(fc, "PGName", PGNAME)
                 Dim d = Format(Val(JR.Ymd), "0000-00-00")
                 CallByName(GetMember(fc, "dtpFirstYmd"), "Value", CallType.Let, If(IsDate(d), CDate(d), Date.Now))

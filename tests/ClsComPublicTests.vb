@@ -53,6 +53,40 @@ Public Class ClsComPublicTests
         End Try
     End Sub
 
+    ''' <summary>Opens the inpatient first chart of chart on 2026-12-14 ("headache") as the example host opens it for the
+    ''' doctor room, runs act on it (its message boxes answered Yes or OK) and closes it; returns its row and its log.</summary>
+    Private Shared Function InFirstChart(chart As String, act As Action(Of frmFirstChart)) As String()
+        Visit(chart)
+        Exec("DELETE FROM member WHERE user_id = 'fc26'; INSERT INTO member (user_id, user_name, user_bu, user_jinchal) VALUES ('fc26', '김의사', '01', '01');" &
+             $"DELETE FROM firstchartlog WHERE fc_chart = '{chart}'; DELETE FROM firstchart WHERE fc_chart = '{chart}';" &
+             $"INSERT INTO firstchart (fc_saup, fc_chart, fc_weibgu, fc_yuhyung, fc_jinchal, fc_fymd, fc_cc, fc_dc) VALUES ('01', '{chart}', '1', '04', '01', '20261214', 'headache', '0')")
+        My_EXECUTE(DbConnection, $"CREATE TABLE IF NOT EXISTS jr202612 LIKE jr; DELETE FROM jr202612 WHERE jr_chart = '{chart}';" &
+                   $"INSERT INTO jr202612 (jr_saup, jr_chart, jr_ymd, jr_weibgu, jr_yuhyung, jr_jinchal, jr_suname, jr_dc) VALUES ('01', '{chart}', '20261214', '1', '04', '01', '김공용', '0')", WSREC.JinryoDir & "01")
+        Dim host As New ComPublicStart.MainForm
+        host.LoadPatient("fc26", chart, "20261214")
+        Try
+            host.CallComPublic("FirstChartLoad")
+            Answering(Sub() act(Application.OpenForms.OfType(Of frmFirstChart)().Single()), Press("Yes", "OK"))
+        Finally
+            CloseAll()
+        End Try
+        Dim Rows = Function(sql As String) String.Join(",", My_SELECT(DbConnection, sql & $" WHERE fc_chart = '{chart}'", WSREC.DBDir).Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)))
+        Return {Rows("SELECT fc_cc, fc_dc, fc_upuser, fc_dcuser FROM firstchart"), Rows("SELECT fc_loggubun, fc_cc FROM firstchartlog")}
+    End Function
+
+    <Fact>
+    Public Sub FirstChartLoad_AsTheDoctorRoomOpensIt_SavesTheChangedChart_WithItsLog()
+        Assert.Equal({"headache 3 days|0|fc26|", "U|headache 3 days"}, InFirstChart("FC26A", Sub(f)
+                                                                                             Find(Of Control)(f, "txtCC").Text = "headache 3 days"
+                                                                                             Find(Of Button)(f, "btnSave").PerformClick()
+                                                                                         End Sub))
+    End Sub
+
+    <Fact>
+    Public Sub FirstChartLoad_AsTheDoctorRoomOpensIt_DeletesTheChart_WithItsLog()
+        Assert.Equal({"headache|1||fc26", "D|headache"}, InFirstChart("FC26B", Sub(f) Find(Of Button)(f, "btnDelete").PerformClick()))
+    End Sub
+
     <Fact>
     Public Sub DementiaLoad_OpensTheTestDialogForThePatient_AndNothingForABlankChart()
         Dim jr = Visit("CPD001"), info = ""
