@@ -132,6 +132,7 @@ Partial Class frmFirstChart_
         Me.pnl_Top.Controls.Add(Me.txtChart)
         Me.pnl_Top.Controls.Add(Me.LabelX1)
         Me.pnl_Top.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.pnl_Top.Size = New System.Drawing.Size(1000, 64)
         Me.pnl_Top.Name = "pnl_Top"
         Me.pnl_Top.TabIndex = 0
         '
@@ -585,6 +586,7 @@ Partial Class frmFirstChart_
         Me.chkAll.Location = New System.Drawing.Point(70, 4)
         Me.chkAll.Size = New System.Drawing.Size(60, 21)
         Me.chkAll.Text = "전체"
+        Me.chkAll.CheckBoxStyle = DevComponents.DotNetBar.eCheckBoxStyle.RadioButton
         Me.chkAll.Name = "chkAll"
         Me.chkAll.TabIndex = 1
         '
@@ -593,6 +595,7 @@ Partial Class frmFirstChart_
         Me.chkWe.Location = New System.Drawing.Point(134, 4)
         Me.chkWe.Size = New System.Drawing.Size(60, 21)
         Me.chkWe.Text = "외래"
+        Me.chkWe.CheckBoxStyle = DevComponents.DotNetBar.eCheckBoxStyle.RadioButton
         Me.chkWe.Checked = True
         Me.chkWe.Name = "chkWe"
         Me.chkWe.TabIndex = 2
@@ -602,6 +605,7 @@ Partial Class frmFirstChart_
         Me.chkIb.Location = New System.Drawing.Point(198, 4)
         Me.chkIb.Size = New System.Drawing.Size(60, 21)
         Me.chkIb.Text = "입원"
+        Me.chkIb.CheckBoxStyle = DevComponents.DotNetBar.eCheckBoxStyle.RadioButton
         Me.chkIb.Name = "chkIb"
         Me.chkIb.TabIndex = 3
         '
