@@ -20,7 +20,7 @@ Namespace DevComponents.DotNetBar.Schedule
         Public Property CanvasColor As Color
         Public Property DisabledBackColor As Color
         ' DevComponents.DotNetBar panel style (Style.BackColor1.Color...), held as set.
-        Public Property Style As Object
+        Public ReadOnly Property Style As New DevComponents.DotNetBar.PanelStyle
 
         Public Property CalendarView As CalendarView
             Get
