@@ -154,6 +154,7 @@ Public Module Program
         WSREC.DBDir = cs.Database
         WSREC.JinryoDir = cs.Database
         WSREC.MisDir = cs.Database
+        WSREC.ChartImgDir = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, s("chartimgdir"))
     End Sub
 
     <STAThread>
