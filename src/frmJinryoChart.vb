@@ -142,8 +142,10 @@ Public Class frmJinryoChart
         If Dir(imgPath) <> "" Then
             '이미지 적용
             With frmJinryoImage.img_Chart
-                ' The file stays locked on disk for as long as this bitmap is alive.
-                .Image = New Bitmap(imgPath)
+                ' The image is copied so the file is not left locked.
+                Using fs As IO.FileStream = IO.File.OpenRead(imgPath), old_Image As New Bitmap(fs)
+                    .Image = New Bitmap(old_Image)
+                End Using
                 .Refresh()
 
                 ' The clipboard copy is only made after a bitmap has been assigned above.
@@ -262,7 +264,9 @@ Public Class frmJinryoChart
         If DropBol = True Then
             frmJinryoImage.txt_imgPath.Text = APPPATH & "\chartdata\" & com_BaseImage.Text
 
-            frmJinryoImage.img_Chart.Image = Image.FromFile(APPPATH & "\chartdata\" & com_BaseImage.Text)
+            Using fs As IO.FileStream = IO.File.OpenRead(APPPATH & "\chartdata\" & com_BaseImage.Text), old_Image As New Bitmap(fs)
+                frmJinryoImage.img_Chart.Image = New Bitmap(old_Image)
+            End Using
         End If
     End Sub
 End Class

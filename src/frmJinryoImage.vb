@@ -176,7 +176,7 @@ Public Class frmJinryoImage
                 Dim mImage As Bitmap = Nothing
                 ' The image is copied so the file-backed bitmap can be disposed and the file is
                 ' not left locked.
-                Using old_Image As New Bitmap(record.imagePath)
+                Using fs As FileStream = File.OpenRead(record.imagePath), old_Image As New Bitmap(fs)
                     mImage = New Bitmap(old_Image)
                 End Using
 
@@ -382,9 +382,11 @@ Public Class frmJinryoImage
             End If
 
             FimgPath = .chartImageDir & .Path
-            ' The row is written before the file. Image.Save does not create chartImageDir, so
-            ' that folder must already exist.
-            picController.GetImage().Save(FimgPath, System.Drawing.Imaging.ImageFormat.Jpeg)
+            ' The row is written before the file; chartImageDir is made when it is missing.
+            Directory.CreateDirectory(.chartImageDir)
+            Using fs As FileStream = File.Create(FimgPath)
+                picController.GetImage().Save(fs, System.Drawing.Imaging.ImageFormat.Jpeg)
+            End Using
         End With
 
         ' The record is reset so the next save inserts, then the template is shown. Setting sheet
@@ -466,7 +468,7 @@ Public Class frmJinryoImage
     Private Sub ImgFirstSetting(imgPath As String)
         If File.Exists(imgPath) Then
             Try
-                picController.SetImage(New Bitmap(imgPath))
+                picController.SetImage(New Bitmap(File.OpenRead(imgPath)))
             Catch ex As Exception
 
                 mCancel()
@@ -550,7 +552,7 @@ Public Class frmJinryoImage
                 Dim mImage As Bitmap = Nothing
                 ' Unlike ImageLoad, no existence check or error handling is done here. An
                 ' unreadable JPG raises an exception out of this method.
-                Using old_Image As New Bitmap(record.imagePath)
+                Using fs As FileStream = File.OpenRead(record.imagePath), old_Image As New Bitmap(fs)
                     mImage = New Bitmap(old_Image)
                 End Using
                 .Cells(k, 0).Tag = record
