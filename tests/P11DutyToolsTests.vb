@@ -144,6 +144,7 @@ Public Class P11DutyToolsTests
 
     Public Class SanhuHost
         Public JR As cspCalculateStructure.clsCalculateStructure.jrRecord
+        Public mUsrR As userRecord
         Public JINSU As Boolean = True
         Public Hanbang As Boolean = False
     End Class
@@ -166,6 +167,39 @@ Public Class P11DutyToolsTests
             Assert.Equal("2026-11-03", sh.Cells(0, 2).Value)
             Assert.True(CBool(sh.Cells(0, 0).Value))
             Assert.False(CBool(sh.Cells(1, 0).Value))
+        End Using
+    End Sub
+
+    ''' <summary>A picture opened on the chart-image screen is saved in the site's year folder of the chart-image folder (made
+    ''' when missing), listed with the day's images and shown again on a double click.</summary>
+    <Fact>
+    Public Sub ChartImage_OpenedPicture_IsSavedInTheYearFolder_ListedAndShownAgain()
+        Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "p27chartimg"), pic = IO.Path.Combine(IO.Path.GetTempPath(), "p27.jpg")
+        If IO.Directory.Exists(dir) Then IO.Directory.Delete(dir, True)
+        WSREC.ChartImgDir = dir
+        Using b As New Bitmap(40, 30), g = Graphics.FromImage(b)
+            g.Clear(Color.Red) : b.Save(pic, Imaging.ImageFormat.Jpeg)
+        End Using
+        Exec("DELETE FROM ct WHERE ct_chart = 'P27C1'")
+        Dim jr As New cspCalculateStructure.clsCalculateStructure.jrRecord With {.Saup = "01", .Chart = "P27C1", .Ymd = "20261214", .Jinchal = "01"}
+        Using f As New ComPublic.frmJinryoImage With {.Public_Main = New SanhuHost With {.JR = jr, .mUsrR = New userRecord With {.aSelect = "1", .aInsert = "1"}}}
+            ' The file dialog: the picture's path typed as its file name, then Open.
+            Answering(Sub() Run(f, "btnOpenFile_Click", Nothing, EventArgs.Empty),
+                      Sub(d)
+                          d.Controls.OfType(Of ComboBox).First(Function(c) c.Text = "불러올 이미지를 설정해주세요.").Text = pic
+                          Press("Open")(d)
+                      End Sub)
+            Run(f, "btnSaveFile_Click", Nothing, EventArgs.Empty)
+            Assert.Equal("P27C12026121400001p27.jpg", Rows("SELECT ct_path FROM ct WHERE ct_chart = 'P27C1' AND ct_ymd = '20261214'").Rows(0)(0))
+            Assert.True(IO.File.Exists(IO.Path.Combine(dir, "012026", "P27C12026121400001p27.jpg")))
+            Dim sh = Ctl(Of FarPoint.Win.Spread.FpSpread)(f, "sprImg").Sheets(0)
+            Assert.Equal(2, sh.RowCount)
+            Assert.Equal(40, CType(sh.Cells(1, 0).Value, Bitmap).Width)
+            sh.SetActiveCell(1, 0)
+            Run(f, "sprImg_CellDoubleClick", Nothing, New FarPoint.Win.Spread.CellClickEventArgs(Nothing, 1, 0, 0, 0, MouseButtons.Left, False, False))
+            Dim shown = CType(Ctl(Of PictureBox)(f, "img_Chart").Image, Bitmap)
+            Assert.Equal(New Size(40, 30), shown.Size)
+            Assert.True(shown.GetPixel(20, 15).R > 200)
         End Using
     End Sub
 End Class
