@@ -59,9 +59,10 @@ Public Class frmSanhu
                     strTable = "cjr" + Strings.Left(Replace(SplitTag(2), "-", ""), 6)
                 End If
 
+                Dim sjGubun As String = Strings.Left(.Cells(i, .Columns("산재구분").Index).Value & "", 1)
                 strSql = " UPDATE " & strTable & " SET "
                 strSql &= vbLf & " jr_sjhuhyu = '" & IIf(.Cells(i, .Columns("후유증상").Index).Value = False, 0, 9) & "', "
-                strSql &= vbLf & " jr_sjgubun = '" & IIf(Strings.Left(SplitTag(1), 1) < "1" Or Strings.Left(SplitTag(1), 1) > "3", 0, Strings.Left(SplitTag(1), 1)) & "' "
+                strSql &= vbLf & " jr_sjgubun = '" & IIf(sjGubun < "1" Or sjGubun > "3", 0, sjGubun) & "' "
                 strSql &= vbLf & " WHERE jr_auto = " & SplitTag(7) & " "
                 strSql &= vbLf & " AND jr_ymd = '" & Replace(SplitTag(2), "-", "") & "' "
 
