@@ -170,6 +170,26 @@ Public Class P11DutyToolsTests
         End Using
     End Sub
 
+    ''' <summary>A 산재 category set by the menu on a block of visits is saved with them and shown again on the next load.</summary>
+    <Fact>
+    Public Sub Sanhu_CategorySetByTheMenu_IsSavedAndShownAgain()
+        Dim site = WSREC.JinryoDir & "01"
+        Exec($"CREATE TABLE IF NOT EXISTS {site}.jr202611 LIKE {site}.jr; DELETE FROM {site}.jr202611 WHERE jr_chart = 'P27S1';" &
+             $"INSERT INTO {site}.jr202611 (jr_saup, jr_chart, jr_ymd, jr_dd, jr_weibgu, jr_yuhyung, jr_dc, jr_time, jr_sjhuhyu, jr_sjgubun) VALUES " &
+             "('01', 'P27S1', '20261104', '04', '2', '08', '0', '0930', '0', '0'), ('01', 'P27S1', '20261105', '05', '2', '08', '0', '1000', '0', '1')")
+        Dim jr As New cspCalculateStructure.clsCalculateStructure.jrRecord With {.Saup = "01", .Chart = "P27S1", .Ymd = "20261104", .Weibgu = "2", .Yuhyung = "08"}
+        Using f As New ComPublic.frmSanhu With {.Public_Main = New SanhuHost With {.JR = jr}}
+            f.IljaLoad("20261101", "20261130")
+            Dim sh = Ctl(Of FarPoint.Win.Spread.FpSpread)(f, "sprSanHu").Sheets(0)
+            sh.AddSelection(0, 1, 2, 1)
+            CType(f.GetType().GetProperty("btnGubun_4", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), DevComponents.DotNetBar.ButtonItem).RaiseClick()
+            Answering(Sub() Run(f, "btnSave_Click", Nothing, EventArgs.Empty), Press("OK"))
+            Assert.Equal({"3", "3"}, My_SELECT(DbConnection, "SELECT jr_sjgubun FROM jr202611 WHERE jr_chart = 'P27S1' ORDER BY jr_ymd", site).Rows.Cast(Of DataRow).Select(Function(r) r(0) & ""))
+            f.IljaLoad("20261101", "20261130")
+            Assert.StartsWith("3", sh.Cells(1, 1).Value & "")
+        End Using
+    End Sub
+
     ''' <summary>A picture opened on the chart-image screen is saved in the site's year folder of the chart-image folder (made
     ''' when missing), listed with the day's images and shown again on a double click.</summary>
     <Fact>
