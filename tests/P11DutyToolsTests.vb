@@ -144,6 +144,7 @@ Public Class P11DutyToolsTests
 
     Public Class SanhuHost
         Public JR As cspCalculateStructure.clsCalculateStructure.jrRecord
+        Public mUsrR As userRecord
         Public JINSU As Boolean = True
         Public Hanbang As Boolean = False
     End Class
@@ -166,6 +167,59 @@ Public Class P11DutyToolsTests
             Assert.Equal("2026-11-03", sh.Cells(0, 2).Value)
             Assert.True(CBool(sh.Cells(0, 0).Value))
             Assert.False(CBool(sh.Cells(1, 0).Value))
+        End Using
+    End Sub
+
+    ''' <summary>A 산재 category set by the menu on a block of visits is saved with them and shown again on the next load.</summary>
+    <Fact>
+    Public Sub Sanhu_CategorySetByTheMenu_IsSavedAndShownAgain()
+        Dim site = WSREC.JinryoDir & "01"
+        Exec($"CREATE TABLE IF NOT EXISTS {site}.jr202611 LIKE {site}.jr; DELETE FROM {site}.jr202611 WHERE jr_chart = 'P27S1';" &
+             $"INSERT INTO {site}.jr202611 (jr_saup, jr_chart, jr_ymd, jr_dd, jr_weibgu, jr_yuhyung, jr_dc, jr_time, jr_sjhuhyu, jr_sjgubun) VALUES " &
+             "('01', 'P27S1', '20261104', '04', '2', '08', '0', '0930', '0', '0'), ('01', 'P27S1', '20261105', '05', '2', '08', '0', '1000', '0', '1')")
+        Dim jr As New cspCalculateStructure.clsCalculateStructure.jrRecord With {.Saup = "01", .Chart = "P27S1", .Ymd = "20261104", .Weibgu = "2", .Yuhyung = "08"}
+        Using f As New ComPublic.frmSanhu With {.Public_Main = New SanhuHost With {.JR = jr}}
+            f.IljaLoad("20261101", "20261130")
+            Dim sh = Ctl(Of FarPoint.Win.Spread.FpSpread)(f, "sprSanHu").Sheets(0)
+            sh.AddSelection(0, 1, 2, 1)
+            CType(f.GetType().GetProperty("btnGubun_4", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), DevComponents.DotNetBar.ButtonItem).RaiseClick()
+            Answering(Sub() Run(f, "btnSave_Click", Nothing, EventArgs.Empty), Press("OK"))
+            Assert.Equal({"3", "3"}, My_SELECT(DbConnection, "SELECT jr_sjgubun FROM jr202611 WHERE jr_chart = 'P27S1' ORDER BY jr_ymd", site).Rows.Cast(Of DataRow).Select(Function(r) r(0) & ""))
+            f.IljaLoad("20261101", "20261130")
+            Assert.StartsWith("3", sh.Cells(1, 1).Value & "")
+        End Using
+    End Sub
+
+    ''' <summary>A picture opened on the chart-image screen is saved in the site's year folder of the chart-image folder (made
+    ''' when missing), listed with the day's images and shown again on a double click.</summary>
+    <Fact>
+    Public Sub ChartImage_OpenedPicture_IsSavedInTheYearFolder_ListedAndShownAgain()
+        Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "p27chartimg"), pic = IO.Path.Combine(IO.Path.GetTempPath(), "p27.jpg")
+        If IO.Directory.Exists(dir) Then IO.Directory.Delete(dir, True)
+        WSREC.ChartImgDir = dir
+        Using b As New Bitmap(40, 30), g = Graphics.FromImage(b)
+            g.Clear(Color.Red) : b.Save(pic, Imaging.ImageFormat.Jpeg)
+        End Using
+        Exec("DELETE FROM ct WHERE ct_chart = 'P27C1'")
+        Dim jr As New cspCalculateStructure.clsCalculateStructure.jrRecord With {.Saup = "01", .Chart = "P27C1", .Ymd = "20261214", .Jinchal = "01"}
+        Using f As New ComPublic.frmJinryoImage With {.Public_Main = New SanhuHost With {.JR = jr, .mUsrR = New userRecord With {.aSelect = "1", .aInsert = "1"}}}
+            ' The file dialog: the picture's path typed as its file name, then Open.
+            Answering(Sub() Run(f, "btnOpenFile_Click", Nothing, EventArgs.Empty),
+                      Sub(d)
+                          d.Controls.OfType(Of ComboBox).First(Function(c) c.Text = "불러올 이미지를 설정해주세요.").Text = pic
+                          Press("Open")(d)
+                      End Sub)
+            Run(f, "btnSaveFile_Click", Nothing, EventArgs.Empty)
+            Assert.Equal("P27C12026121400001p27.jpg", Rows("SELECT ct_path FROM ct WHERE ct_chart = 'P27C1' AND ct_ymd = '20261214'").Rows(0)(0))
+            Assert.True(IO.File.Exists(IO.Path.Combine(dir, "012026", "P27C12026121400001p27.jpg")))
+            Dim sh = Ctl(Of FarPoint.Win.Spread.FpSpread)(f, "sprImg").Sheets(0)
+            Assert.Equal(2, sh.RowCount)
+            Assert.Equal(40, CType(sh.Cells(1, 0).Value, Bitmap).Width)
+            sh.SetActiveCell(1, 0)
+            Run(f, "sprImg_CellDoubleClick", Nothing, New FarPoint.Win.Spread.CellClickEventArgs(Nothing, 1, 0, 0, 0, MouseButtons.Left, False, False))
+            Dim shown = CType(Ctl(Of PictureBox)(f, "img_Chart").Image, Bitmap)
+            Assert.Equal(New Size(40, 30), shown.Size)
+            Assert.True(shown.GetPixel(20, 15).R > 200)
         End Using
     End Sub
 End Class
