@@ -1,6 +1,8 @@
 ' Stand-in for the maker's cspModCommon.modCommon module (the doctor-note part): doctor names and business of a
 ' doctor code on a day, the phrase shortcuts (cc table) typed into the notes
 ' and the rich text pasted into them.
+Imports System.Text.RegularExpressions
+
 Namespace cspModCommon
     Partial Public Module modCommon
         ''' <summary>The name of the user of that id ("" when none).</summary>
@@ -48,8 +50,22 @@ Namespace cspModCommon
         Public Function GetRtf(text As String) As String
             Using rb As New RichTextBox
                 rb.Text = If(text, "")
-                Return rb.Rtf
+                Return UnicodeRtf(rb.Rtf, rb.Text)
             End Using
+        End Function
+
+        ''' <summary>The rich text that Mono's RichTextBox writes, with each character above 127 of text, which it writes as
+        ''' \' and all the character's hex digits (RTF reads two of them as one byte and the rest as letters), written as
+        ''' RTF's \uN? instead; with no text given, each \' with four hex digits (a Korean character's). Any other string stays.</summary>
+        Friend Function UnicodeRtf(rtf As String, Optional text As String = Nothing) As String
+            If rtf Is Nothing OrElse Not rtf.StartsWith("{\rtf", StringComparison.Ordinal) Then Return rtf
+            Dim chars = If(text, "").Where(Function(c) AscW(c) > 127).GetEnumerator()
+            Return Regex.Replace(rtf, "\\'([0-9A-F]{2,4})",
+                Function(m)
+                    Dim digits = If(text Is Nothing, m.Groups(1).Value, If(chars.MoveNext(), Hex(AscW(chars.Current)), ""))
+                    If digits.Length < If(text Is Nothing, 4, 2) OrElse Not m.Groups(1).Value.StartsWith(digits) Then Return m.Value
+                    Return "\u" & Convert.ToInt16(digits, 16) & "?" & m.Groups(1).Value.Substring(digits.Length)
+                End Function)
         End Function
 
         ''' <summary>The rich text without its closing paragraph mark, so that pasting it adds no line after it.</summary>

@@ -72,8 +72,20 @@ Namespace cspModCommon
 
         Public Function DpExecute(conn As MySqlConnection, sql As String, Optional param As Object = Nothing, Optional db As String = "") As Integer
             Using c = Open(conn, db)
-                Return c.Execute(sql, param)
+                Return c.Execute(sql, UnicodeRtfParam(param))
             End Using
+        End Function
+
+        ''' <summary>The parameters with the rich texts among them (a plain RichTextBox's Rtf, e.g. a first chart's)
+        ''' written through UnicodeRtf.</summary>
+        Private Function UnicodeRtfParam(param As Object) As Object
+            If param Is Nothing OrElse TypeOf param Is IEnumerable OrElse TypeOf param Is SqlMapper.IDynamicParameters Then Return param
+            Dim rtf = param.GetType().GetProperties().Where(Function(x) x.PropertyType Is GetType(String) AndAlso
+                                                                 CStr(x.GetValue(param)) <> UnicodeRtf(x.GetValue(param))).ToList()
+            If rtf.Count = 0 Then Return param
+            Dim p As New DynamicParameters(param) With {.RemoveUnused = True}
+            rtf.ForEach(Sub(x) p.Add(x.Name, UnicodeRtf(x.GetValue(param))))
+            Return p
         End Function
 
         ''' <summary>Runs a unit of work; True when it ends without an error (the error is shown).</summary>

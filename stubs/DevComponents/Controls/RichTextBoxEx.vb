@@ -4,5 +4,16 @@ Namespace DevComponents.DotNetBar.Controls
         Inherits System.Windows.Forms.RichTextBox
 
         Public ReadOnly Property BackgroundStyle As New DevComponents.DotNetBar.ElementStyle
+
+        ''' <summary>The rich text, its characters above 127 written as RTF's \uN? (see UnicodeRtf), so that a Korean note
+        ''' stored and set again reads as written.</summary>
+        Public Shadows Property Rtf As String
+            Get
+                Return cspModCommon.modCommon.UnicodeRtf(MyBase.Rtf, Text)
+            End Get
+            Set(value As String)
+                MyBase.Rtf = cspModCommon.modCommon.UnicodeRtf(value)
+            End Set
+        End Property
     End Class
 End Namespace
