@@ -121,4 +121,15 @@ Public Class P6DoctorNotesTests
         Assert.True(again.mSave(h.JR, False))
         Assert.Equal({"cough 3 days", "cough better"}, ComPublic.frmProgressNoteLog.GetPnList(note).Select(Function(x) x.progress.TrimEnd()).OrderBy(Function(x) x).ToArray())
     End Sub
+
+    <Fact>
+    Public Sub DoctorRecords_KoreanNoteReopensAsTyped()
+        Dim h = Visit("H30T001")
+        h.PJINCHAL = "01"
+        Exec("INSERT INTO doctor (doctor_code, doctor_myung, doctor_ymd, doctor_jungji, doctor_kwamok, doctor_saup) SELECT 'H30', '내과1', '20200101', '', '01', '01' FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM doctor WHERE doctor_code = 'H30')")
+        Dim f = Notes(h)
+        CType(f.Controls.Find("txtProgress", True)(0), RichTextBox).Text = "두통 호소 3일"
+        Assert.True(f.mSave(h.JR, False))
+        Assert.Equal("두통 호소 3일", CType(Notes(h).Controls.Find("txtProgress", True)(0), RichTextBox).Text.TrimEnd())
+    End Sub
 End Class
