@@ -19,6 +19,7 @@ Namespace FarPoint.Win.Spread
         Private _kinds As CellEditKind() = {}
         Private _prevRow As Integer = -1, _prevCol As Integer = -1
         Private _editor As Control
+        Private _pressing As Boolean
         Private _tabStripPolicy As TabStripPolicy
         Private _hPolicy, _vPolicy As ScrollBarPolicy
         Private _borderStyle As BorderStyle = BorderStyle.Fixed3D
@@ -473,7 +474,7 @@ Namespace FarPoint.Win.Spread
                 Next
                 Dim om = s.OperationMode
                 _grid.SelectionMode = If(om = OperationMode.RowMode OrElse om = OperationMode.SingleSelect OrElse om = OperationMode.MultiSelect OrElse om = OperationMode.ExtendedSelect OrElse s.SelectionUnit = SelectionUnit.Row,
-                                         DataGridViewSelectionMode.FullRowSelect, DataGridViewSelectionMode.CellSelect)
+                                         DataGridViewSelectionMode.FullRowSelect, DataGridViewSelectionMode.RowHeaderSelect)
                 _grid.MultiSelect = om <> OperationMode.SingleSelect AndAlso s.SelectionPolicy <> SelectionPolicy.Single
                 _grid.BackgroundColor = s.GrayAreaBackColor
                 _grid.GridColor = s.HorizontalGridLine.Color
@@ -487,7 +488,7 @@ Namespace FarPoint.Win.Spread
                 _grid.ClearSelection()
                 For Each sel In s.Selections
                     For r = Math.Max(0, sel.Row) To If(sel.Row < 0, nr, Math.Min(nr, sel.Row + sel.RowCount)) - 1
-                        If _grid.SelectionMode = DataGridViewSelectionMode.FullRowSelect Then
+                        If sel.Column < 0 OrElse _grid.SelectionMode = DataGridViewSelectionMode.FullRowSelect Then
                             _grid.Rows(r).Selected = True
                         Else
                             For c = Math.Max(0, sel.Column) To If(sel.Column < 0, nc, Math.Min(nc, sel.Column + sel.ColumnCount)) - 1
@@ -822,29 +823,31 @@ Namespace FarPoint.Win.Spread
         End Sub
 
         Private Sub Grid_SelectionChanged(sender As Object, e As EventArgs)
-            ' Only what the user selects on the grid is the sheet's selection (the grid also selects its first row on showing).
-            If _syncing OrElse Not _grid.ContainsFocus Then Return
+            ' Only what the user selects on the grid is the sheet's selection (the grid also selects its first row on showing);
+            ' a press on the grid is the user's even before the grid has the focus.
+            If _syncing OrElse Not (_grid.ContainsFocus OrElse _pressing) Then Return
             Dim s = ActiveSheet
             If s Is Nothing Then Return
-            Dim ranges As New List(Of CellRange)
-            If _grid.SelectionMode = DataGridViewSelectionMode.FullRowSelect Then
-                Dim rows = _grid.SelectedRows.Cast(Of DataGridViewRow).Select(Function(x) x.Index).OrderBy(Function(x) x).ToList()
-                Dim i = 0
-                While i < rows.Count
-                    Dim j = i
-                    While j + 1 < rows.Count AndAlso rows(j + 1) = rows(j) + 1
-                        j += 1
-                    End While
-                    ranges.Add(New CellRange(rows(i), -1, j - i + 1, -1))
-                    i = j + 1
-                End While
-            Else
-                For Each c As DataGridViewCell In _grid.SelectedCells
-                    ranges.Add(New CellRange(c.RowIndex, c.ColumnIndex, 1, 1))
+            ' Whole rows are row ranges; the other cells blocks: a row's run of cells joins the same run of the row above.
+            Dim rows = _grid.SelectedRows.Cast(Of DataGridViewRow).Select(Function(x) x.Index).ToList()
+            Dim ranges = Runs(rows).Select(Function(x) New CellRange(x.first, -1, x.count, -1)).ToList()
+            For Each g In _grid.SelectedCells.Cast(Of DataGridViewCell).Where(Function(c) Not rows.Contains(c.RowIndex)).GroupBy(Function(c) c.RowIndex).OrderBy(Function(x) x.Key)
+                For Each x In Runs(g.Select(Function(c) c.ColumnIndex))
+                    Dim i = ranges.FindIndex(Function(b) b.Column = x.first AndAlso b.ColumnCount = x.count AndAlso b.Row + b.RowCount = g.Key)
+                    If i < 0 Then ranges.Add(New CellRange(g.Key, x.first, 1, x.count)) Else ranges(i) = New CellRange(ranges(i).Row, x.first, ranges(i).RowCount + 1, x.count)
                 Next
-            End If
+            Next
             s.SetSelectionsFromView(ranges)
         End Sub
+
+        ''' <summary>The runs of consecutive numbers, in order: each its first number and count.</summary>
+        Private Shared Function Runs(xs As IEnumerable(Of Integer)) As List(Of (first As Integer, count As Integer))
+            Dim res As New List(Of (first As Integer, count As Integer))
+            For Each x In xs.Distinct().OrderBy(Function(v) v)
+                If res.Count > 0 AndAlso res.Last().first + res.Last().count = x Then res(res.Count - 1) = (res.Last().first, res.Last().count + 1) Else res.Add((x, 1))
+            Next
+            Return res
+        End Function
 
         Private Sub Grid_Scroll(sender As Object, e As ScrollEventArgs)
             If e.OldValue = e.NewValue Then Return
@@ -943,7 +946,29 @@ Namespace FarPoint.Win.Spread
                     _owner.OnMouseDown(e)
                     Return
                 End If
+                _owner._pressing = True
                 MyBase.OnMouseDown(e)
+                _owner._pressing = False
+            End Sub
+
+            ''' <summary>A drag with the left button selects the block from the cell pressed to the cell under the mouse (Mono's grid
+            ''' does not), whole rows where the grid selects rows.</summary>
+            Protected Overrides Sub OnMouseMove(e As MouseEventArgs)
+                MyBase.OnMouseMove(e)
+                Dim hit = HitTest(e.X, e.Y), a = CurrentCellAddress
+                If e.Button <> MouseButtons.Left OrElse Not MultiSelect OrElse IsCurrentCellInEditMode OrElse hit.RowIndex < 0 OrElse hit.ColumnIndex < 0 OrElse a.Y < 0 OrElse
+                   (hit.RowIndex = a.Y AndAlso hit.ColumnIndex = a.X) Then Return
+                ClearSelection()
+                For r = Math.Min(a.Y, hit.RowIndex) To Math.Max(a.Y, hit.RowIndex)
+                    If SelectionMode = DataGridViewSelectionMode.FullRowSelect Then Rows(r).Selected = True : Continue For
+                    For c = Math.Min(a.X, hit.ColumnIndex) To Math.Max(a.X, hit.ColumnIndex)
+                        Me(c, r).Selected = True
+                    Next
+                Next
+                ' Mono's grid tells of no change for cells selected this way: the block is handed on here.
+                _owner._pressing = True
+                _owner.Grid_SelectionChanged(Me, EventArgs.Empty)
+                _owner._pressing = False
             End Sub
 
             Protected Overrides Function ProcessDialogKey(keyData As Keys) As Boolean
