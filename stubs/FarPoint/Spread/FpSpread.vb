@@ -504,19 +504,23 @@ Namespace FarPoint.Win.Spread
         End Sub
 
         ''' <summary>A combo cell type set on a cell of a column of another kind or list (a list offered in that cell alone) shows a
-        ''' combo cell there with its items; once the type is taken off, the column's own cell again. The cell being typed in stays.</summary>
+        ''' combo cell there with its items, a check box cell type on a cell of another kind of column a check box; once the type
+        ''' is taken off, the column's own cell again. The cell being typed in stays.</summary>
         Private Sub FitCells(s As SheetView, nr As Integer, nc As Integer)
             Dim p = _grid.CurrentCellAddress
             For r = 0 To nr - 1
                 If _grid.Rows.SharedRow(r).Index < 0 AndAlso r <> s.ActiveRowIndex Then Continue For
                 For c = 0 To nc - 1
                     If _grid.IsCurrentCellInEditMode AndAlso p = New Point(c, r) Then Continue For
-                    Dim ct = s.Data.CellTypeAt(r, c), combo = TryCast(_grid.Rows(r).Cells(c), DataGridViewComboBoxCell)
+                    Dim ct = s.Data.CellTypeAt(r, c), cell = _grid.Rows(r).Cells(c), combo = TryCast(cell, DataGridViewComboBoxCell)
                     If _kinds(c) = CellEditKind.Combo AndAlso ct Is If(s.Columns(c).CellType, s.DefaultStyle.CellType) Then Continue For
                     Dim items = If(KindOf(ct) = CellEditKind.Combo, ct.EditItems, Nothing)
-                    If items Is Nothing AndAlso combo Is Nothing Then Continue For
+                    Dim check = _kinds(c) <> CellEditKind.Check AndAlso KindOf(ct) = CellEditKind.Check
+                    If items Is Nothing AndAlso combo Is Nothing AndAlso check = (_kinds(c) <> CellEditKind.Check AndAlso TypeOf cell Is DataGridViewCheckBoxCell) Then Continue For
                     If p = New Point(c, r) Then _grid.CurrentCell = Nothing
-                    If items Is Nothing Then
+                    If check Then
+                        PutCell(r, c, New DataGridViewCheckBoxCell)
+                    ElseIf items Is Nothing Then
                         PutCell(r, c, CType(_grid.Columns(c).CellTemplate.Clone(), DataGridViewCell))
                     ElseIf combo Is Nothing OrElse Not combo.Items.Cast(Of Object).Select(Function(o) CStr(o)).SequenceEqual(items) Then
                         combo = New DataGridViewComboBoxCell With {.DisplayStyle = DataGridViewComboBoxDisplayStyle.Nothing}
