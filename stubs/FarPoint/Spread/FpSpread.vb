@@ -975,6 +975,11 @@ Namespace FarPoint.Win.Spread
                 _owner._pressing = False
             End Sub
 
+            ''' <summary>Delete comes first to DialogKey, where the spread's callers handle it, and then to KeyDown.</summary>
+            Protected Overrides Function IsInputKey(keyData As Keys) As Boolean
+                Return keyData <> Keys.Delete AndAlso MyBase.IsInputKey(keyData)
+            End Function
+
             Protected Overrides Function ProcessDialogKey(keyData As Keys) As Boolean
                 If _owner.RaiseDialogKey(keyData) Then Return True
                 Return MyBase.ProcessDialogKey(keyData)
