@@ -77,6 +77,7 @@ Public Class frmHMedication
                         .Cells(i + j, .Columns("처방명칭").Index).Value = myDt.Rows(i).Item("md_etc1")       '//명칭
                         .Cells(i + j, .Columns("항").Index).Value = myDt.Rows(i).Item("md_hcode")            '//항코드
                         .Cells(i + j, .Columns("목").Index).Value = myDt.Rows(i).Item("md_mcode")            '//목코드
+                        .Cells(i + j, .Columns("횟수").Index).Value = myDt.Rows(i).Item("md_haesu")          '//횟수
                         .Cells(i + j, .Columns("용법").Index).Value = myDt.Rows(i).Item("md_yongbup")        '//용법
                         .Cells(i + j, .Columns("참고").Index).Value = myDt.Rows(i).Item("md_chamgo")         '//참고
                         .Cells(i + j, .Columns("일투").Index).Value = Format(Val(myDt.Rows(i).Item("md_ilto")), "#,###.0000")                  '//일투
@@ -198,7 +199,7 @@ Public Class frmHMedication
 
                 For j = 0 To int - 1
                     If IsNumeric(arrTime(j)) Then
-                        arrTime(j) = Format(arrTime(j), "00:00")
+                        arrTime(j) = Format(Val(arrTime(j)), "00:00")
                     Else
                         arrTime(j) = ""
                     End If
@@ -328,11 +329,11 @@ Public Class frmHMedication
                     strUser6 = .Cells(i, .Columns("간호사6").Index).Value
                     strTime6 = Replace(.Cells(i, .Columns("시간6").Index).Value, ":", "")
 
-                    strHcode = Trim(.Cells(i, 23).Value)             '//항코드
-                    strMcode = Trim(.Cells(i, 24).Value)             '//목코드
+                    strHcode = Trim(.Cells(i, .Columns("항").Index).Value)             '//항코드
+                    strMcode = Trim(.Cells(i, .Columns("목").Index).Value)             '//목코드
                     strHaesu = 0
-                    If IsNumeric(.Cells(i, 25).Value) Then
-                        strHaesu = CInt(.Cells(i, 25).Value)            '//횟수
+                    If IsNumeric(.Cells(i, .Columns("횟수").Index).Value) Then
+                        strHaesu = CInt(.Cells(i, .Columns("횟수").Index).Value)            '//횟수
                     End If
                     lngJrauto = 0
                     If IsNumeric(.Cells(i, 26).Value) = True Then    '//JYAuto
@@ -343,7 +344,7 @@ Public Class frmHMedication
                         dblJrauto = CDbl(.Cells(i, 27).Value)
                     End If
                     mdAuto = Val(.Cells(i, .Columns("mdauto").Index).Value & "")
-                    tempUser = Trim(.Cells(i, 28).Value)              '//사용자 id
+                    tempUser = Trim(.Cells(i, .Columns("user").Index).Value)              '//사용자 id
                     If Trim(tempUser) = "" Then
                         tempUser = Trim(Public_Main.mUsrR.ID)
                     End If

@@ -168,4 +168,18 @@ Public Class P9TreatmentMedicationTests
         Assert.Equal("1|1|최간호|1400", $"{row(0)}|{row(1)}|{row(2)}|{row(3)}")
     End Sub
 
+    <Fact>
+    Public Sub HerbalMedication_ASaveKeepsTheDoseCount_AndAPastDoseShowsItsTime()
+        Dim today = Format(Now, "yyyyMMdd")
+        Exec($"DELETE FROM hmd WHERE md_chart = 'I28H01'; INSERT INTO hmd (md_saup, md_chart, md_ibymd, md_ymd, md_dup, md_hcode, md_mcode, md_yscode, md_etc1, md_chamgo, md_ilto, md_haesu, md_chk1, md_user1, md_time1) " &
+             $"VALUES ('01', 'I28H01', '20261201', '{today}', 1, '03', '01', 'H28', '십전대보탕', '', 3, 3, '0', '', ''), ('01', 'I28H01', '20261201', '20261201', 1, '03', '01', 'H28', '십전대보탕', '', 3, 3, '1', '박간호', '0930')")
+        Dim f As New ComPublic.frmHMedication With {.Public_Main = Patient("I28H01", today)}
+        f.Environment_Setting()
+        f.mSearch()
+        P2BatchChamgoTests.Answering(Sub() f.mSave())
+        Assert.Equal("3", My_SELECT(DbConnection, $"SELECT md_haesu FROM hmd WHERE md_chart = 'I28H01' AND md_ymd = '{today}'", WSREC.DBDir).Rows(0)(0) & "")
+        f.History()
+        Assert.Equal("09:30", CType(f.Controls.Find("spr_HMedication", True)(0), FarPoint.Win.Spread.FpSpread).Sheets(1).Cells(1, 8).Value & "")
+    End Sub
+
 End Class
