@@ -139,12 +139,12 @@ Partial Public Class frmJiwonResultList
                 spr_BloodResult.Sheets(0).Cells(i, 9).Value = dt.Rows(i)("bo_barno")
                 spr_BloodResult.Sheets(0).Cells(i, 10).Value = dt.Rows(i)("bo_abotype")
                 spr_BloodResult.Sheets(0).Cells(i, 11).Value = Dtrim(dt.Rows(i)("bi_testymd"))
-                spr_BloodResult.Sheets(0).Cells(i, 13).Value = dt.Rows(i)("bo_tester")
-                spr_BloodResult.Sheets(0).Cells(i, 14).Value = dt.Rows(i)("bo_etc1")
-                spr_BloodResult.Sheets(0).Cells(i, 15).Value = dt.Rows(i)("bo_accepter")
+                spr_BloodResult.Sheets(0).Cells(i, 12).Value = dt.Rows(i)("bo_tester")
+                spr_BloodResult.Sheets(0).Cells(i, 13).Value = dt.Rows(i)("bo_etc1")
+                spr_BloodResult.Sheets(0).Cells(i, 14).Value = dt.Rows(i)("bo_accepter")
 
-                spr_BloodResult.Sheets(0).Cells(i, 16).Value = Dtrim(dt.Rows(i)("bi_inymd"))
-                spr_BloodResult.Sheets(0).Cells(i, 17).Value = Dtrim(dt.Rows(i)("bi_validymd"))
+                spr_BloodResult.Sheets(0).Cells(i, 15).Value = Dtrim(dt.Rows(i)("bi_inymd"))
+                spr_BloodResult.Sheets(0).Cells(i, 16).Value = Dtrim(dt.Rows(i)("bi_validymd"))
 
             Next i
         End If
