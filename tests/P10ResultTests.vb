@@ -169,4 +169,23 @@ Public Class P10ResultTests
         Assert.Contains("P10L0001|HB|↓11", rows)
         Assert.DoesNotContain(rows, Function(r) r.StartsWith("P10L0002"))
     End Sub
+
+    <Fact>
+    Public Sub List_RadiologyTabShowsTheOrdersOfTheDay()
+        Connect()
+        Exec("CREATE TABLE IF NOT EXISTS ch202611 LIKE ch;" &
+             "INSERT INTO gd05 (gd_saup, gd_weibgu, gd_chart, gd_yuhyung, gd_jinchal, gd_ymd, gd_gubun, gd_sebugubun) VALUES ('01', '2', 'I28R0001', '04', '01', '20261110', '05', '05');" &
+             "INSERT INTO ch202611 (ch_chart, ch_ymd, ch_gubun, ch_gdauto, ch_yscode, ch_myung, ch_chk) VALUES ('I28R0001', '20261110', '05', LAST_INSERT_ID(), 'G2801', 'Chest PA', '1')")
+        Dim s = Sheet(List(1, ""), "spr_BangsaResult")
+        Assert.Contains("I28R0001|G2801|Chest PA", Lines(s, s.Columns("차트번호").Index, s.Columns("코드").Index, s.Columns("명칭").Index))
+    End Sub
+
+    <Fact>
+    Public Sub List_BloodTabShowsEachValueUnderItsHeader_AndTheValidityDate()
+        Connect()
+        Exec("INSERT INTO bloodout (bo_key, bo_barno, bo_yscode, bo_myung, bo_abotype, bo_tester, bo_etc1, bo_accepter) VALUES ('01-2-I28B0001-04-01-20261110', 'BAG-28', 'X2021', '농축적혈구', 'A+', '검사김', '출고박', '수령이');" &
+             "INSERT INTO bloodin (bi_barno, bi_inymd, bi_validymd) VALUES ('BAG-28', '20261105', '20261201')")
+        Dim s = Sheet(List(3, ""), "spr_BloodResult")
+        Assert.Contains("BAG-28|검사김|출고박|수령이|2026-11-05|2026-12-01", Lines(s, {"혈액번호", "검사자", "출고자", "수령인", "입고일자", "유효기간"}.Select(Function(c) s.Columns(c).Index).ToArray()))
+    End Sub
 End Class
