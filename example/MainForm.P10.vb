@@ -17,8 +17,8 @@ Partial Public Class MainForm
         f.txt_Chart.Text = JR.Chart : f.txt_SuName.Text = WJ.Suname : f.txt_Jumin.Text = WJ.Jumin
         f.txt_age.Text = NaiGaesan(JR.Ymd, WJ.Jumin) : f.txt_Byungsil.Text = IT.Bscode & ""
         f.dt_STymd.Value = CDate(Dtrim(JR.Ymd))
-        f.Show(Me)
         f.JiwonResult(JR.Ymd, "03", True)
+        f.Show(Me)
         Return f
     End Function
 

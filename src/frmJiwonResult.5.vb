@@ -108,6 +108,7 @@ Partial Public Class frmJiwonResult
             pResult = Trim(RR1("weibgu") & "")
             old_sex = Trim(RR1("gd_sex") & "")
             old_nai = Trim(RR1("gd_nai") & "")
+            pReference = Trim(RR1("gd_chamgo") & "")
             pChartTable = "ch" & Microsoft.VisualBasic.Left(pSeName, 6)
             pLabTable = "la" & Microsoft.VisualBasic.Left(pSeName, 6)
 
