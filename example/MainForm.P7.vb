@@ -64,11 +64,12 @@ Partial Public Class MainForm
         frmNsBatch.pListAdd(Gan.Saup, Gan.Ymd, Gan.Chart, Gan.Suname, Gan.Yuhyung, Gan.Jinchal, Gan.Sex, JR.Age & "", Gan.Ibymd, Gan.Teymd, Gan.bsCode)
     End Sub
 
-    ''' <summary>The host's toolbar above a ward screen: each button calls the screen's own 조회, 저장, 삭제, 인쇄.</summary>
+    ''' <summary>The host's toolbar above a ward screen: a button for each of 조회, 저장, 삭제, 인쇄 that the screen has, calling its own.</summary>
     Public Shared Function Tools(f As Form, screen As Object) As Form
         Dim bar As New ToolStrip With {.Dock = DockStyle.Top}
         For Each t In {"조회:mSearch", "저장:mSave", "삭제:mDelete", "인쇄:mPrint"}
             Dim p = t.Split(":"c)
+            If screen.GetType().GetMember(p(1)).Length = 0 Then Continue For
             bar.Items.Add(p(0), Nothing, Sub()
                                              ' a cell being typed in is ended, as a host button taking the focus ends it
                                              For Each sp In All(f).OfType(Of FarPoint.Win.Spread.FpSpread)().Where(Function(x) x.EditMode)

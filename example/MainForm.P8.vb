@@ -8,7 +8,7 @@ Partial Public Class MainForm
             Case "frmIOSheet"
                 Dim io As New ComPublic.frmIOSheet
                 io.Environment_Setting(mUsrR, Gan.Saup, Gan.Ymd, Gan.Chart, Gan.Suname, Gan.Yuhyung, Gan.Jinchal, Gan.Ibymd, Gan.bsCode, Gan.Nai, Gan.Sex, PGNAME)
-                Dim f = Program.Docked(io)
+                Dim f = Tools(Program.Docked(io), io)
                 AddHandler f.Shown, Sub() io.mSearch()
                 Return f
             Case "TprVitalsForm"

@@ -42,7 +42,7 @@ Partial Public Class MainForm
             Case "frmTreatment"
                 PGNAME = "병동기록지"
                 Dim t As New ComPublic.frmTreatment With {.Public_Main = Me}
-                Dim f = Program.Docked(t)
+                Dim f = Tools(Program.Docked(t), t)
                 AddHandler f.Shown, Sub() t.mSearch()
                 Return f
             Case "frmHTreatment"
