@@ -61,7 +61,9 @@ Public Class frmHIESignForm
     Private Sub btnOk_Click(sender As Object, e As EventArgs) Handles btnOk.Click
         Dim signFile As String = BasePath & "\tmp\hiesign.jpg"
         Directory.CreateDirectory(Path.GetDirectoryName(signFile))
-        _bmp.Save(signFile, Imaging.ImageFormat.Jpeg)
+        Using fs As New FileStream(signFile, FileMode.Create)
+            _bmp.Save(fs, Imaging.ImageFormat.Jpeg)
+        End Using
         DialogResult = DialogResult.OK
         Close()
     End Sub
