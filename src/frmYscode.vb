@@ -754,9 +754,9 @@ Public Class frmYscode
 
     Private Sub ColorPickerDropDown1_SelectedColorChanged(sender As Object, e As EventArgs) Handles ColorPickerDropDown1.SelectedColorChanged
         Dim myRow As DevComponents.DotNetBar.SuperGrid.GridRow = CType(sgc_YsList.PrimaryGrid.ActiveRow, DevComponents.DotNetBar.SuperGrid.GridRow)
-        ' Hex(ToArgb) gives AARRGGBB, and Mid from position 3 keeps the six RRGGBB digits. Opaque
-        ' red gives FFFF0000, which becomes "FF0000".
-        Dim ysColor As String = Mid(Hex(ColorPickerDropDown1.SelectedColor.ToArgb), 3, 6)
+        ' The colour is kept as six hex digits of its OLE value (BBGGRR), as the readers' FromOle take it; black is
+        ' "000000".
+        Dim ysColor As String = Hex(ColorTranslator.ToOle(ColorPickerDropDown1.SelectedColor)).PadLeft(6, "0"c)
         Dim YsJin As String = ""
         Dim ysCode As String = myRow.Cells("코드").Value
         Dim Schedule As String = Format(Public_Main.Schedule, "yyyyMMdd")
@@ -858,7 +858,7 @@ Public Class frmYscode
     Private Sub ColorPickerDropDown3_SelectedColorChanged(sender As Object, e As EventArgs) Handles ColorPickerDropDown3.SelectedColorChanged
         Dim myRow As DevComponents.DotNetBar.SuperGrid.GridRow = CType(sgc_YsList.PrimaryGrid.ActiveRow, DevComponents.DotNetBar.SuperGrid.GridRow)
         Dim ysCode As String = myRow.Cells("코드").Value
-        Dim ysColor As String = Mid(Hex(ColorPickerDropDown3.SelectedColor.ToArgb), 3, 6)
+        Dim ysColor As String = Hex(ColorTranslator.ToOle(ColorPickerDropDown3.SelectedColor)).PadLeft(6, "0"c)
         Dim YsJin As String = Public_Main.com_Jinchal.SelectedValue
         Dim Qur As String
         Dim tableName As String
@@ -898,7 +898,7 @@ Public Class frmYscode
     Private Sub ColorPickerDropDown2_SelectedColorChanged(sender As Object, e As EventArgs) Handles ColorPickerDropDown2.SelectedColorChanged
         Dim myRow As DevComponents.DotNetBar.SuperGrid.GridRow = CType(sgc_YsList.PrimaryGrid.ActiveRow, DevComponents.DotNetBar.SuperGrid.GridRow)
         Dim ysCode As String = myRow.Cells("코드").Value
-        Dim ysColor As String = Mid(Hex(ColorPickerDropDown2.SelectedColor.ToArgb), 3, 6)
+        Dim ysColor As String = Hex(ColorTranslator.ToOle(ColorPickerDropDown2.SelectedColor)).PadLeft(6, "0"c)
         Dim Qur As String
         If Trim(Public_Main.mUsrR.aInsert) <> "1" Then
             cspModCommon.modCommon.Msg(Public_Main.mUsrR.Name & "님은 `입력`권한이 없습니다.!!" & vbCrLf & vbCrLf & "권한관리자에게 문의하세요.!!", MessageBoxButtons.OK, 1, "")

@@ -510,7 +510,7 @@ ORDER BY MID(kt_code, 3, 2) ASC "
     Private Sub ColorPickerDropDown1_SelectedColorChanged(sender As Object, e As EventArgs) Handles ColorPickerDropDown1.SelectedColorChanged
         If FormLoad = False Then Exit Sub
 
-        Dim newColor As String = Mid(Hex(ColorPickerDropDown1.SelectedColor.ToArgb), 3, 6)
+        Dim newColor As String = Hex(ColorTranslator.ToOle(ColorPickerDropDown1.SelectedColor)).PadLeft(6, "0"c)
         Dim SqlSt As String
         Dim tbName As String
         Dim eyaksu As String = ""
@@ -564,7 +564,7 @@ ORDER BY MID(kt_code, 3, 2) ASC "
 
         Dim eyaksu As String = ""
         Dim SqlSt As String
-        Dim newColor As String = Hex(ColorTranslator.ToOle(ColorPickerDropDown2.SelectedColor))
+        Dim newColor As String = Hex(ColorTranslator.ToOle(ColorPickerDropDown2.SelectedColor)).PadLeft(6, "0"c)
         Dim irow As Integer = 0
         Dim tbName As String
 
@@ -622,7 +622,7 @@ ORDER BY MID(kt_code, 3, 2) ASC "
 
         Dim eyaksu As String = ""
         Dim SqlSt As String
-        Dim newColor As String = Hex(ColorTranslator.ToOle(cp진료실색지정.SelectedColor))
+        Dim newColor As String = Hex(ColorTranslator.ToOle(cp진료실색지정.SelectedColor)).PadLeft(6, "0"c)
         Dim irow As Integer = 0
         Dim tbName As String
 

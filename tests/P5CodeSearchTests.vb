@@ -116,6 +116,24 @@ Public Class P5CodeSearchTests
         Assert.Equal({"P5Y1", "P5Y2"}, codes)
     End Sub
 
+    ''' <summary>A room's colour mark picked as red is shown red when the list is read again.</summary>
+    <Fact>
+    Public Sub Yscode_RoomColourMark_IsShownInTheColourPicked()
+        Exec("DELETE FROM yj WHERE ys_code = 'H25C1'; DELETE FROM yscolor WHERE yc_code = 'H25C1';" &
+             "INSERT INTO yj (ys_code, jk_ycode, jk_kormyung, ys_hcode, ys_mcode, jk_bogu, ys_jungji) VALUES ('H25C1', '253', 'H25색 가', '03', '01', '1', '')")
+        Dim h As New Host("25")
+        h.mUsrR.aInsert = "1"
+        Dim f As New frmYscode With {.Public_Main = h}
+        f.Show()
+        Obj(f, "txt_SearchCode").Text = "H25색"
+        f.Tab_Click()
+        CType(Field(f, "_ColorPickerDropDown3"), DevComponents.DotNetBar.ColorPickerDropDown).SelectedColor = Color.FromArgb(255, 0, 0)
+        f.Tab_Click()
+        Dim row = Ctl(Of DevComponents.DotNetBar.SuperGrid.SuperGridControl)(f, "sgc_YsList").PrimaryGrid.Rows.Cast(Of DevComponents.DotNetBar.SuperGrid.GridRow).Single()
+        f.Close()
+        Assert.Equal(Color.FromArgb(255, 0, 0).ToArgb(), row.CellStyles.Default.Background.Color1.ToArgb())
+    End Sub
+
     ''' <summary>The diagnosis search as the host sets it up, searched by name and picked: the code goes to the host's Read_Code.</summary>
     <Fact>
     Public Sub SkCodeSearch_NameSearch_ListsTheCodesValidOnTheVisit_AndAPickGoesToTheHost()
