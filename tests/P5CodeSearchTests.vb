@@ -116,6 +116,24 @@ Public Class P5CodeSearchTests
         Assert.Equal({"P5Y1", "P5Y2"}, codes)
     End Sub
 
+    ''' <summary>진료실 약수가로 저장 puts the picked code on the room's list, which then lists it alone; a second save gets the code's message.</summary>
+    <Fact>
+    Public Sub Yscode_SaveToRoomList_ListsTheCode_ASecondSaveGetsTheMessage()
+        Exec("DELETE FROM yj WHERE ys_code LIKE 'H25Y%'; DELETE FROM ysquery WHERE ys_code LIKE 'H25Y%';" &
+             "INSERT INTO yj (ys_code, jk_ycode, jk_kormyung, ys_hcode, ys_mcode, jk_bogu, ys_jungji) VALUES ('H25Y1', '251', 'H25약 가', '03', '01', '1', ''), ('H25Y2', '252', 'H25약 나', '03', '01', '1', '')")
+        Dim f As New frmYscode With {.Public_Main = New Host("25")}
+        f.Show()
+        Obj(f, "txt_SearchCode").Text = "H25약"
+        f.Tab_Click()
+        Dim save = Sub() Run(f, "btn_jJinchal_ys_Click", Nothing, EventArgs.Empty)
+        save()
+        Assert.Equal({"MessageBoxForm"}, Answering(save, Press("OK")))
+        Obj(f, "com_gubun").SelectedIndex = 1
+        Dim codes = Ctl(Of DevComponents.DotNetBar.SuperGrid.SuperGridControl)(f, "sgc_YsList").PrimaryGrid.Rows.Cast(Of DevComponents.DotNetBar.SuperGrid.GridRow).Select(Function(r) CStr(r.Cells("코드").Value)).ToList()
+        f.Close()
+        Assert.Equal({"H25Y1"}, codes)
+    End Sub
+
     ''' <summary>A room's colour mark picked as red is shown red when the list is read again.</summary>
     <Fact>
     Public Sub Yscode_RoomColourMark_IsShownInTheColourPicked()
