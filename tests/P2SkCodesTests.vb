@@ -151,4 +151,20 @@ Public Class P2SkCodesTests
         Assert.True(closed)
         Assert.Equal("0930|130|85|u1", $"{saved.Single().kctime}|{saved(0).kc1}|{saved(0).kc2}|{saved(0).username}")
     End Sub
+
+    ''' <summary>Readings shown keep their dates when the window closes; an edited one is saved with its date.</summary>
+    <Fact>
+    Public Sub BasicExamsShownKeepTheirDatesOnClosing_AnEditedOneIsSavedWithItsDate()
+        Dim d1 = Now.AddDays(-7).ToString("yyyyMMdd"), d2 = Now.ToString("yyyyMMdd")
+        Exec("DELETE FROM kc WHERE kc_chart = 'H25K01';" &
+             $"INSERT INTO kc (kc_chart, kc_yuhyung, kc_ymd, kc_kctime, kc_kc1, kc_username) VALUES ('H25K01', '04', '{d1}', '0900', '120', 'u1'), ('H25K01', '04', '{d2}', '1000', '130', 'u1')")
+        Dim jr As New jrRecord With {.Chart = "H25K01", .Yuhyung = "04", .Ymd = d2}
+        Dim f As New ComPublic.frmKichoGumsa(jr, New cspVarSetup.clsVarSetup.userRecord With {.ID = "u2", .aSelect = "1"}, Sub()
+                                                                                                                        End Sub)
+        f.Show()
+        CType(f.Controls.Find("sprKC", True)(0), FpSpread).Sheets(0).Cells(0, 2).Text = "125"
+        f.Close()
+        Dim saved = KcData.GetDisplayList("H25K01")
+        Assert.Equal({$"{d2}|130|u1", $"{d1}|125|u2"}, saved.Select(Function(k) $"{k.ymd}|{k.kc1}|{k.username}"))
+    End Sub
 End Class

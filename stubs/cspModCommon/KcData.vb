@@ -60,7 +60,9 @@ Namespace cspModCommon
                 _sheet = sheet
             End Sub
             Private Function Read(r As Integer) As KcModel
-                Dim m As New KcModel With {.ymd = modCommon.GetOnlyNumber(_sheet.Cells(r, 0).Text), .kctime = Left(modCommon.GetOnlyNumber(_sheet.Cells(r, 1).Text), 4)}
+                ' The date is read from the cell's value (a date or a date text), not from the text the culture shows.
+                Dim d = _sheet.Cells(r, 0).Value
+                Dim m As New KcModel With {.ymd = If(IsDate(d), Format(CDate(d), "yyyyMMdd"), modCommon.GetOnlyNumber(d)), .kctime = Left(modCommon.GetOnlyNumber(_sheet.Cells(r, 1).Text), 4)}
                 For n = 1 To 10 : m.Kc(n) = Trim(_sheet.Cells(r, n + 1).Text & "") : Next
                 Return m
             End Function
