@@ -135,6 +135,16 @@ Public Class P3PatientListTests
     End Sub
 
     <Fact>
+    Public Sub WardList_ShowsEachPatientsAge()
+        Admissions("20290525", {"H25W01|20290501||", "H25W02|20290502||"})
+        Exec("UPDATE it SET it_birthday = '19900601' WHERE it_chart = 'H25W02'")
+        Dim host As ComPublicStart.MainForm = Nothing
+        Dim l = PatientList("20290525", host, "병동등록")
+        Dim s = Sheet(l), charts = ListCharts(l).Split(","c).ToList()
+        Assert.Equal({"69세", "38세"}, {"H25W01", "H25W02"}.Select(Function(c) Trim(s.Cells(charts.IndexOf(c), s.Columns("나이").Index).Value & "")))
+    End Sub
+
+    <Fact>
     Public Sub InpatientRoom_DoneTabCountsTheMonthsDischargesByKind_AndTheWaitingTabListsTheDaysAdmissionWaits()
         Admissions("20290515", {"P3K011|20290510||", "P3K012|20290501|20290512|2", "P3K013|20290502|20290513|1", "P3K014|20290503|20290514|2", "P3K018|20290515||"}, {"P3K011|0|0"})
         Exec("DELETE FROM jsd WHERE jsd_ymd = '20290515';" &

@@ -1,9 +1,14 @@
 ' Stand-in for the maker's cspModCommon.AutoMapperConfig: copies a model into a record (and back) member by
-' member, matching names without regard to case; members the source lacks keep their value.
+' member, matching names without regard to case or, where a map pairs them otherwise (JdIbModel.ToRecord's pairs), by
+' that pair; members the source lacks keep their value.
 Imports System.Reflection
 
 Namespace cspModCommon
     Public Class AutoMapperConfig
+        ''' <summary>The destination members filled from a source member of another name: "source type.member" to that name.</summary>
+        Private Shared ReadOnly Pairs As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase) From {
+            {"JdIbModel.Ymd", "Date"}, {"JdIbModel.Sex", "Gender"}, {"JdIbModel.Nai", "Age"}, {"JdIbModel.Gaewol", "AgeInMonths"}, {"JdIbModel.Ibymd", "AdmissionDate"}}
+
         Public Shared Function MapSingle(Of TSource, TDestination)(source As TSource) As TDestination
             Dim target As Object = Activator.CreateInstance(GetType(TDestination))
             If source Is Nothing Then Return DirectCast(target, TDestination)
@@ -12,12 +17,13 @@ Namespace cspModCommon
             Const F = BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase
             Dim st = source.GetType()
             For Each m As MemberInfo In GetType(TDestination).GetMembers(F)
-                Dim value As Object = Nothing, found = False
-                Dim sp = st.GetProperty(m.Name, F)
+                Dim value As Object = Nothing, found = False, name As String = Nothing
+                If Not Pairs.TryGetValue(st.Name & "." & m.Name, name) Then name = m.Name
+                Dim sp = st.GetProperty(name, F)
                 If sp IsNot Nothing AndAlso sp.CanRead AndAlso sp.GetIndexParameters().Length = 0 Then
                     value = sp.GetValue(source) : found = True
                 Else
-                    Dim sf = st.GetField(m.Name, F)
+                    Dim sf = st.GetField(name, F)
                     If sf IsNot Nothing Then value = sf.GetValue(source) : found = True
                 End If
                 If Not found Then Continue For
