@@ -64,6 +64,20 @@ Public Class P7NursingTests
     End Sub
 
     <Fact>
+    Public Sub InspectionForm_ImportOfTheChecklist_FillsTheFormFromThePatientsLatestRow()
+        Exec("DELETE FROM ltcdrglist WHERE ldl_chart = 'H25INS01';" &
+             "INSERT INTO ltcdrglist (ldl_chart, ldl_c5_a) VALUES ('H25INS01', '2'); INSERT INTO ltcdrglist (ldl_chart, ldl_c5_a, ldl_c5_c, ldl_d1) VALUES ('H25INS01', '1', '3', '4')")
+        Dim host As New P7Host With {.Gan = New GanhoRec With {.Saup = "01", .Chart = "H25INS01", .Ymd = "20261214", .Suname = "점검환자"}}
+        Dim f As New InspectionForm(New TextBox With {.Text = "D 데이"}) With {.Public_Main = host}
+        Dim w As New Form : w.Controls.Add(f) : w.Show()
+        Find(Of Button)(f, "btnGetLtcdrg").PerformClick()
+        Dim got = $"{Find(Of Control)(f, "txt_C5A").Text}|{Find(Of Control)(f, "txt_C5C").Text}|" &
+                  $"{cspModComSpread.modComSpread.CellX(Find(Of FarPoint.Win.Spread.FpSpread)(f, "sprD").Sheets(0), 0, "전적인도움").Value}"
+        w.Close()
+        Assert.Equal("가끔|매우자주|True", got)
+    End Sub
+
+    <Fact>
     Public Sub InspectionForm_Save_WithNothingCheckedWritesNoNote()
         Exec("DELETE FROM ns WHERE ns_chart = 'T7INS02'; DELETE FROM nsdrg WHERE nsd_chart = 'T7INS02'")
         Dim host As New P7Host With {.Gan = New GanhoRec With {.Saup = "01", .Chart = "T7INS02", .Ymd = "20261211", .Suname = "검사환자"}}
