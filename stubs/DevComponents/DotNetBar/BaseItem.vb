@@ -8,6 +8,7 @@ Namespace DevComponents.DotNetBar
         Private mEnabled As Boolean = True
         Private mVisible As Boolean = True
         Private mBeginGroup As Boolean
+        Private mSymbol As String
 
         Public Sub New()
             AddHandler SubItems.Changed, Sub(s, e) OnChanged()
@@ -23,7 +24,6 @@ Namespace DevComponents.DotNetBar
         Public Property GlobalItem As Boolean
         Public Property ItemAlignment As eItemAlignment
         Public Property Tooltip As String
-        Public Property Symbol As String
         Public Property SymbolSize As Single
         Public Property SymbolColor As Color
         Public Property SymbolSet As eSymbolSet
@@ -34,6 +34,17 @@ Namespace DevComponents.DotNetBar
             End Get
             Set(v As String)
                 mText = v
+                OnChanged()
+            End Set
+        End Property
+
+        ' An icon-font glyph (FontAwesome), shown where the item has no text.
+        Public Property Symbol As String
+            Get
+                Return mSymbol
+            End Get
+            Set(v As String)
+                mSymbol = v
                 OnChanged()
             End Set
         End Property
@@ -94,6 +105,7 @@ Namespace DevComponents.DotNetBar
             Else
                 t = New ToolStripButton(mText)
             End If
+            If mText = "" AndAlso Not String.IsNullOrEmpty(mSymbol) Then t.Text = mSymbol : t.Font = New Font("FontAwesome", t.Font.Size)
             t.Enabled = mEnabled
             t.Available = mVisible
             t.ToolTipText = Tooltip
