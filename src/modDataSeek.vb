@@ -168,6 +168,8 @@ Public Module modDataSeek
         If p <> "ji" Then d(p & "_danga") = jy.Danga : d(p & "_ybchasu") = jy.ybChasu
         ' An order line's place in its bundle (the bundle's line number and its header's auto).
         If p = "jy" Then d("jy_milto") = jy.mIlto : d("jy_mcauto") = jy.mcAuto
+        ' and its consignment: the kind, the institution's code and its number (위탁구분, 위탁코드, 위탁기관).
+        If p = "jy" Then d("jy_dpgubun") = jy.dpGubun : d("jy_dpcode") = jy.dpCode : d("jy_sutakkiho") = jy.SutakKiho
         Return d
     End Function
 

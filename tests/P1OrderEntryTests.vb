@@ -33,8 +33,8 @@ Public Class P1OrderEntryTests
         Return CType(f.Controls.Find(name, True)(0), T)
     End Function
 
-    Private Shared Sub RightClick(host As ComPublicStart.MainForm, row As Integer, col As String)
-        Raise(host, "sprCb_CellClick", New CellClickEventArgs(Nothing, row, P1.Sheet(host).Columns(col).Index, 0, 0, MouseButtons.Right, False, False))
+    Private Shared Sub RightClick(host As ComPublicStart.MainForm, row As Integer, col As String, Optional rowHeader As Boolean = False)
+        Raise(host, "sprCb_CellClick", New CellClickEventArgs(Nothing, row, P1.Sheet(host).Columns(col).Index, 0, 0, MouseButtons.Right, False, rowHeader))
     End Sub
 
     ''' <summary>The usage codes of the group external-use patient's oral drug (br 12 + code) that the usage dialog lists.</summary>
@@ -103,6 +103,34 @@ Public Class P1OrderEntryTests
         Code(host, 0, "*6")
         P2BatchChamgoTests.Answering(Sub() Enter(host))
         Assert.Equal({"", ""}, {P1.Cell(host, 0, "코드"), P1.Cell(host, 0, "명칭")})
+    End Sub
+
+    ''' <summary>A right click on the first line's row header and the item of its menu (ctms의뢰기관메뉴) clicked; the institutions'
+    ''' picker, where it opens, is filtered to P31D and answered.</summary>
+    Private Shared Sub Referral(host As ComPublicStart.MainForm, item As String)
+        P1.Sheet(host).SetActiveCell(0, 0)
+        RightClick(host, 0, "코드", rowHeader:=True)
+        Dim menu = CType(GetType(ComPublic.frmPrescriptions).GetProperty("ctms의뢰기관메뉴", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Screen(host)), ContextMenuStrip)
+        Dialogs.Answering(Sub() menu.Items(item).PerformClick(), Sub(d)
+                                                                   d.Controls.OfType(Of TextBox).Single().Text = "P31D"
+                                                                   Press("선택")(d)
+                                                               End Sub)
+        menu.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Referral_PickedFromTheLinesMenu_IsSavedWithTheLine_AndItsCancelClearsIt()
+        Exec("DELETE FROM dp WHERE dp_code IN ('P31C', 'P31D'); INSERT INTO dp (dp_gubun, dp_code, dp_yoyangkiho) VALUES ('01', 'P31C', '31310000'), ('01', 'P31D', '31310001')")
+        Dim host = P1.Open("P1O031", "20261213")
+        P1.Site("CREATE TABLE IF NOT EXISTS js202612 LIKE js")     ' the month's diagnoses, which the reopened screen hands to its save
+        host.YakCodeString = "T1B" : host.Read_YakCode()
+        Referral(host, "위탁검사의뢰기관")
+        host.saveClicked()
+        Assert.Equal("01,P31D,31310001", P1.Rows("SELECT jy_dpgubun, jy_dpcode, jy_sutakkiho FROM jy202612 WHERE jy_chart = 'P1O031'"))
+        Dim again = P1.Reopen("P1O031", "20261213")
+        Referral(again, "의뢰기관선택취소")
+        again.saveClicked()
+        Assert.Equal(",,", P1.Rows("SELECT jy_dpgubun, jy_dpcode, jy_sutakkiho FROM jy202612 WHERE jy_chart = 'P1O031'"))
     End Sub
 
     ''' <summary>Bundle P1SET (support group 03, room 01): T1A 2 x 3 for 5 days, T1B and a note line.</summary>

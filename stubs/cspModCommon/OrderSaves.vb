@@ -37,9 +37,9 @@ Namespace cspModCommon
 
         ''' <summary>The surcharge rate (dp_gasanyul) of a consignment institution; ynYoyangKiho gets its institution number.</summary>
         Public Function dpGasanyulSeek(dpGubun As String, dpCode As String, ymd As String, yuhyung As String, ByRef ynYoyangKiho As String) As Integer
-            Dim t = OrderSeekTable("", "SELECT dp_kiho, dp_gasanyul FROM dp WHERE dp_gubun = @p0 AND dp_code = @p1", dpGubun, dpCode)
+            Dim t = OrderSeekTable("", "SELECT dp_yoyangkiho, dp_gasanyul FROM dp WHERE dp_gubun = @p0 AND dp_code = @p1", dpGubun, dpCode)
             If t.Rows.Count = 0 Then Return 0
-            ynYoyangKiho = Trim(t.Rows(0)("dp_kiho") & "")
+            ynYoyangKiho = Trim(t.Rows(0)("dp_yoyangkiho") & "")
             Return CInt(Val(t.Rows(0)("dp_gasanyul") & ""))
         End Function
 

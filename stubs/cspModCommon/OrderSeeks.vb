@@ -44,9 +44,9 @@ Namespace cspModCommon
             Return True
         End Function
 
-        ''' <summary>The outside institution number (dp_kiho) of a consignment code.</summary>
+        ''' <summary>The outside institution number (dp_yoyangkiho) of a consignment code.</summary>
         Public Function dpCodeSeek(dpGubun As String, dpCode As String) As String
-            Dim t = OrderSeekTable("", "SELECT dp_kiho FROM dp WHERE dp_gubun = @p0 AND dp_code = @p1", dpGubun, dpCode)
+            Dim t = OrderSeekTable("", "SELECT dp_yoyangkiho FROM dp WHERE dp_gubun = @p0 AND dp_code = @p1", dpGubun, dpCode)
             Return If(t.Rows.Count = 0, "", Trim(t.Rows(0)(0) & ""))
         End Function
 

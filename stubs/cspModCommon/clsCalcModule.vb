@@ -6,10 +6,10 @@ Namespace cspModCommon
         Private Const Live = " AND cd_dc <> '1' AND cd_index <> 2 "
         ''' <summary>The tip of a consigned line: the kind of consignment (01-06), the institution (dp) and the consignment day.</summary>
         Public Shared Function dpMessageMaking(wecode As String, wemun As String, ymd As String, yuhyung As String, weYmd As String) As String
-            Dim kinds = {"", "위탁검사", "방사선판독", "마취전문의", "위탁진료", "공동시설", "개방병원"}
+            Dim kinds = {"", "위탁검사", "공동시설", "개방병원", "방사선판독", "마취전문의", "위탁진료"}
             Dim k = CInt(Val(wecode))
             If k < 1 OrElse k > 6 Then Return ""
-            Dim kiho = Trim(DataRows.Scalar("SELECT dp_kiho FROM dp WHERE dp_gubun = @wecode AND dp_code = @wemun", New With {wecode, wemun}))
+            Dim kiho = Trim(DataRows.Scalar("SELECT dp_yoyangkiho FROM dp WHERE dp_gubun = @wecode AND dp_code = @wemun", New With {wecode, wemun}))
             Return $"{kinds(k)} 의뢰기관: {wemun}" & If(kiho <> "", $" ({kiho})", "") & If(Trim(weYmd) <> "", $" 의뢰일자: {weYmd}", "")
         End Function
         ''' <summary>True when the herbal prescription of the order line has been submitted.</summary>
