@@ -24,7 +24,11 @@ Partial Public Class frmPrescriptions
         Dim lines As New List(Of jyRecord)
         For r = 0 To sv.GetLastNonEmptyRow(FarPoint.Win.Spread.NonEmptyItemFlag.Data)
             If Trim(CellX(sv, r, "코드").Value & "") = "" Then Continue For
-            lines.Add(GetJyByRow(r))
+            Dim jy = GetJyByRow(r)
+            ' A herbal decoction line carries the prescription InputCheop keeps on its 첩 cell; a new line is ordered on the day saved.
+            If TypeOf CellX(sv, r, "첩").Tag Is hCheopDataRecord Then jy.cdR = CType(CellX(sv, r, "첩").Tag, hCheopDataRecord)
+            If Trim(jy.OrderDay) = "" Then jy.OrderDay = dto.Ymd
+            lines.Add(jy)
         Next
         Dim ojrsR As New modDataSeek.jinryoRecords With {
             .jrR = Jr, .jyR = lines.ToArray(),
