@@ -258,6 +258,12 @@ ALTER TABLE hdd ADD COLUMN IF NOT EXISTS dd_auto INT AUTO_INCREMENT PRIMARY KEY,
   ADD COLUMN IF NOT EXISTS dd_etc1 VARCHAR(100), ADD COLUMN IF NOT EXISTS dd_etc2 VARCHAR(100), ADD COLUMN IF NOT EXISTS dd_etc3 VARCHAR(100),
   ADD COLUMN IF NOT EXISTS dd_etc4 VARCHAR(100), ADD COLUMN IF NOT EXISTS dd_etc5 VARCHAR(100);
 
+-- the order sheet's print (RollPrintReady): the day's print numbers of a visit (inroll)
+CREATE TABLE IF NOT EXISTS inroll (ir_ymd VARCHAR(8));
+ALTER TABLE inroll ADD COLUMN IF NOT EXISTS ir_ilyun INT DEFAULT 0, ADD COLUMN IF NOT EXISTS ir_dup INT DEFAULT 0, ADD COLUMN IF NOT EXISTS ir_saup VARCHAR(4) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS ir_weibgu VARCHAR(1) DEFAULT '', ADD COLUMN IF NOT EXISTS ir_chart VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS ir_yuhyung VARCHAR(4) DEFAULT '',
+  ADD COLUMN IF NOT EXISTS ir_jinchal VARCHAR(4) DEFAULT '';
+
 -- P2 diagnoses and claim notes ---------------------------------------------------------------------------------
 -- claim-statement notes (jc + yyyyMM in the site database, made from jc)
 CREATE TABLE IF NOT EXISTS jc (jc_saup VARCHAR(4));
