@@ -38,6 +38,8 @@ Partial Public Class MainForm
                 WSREC.Setup2 = If(Environment.GetEnvironmentVariable("SETUP2"), Configuration.ConfigurationManager.AppSettings("setup2") & "")
                 ' Y: the past lines added together are checked against the sheet in one list (the duplicate-check window).
                 WSREC.cs20_2_중복체크 = If(Environment.GetEnvironmentVariable("DUPCHECKLIST"), Configuration.ConfigurationManager.AppSettings("dupchecklist") & "") = "Y"
+                ' Y: the diagnosis panel offers the infection information of a diagnosis (the infection report).
+                WSREC.UseInfectReport = If(Environment.GetEnvironmentVariable("USEINFECTREPORT"), Configuration.ConfigurationManager.AppSettings("useinfectreport") & "") = "Y"
                 ' The doctor room holds the diagnosis panel above the order sheets and hands it to the prescription screen.
                 Dim sk As New ComPublic.frmSkCodes With {.Public_Main = Me, .DBNAME = WSREC.JinryoDir, .JRTABLE = JRTABLE, .JSTABLE = "js", .Dock = DockStyle.Top, .Height = 220}
                 Dim p As New ComPublic.frmPrescriptions With {.Public_Main = Me, .frmSkCodes = sk}
@@ -52,6 +54,17 @@ Partial Public Class MainForm
                 Dim his As New ComPublic.frmHistorys With {.Public_Main = Me, .Dock = DockStyle.Right, .Width = 420}
                 f.Controls.Add(his)
                 his.Environment_Setting() : his.mSearch()
+                ' and below, the payment panel (frmsprSunap), whose amount the print writes at its foot,
+                frmsprSunap = New ComPublic.frmsprSunap With {.Public_Main = Me, .ClaimData = JR, .WjtData = WJ, .Dock = DockStyle.Bottom, .AutoSize = False, .Height = 72}
+                f.Controls.Add(frmsprSunap)
+                ' and the room's buttons: the herbal decoction prescription (Korean medicine), the day's orders printed, the STAT mark.
+                Dim herbal As New Button With {.Text = "첩약처방", .AutoSize = True, .Visible = Hanbang = "1"}, print As New Button With {.Text = "처방출력", .AutoSize = True}
+                AddHandler herbal.Click, Sub() p.CheopInsert()
+                AddHandler print.Click, Sub() p.RollPrintReady()
+                chk_Stat.Text = "STAT" : chk_Stat.AutoSize = True
+                Dim bar As New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .Height = 32}
+                bar.Controls.AddRange({herbal, print, chk_Stat})
+                f.Controls.Add(bar)
                 f.Show(Me)
                 sk.mSearch(JR.Ymd)
                 p.mSearch(JR, New cspCalculateStructure.clsCalculateStructure.kibonRecord, JR.Ymd)
