@@ -51,7 +51,7 @@ Partial Public Class MainForm
                 frmPrescription = p : frmSkcodes = sk
                 Dim f = Program.Docked(p)
                 f.Controls.Add(sk)
-                ' and the payment panel below the order sheets.
+                ' and the payment panel below the order sheets, whose amount the print writes at its foot.
                 f.Controls.Add(SunapPanel())
                 ' and the day's patient list (frmJd_ib) on its left, whose tab the order sheets read.
                 Dim list = PatientList()
@@ -61,9 +61,6 @@ Partial Public Class MainForm
                 Dim his As New ComPublic.frmHistorys With {.Public_Main = Me, .Dock = DockStyle.Right, .Width = 420}
                 f.Controls.Add(his)
                 his.Environment_Setting() : his.mSearch()
-                ' and below, the payment panel (frmsprSunap), whose amount the print writes at its foot,
-                frmsprSunap = New ComPublic.frmsprSunap With {.Public_Main = Me, .ClaimData = JR, .WjtData = WJ, .Dock = DockStyle.Bottom, .AutoSize = False, .Height = 72}
-                f.Controls.Add(frmsprSunap)
                 ' and the room's buttons: the herbal decoction prescription (Korean medicine), the day's orders printed, the STAT mark.
                 Dim herbal As New Button With {.Text = "첩약처방", .AutoSize = True, .Visible = Hanbang = "1"}, print As New Button With {.Text = "처방출력", .AutoSize = True}
                 AddHandler herbal.Click, Sub() p.CheopInsert()
