@@ -204,6 +204,18 @@ Public Class P1OrderEntryTests
         Assert.Equal({"True", "H23Y", "시험수면정"}, {host.frmChamgo.Visible.ToString(), host.frmChamgo.txt_Yscode.Text, host.frmChamgo.txt_Ysmyung.Text})
     End Sub
 
+    ''' <summary>Enter pressed on a line's dose with nothing typed there, as the keyboard hands it to the grid: the sheet's own
+    ''' Enter moves on to the total.</summary>
+    <Fact>
+    Public Sub Enter_OnAnUntouchedDose_RunsTheSheetsEnter()
+        Dim host = P1.Open("H40E01", "20261214"), sv = P1.Sheet(host)
+        host.YakCodeString = "T1A" : host.Read_YakCode()
+        sv.SetActiveCell(0, sv.Columns("일투").Index)
+        Dim grid = Screen(host).PrescriptionSpread.Controls(0), m = Message.Create(grid.Handle, &H100, New IntPtr(Keys.Return), IntPtr.Zero)
+        Assert.True(grid.PreProcessMessage(m))
+        Assert.Equal(sv.Columns("총").Index, sv.ActiveColumnIndex)
+    End Sub
+
     ''' <summary>A Korean-medicine doctor room's visit with a line of pharmacopuncture for multiple minor injuries (04 52),
     ''' whose substitute names come from the presets (baselist 약침술).</summary>
     Private Shared Function Pharmacopuncture(chart As String) As ComPublicStart.MainForm

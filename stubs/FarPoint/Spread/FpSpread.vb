@@ -891,8 +891,8 @@ Namespace FarPoint.Win.Spread
             Dim e As New DialogKeyEventArgs(keyData)
             Dim s = ActiveSheet, row = s?.ActiveRowIndex, col = s?.ActiveColumnIndex
             RaiseEvent DialogKey(Me, e)
-            ' Where no one takes DialogKey, Enter typed into a cell ends the edit and comes to KeyDown.
-            If DialogKeyEvent Is Nothing AndAlso (keyData And Keys.KeyCode) = Keys.Enter AndAlso _grid.IsCurrentCellInEditMode Then
+            ' Where no one takes DialogKey, Enter on a cell ends any edit and comes to KeyDown.
+            If DialogKeyEvent Is Nothing AndAlso (keyData And Keys.KeyCode) = Keys.Enter Then
                 _grid.EndEdit()
                 OnKeyDown(New KeyEventArgs(keyData))
             End If
@@ -975,9 +975,10 @@ Namespace FarPoint.Win.Spread
                 _owner._pressing = False
             End Sub
 
-            ''' <summary>Delete comes first to DialogKey, where the spread's callers handle it, and then to KeyDown.</summary>
+            ''' <summary>Delete comes first to DialogKey, where the spread's callers handle it, and then to KeyDown; Enter, editing or
+            ''' not, comes to DialogKey too.</summary>
             Protected Overrides Function IsInputKey(keyData As Keys) As Boolean
-                Return keyData <> Keys.Delete AndAlso MyBase.IsInputKey(keyData)
+                Return keyData <> Keys.Delete AndAlso keyData <> Keys.Enter AndAlso MyBase.IsInputKey(keyData)
             End Function
 
             Protected Overrides Function ProcessDialogKey(keyData As Keys) As Boolean
