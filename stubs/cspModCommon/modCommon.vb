@@ -80,11 +80,12 @@ Namespace cspModCommon
         ''' written through UnicodeRtf.</summary>
         Private Function UnicodeRtfParam(param As Object) As Object
             If param Is Nothing OrElse TypeOf param Is IEnumerable OrElse TypeOf param Is SqlMapper.IDynamicParameters Then Return param
-            Dim rtf = param.GetType().GetProperties().Where(Function(x) x.PropertyType Is GetType(String) AndAlso
-                                                                 CStr(x.GetValue(param)) <> UnicodeRtf(x.GetValue(param))).ToList()
+            Dim rtf = param.GetType().GetProperties().Where(Function(x) x.PropertyType Is GetType(String)).
+                Select(Function(x) (x.Name, value:=CStr(x.GetValue(param)), unicode:=UnicodeRtf(CStr(x.GetValue(param))))).
+                Where(Function(x) x.value <> x.unicode).ToList()
             If rtf.Count = 0 Then Return param
             Dim p As New DynamicParameters(param) With {.RemoveUnused = True}
-            rtf.ForEach(Sub(x) p.Add(x.Name, UnicodeRtf(x.GetValue(param))))
+            rtf.ForEach(Sub(x) p.Add(x.Name, x.unicode))
             Return p
         End Function
 

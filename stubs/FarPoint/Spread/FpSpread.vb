@@ -959,9 +959,9 @@ Namespace FarPoint.Win.Spread
             ''' does not), whole rows where the grid selects rows.</summary>
             Protected Overrides Sub OnMouseMove(e As MouseEventArgs)
                 MyBase.OnMouseMove(e)
+                If e.Button <> MouseButtons.Left OrElse Not MultiSelect OrElse IsCurrentCellInEditMode Then Return
                 Dim hit = HitTest(e.X, e.Y), a = CurrentCellAddress
-                If e.Button <> MouseButtons.Left OrElse Not MultiSelect OrElse IsCurrentCellInEditMode OrElse hit.RowIndex < 0 OrElse hit.ColumnIndex < 0 OrElse a.Y < 0 OrElse
-                   (hit.RowIndex = a.Y AndAlso hit.ColumnIndex = a.X) Then Return
+                If hit.RowIndex < 0 OrElse hit.ColumnIndex < 0 OrElse a.Y < 0 OrElse (hit.RowIndex = a.Y AndAlso hit.ColumnIndex = a.X) Then Return
                 ClearSelection()
                 For r = Math.Min(a.Y, hit.RowIndex) To Math.Max(a.Y, hit.RowIndex)
                     If SelectionMode = DataGridViewSelectionMode.FullRowSelect Then Rows(r).Selected = True : Continue For
