@@ -9,6 +9,7 @@ command -v xvfb-run >/dev/null || need="$need xvfb xauth"
 command -v mariadbd >/dev/null || need="$need mariadb-server"
 fc-list 2>/dev/null | grep -qi nanum || need="$need fonts-nanum"
 fc-list 2>/dev/null | grep -qi fontawesome || need="$need fonts-font-awesome"
+fc-list 2>/dev/null | grep -qi "material icons" || need="$need fonts-material-design-icons-iconfont"
 if [ -n "$need" ]; then
   apt-get update -qq && DEBIAN_FRONTEND=noninteractive apt-get install -y -qq $need >/dev/null
 fi

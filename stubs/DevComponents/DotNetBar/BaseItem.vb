@@ -38,7 +38,7 @@ Namespace DevComponents.DotNetBar
             End Set
         End Property
 
-        ' An icon-font glyph (FontAwesome), shown where the item has no text.
+        ' An icon-font glyph (FontAwesome; in the Material set its code as a number), shown where ShowsSymbol says.
         Public Property Symbol As String
             Get
                 Return mSymbol
@@ -105,13 +105,18 @@ Namespace DevComponents.DotNetBar
             Else
                 t = New ToolStripButton(mText)
             End If
-            If mText = "" AndAlso Not String.IsNullOrEmpty(mSymbol) Then t.Text = mSymbol : t.Font = New Font("FontAwesome", t.Font.Size)
+            If ShowsSymbol(inMenu) AndAlso Not String.IsNullOrEmpty(mSymbol) Then t.Text = If(SymbolSet = eSymbolSet.Material, ChrW(CInt(mSymbol)), mSymbol) : t.Font = New Font(If(SymbolSet = eSymbolSet.Material, "Material Icons", "FontAwesome"), t.Font.Size)
             t.Enabled = mEnabled
             t.Available = mVisible
             t.ToolTipText = Tooltip
             t.Tag = Me
             AddHandler t.Click, Sub(s, e) RaiseClick()
             Return t
+        End Function
+
+        ' Whether the symbol is shown in place of the text: where the item has no text.
+        Friend Overridable Function ShowsSymbol(inMenu As Boolean) As Boolean
+            Return mText = ""
         End Function
 
         Friend Shared Sub AddItems(target As ToolStripItemCollection, items As IEnumerable(Of BaseItem), inMenu As Boolean)

@@ -53,6 +53,11 @@ Namespace DevComponents.DotNetBar
             MyBase.OnClick(e)
         End Sub
 
+        ' On a bar a button of the default style shows its symbol alone, its text only where it has no symbol.
+        Friend Overrides Function ShowsSymbol(inMenu As Boolean) As Boolean
+            Return MyBase.ShowsSymbol(inMenu) OrElse Not inMenu AndAlso ButtonStyle = eButtonStyle.Default
+        End Function
+
         Friend Overrides Function MakeStripItem(inMenu As Boolean) As ToolStripItem
             Dim t = MyBase.MakeStripItem(inMenu)
             If Image IsNot Nothing Then t.Image = Image
