@@ -72,6 +72,7 @@ Namespace cspModCommon
         Public Sub SetPenWidth(w As Single)
             _width = w
         End Sub
+        ' The dash of the line tool (solid or dotted); the other tools draw solid.
         Public Sub SetPenDashStyle(d As DashStyle)
             _dash = d
         End Sub
@@ -124,7 +125,7 @@ Namespace cspModCommon
         Private Sub OnMove(sender As Object, e As MouseEventArgs)
             If Not _down Then Return
             Dim b = If(_mode = DrawMode.Pen, CType(_pic.Image, Bitmap), New Bitmap(_before))
-            Using g = Graphics.FromImage(b), p As New Pen(_color, _width) With {.DashStyle = _dash}
+            Using g = Graphics.FromImage(b), p As New Pen(_color, _width) With {.DashStyle = If(_mode = DrawMode.Line, _dash, DashStyle.Solid)}
                 g.SmoothingMode = SmoothingMode.AntiAlias
                 Dim r As New Rectangle(Math.Min(_start.X, e.X), Math.Min(_start.Y, e.Y), Math.Abs(e.X - _start.X), Math.Abs(e.Y - _start.Y))
                 Select Case _mode
