@@ -1,4 +1,4 @@
-' Stand-in for FarPoint.Win.Spread.CellType.CheckBoxCellType: a check box cell whose value is True or False.
+' Stand-in for FarPoint.Win.Spread.CellType.CheckBoxCellType: a check box cell whose value is True or False, or with ThreeState 0 (unticked), 1 (ticked) or 2 (the third state).
 Namespace FarPoint.Win.Spread.CellType
     Public Class CheckBoxCellType
         Inherits BaseCellType

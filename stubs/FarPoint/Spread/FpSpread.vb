@@ -516,10 +516,12 @@ Namespace FarPoint.Win.Spread
                     If _kinds(c) = CellEditKind.Combo AndAlso ct Is If(s.Columns(c).CellType, s.DefaultStyle.CellType) Then Continue For
                     Dim items = If(KindOf(ct) = CellEditKind.Combo, ct.EditItems, Nothing)
                     Dim check = _kinds(c) <> CellEditKind.Check AndAlso KindOf(ct) = CellEditKind.Check
-                    If items Is Nothing AndAlso combo Is Nothing AndAlso check = (_kinds(c) <> CellEditKind.Check AndAlso TypeOf cell Is DataGridViewCheckBoxCell) Then Continue For
+                    Dim three = check AndAlso CType(ct, CheckBoxCellType).ThreeState
+                    If items Is Nothing AndAlso combo Is Nothing AndAlso check = (_kinds(c) <> CellEditKind.Check AndAlso TypeOf cell Is DataGridViewCheckBoxCell) AndAlso
+                       three = If(TryCast(cell, DataGridViewCheckBoxCell)?.ThreeState, False) Then Continue For
                     If p = New Point(c, r) Then _grid.CurrentCell = Nothing
                     If check Then
-                        PutCell(r, c, New DataGridViewCheckBoxCell)
+                        PutCell(r, c, New DataGridViewCheckBoxCell(three))
                     ElseIf items Is Nothing Then
                         PutCell(r, c, CType(_grid.Columns(c).CellTemplate.Clone(), DataGridViewCell))
                     ElseIf combo Is Nothing OrElse Not combo.Items.Cast(Of Object).Select(Function(o) CStr(o)).SequenceEqual(items) Then
@@ -589,7 +591,7 @@ Namespace FarPoint.Win.Spread
             If s Is Nothing OrElse e.RowIndex >= s.RowCount OrElse e.ColumnIndex >= s.ColumnCount Then Return
             If KindAt(e.RowIndex, e.ColumnIndex) = CellEditKind.Check Then
                 Dim v = s.Data.GetValue(e.RowIndex, e.ColumnIndex)
-                e.Value = ToBool(v)
+                e.Value = If(ThreeStateAt(e.RowIndex, e.ColumnIndex), CObj(CType(ToCheck(v), CheckState)), ToBool(v))
             Else
                 e.Value = s.Data.TextAt(e.RowIndex, e.ColumnIndex)
             End If
@@ -604,13 +606,23 @@ Namespace FarPoint.Win.Spread
             Return t.Equals("True", StringComparison.OrdinalIgnoreCase)
         End Function
 
+        ''' <summary>A three-state check cell's value as the spread keeps it: 0 unticked, 1 ticked, 2 the third state.</summary>
+        Private Shared Function ToCheck(v As Object) As Integer
+            If TypeOf v Is CheckState Then Return CInt(v)
+            Return If(Val(v & "") = 2, 2, If(ToBool(v), 1, 0))
+        End Function
+
+        Private Function ThreeStateAt(r As Integer, c As Integer) As Boolean
+            Return If(TryCast(ActiveSheet.Data.CellTypeAt(r, c), CheckBoxCellType)?.ThreeState, False)
+        End Function
+
         Private Sub Grid_CellValuePushed(sender As Object, e As DataGridViewCellValueEventArgs)
             Dim s = ActiveSheet
             If s Is Nothing OrElse e.RowIndex >= s.RowCount OrElse e.ColumnIndex >= s.ColumnCount Then Return
             Dim kind = KindAt(e.RowIndex, e.ColumnIndex)
             Dim d = s.Data.GetData(e.RowIndex, e.ColumnIndex, True)
             If kind = CellEditKind.Check Then
-                d.Value = ToBool(e.Value)
+                d.Value = If(ThreeStateAt(e.RowIndex, e.ColumnIndex), CObj(ToCheck(e.Value)), ToBool(e.Value))
             Else
                 PutText(s, e.RowIndex, e.ColumnIndex, If(e.Value Is Nothing, "", e.Value.ToString()))
             End If
