@@ -48,6 +48,24 @@ Public Class P9TreatmentMedicationTests
         Assert.Equal(0, CInt(again.Cells(Enumerable.Range(0, again.RowCount).First(Function(r) again.Cells(r, 0).Value & "" = "AMOX"), again.Columns("T1").Index).Value))
     End Sub
 
+    ''' <summary>Dose boxes clicked with the mouse: one click ticks a dose as given, a second click gives the third state.</summary>
+    <Fact>
+    Public Sub Medication_DoseBoxesClicked_AreSavedAsGivenByTheNurse_AndInTheThirdState()
+        Dim f = Medication("P9T107"), s = Sheet(f)
+        f.Show() : Application.DoEvents()
+        Dim grid = f.Controls.Find("sprActing", True)(0).Controls.OfType(Of DataGridView)().First()
+        Dim row = Enumerable.Range(0, s.RowCount).First(Function(r) s.Cells(r, 0).Value & "" = "AMOX")
+        For Each c In {"T1", "T2", "T2"}
+            Dim b = grid.GetCellDisplayRectangle(s.Columns(c).Index, row, False)
+            For Each m In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
+                GetType(DataGridView).GetMethod(m, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New MouseEventArgs(MouseButtons.Left, 1, b.X + b.Width \ 2, b.Y + b.Height \ 2, 0)})
+            Next
+        Next
+        f.mSave(False)
+        f.Close()
+        Assert.Equal("1|김간호|2", My_SELECT(DbConnection, "SELECT CONCAT(md_chk1, '|', md_user1, '|', md_chk2) FROM md WHERE md_chart = 'P9T107'", WSREC.DBDir).Rows(0)(0) & "")
+    End Sub
+
     Private Shared Function Reopen(chart As String) As ComPublic.frmMedication
         Dim user As New clsVarSetup.userRecord With {.ID = "n1", .Name = "김간호", .aSelect = "1", .aInsert = "1", .aDelete = "1"}
         Dim f As New ComPublic.frmMedication
