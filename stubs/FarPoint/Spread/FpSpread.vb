@@ -484,6 +484,10 @@ Namespace FarPoint.Win.Spread
                 If ar >= 0 AndAlso ar < nr AndAlso ac >= 0 AndAlso ac < nc AndAlso _grid.Columns(ac).Visible AndAlso _grid.Rows(ar).Visible Then
                     If _grid.CurrentCellAddress <> New Point(ac, ar) Then _grid.CurrentCell = _grid(ac, ar)
                     _prevRow = ar : _prevCol = ac
+                ElseIf ar < 0 OrElse ac < 0 Then
+                    ' No active cell on the sheet: none on the grid either, so the cell the user then clicks becomes the sheet's.
+                    _grid.CurrentCell = Nothing
+                    _prevRow = -1 : _prevCol = -1
                 End If
                 _grid.ClearSelection()
                 For Each sel In s.Selections
