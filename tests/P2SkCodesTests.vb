@@ -80,6 +80,19 @@ Public Class P2SkCodesTests
         Assert.Equal(0, sk.SkSpread.Sheets(0).GetLastNonEmptyRow(NonEmptyItemFlag.Data))
     End Sub
 
+    ''' <summary>The first code typed in the panel as it opens, with no cell active, is looked up on Enter.</summary>
+    <Fact>
+    Public Sub TheFirstCodeTypedInTheOpenedPanel_IsLookedUpOnEnter()
+        Dim sk = Open("P2S0006"), f As New Form
+        f.Controls.Add(sk) : f.Show() : Application.DoEvents()
+        Dim grid = sk.SkSpread.Controls.OfType(Of DataGridView)().First()
+        grid.CurrentCell = grid(0, 0)
+        grid.BeginEdit(True) : grid.EditingControl.Text = "J209"
+        grid.PreProcessMessage(Message.Create(grid.Handle, &H100, New IntPtr(Keys.Return), IntPtr.Zero))
+        f.Dispose()
+        Assert.Equal("J20.9|급성 기관지염", Row(sk, 0, "코드", "명칭"))
+    End Sub
+
     <Fact>
     Public Sub ARowMovesUpAndTheChosenRowIsDeleted()
         Dim sk = Open("P2S0002")
