@@ -25,11 +25,13 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>The host's save of the visit, which the order sheet asks for with the code ".": the diagnosis panel's
-    ''' diagnoses, its order lines, then the visit sent to the payment desk (수납대기) with the payment panel's 수납금액.</summary>
+    ''' diagnoses, its order lines, then the visit sent to the payment desk (수납대기) with the payment panel's 수납금액;
+    ''' the order sheet then reads the visit again, as on opening, so its lines carry their saved numbers.</summary>
     Public Sub saveClicked()
         frmSkcodes.JsSave(JR, IT, WJ, JS)
         frmPrescription.JrSave(Nothing, Nothing, Nothing, JR, JS, JR.Ymd, JR.Jinchal, "")
         frmsprSunap.SunapDaegi()
+        frmPrescription.mSearch(JR, New cspCalculateStructure.clsCalculateStructure.kibonRecord, JR.Ymd)
     End Sub
 
     Public Function OpenP1(name As String) As Form

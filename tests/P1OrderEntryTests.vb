@@ -167,6 +167,17 @@ Public Class P1OrderEntryTests
     End Sub
 
     <Fact>
+    Public Sub SavedTwice_WithALineAddedBetween_LeavesEachLineOnce()
+        Dim host = P1.Open("P1O036", "20261214")
+        P1.Site("CREATE TABLE IF NOT EXISTS js202612 LIKE js")
+        host.YakCodeString = "T1A" : host.Read_YakCode()
+        Code(host, 1, ".")
+        host.YakCodeString = "T1B" : host.Read_YakCode()
+        Code(host, 2, ".")
+        Assert.Equal("T1A|T1B", P1.Rows("SELECT jy_yscode FROM jy202612 WHERE jy_chart = 'P1O036' ORDER BY jy_auto"))
+    End Sub
+
+    <Fact>
     Public Sub Bundle_Stopped_IsNotTakenAsABundle()
         Bundle("20261201")
         Dim host = P1.Open("P1O007", "20261210")
