@@ -45,6 +45,8 @@ Partial Public Class MainForm
                 WSREC.cs20_2_중복체크 = If(Environment.GetEnvironmentVariable("DUPCHECKLIST"), Configuration.ConfigurationManager.AppSettings("dupchecklist") & "") = "Y"
                 ' Y: the diagnosis panel offers the infection information of a diagnosis (the infection report).
                 WSREC.UseInfectReport = If(Environment.GetEnvironmentVariable("USEINFECTREPORT"), Configuration.ConfigurationManager.AppSettings("useinfectreport") & "") = "Y"
+                ' The order print's groups (Y at 1, 3 ... 13: groups 03, 04, 06, 08, 09, 10, 13; 15 the others, 17 the notes, 19 the diagnoses) and its kind at 21.
+                WSREC.RollprtSet = If(Environment.GetEnvironmentVariable("ROLLPRTSET"), Configuration.ConfigurationManager.AppSettings("rollprtset") & "")
                 ' The doctor room holds the diagnosis panel above the order sheets and hands it to the prescription screen.
                 Dim sk As New ComPublic.frmSkCodes With {.Public_Main = Me, .DBNAME = WSREC.JinryoDir, .JRTABLE = JRTABLE, .JSTABLE = "js", .Dock = DockStyle.Top, .Height = 220}
                 ' and the note panel (frmChamgo) that the order lines add their notes to.
