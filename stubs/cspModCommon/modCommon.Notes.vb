@@ -56,14 +56,15 @@ Namespace cspModCommon
 
         ''' <summary>The rich text that Mono's RichTextBox writes, with each character above 127 of text, which it writes as
         ''' \' and all the character's hex digits (RTF reads two of them as one byte and the rest as letters), written as
-        ''' RTF's \uN? instead; with no text given, each \' with four hex digits (a Korean character's). Any other string stays.</summary>
+        ''' RTF's \uN? instead. With no text given (the digits alone can't tell × and 10 from one character) or any
+        ''' other string, it stays.</summary>
         Friend Function UnicodeRtf(rtf As String, Optional text As String = Nothing) As String
-            If rtf Is Nothing OrElse Not rtf.StartsWith("{\rtf", StringComparison.Ordinal) Then Return rtf
-            Dim chars = If(text, "").Where(Function(c) AscW(c) > 127).GetEnumerator()
+            If rtf Is Nothing OrElse text Is Nothing OrElse Not rtf.StartsWith("{\rtf", StringComparison.Ordinal) Then Return rtf
+            Dim chars = text.Where(Function(c) AscW(c) > 127).GetEnumerator()
             Return Regex.Replace(rtf, "\\'([0-9A-F]{2,4})",
                 Function(m)
-                    Dim digits = If(text Is Nothing, m.Groups(1).Value, If(chars.MoveNext(), Hex(AscW(chars.Current)), ""))
-                    If digits.Length < If(text Is Nothing, 4, 2) OrElse Not m.Groups(1).Value.StartsWith(digits) Then Return m.Value
+                    Dim digits = If(chars.MoveNext(), Hex(AscW(chars.Current)), "")
+                    If digits = "" OrElse Not m.Groups(1).Value.StartsWith(digits) Then Return m.Value
                     Return "\u" & Convert.ToInt16(digits, 16) & "?" & m.Groups(1).Value.Substring(digits.Length)
                 End Function)
         End Function

@@ -76,12 +76,14 @@ Namespace cspModCommon
             End Using
         End Function
 
-        ''' <summary>The parameters with the rich texts among them (a plain RichTextBox's Rtf, e.g. a first chart's)
-        ''' written through UnicodeRtf.</summary>
+        ''' <summary>The parameters with the rich texts among them (a plain RichTextBox's Rtf, e.g. a first chart's Sertf)
+        ''' written through UnicodeRtf with the text of their plain partner (Se).</summary>
         Private Function UnicodeRtfParam(param As Object) As Object
             If param Is Nothing OrElse TypeOf param Is IEnumerable OrElse TypeOf param Is SqlMapper.IDynamicParameters Then Return param
+            Dim plain = Function(name As String) If(name.Length > 3 AndAlso name.EndsWith("rtf", StringComparison.OrdinalIgnoreCase),
+                                                    param.GetType().GetProperty(name.Remove(name.Length - 3))?.GetValue(param), Nothing)
             Dim rtf = param.GetType().GetProperties().Where(Function(x) x.PropertyType Is GetType(String)).
-                Select(Function(x) (x.Name, value:=CStr(x.GetValue(param)), unicode:=UnicodeRtf(CStr(x.GetValue(param))))).
+                Select(Function(x) (x.Name, value:=CStr(x.GetValue(param)), unicode:=UnicodeRtf(CStr(x.GetValue(param)), TryCast(plain(x.Name), String)))).
                 Where(Function(x) x.value <> x.unicode).ToList()
             If rtf.Count = 0 Then Return param
             Dim p As New DynamicParameters(param) With {.RemoveUnused = True}

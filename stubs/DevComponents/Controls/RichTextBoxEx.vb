@@ -6,13 +6,13 @@ Namespace DevComponents.DotNetBar.Controls
         Public ReadOnly Property BackgroundStyle As New DevComponents.DotNetBar.ElementStyle
 
         ''' <summary>The rich text, its characters above 127 written as RTF's \uN? (see UnicodeRtf), so that a Korean note
-        ''' stored and set again reads as written.</summary>
+        ''' stored and set again reads as written; a rich text set is read as given.</summary>
         Public Shadows Property Rtf As String
             Get
                 Return cspModCommon.modCommon.UnicodeRtf(MyBase.Rtf, Text)
             End Get
             Set(value As String)
-                MyBase.Rtf = cspModCommon.modCommon.UnicodeRtf(value)
+                MyBase.Rtf = value
             End Set
         End Property
     End Class
