@@ -377,7 +377,7 @@ Partial Public Class frmDoctorRecords
                         ' With chkSetFont checked, the stored RTF is ignored. The plain text is
                         ' set in the chosen font and size.
                         If chkSetFont.Checked = True Then
-                            Using rtfF As New RichTextBox() With {.Font = New System.Drawing.Font(cmbFontStyle.Text, CSng(iiFontSize.Value))}
+                            Using rtfF As New DevComponents.DotNetBar.Controls.RichTextBoxEx() With {.Font = New System.Drawing.Font(cmbFontStyle.Text, CSng(iiFontSize.Value))}
                                 rtfF.Text = p.progress
                                 txtProgress.Rtf = rtfF.Rtf
                                 ' Puts the editor's earlier content back at the current selection,
@@ -405,7 +405,7 @@ Partial Public Class frmDoctorRecords
                     ' Sheets 1 and 2 hold a CcNode in each row tag. Rows without one are ignored.
                     Dim ptn = .Rows(e.Row).Tag
                     If Not TypeOf (ptn) Is CcNode Then Exit Sub
-                    Using rtfF As New RichTextBox() With {.Font = New System.Drawing.Font(cmbFontStyle.Text, CSng(iiFontSize.Value))}
+                    Using rtfF As New DevComponents.DotNetBar.Controls.RichTextBoxEx() With {.Font = New System.Drawing.Font(cmbFontStyle.Text, CSng(iiFontSize.Value))}
                         rtfF.Text = CType(ptn, CcNode).Myung
                         txtProgress.Rtf = rtfF.Rtf
                         If Trim(txtT) <> "" Then txtProgress.SelectedRtf = txtR
