@@ -83,6 +83,23 @@ Public Class ClsComPublicTests
     End Sub
 
     <Fact>
+    Public Sub FirstChartLoad_SignsAndKoreanSavedInTheChart_ReopenAsWritten()
+        Const se = "WBC 12×10 T 38°C β-blocker 복용"
+        InFirstChart("FC35A", Sub(f)
+                                  Find(Of Control)(f, "txtSE").Text = se
+                                  Find(Of Button)(f, "btnSave").PerformClick()
+                              End Sub)
+        Dim host As New ComPublicStart.MainForm
+        host.LoadPatient("fc26", "FC35A", "20261214")
+        Try
+            host.CallComPublic("FirstChartLoad")
+            Assert.Equal(se, Find(Of Control)(Application.OpenForms.OfType(Of frmFirstChart)().Single(), "txtSE").Text.TrimEnd())
+        Finally
+            CloseAll()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub FirstChartLoad_AsTheDoctorRoomOpensIt_DeletesTheChart_WithItsLog()
         Assert.Equal({"headache|1||fc26", "D|headache"}, InFirstChart("FC26B", Sub(f) Find(Of Button)(f, "btnDelete").PerformClick()))
     End Sub

@@ -95,6 +95,14 @@ Public Class P6DoctorNotesTests
             Assert.Contains(Enumerable.Range(0, s.ColumnCount).Select(Function(c) s.Cells(0, c).Text), Function(x) x = "24")
         End Using
     End Sub
+    ''' <summary>A visit of chart seen in the doctor room 01, with a doctor in office.</summary>
+    Private Shared Function RoomVisit(chart As String) As Host
+        Dim h = Visit(chart)
+        h.PJINCHAL = "01"
+        Exec("INSERT INTO doctor (doctor_code, doctor_myung, doctor_ymd, doctor_jungji, doctor_kwamok, doctor_saup) SELECT 'H30', '내과1', '20200101', '', '01', '01' FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM doctor WHERE doctor_code = 'H30')")
+        Return h
+    End Function
+
     Private Shared Function Notes(h As Host) As ComPublic.frmDoctorRecords
         Dim f As New ComPublic.frmDoctorRecords With {.Public_Main = h}
         f.Environment_Setting()
@@ -124,12 +132,31 @@ Public Class P6DoctorNotesTests
 
     <Fact>
     Public Sub DoctorRecords_KoreanNoteReopensAsTyped()
-        Dim h = Visit("H30T001")
-        h.PJINCHAL = "01"
-        Exec("INSERT INTO doctor (doctor_code, doctor_myung, doctor_ymd, doctor_jungji, doctor_kwamok, doctor_saup) SELECT 'H30', '내과1', '20200101', '', '01', '01' FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM doctor WHERE doctor_code = 'H30')")
+        Dim h = RoomVisit("H30T001")
         Dim f = Notes(h)
-        CType(f.Controls.Find("txtProgress", True)(0), RichTextBox).Text = "두통 호소 3일"
+        CType(f.Controls.Find("txtProgress", True)(0), RichTextBox).Text = "두통 호소 3일 WBC 12×10"
         Assert.True(f.mSave(h.JR, False))
-        Assert.Equal("두통 호소 3일", CType(Notes(h).Controls.Find("txtProgress", True)(0), RichTextBox).Text.TrimEnd())
+        Assert.Equal("두통 호소 3일 WBC 12×10", CType(Notes(h).Controls.Find("txtProgress", True)(0), RichTextBox).Text.TrimEnd())
+    End Sub
+
+    <Fact>
+    Public Sub DoctorRecords_PhraseWithSignsAndKoreanIsInsertedAsWritten()
+        Dim h = RoomVisit("H35T001")
+        Exec("DELETE FROM cc WHERE cc_gubun = '03'; INSERT INTO cc (cc_gubun, cc_code, cc_myung, cc_bunryu) VALUES ('03', 'H35', 'WBC 12×10 BP ±10 38°C β 호전', 'A')")
+        Dim f = Notes(h), his = CType(f.Controls.Find("sprHis", True)(0), FarPoint.Win.Spread.FpSpread)
+        Dim m = Function(name As String) f.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        his.ActiveSheetIndex = 1
+        m("ConferCCLoad").Invoke(f, {""})
+        Dim row = Enumerable.Range(0, his.ActiveSheet.RowCount).First(Function(r) TypeOf his.ActiveSheet.Rows(r).Tag Is ComPublic.CcNode)
+        m("sprHis_CellDoubleClick").Invoke(f, {his, New FarPoint.Win.Spread.CellClickEventArgs(Nothing, row, 3, 0, 0, MouseButtons.Left, False, False)})
+        Assert.Equal("WBC 12×10 BP ±10 38°C β 호전", CType(f.Controls.Find("txtProgress", True)(0), RichTextBox).Text.TrimEnd())
+    End Sub
+
+    <Fact>
+    Public Sub ElapsedRecord_NoteSavedWithASignAsTwoHexDigitsOpensAsBefore()
+        Dim h = Visit("H35T002")
+        Exec("INSERT INTO progressnote (prog_gubun, prog_saup, prog_weibgu, prog_chart, prog_yuhyung, prog_jinchal, prog_ymd, prog_dup, prog_time, prog_progress, prog_rtf, prog_dc) " &
+             "VALUES ('A', '01', '2', 'H35T002', '04', '01', '20261210', 1, '090000', 'WBC 12×10', '{\\rtf1\\ansi\\ansicpg1252 WBC 12\\''D710\\par}', '0')")
+        Assert.Equal("WBC 12×10", Document(Elapsed(h)).Text.TrimEnd())
     End Sub
 End Class
