@@ -421,14 +421,15 @@ Namespace FarPoint.Win.Spread
                     Return
                 End If
                 Dim nc = s.ColumnCount
-                Dim kinds = Enumerable.Range(0, nc).Select(Function(c) KindOf(If(If(s.Columns(c).CellType, NamedStyles(If(s.Columns(c).StyleName, ""))?.CellType), s.DefaultStyle.CellType))).ToArray()
+                Dim types = Enumerable.Range(0, nc).Select(Function(c) If(If(s.Columns(c).CellType, NamedStyles(If(s.Columns(c).StyleName, ""))?.CellType), s.DefaultStyle.CellType)).ToArray()
+                Dim kinds = types.Select(Function(t) KindOf(t)).ToArray()
                 If Not kinds.SequenceEqual(_kinds) Then
                     _grid.RowCount = 0
                     _grid.Columns.Clear()
                     For Each k In kinds
                         Dim col As DataGridViewColumn
                         Select Case k
-                            Case CellEditKind.Check : col = New DataGridViewCheckBoxColumn
+                            Case CellEditKind.Check : col = New DataGridViewCheckBoxColumn(CType(types(_grid.Columns.Count), CheckBoxCellType).ThreeState)
                             Case CellEditKind.Combo : col = New DataGridViewComboBoxColumn With {.DisplayStyle = DataGridViewComboBoxDisplayStyle.Nothing}
                             Case CellEditKind.Button : col = New DataGridViewButtonColumn
                             Case Else : col = New DataGridViewTextBoxColumn
@@ -522,7 +523,7 @@ Namespace FarPoint.Win.Spread
                     Dim check = _kinds(c) <> CellEditKind.Check AndAlso KindOf(ct) = CellEditKind.Check
                     Dim three = check AndAlso CType(ct, CheckBoxCellType).ThreeState
                     If items Is Nothing AndAlso combo Is Nothing AndAlso check = (_kinds(c) <> CellEditKind.Check AndAlso TypeOf cell Is DataGridViewCheckBoxCell) AndAlso
-                       three = If(TryCast(cell, DataGridViewCheckBoxCell)?.ThreeState, False) Then Continue For
+                       (Not check OrElse three = CType(cell, DataGridViewCheckBoxCell).ThreeState) Then Continue For
                     If p = New Point(c, r) Then _grid.CurrentCell = Nothing
                     If check Then
                         PutCell(r, c, New DataGridViewCheckBoxCell(three))
