@@ -58,7 +58,7 @@ Namespace cspModCommon
         ''' \' and all the character's hex digits (RTF reads two of them as one byte and the rest as letters), written as
         ''' RTF's \uN? instead. With no text given (the digits alone can't tell × and 10 from one character) or any
         ''' other string, it stays.</summary>
-        Friend Function UnicodeRtf(rtf As String, Optional text As String = Nothing) As String
+        Friend Function UnicodeRtf(rtf As String, text As String) As String
             If rtf Is Nothing OrElse text Is Nothing OrElse Not rtf.StartsWith("{\rtf", StringComparison.Ordinal) Then Return rtf
             Dim chars = text.Where(Function(c) AscW(c) > 127).GetEnumerator()
             Return Regex.Replace(rtf, "\\'([0-9A-F]{2,4})",

@@ -80,11 +80,12 @@ Namespace cspModCommon
         ''' written through UnicodeRtf with the text of their plain partner (Se).</summary>
         Private Function UnicodeRtfParam(param As Object) As Object
             If param Is Nothing OrElse TypeOf param Is IEnumerable OrElse TypeOf param Is SqlMapper.IDynamicParameters Then Return param
-            Dim plain = Function(name As String) If(name.Length > 3 AndAlso name.EndsWith("rtf", StringComparison.OrdinalIgnoreCase),
-                                                    param.GetType().GetProperty(name.Remove(name.Length - 3))?.GetValue(param), Nothing)
-            Dim rtf = param.GetType().GetProperties().Where(Function(x) x.PropertyType Is GetType(String)).
-                Select(Function(x) (x.Name, value:=CStr(x.GetValue(param)), unicode:=UnicodeRtf(CStr(x.GetValue(param)), TryCast(plain(x.Name), String)))).
-                Where(Function(x) x.value <> x.unicode).ToList()
+            Dim rtf = (From x In param.GetType().GetProperties()
+                       Where x.PropertyType Is GetType(String) AndAlso x.Name.Length > 3 AndAlso x.Name.EndsWith("rtf", StringComparison.OrdinalIgnoreCase)
+                       Let value = CStr(x.GetValue(param)), plain = param.GetType().GetProperty(x.Name.Remove(x.Name.Length - 3))?.GetValue(param)
+                       Let unicode = UnicodeRtf(value, TryCast(plain, String))
+                       Where value <> unicode
+                       Select x.Name, unicode).ToList()
             If rtf.Count = 0 Then Return param
             Dim p As New DynamicParameters(param) With {.RemoveUnused = True}
             rtf.ForEach(Sub(x) p.Add(x.Name, x.unicode))
