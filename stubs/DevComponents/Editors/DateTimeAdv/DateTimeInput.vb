@@ -56,6 +56,8 @@ Namespace DevComponents.Editors.DateTimeAdv
         End Property
 
         Private Sub SetValue(v As Date)
+            ' A time of day on no date (year 1, as CDate("09:00") gives) keeps its time, on the picker's first day.
+            If v.Date = Date.MinValue AndAlso v > Date.MinValue Then v = MinDate.Date + v.TimeOfDay
             If v < MinDate Then
                 If mEmpty Then Return
                 mEmpty = True
