@@ -51,6 +51,23 @@ Public Class P6DoctorNotesTests
     End Sub
 
     <Fact>
+    Public Sub ElapsedRecord_PastNoteLoadedByItsDateLine_KeepsItsTimeWhenSavedAgain()
+        Dim h = Visit("H40T002")
+        Exec("INSERT INTO progressnote (prog_gubun, prog_saup, prog_weibgu, prog_chart, prog_yuhyung, prog_jinchal, prog_ymd, prog_dup, prog_time, prog_progress, prog_rtf, prog_dc) " &
+             "VALUES ('A', '01', '2', 'H40T002', '04', '01', '20261208', 1, '090000', 'headache 3 days', '{\\rtf1\\ansi headache 3 days\\par}', '0')")
+        Dim f = Elapsed(h) : f.Show()
+        ' the user's double-click on the note's date line in 과거내역
+        Dim grid = CType(f.Controls.Find("sgc_History", True)(0), DataGridView)
+        Application.DoEvents()
+        grid.CurrentCell = grid.Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+        grid.GetType().GetMethod("OnCellMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid,
+            {New DataGridViewCellMouseEventArgs(0, 0, 0, 0, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))})
+        Assert.True(f.mSave(h.JR))
+        Assert.Equal("20261208|090000", My_SELECT(DbConnection, "SELECT GROUP_CONCAT(prog_ymd, '|', prog_time) FROM progressnote WHERE prog_chart = 'H40T002'", WSREC.DBDir).Rows(0)(0) & "")
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub ElapsedRecord_BlankNoteSavesNothing()
         Dim h = Visit("P6T002"), f = Elapsed(h)
         Document(f).Text = "   "
