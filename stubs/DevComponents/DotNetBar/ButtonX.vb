@@ -6,8 +6,12 @@ Namespace DevComponents.DotNetBar
         Private mChecked As Boolean
         Private mTextColor As Color
 
+        ' The text is centred on the whole height of the face, as the DotNetBar button draws it: Mono's Button keeps it
+        ' 4 pixels in from the top and bottom and draws no line that does not fit whole there, so a button 18 to 21
+        ' pixels high showed no label.
         Public Sub New()
             SetStyle(ControlStyles.SupportsTransparentBackColor, True)
+            Padding = New Padding(0, -4, 0, -4)
         End Sub
 
         Public Property ColorTable As eButtonColor
