@@ -892,7 +892,7 @@ Partial Class frmPrescriptions
             "NPNot", "HemoNot", "14일초과", "공상수가", "간호전송", "재입원", "병원점수당단가사용", "index", "auto", "dup", "jyr", "처방의",  _
             "DC일시", "특정기호", "Time2", "Time3", "Time4", "Time5", "Time6", "Nurse2", "Nurse3", "Nurse4", "Nurse5",  _
             "Nurse6", "C1", "C2", "C3", "C4", "C5", "C6", "간호사1", "간호사2", "간호사3", "간호사4", "간호사5", "간호사6",  _
-            "시간1", "시간2", "시간3", "시간4", "시간5", "시간6"}
+            "시간1", "시간2", "시간3", "시간4", "시간5", "시간6", "보호구분"}
         sv.ColumnCount = names.Length
         For i As Integer = 0 To names.Length - 1
             sv.Columns(i).Label = names(i)
