@@ -24,6 +24,8 @@ Partial Public Class frmPrescriptions
         Dim lines As New List(Of jyRecord)
         For r = 0 To sv.GetLastNonEmptyRow(FarPoint.Win.Spread.NonEmptyItemFlag.Data)
             If Trim(CellX(sv, r, "코드").Value & "") = "" Then Continue For
+            ' A saved line that the line delete hid with DC "1" is deleted (jy_dc '1'), not saved again.
+            If Trim(CellX(sv, r, "DC").Value & "") = "1" Then DeletedCode(dto.Ymd, Jr, r) : Continue For
             Dim jy = GetJyByRow(r)
             ' A herbal decoction line carries the prescription InputCheop keeps on its 첩 cell; a new line is ordered on the day saved.
             If TypeOf CellX(sv, r, "첩").Tag Is hCheopDataRecord Then jy.cdR = CType(CellX(sv, r, "첩").Tag, hCheopDataRecord)
