@@ -227,6 +227,29 @@ Public Class P1OrderEntryTests
         Assert.Equal(sv.Columns("총").Index, sv.ActiveColumnIndex)
     End Sub
 
+    ''' <summary>The line delete: a saved line and a typed one, selected together and deleted from the line's menu (줄지우기),
+    ''' leave the sheet, and the save marks the saved one deleted in jy; a typed line goes with Delete on its code cell.</summary>
+    <Fact>
+    Public Sub LineDelete_OfASavedAndATypedLine_MarksTheSavedOneDeletedOnTheSave_AndDeleteTakesATypedLine()
+        Dim host = P1.Open("H39D01", "20261214"), sv = P1.Sheet(host), col = sv.Columns("코드").Index
+        P1.Site("CREATE TABLE IF NOT EXISTS js202612 LIKE js")
+        host.YakCodeString = "T1A" : host.Read_YakCode()
+        Code(host, 1, ".")
+        host.YakCodeString = "T1B" : host.Read_YakCode()
+        sv.SetActiveCell(0, col) : sv.AddSelection(0, col, 2, 1)
+        RightClick(host, 1, "코드")
+        Dim menu = CType(GetType(ComPublic.frmPrescriptions).GetProperty("ctms처방메뉴", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Screen(host)), ContextMenuStrip)
+        menu.Items("처방줄지우기").PerformClick() : menu.Close()
+        Assert.Equal({"False", "T1A", ""}, {sv.Rows(0).Visible.ToString(), P1.Cell(host, 0, "코드"), P1.Cell(host, 1, "코드")})
+        Code(host, 1, ".")
+        Assert.Equal("T1A,1", P1.Rows("SELECT jy_yscode, jy_dc FROM jy202612 WHERE jy_chart = 'H39D01'"))
+        host.YakCodeString = "T1B" : host.Read_YakCode()
+        Assert.Equal("T1B", P1.Cell(host, 0, "코드"))
+        sv.SetActiveCell(0, col)
+        Raise(host, "sprCb_DialogKey", New DialogKeyEventArgs(Keys.Delete))
+        Assert.Equal("", P1.Cell(host, 0, "코드"))
+    End Sub
+
     ''' <summary>A Korean-medicine doctor room's visit with a line of pharmacopuncture for multiple minor injuries (04 52),
     ''' whose substitute names come from the presets (baselist 약침술).</summary>
     Private Shared Function Pharmacopuncture(chart As String) As ComPublicStart.MainForm
