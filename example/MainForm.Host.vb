@@ -16,8 +16,9 @@ Partial Public Class MainForm
     Public frmSkcodes As Object
     Public frmDoctorRecord As Object
     Public frmNurseRecord As Object
-    ''' <summary>The host's 당일증상 box and the list of what arrived with nowhere to go.</summary>
+    ''' <summary>The host's 당일증상 and 조제 boxes and the list of what arrived with nowhere to go.</summary>
     Public ReadOnly txt_Jungsang As New RichTextBox With {.Dock = DockStyle.Top, .Height = 120}
+    Public ReadOnly txt_Joje As New RichTextBox With {.Dock = DockStyle.Top, .Height = 60}
     Public ReadOnly Arrived As New ListBox With {.Dock = DockStyle.Fill, .IntegralHeight = False}
     ''' <summary>The text form of a picked drug code (code, 전산코드, 예외, name by tabs) the browsers set before Read_YakCode().</summary>
     Public YakCodeString As String = ""
@@ -25,6 +26,8 @@ Partial Public Class MainForm
     Private Sub Host_Load(sender As Object, e As EventArgs) Handles Me.Load
         Controls.Add(Arrived)
         Controls.Add(New Label With {.Text = "받은 코드/문구", .Dock = DockStyle.Top, .Height = 20})
+        Controls.Add(txt_Joje)
+        Controls.Add(New Label With {.Text = "조제", .Dock = DockStyle.Top, .Height = 20})
         Controls.Add(txt_Jungsang)
         Controls.Add(New Label With {.Text = "당일증상", .Dock = DockStyle.Top, .Height = 20})
     End Sub

@@ -25,11 +25,12 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>The host's save of the visit, which the order sheet asks for with the code ".": the diagnosis panel's
-    ''' diagnoses, its order lines, then the visit sent to the payment desk (수납대기) with the payment panel's 수납금액;
+    ''' diagnoses, its order lines and, once they are saved, the visit's notes (당일증상, 조제 and the note panel's), then the
+    ''' visit sent to the payment desk (수납대기) with the payment panel's 수납금액;
     ''' the order sheet then reads the visit again, as on opening, so its lines carry their saved numbers.</summary>
     Public Sub saveClicked()
         frmSkcodes.JsSave(JR, IT, WJ, JS)
-        frmPrescription.JrSave(Nothing, Nothing, Nothing, JR, JS, JR.Ymd, JR.Jinchal, "")
+        If frmPrescription.JrSave(Nothing, Nothing, Nothing, JR, JS, JR.Ymd, JR.Jinchal, "") Then frmPrescription.JcSave(JR, JR.Ymd)
         frmsprSunap.SunapDaegi()
         frmPrescription.mSearch(JR, New cspCalculateStructure.clsCalculateStructure.kibonRecord, JR.Ymd)
     End Sub
