@@ -35,6 +35,23 @@ Partial Public Class MainForm
         frmPrescription.mSearch(JR, New cspCalculateStructure.clsCalculateStructure.kibonRecord, JR.Ymd)
     End Sub
 
+    ''' <summary>The visit's saved notes, read back as the host does on opening it, so that the next save (JcSave) writes them
+    ''' again: the note panel's (kind 1) through its chamgoToGrid, the 조제 lines (kind 2) and, with Setup60 Y, the 당일증상 lines (kind 3).</summary>
+    Private Sub VisitNotes()
+        Dim site = WSREC.JinryoDir & JR.Saup, table = JCTABLE & Strings.Left(JR.Ymd, 6)
+        If Not TableManagement.Instance.Exists(site, table) Then Return
+        Using r = Query(site, $"SELECT jc_chgubun, jc_spgubun, jc_spcode, jc_yscode, jc_jydup, jc_chamgo, jc_etc1 FROM {table} WHERE jc_saup = @p0 AND jc_weibgu = @p1 AND jc_chart = @p2 AND jc_yuhyung = @p3 AND jc_ymd = @p4 ORDER BY jc_dup", JR.Saup, JR.Weibgu, JR.Chart, JR.Yuhyung, JR.Ymd)
+            While r.Read()
+                Dim chamgo = r("jc_chamgo") & ""
+                Select Case r("jc_chgubun") & ""
+                    Case "1" : frmChamgo.chamgoToGrid(r("jc_spgubun") & "", r("jc_spcode") & "", chamgo, r("jc_yscode") & "", CInt(Val(r("jc_jydup") & "")), r("jc_etc1") & "")
+                    Case "2" : txt_Joje.AppendText(If(txt_Joje.TextLength > 0, vbLf, "") & chamgo)
+                    Case "3" : If UCase(WSREC.Setup60) = "Y" Then txt_Jungsang.AppendText(If(txt_Jungsang.TextLength > 0, vbLf, "") & chamgo)
+                End Select
+            End While
+        End Using
+    End Sub
+
     Public Function OpenP1(name As String) As Form
         Dim saup = If(JR.Saup, "01")
         Select Case name
@@ -77,6 +94,7 @@ Partial Public Class MainForm
                 f.Show(Me)
                 sk.mSearch(JR.Ymd)
                 p.mSearch(JR, New cspCalculateStructure.clsCalculateStructure.kibonRecord, JR.Ymd)
+                VisitNotes()
                 Return f
             Case "frmEMRHYDayList"
                 Dim sungbun = "", chongto = 0, wYmd = Date.ParseExact(JR.Ymd, "yyyyMMdd", Nothing)
