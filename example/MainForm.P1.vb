@@ -65,6 +65,8 @@ Partial Public Class MainForm
                 WSREC.UseInfectReport = If(Environment.GetEnvironmentVariable("USEINFECTREPORT"), Configuration.ConfigurationManager.AppSettings("useinfectreport") & "") = "Y"
                 ' The order print's groups (Y at 1, 3 ... 13: groups 03, 04, 06, 08, 09, 10, 13; 15 the others, 17 the notes, 19 the diagnoses) and its kind at 21.
                 WSREC.RollprtSet = If(Environment.GetEnvironmentVariable("ROLLPRTSET"), Configuration.ConfigurationManager.AppSettings("rollprtset") & "")
+                ' Y: the host's 당일증상 box (txt_Jungsang) holds the visit's free-text lines and is saved as its notes (jc kind 3).
+                WSREC.Setup60 = If(Environment.GetEnvironmentVariable("SETUP60"), Configuration.ConfigurationManager.AppSettings("setup60") & "")
                 ' The doctor room holds the diagnosis panel above the order sheets and hands it to the prescription screen.
                 Dim sk As New ComPublic.frmSkCodes With {.Public_Main = Me, .DBNAME = WSREC.JinryoDir, .JRTABLE = JRTABLE, .JSTABLE = "js", .Dock = DockStyle.Top, .Height = 220}
                 ' and the note panel (frmChamgo) that the order lines add their notes to.
