@@ -96,4 +96,29 @@ Public Class P1PrescriptionTests
         Dim third = Reopen("P1R004", "20261206")
         Assert.Equal({"T1B", ""}, {Cell(third, 0, "코드"), Cell(third, 1, "코드")})
     End Sub
+
+    ''' <summary>A line's note window opened by the screen, a note added on each of its two tabs (추가), and the host's 당일증상
+    ''' text (Setup60 Y): the host's save writes each once as the visit's notes, a second save too, and reopening reads them back.</summary>
+    <Fact>
+    Public Sub Notes_AddedInTheNotePanel_AreSavedOnceByTheHostsSave_AndReadBackOnReopening()
+        Environment.SetEnvironmentVariable("SETUP60", "Y")
+        Try
+            Dim host = Open("P1R039", "20261214")
+            Site("DELETE FROM jc202612 WHERE jc_chart = 'P1R039'")
+            host.YakCodeString = "T1A" : host.Read_YakCode()
+            host.txt_Jungsang.Text = "두통 3일"
+            CType(host.frmPrescription, ComPublic.frmPrescriptions).ChamgoAdd(0, "T1A", "시험정", "", 1)
+            For Each n In {(1, "식후 복용"), (0, "명세서 참고")}
+                host.frmChamgo.Tab_Display(n.Item1)
+                host.frmChamgo.mTxt_chamgo.Text = n.Item2
+                host.frmChamgo.btn_mAdd.PerformClick()
+            Next
+            host.saveClicked() : host.saveClicked()
+            Assert.Equal("3,,0,두통 3일|1,1,0,명세서 참고|1,2,1,식후 복용", Rows("SELECT jc_chgubun, jc_spgubun, jc_jydup, jc_chamgo FROM jc202612 WHERE jc_chart = 'P1R039' ORDER BY jc_dup"))
+            Dim again = Reopen("P1R039", "20261214"), cell = Function(s As FarPoint.Win.Spread.FpSpread) s.Sheets(0).Cells(0, s.Sheets(0).Columns("참고사항").Index).Value & ""
+            Assert.Equal({"두통 3일", "명세서 참고", "식후 복용"}, {again.txt_Jungsang.Text, cell(again.frmChamgo.sprCham0), cell(again.frmChamgo.sprCham1)})
+        Finally
+            Environment.SetEnvironmentVariable("SETUP60", Nothing) : WSREC.Setup60 = ""
+        End Try
+    End Sub
 End Class
