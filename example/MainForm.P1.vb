@@ -25,13 +25,31 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>The host's save of the visit, which the order sheet asks for with the code ".": the diagnosis panel's
-    ''' diagnoses, its order lines, then the visit sent to the payment desk (수납대기) with the payment panel's 수납금액;
+    ''' diagnoses, its order lines and, once they are saved, the visit's notes (당일증상, 조제 and the note panel's), then the
+    ''' visit sent to the payment desk (수납대기) with the payment panel's 수납금액;
     ''' the order sheet then reads the visit again, as on opening, so its lines carry their saved numbers.</summary>
     Public Sub saveClicked()
         frmSkcodes.JsSave(JR, IT, WJ, JS)
-        frmPrescription.JrSave(Nothing, Nothing, Nothing, JR, JS, JR.Ymd, JR.Jinchal, "")
+        If frmPrescription.JrSave(Nothing, Nothing, Nothing, JR, JS, JR.Ymd, JR.Jinchal, "") Then frmPrescription.JcSave(JR, JR.Ymd)
         frmsprSunap.SunapDaegi()
         frmPrescription.mSearch(JR, New cspCalculateStructure.clsCalculateStructure.kibonRecord, JR.Ymd)
+    End Sub
+
+    ''' <summary>The visit's saved notes, read back as the host does on opening it, so that the next save (JcSave) writes them
+    ''' again: the note panel's (kind 1) through its chamgoToGrid, the 조제 lines (kind 2) and, with Setup60 Y, the 당일증상 lines (kind 3).</summary>
+    Private Sub VisitNotes()
+        Dim site = WSREC.JinryoDir & JR.Saup, table = JCTABLE & Strings.Left(JR.Ymd, 6)
+        If Not TableManagement.Instance.Exists(site, table) Then Return
+        Using r = Query(site, $"SELECT jc_chgubun, jc_spgubun, jc_spcode, jc_yscode, jc_jydup, jc_chamgo, jc_etc1 FROM {table} WHERE jc_saup = @p0 AND jc_weibgu = @p1 AND jc_chart = @p2 AND jc_yuhyung = @p3 AND jc_ymd = @p4 ORDER BY jc_dup", JR.Saup, JR.Weibgu, JR.Chart, JR.Yuhyung, JR.Ymd)
+            While r.Read()
+                Dim chamgo = r("jc_chamgo") & ""
+                Select Case r("jc_chgubun") & ""
+                    Case "1" : frmChamgo.chamgoToGrid(r("jc_spgubun") & "", r("jc_spcode") & "", chamgo, r("jc_yscode") & "", CInt(Val(r("jc_jydup") & "")), r("jc_etc1") & "")
+                    Case "2" : txt_Joje.AppendText(If(txt_Joje.TextLength > 0, vbLf, "") & chamgo)
+                    Case "3" : If UCase(WSREC.Setup60) = "Y" Then txt_Jungsang.AppendText(If(txt_Jungsang.TextLength > 0, vbLf, "") & chamgo)
+                End Select
+            End While
+        End Using
     End Sub
 
     Public Function OpenP1(name As String) As Form
@@ -47,6 +65,8 @@ Partial Public Class MainForm
                 WSREC.UseInfectReport = If(Environment.GetEnvironmentVariable("USEINFECTREPORT"), Configuration.ConfigurationManager.AppSettings("useinfectreport") & "") = "Y"
                 ' The order print's groups (Y at 1, 3 ... 13: groups 03, 04, 06, 08, 09, 10, 13; 15 the others, 17 the notes, 19 the diagnoses) and its kind at 21.
                 WSREC.RollprtSet = If(Environment.GetEnvironmentVariable("ROLLPRTSET"), Configuration.ConfigurationManager.AppSettings("rollprtset") & "")
+                ' Y: the host's 당일증상 box (txt_Jungsang) holds the visit's free-text lines and is saved as its notes (jc kind 3).
+                WSREC.Setup60 = If(Environment.GetEnvironmentVariable("SETUP60"), Configuration.ConfigurationManager.AppSettings("setup60") & "")
                 ' The doctor room holds the diagnosis panel above the order sheets and hands it to the prescription screen.
                 Dim sk As New ComPublic.frmSkCodes With {.Public_Main = Me, .DBNAME = WSREC.JinryoDir, .JRTABLE = JRTABLE, .JSTABLE = "js", .Dock = DockStyle.Top, .Height = 220}
                 ' and the note panel (frmChamgo) that the order lines add their notes to.
@@ -76,6 +96,7 @@ Partial Public Class MainForm
                 f.Show(Me)
                 sk.mSearch(JR.Ymd)
                 p.mSearch(JR, New cspCalculateStructure.clsCalculateStructure.kibonRecord, JR.Ymd)
+                VisitNotes()
                 Return f
             Case "frmEMRHYDayList"
                 Dim sungbun = "", chongto = 0, wYmd = Date.ParseExact(JR.Ymd, "yyyyMMdd", Nothing)
