@@ -24,6 +24,7 @@ Namespace DevComponents.Editors.DateTimeAdv
             AddButton(ButtonCustom2, Sub() RaiseEvent ButtonCustom2Click(Me, EventArgs.Empty))
             ButtonClear.Text = "×"
             AddButton(ButtonClear, Sub() Value = Date.MinValue)
+            ApplyFormat()
             mReady = True
         End Sub
 
