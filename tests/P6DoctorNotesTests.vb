@@ -159,4 +159,26 @@ Public Class P6DoctorNotesTests
              "VALUES ('A', '01', '2', 'H35T002', '04', '01', '20261210', 1, '090000', 'WBC 12×10', '{\\rtf1\\ansi\\ansicpg1252 WBC 12\\''D710\\par}', '0')")
         Assert.Equal("WBC 12×10", Document(Elapsed(h)).Text.TrimEnd())
     End Sub
+
+    <Fact>
+    Public Sub ElapsedRecord_PastNotesTextDoubleClicked_IsInsertedAtTheCaretAsWritten_AndSaved()
+        Dim h = Visit("H40T001")
+        Exec("INSERT INTO progressnote (prog_gubun, prog_saup, prog_weibgu, prog_chart, prog_yuhyung, prog_jinchal, prog_ymd, prog_dup, prog_time, prog_progress, prog_rtf, prog_dc) VALUES " &
+             "('A', '01', '2', 'H40T001', '04', '01', '20261201', 1, '090000', '두통 호소 3일', '{\\rtf1\\ansi \\u-19376?\\u-11851? \\u-10696?\\u-15988? 3\\u-14468?\\par\n}', '0'), " &
+             "('A', '01', '2', 'H40T001', '04', '01', '20261205', 1, '100000', 'WBC 12×10', '{\\rtf1\\ansi WBC 12\\u215?10\\par\n}', '0')")
+        Dim f = Elapsed(h), d = Document(f), grid = CType(f.Controls.Find("sgc_History", True)(0), DataGridView)
+        f.Show()
+        d.Text = "seen today"
+        d.SelectionStart = d.TextLength
+        For Each row In {3, 1}
+            grid.CurrentCell = grid(1, row)
+            grid.GetType().GetMethod("OnCellMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid,
+                {New DataGridViewCellMouseEventArgs(1, row, 5, 5, New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))})
+        Next
+        ' The Enter sent before each paste reaches the editor only where a window manager makes its window the active one.
+        Assert.Equal("seen today두통 호소 3일WBC 12×10", d.Text.Replace(vbLf, ""))
+        Assert.True(f.mSave(h.JR))
+        Assert.Equal(d.Text, Document(Elapsed(h)).Text)
+        f.Close()
+    End Sub
 End Class
