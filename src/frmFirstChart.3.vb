@@ -328,17 +328,18 @@ WHERE fc_auto = {0}", fcAuto)
         txtDIAG.Text = fcR.Diag
 
         ' Plain text is set first, and RTF replaces it only when RTF was stored. A row with empty
-        ' RTF still shows its text.
-        If fcR.ccRtf <> "" Then txtCC.Rtf = fcR.ccRtf
-        If fcR.PiRtf <> "" Then txtPI.Rtf = fcR.PiRtf
-        If fcR.phxRtf <> "" Then txtPHX.Rtf = fcR.phxRtf
-        If fcR.shxRtf <> "" Then txtSHX.Rtf = fcR.shxRtf
-        If fcR.fhxRtf <> "" Then txtFHX.Rtf = fcR.fhxRtf
-        If fcR.rosRtf <> "" Then txtROS.Rtf = fcR.rosRtf
-        If fcR.planRtf <> "" Then txtPLAN.Rtf = fcR.planRtf
-        If fcR.SeRtf <> "" Then txtSE.Rtf = fcR.SeRtf
-        If fcR.LabRtf <> "" Then txtLAB.Rtf = fcR.LabRtf
-        If fcR.DiagRtf <> "" Then txtDIAG.Rtf = fcR.DiagRtf
+        ' RTF still shows its text. Its closing paragraph mark is dropped so that the box ends where the text does
+        ' (Mono's RichTextBox reads it as one more, empty line).
+        If fcR.ccRtf <> "" Then txtCC.Rtf = modCommon.GetRTF_RemoveLastVbCrLf(fcR.ccRtf)
+        If fcR.PiRtf <> "" Then txtPI.Rtf = modCommon.GetRTF_RemoveLastVbCrLf(fcR.PiRtf)
+        If fcR.phxRtf <> "" Then txtPHX.Rtf = modCommon.GetRTF_RemoveLastVbCrLf(fcR.phxRtf)
+        If fcR.shxRtf <> "" Then txtSHX.Rtf = modCommon.GetRTF_RemoveLastVbCrLf(fcR.shxRtf)
+        If fcR.fhxRtf <> "" Then txtFHX.Rtf = modCommon.GetRTF_RemoveLastVbCrLf(fcR.fhxRtf)
+        If fcR.rosRtf <> "" Then txtROS.Rtf = modCommon.GetRTF_RemoveLastVbCrLf(fcR.rosRtf)
+        If fcR.planRtf <> "" Then txtPLAN.Rtf = modCommon.GetRTF_RemoveLastVbCrLf(fcR.planRtf)
+        If fcR.SeRtf <> "" Then txtSE.Rtf = modCommon.GetRTF_RemoveLastVbCrLf(fcR.SeRtf)
+        If fcR.LabRtf <> "" Then txtLAB.Rtf = modCommon.GetRTF_RemoveLastVbCrLf(fcR.LabRtf)
+        If fcR.DiagRtf <> "" Then txtDIAG.Rtf = modCommon.GetRTF_RemoveLastVbCrLf(fcR.DiagRtf)
 
         If TagSet Then
             SavedFirstChart = fcR

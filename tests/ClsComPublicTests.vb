@@ -100,6 +100,21 @@ Public Class ClsComPublicTests
     End Sub
 
     <Fact>
+    Public Sub FirstChartLoad_SavedTwiceMoreAfterItsReload_KeepsTheTextAndRichTextOfTheFirstSave()
+        Dim Saved = Function() String.Join("|", My_SELECT(DbConnection, "SELECT fc_cc, fc_ros, fc_pi, fc_ccrtf, fc_rosrtf FROM firstchart WHERE fc_chart = 'FC40A'", WSREC.DBDir).Rows(0).ItemArray)
+        Dim first = ""
+        InFirstChart("FC40A", Sub(f)
+                                  Find(Of Control)(f, "txtROS").Text = "no fever"
+                                  Find(Of Button)(f, "btnSave").PerformClick()
+                                  first = Saved()
+                                  Find(Of Button)(f, "btnSave").PerformClick()
+                                  Find(Of Button)(f, "btnSave").PerformClick()
+                              End Sub)
+        Assert.StartsWith("headache|no fever||{\rtf1", first)
+        Assert.Equal(first, Saved())
+    End Sub
+
+    <Fact>
     Public Sub FirstChartLoad_AsTheDoctorRoomOpensIt_DeletesTheChart_WithItsLog()
         Assert.Equal({"headache|1||fc26", "D|headache"}, InFirstChart("FC26B", Sub(f) Find(Of Button)(f, "btnDelete").PerformClick()))
     End Sub
