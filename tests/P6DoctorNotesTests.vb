@@ -192,8 +192,7 @@ Public Class P6DoctorNotesTests
             grid.GetType().GetMethod("OnCellMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid,
                 {New DataGridViewCellMouseEventArgs(1, row, 5, 5, New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))})
         Next
-        ' The Enter sent before each paste reaches the editor only where a window manager makes its window the active one.
-        Assert.Equal("seen today두통 호소 3일WBC 12×10", d.Text.Replace(vbLf, ""))
+        Assert.Equal("seen today" & vbLf & "두통 호소 3일" & vbLf & "WBC 12×10", d.Text)
         Assert.True(f.mSave(h.JR))
         Assert.Equal(d.Text, Document(Elapsed(h)).Text)
         f.Close()

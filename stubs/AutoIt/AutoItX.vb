@@ -1,5 +1,5 @@
 ' Stand-in for AutoIt.AutoItX (the AutoItX .NET assembly): Send turns AutoIt key syntax into the syntax of
-' SendKeys and sends the keys to the window that has focus.
+' SendKeys and sends the keys to the control that has focus.
 Namespace AutoIt
     Public NotInheritable Class AutoItX
         Private Sub New()
@@ -11,7 +11,17 @@ Namespace AutoIt
         Public Shared Sub Send(keys As String, Optional mode As Integer = 0)
             If String.IsNullOrEmpty(keys) Then Return
             Dim text = If(mode = 1, Literal(keys), Translate(keys))
-            If text <> "" Then SendKeys.SendWait(text)
+            If text = "" Then Return
+            ' Mono's SendKeys sends to the active window's focused control only, and a display without a window manager
+            ' has no active window: the keys then go to the focused control through the same input queue.
+            Const bf = Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic
+            Dim xplat = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUI")
+            If Form.ActiveForm IsNot Nothing OrElse xplat Is Nothing Then SendKeys.SendWait(text) : Return
+            GetType(SendKeys).GetMethod("Parse", bf).Invoke(Nothing, {text})
+            Dim queue = CType(GetType(SendKeys).GetField("keys", bf).GetValue(Nothing), Collections.Queue)
+            xplat.GetMethod("SendInput", bf).Invoke(Nothing, {xplat.GetMethod("GetFocus", bf).Invoke(Nothing, Nothing), queue})
+            queue.Clear()
+            Application.DoEvents()
         End Sub
 
         Private Shared Function Literal(s As String) As String
