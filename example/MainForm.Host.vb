@@ -179,6 +179,7 @@ Partial Public Class MainForm
 
     Public Sub Clear_Sub() Implements IMain.Clear_Sub
         txt_Jungsang.Clear()
+        txt_Joje.Clear()
         Arrived.Items.Clear()
     End Sub
 
