@@ -185,6 +185,9 @@ Partial Class frmFirstChart_
         '
         'dtpTime
         '
+        Me.dtpTime.CustomFormat = "HH:mm"
+        Me.dtpTime.Format = DevComponents.Editors.eDateTimePickerFormat.Custom
+        Me.dtpTime.MonthCalendar.Visible = False
         Me.dtpTime.Location = New System.Drawing.Point(458, 6)
         Me.dtpTime.Size = New System.Drawing.Size(70, 21)
         Me.dtpTime.Name = "dtpTime"

@@ -115,6 +115,19 @@ Public Class ClsComPublicTests
     End Sub
 
     <Fact>
+    Public Sub FirstChartLoad_TheTimeShownInItsTimeBox_IsTheTimeSaved()
+        Dim shown = ""
+        InFirstChart("FC44B", Sub(f)
+                                  Dim t = Find(Of Control)(f, "dtpTime")
+                                  t.Text = "14:35"
+                                  shown = t.Text
+                                  Find(Of Button)(f, "btnSave").PerformClick()
+                              End Sub)
+        Assert.Equal("14:35", shown)
+        Assert.Equal("1435", My_SELECT(DbConnection, "SELECT fc_time FROM firstchart WHERE fc_chart = 'FC44B'", WSREC.DBDir).Rows(0)(0))
+    End Sub
+
+    <Fact>
     Public Sub FirstChartLoad_AsTheDoctorRoomOpensIt_DeletesTheChart_WithItsLog()
         Assert.Equal({"headache|1||fc26", "D|headache"}, InFirstChart("FC26B", Sub(f) Find(Of Button)(f, "btnDelete").PerformClick()))
     End Sub
