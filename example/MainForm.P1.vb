@@ -52,6 +52,20 @@ Partial Public Class MainForm
         End Using
     End Sub
 
+    ''' <summary>The doctor room's past-orders panel (frmHistorys), beside its order sheets.</summary>
+    Public frmHistory As ComPublic.frmHistorys
+
+    ''' <summary>The doctor room reads the visit (JR), as on opening it and on another patient or day picked: the diagnosis
+    ''' panel, the order sheet, the chart's past orders, the visit's notes (the boxes and the note panel emptied first) and
+    ''' the payment panel.</summary>
+    Public Sub ReadVisit()
+        frmSkcodes.mCancel() : frmSkcodes.mSearch(JR.Ymd)
+        frmPrescription.mSearch(JR, New cspCalculateStructure.clsCalculateStructure.kibonRecord, JR.Ymd)
+        frmHistory.mSearch(New ComPublic.ComPublicMSearchArgs With {.FormClear = True})
+        Clear_Sub() : frmChamgo.mCancel() : VisitNotes()
+        SunapVisit()
+    End Sub
+
     Public Function OpenP1(name As String) As Form
         Dim saup = If(JR.Saup, "01")
         Select Case name
@@ -82,9 +96,9 @@ Partial Public Class MainForm
                 list.Dock = DockStyle.Left : list.Width = 320
                 f.Controls.Add(list)
                 ' and the chart's past orders (frmHistorys) on its right, from which past lines are added.
-                Dim his As New ComPublic.frmHistorys With {.Public_Main = Me, .Dock = DockStyle.Right, .Width = 420}
-                f.Controls.Add(his)
-                his.Environment_Setting() : his.mSearch()
+                frmHistory = New ComPublic.frmHistorys With {.Public_Main = Me, .Dock = DockStyle.Right, .Width = 420}
+                f.Controls.Add(frmHistory)
+                frmHistory.Environment_Setting()
                 ' and the room's buttons: the herbal decoction prescription (Korean medicine), the day's orders printed, the STAT mark.
                 Dim herbal As New Button With {.Text = "첩약처방", .AutoSize = True, .Visible = Hanbang = "1"}, print As New Button With {.Text = "처방출력", .AutoSize = True}
                 AddHandler herbal.Click, Sub() p.CheopInsert()
@@ -94,9 +108,7 @@ Partial Public Class MainForm
                 bar.Controls.AddRange({herbal, print, chk_Stat})
                 f.Controls.Add(bar)
                 f.Show(Me)
-                sk.mSearch(JR.Ymd)
-                p.mSearch(JR, New cspCalculateStructure.clsCalculateStructure.kibonRecord, JR.Ymd)
-                VisitNotes()
+                ReadVisit()
                 Return f
             Case "frmEMRHYDayList"
                 Dim sungbun = "", chongto = 0, wYmd = Date.ParseExact(JR.Ymd, "yyyyMMdd", Nothing)

@@ -5,16 +5,22 @@ Partial Public Class MainForm
     ''' <summary>The payment summary panel of the prescription screen (the host keeps one).</summary>
     Public frmsprSunap As ComPublic.frmsprSunap
 
-    ''' <summary>Makes the payment panel, its row filled from the visit's totals as the host's fee calculation fills it:
-    ''' 총진료비, 청구액, 비급여액, 본인부담 and 수납금액 (본인부담 + 비급여액).</summary>
+    ''' <summary>Makes the payment panel, handed the visit (SunapVisit).</summary>
     Public Function SunapPanel() As ComPublic.frmsprSunap
-        frmsprSunap = New ComPublic.frmsprSunap With {.Public_Main = Me, .ClaimData = JR, .WjtData = WJ, .Dock = DockStyle.Bottom, .AutoSize = False, .Height = 75}
+        frmsprSunap = New ComPublic.frmsprSunap With {.Public_Main = Me, .Dock = DockStyle.Bottom, .AutoSize = False, .Height = 75}
+        SunapVisit()
+        Return frmsprSunap
+    End Function
+
+    ''' <summary>Hands the payment panel the visit and its patient, its row filled from the visit's totals as the host's fee
+    ''' calculation fills it: 총진료비, 청구액, 비급여액, 본인부담 and 수납금액 (본인부담 + 비급여액).</summary>
+    Public Sub SunapVisit()
+        frmsprSunap.ClaimData = JR : frmsprSunap.WjtData = WJ
         With frmsprSunap.spr_Sunap.Sheets(0)
             .Cells(0, 1).Value = Val(JR.Chong) : .Cells(0, 2).Value = Val(JR.Chung) : .Cells(0, 3).Value = Val(JR.Bigub)
             .Cells(0, 4).Value = Val(JR.Bon) : .Cells(0, 6).Value = Val(JR.Bon) + Val(JR.Bigub)
         End With
-        Return frmsprSunap
-    End Function
+    End Sub
 
     ''' <summary>Opens a panel or dialog of the order part as the prescription screen does.</summary>
     Public Function OpenP12(name As String) As Form

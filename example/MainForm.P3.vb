@@ -10,11 +10,12 @@ Partial Public Class MainForm
     Public ReadOnly com_nShift As New ComboBox
     Public EntrySetting As Boolean = False
 
-    ''' <summary>Takes the patient chosen in the list: loads the chart's visit of that day, as the host does.</summary>
+    ''' <summary>Takes the patient chosen in the list: loads the chart's visit of that day, as the host does, into the open doctor room too.</summary>
     Public Sub JrSet(chart As String, yuhyung As String, jinchal As String, ymd As String)
         LoadPatient(mUsrR.ID, chart, ymd)
         If Trim(JR.Jinchal & "") = "" Then JR.Jinchal = jinchal
         If Trim(JR.Yuhyung & "") = "" Then JR.Yuhyung = yuhyung
+        If frmPrescription IsNot Nothing Then ReadVisit()
         Text = $"ComPublic - {chart} {WJ.Suname} {ymd}"
         txt_chart.Text = chart
         If frmNsBatch IsNot Nothing Then LoadWardPatient() : BatchAdd()

@@ -183,6 +183,28 @@ Public Class P3PatientListTests
         Assert.Equal("20270112", host.JR.Ymd)
     End Sub
 
+    ''' <summary>Two visits of the day, each with its line, 조제 note and diagnosis; the doctor room open for the first, the second
+    ''' picked through the host's JrSet (as the list's double-click calls it): the room shows the second's, and a save writes
+    ''' under the second only.</summary>
+    <Fact>
+    Public Sub DoctorRoom_AnotherPatientPicked_ShowsThatVisit_AndSavesUnderIt()
+        For Each v In {("P3V002", "T1B", "B 조제"), ("P3V001", "T1A", "A 조제")}
+            Dim h = P1PrescriptionTests.Open(v.Item1, "20261216")
+            h.txt_Joje.Text = v.Item3 : h.YakCodeString = v.Item2 : h.Read_YakCode() : h.saveClicked()
+        Next
+        Dim host = P1PrescriptionTests.Reopen("P3V001", "20261216")
+        P1PrescriptionTests.Site("DELETE FROM js202612 WHERE js_chart LIKE 'P3V00%'; INSERT INTO js202612 (js_jrauto, js_saup, js_ymd, js_chart, js_weibgu, js_yuhyung, js_jinchal, js_skcode, js_symd) " &
+                                 "SELECT jr_auto, '01', jr_ymd, jr_chart, '2', '01', '01', IF(jr_chart = 'P3V001', 'A010', 'J00'), jr_ymd FROM jr202612 WHERE jr_chart LIKE 'P3V00%'")
+        Exec("DELETE FROM sd WHERE sd_chart LIKE 'P3V00%'")
+        host.JrSet("P3V002", "01", "01", "20261216")
+        Dim sk = CType(host.frmSkcodes, ComPublic.frmSkCodes).SkSpread.Sheets(0)
+        Assert.Equal({"T1B", "", "J00", "B 조제"}, {P1PrescriptionTests.Cell(host, 0, "코드"), P1PrescriptionTests.Cell(host, 1, "코드"), sk.Cells(0, sk.Columns("코드").Index).Value & "", host.txt_Joje.Text})
+        host.YakCodeString = "T1A" : host.Read_YakCode() : host.saveClicked()
+        Assert.Equal("P3V001,T1A|P3V002,T1B|P3V002,T1A", P1PrescriptionTests.Rows("SELECT jy_chart, jy_yscode FROM jy202612 WHERE jy_chart LIKE 'P3V00%' ORDER BY jy_chart, jy_auto"))
+        Assert.Equal("P3V001,A010,A 조제|P3V002,J00,B 조제", P1PrescriptionTests.Rows("SELECT js_chart, js_skcode, jc_chamgo FROM js202612 JOIN jc202612 ON jc_chart = js_chart WHERE js_chart LIKE 'P3V00%' ORDER BY js_chart"))
+        Assert.Equal("P3V002", ReadOne("SELECT GROUP_CONCAT(sd_chart) FROM sd WHERE sd_chart LIKE 'P3V00%'"))
+    End Sub
+
     <Fact>
     Public Sub PatientList_CancellingARegistration_TakesItOffTheWaitingList()
         JdRows("20270113", "P3J021|11|", "P3J022|11|")
