@@ -27,26 +27,30 @@ Partial Public Class MainForm
     ''' <summary>The host's save of the visit, which the order sheet asks for with the code ".": the diagnosis panel's
     ''' diagnoses, its order lines and, once they are saved, the visit's notes (당일증상, 조제 and the note panel's), then the
     ''' visit sent to the payment desk (수납대기) with the payment panel's 수납금액;
-    ''' the order sheet then reads the visit again, as on opening, so its lines carry their saved numbers.</summary>
+    ''' the order sheet then reads the visit again, as on opening, so its lines carry their saved numbers, and gets back the
+    ''' visit's free-text lines (the 당일증상 notes, kind 3) unless the 당일증상 box (Setup60 Y) keeps them.</summary>
     Public Sub saveClicked()
         frmSkcodes.JsSave(JR, IT, WJ, JS)
         If frmPrescription.JrSave(Nothing, Nothing, Nothing, JR, JS, JR.Ymd, JR.Jinchal, "") Then frmPrescription.JcSave(JR, JR.Ymd)
         frmsprSunap.SunapDaegi()
         frmPrescription.mSearch(JR, New cspCalculateStructure.clsCalculateStructure.kibonRecord, JR.Ymd)
+        If UCase(WSREC.Setup60) <> "Y" Then VisitNotes("3")
     End Sub
 
     ''' <summary>The visit's saved notes, read back as the host does on opening it, so that the next save (JcSave) writes them
-    ''' again: the note panel's (kind 1) through its chamgoToGrid, the 조제 lines (kind 2) and, with Setup60 Y, the 당일증상 lines (kind 3).</summary>
-    Private Sub VisitNotes()
+    ''' again: the note panel's (kind 1) through its chamgoToGrid, the 조제 lines (kind 2) and the 당일증상 lines (kind 3) through the
+    ''' order sheet's OrderInsert_Symptom (Setup60 Y the 당일증상 box, else free-text lines on the sheet); kinds names those read.</summary>
+    Private Sub VisitNotes(Optional kinds As String = "123")
         Dim site = WSREC.JinryoDir & JR.Saup, table = JCTABLE & Strings.Left(JR.Ymd, 6)
         If Not TableManagement.Instance.Exists(site, table) Then Return
         Using r = Query(site, $"SELECT jc_chgubun, jc_spgubun, jc_spcode, jc_yscode, jc_jydup, jc_chamgo, jc_etc1 FROM {table} WHERE jc_saup = @p0 AND jc_weibgu = @p1 AND jc_chart = @p2 AND jc_yuhyung = @p3 AND jc_ymd = @p4 ORDER BY jc_dup", JR.Saup, JR.Weibgu, JR.Chart, JR.Yuhyung, JR.Ymd)
             While r.Read()
-                Dim chamgo = r("jc_chamgo") & ""
-                Select Case r("jc_chgubun") & ""
+                Dim chamgo = r("jc_chamgo") & "", kind = r("jc_chgubun") & ""
+                If Not kinds.Contains(kind) Then Continue While
+                Select Case kind
                     Case "1" : frmChamgo.chamgoToGrid(r("jc_spgubun") & "", r("jc_spcode") & "", chamgo, r("jc_yscode") & "", CInt(Val(r("jc_jydup") & "")), r("jc_etc1") & "")
                     Case "2" : txt_Joje.AppendText(If(txt_Joje.TextLength > 0, vbLf, "") & chamgo)
-                    Case "3" : If UCase(WSREC.Setup60) = "Y" Then txt_Jungsang.AppendText(If(txt_Jungsang.TextLength > 0, vbLf, "") & chamgo)
+                    Case "3" : frmPrescription.OrderInsert_Symptom(chamgo)
                 End Select
             End While
         End Using
