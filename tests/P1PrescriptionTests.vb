@@ -121,4 +121,17 @@ Public Class P1PrescriptionTests
             Environment.SetEnvironmentVariable("SETUP60", Nothing) : WSREC.Setup60 = ""
         End Try
     End Sub
+
+    ''' <summary>Two free-text lines (명칭 only, Setup60 N): the host's save writes them as the visit's notes and they stay on the
+    ''' sheet, so a second save writes each once again, and reopening shows them on the sheet.</summary>
+    <Fact>
+    Public Sub FreeTextLines_StayOnTheSheetThroughTheHostsSaves_AndShowOnReopening()
+        Dim host = Open("P1R043", "20261216"), sv = Sheet(host)
+        Site("DELETE FROM jc202612 WHERE jc_chart = 'P1R043'")
+        sv.Cells(0, sv.Columns("명칭").Index).Value = "두통 3일" : sv.Cells(1, sv.Columns("명칭").Index).Value = "어지러움"
+        host.saveClicked() : host.saveClicked()
+        Assert.Equal("3,두통 3일|3,어지러움", Rows("SELECT jc_chgubun, jc_chamgo FROM jc202612 WHERE jc_chart = 'P1R043' ORDER BY jc_dup"))
+        Dim again = Reopen("P1R043", "20261216")
+        Assert.Equal({"두통 3일", "어지러움", "두통 3일", "어지러움", ""}, {Cell(host, 0, "명칭"), Cell(host, 1, "명칭"), Cell(again, 0, "명칭"), Cell(again, 1, "명칭"), Cell(again, 2, "명칭")})
+    End Sub
 End Class
