@@ -170,6 +170,27 @@ Public Class P6DoctorNotesTests
     End Sub
 
     <Fact>
+    Public Sub DoctorRecords_PhrasesAndAPastNoteDoubleClickedAfterATypedLine_EachGoOnALineOfItsOwnInTheOrderPutIn()
+        Dim h = RoomVisit("H44T001")
+        Exec("DELETE FROM cc WHERE cc_gubun = '03'; INSERT INTO cc (cc_gubun, cc_code, cc_myung, cc_bunryu) VALUES ('03', 'H44A', 'MORE WBC 12×10 BP ±10 호전', 'A'), ('03', 'H44B', 'T 38°C β-blocker 복용', 'A');" &
+             "INSERT INTO progressnote (prog_gubun, prog_saup, prog_weibgu, prog_chart, prog_yuhyung, prog_jinchal, prog_ymd, prog_dup, prog_time, prog_progress, prog_rtf, prog_dc) " &
+             "VALUES ('A', '01', '2', 'H44T001', '04', '01', '20261205', 1, '100000', '두통 3일', '{\\rtf1\\ansi \\u-19376?\\u-11851? 3\\u-14468?\\par\n}', '0')")
+        Dim f = Notes(h), his = CType(f.Controls.Find("sprHis", True)(0), FarPoint.Win.Spread.FpSpread), editor = CType(f.Controls.Find("txtProgress", True)(0), RichTextBox)
+        Dim m = Function(name As String) f.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim doubleClick = Sub(row As Integer) m("sprHis_CellDoubleClick").Invoke(f, {his, New FarPoint.Win.Spread.CellClickEventArgs(Nothing, row, 1, 0, 0, MouseButtons.Left, False, False)})
+        editor.Text = "seen today"
+        his.ActiveSheetIndex = 1
+        m("ConferCCLoad").Invoke(f, {""})
+        Enumerable.Range(0, his.ActiveSheet.RowCount).Where(Function(r) TypeOf his.ActiveSheet.Rows(r).Tag Is ComPublic.CcNode).ToList().ForEach(doubleClick)
+        his.ActiveSheetIndex = 0
+        doubleClick(1) ' the past note's text line under its date line
+        Dim lines = "seen today" & vbLf & "MORE WBC 12×10 BP ±10 호전" & vbLf & "T 38°C β-blocker 복용" & vbLf & "두통 3일"
+        Assert.Equal(lines, editor.Text)
+        Assert.True(f.mSave(h.JR, False))
+        Assert.Equal(lines, CType(Notes(h).Controls.Find("txtProgress", True)(0), RichTextBox).Text)
+    End Sub
+
+    <Fact>
     Public Sub ElapsedRecord_NoteSavedWithASignAsTwoHexDigitsOpensAsBefore()
         Dim h = Visit("H35T002")
         Exec("INSERT INTO progressnote (prog_gubun, prog_saup, prog_weibgu, prog_chart, prog_yuhyung, prog_jinchal, prog_ymd, prog_dup, prog_time, prog_progress, prog_rtf, prog_dc) " &
