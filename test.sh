@@ -8,6 +8,8 @@ load_db "$DB_NAME"
 dotnet build tests/Tests.vbproj -c Release -nologo -v q -clp:ErrorsOnly
 RUNNER="$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48)/xunit.console.exe"
 rm -f tests/bin/results.xml
+# Mono's file dialogs open in the folder remembered from an earlier run; one since deleted stops them with a message.
+rm -f ~/.mono/mwf_config
 set +e
 # One test at a time: Windows Forms under Mono draws through a library that is not thread-safe.
 timeout 900 xvfb-run -a mono "$RUNNER" tests/bin/Release/ComPublic.Tests.dll -noshadow -noappdomain -parallel none -xml tests/bin/results.xml
