@@ -191,6 +191,43 @@ Public Class P6DoctorNotesTests
     End Sub
 
     <Fact>
+    Public Sub DoctorRecords_FormattedNoteShowsItsFormattingOnReopening_AndTwoSavesKeepIt()
+        Dim h = RoomVisit("H47T001")
+        Dim runs = {"\b \u-19376?\u-11851? \u-10696?\u-15988?\b0", "\i ITAL\i0", "\ul UNDER\ul0", "\cf1 \u-17380?\u-14860?\cf0", "\fs32 BIG\fs20"}
+        Exec("INSERT INTO progressnote (prog_gubun, prog_saup, prog_weibgu, prog_chart, prog_yuhyung, prog_jinchal, prog_ymd, prog_dup, prog_time, prog_progress, prog_rtf, prog_dc) " &
+             "VALUES ('A', '01', '2', 'H47T001', '04', '01', '20261210', 1, '100000', 'A', '{\\rtf1\\ansi{\\colortbl;\\red255\\green0\\blue0;}\\pard\\fs20 A " &
+             String.Join("-", runs).Replace("\", "\\") & "-Z\\par\n}', '0')")
+        For Each pass In {1, 2}
+            Dim f = Notes(h)
+            Using window As New Form
+                window.Controls.Add(f)
+                window.Show()
+                Dim rtf = CType(f.Controls.Find("txtProgress", True)(0), DevComponents.DotNetBar.Controls.RichTextBoxEx).Rtf
+                Assert.All(runs, Sub(run) Assert.Contains(run, rtf))
+                Assert.True(f.mSave(h.JR, False))
+            End Using
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub DoctorRecords_PartOfALineCopiedAndPastedWithTheKeys_GoesInAtTheCaretWithNoLineAdded()
+        Dim h = RoomVisit("H47T002")
+        Dim f = Notes(h), editor = CType(f.Controls.Find("txtProgress", True)(0), RichTextBox)
+        Dim key = Sub(k As Keys) GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(editor, {New KeyEventArgs(Keys.Control Or k)})
+        Using window As New Form
+            window.Controls.Add(f)
+            window.Show()
+            editor.Text = "R6 plain BOLD"
+            editor.Select(3, 5) : key(Keys.C)
+            editor.Select(editor.TextLength, 0) : key(Keys.V)
+            editor.Select(2, 0) : key(Keys.V)
+            Assert.Equal("R6plain plain BOLDplain", editor.Text)
+            Assert.True(f.mSave(h.JR, False))
+        End Using
+        Assert.Equal("R6plain plain BOLDplain", CType(Notes(h).Controls.Find("txtProgress", True)(0), RichTextBox).Text)
+    End Sub
+
+    <Fact>
     Public Sub ElapsedRecord_NoteSavedWithASignAsTwoHexDigitsOpensAsBefore()
         Dim h = Visit("H35T002")
         Exec("INSERT INTO progressnote (prog_gubun, prog_saup, prog_weibgu, prog_chart, prog_yuhyung, prog_jinchal, prog_ymd, prog_dup, prog_time, prog_progress, prog_rtf, prog_dc) " &

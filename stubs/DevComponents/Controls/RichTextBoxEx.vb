@@ -14,7 +14,8 @@ Namespace DevComponents.DotNetBar.Controls
                 Return cspModCommon.modCommon.UnicodeRtf(Paragraphs(MyBase.Rtf) & "\par" & vbLf & "}", Text)
             End Get
             Set(value As String)
-                MyBase.Rtf = cspModCommon.modCommon.GetRTF_RemoveLastVbCrLf(value)
+                MyBase.Rtf = Marked(cspModCommon.modCommon.GetRTF_RemoveLastVbCrLf(value))
+                Unmark()
                 [Select](0, 0)
             End Set
         End Property
@@ -33,17 +34,49 @@ Namespace DevComponents.DotNetBar.Controls
                 [Select](after, TextLength - after)
                 Dim rest = If(SelectionLength = 0, "", SelectedRtf)
                 [Select](start, TextLength - start)
-                MyBase.SelectedRtf = value
+                MyBase.SelectedRtf = Marked(value)
+                Unmark()
                 start = TextLength
                 Rtf = Rtf
                 [Select](start, 0)
                 If rest <> "" Then
-                    MyBase.SelectedRtf = rest
+                    MyBase.SelectedRtf = Marked(rest)
+                    Unmark()
                     Rtf = Rtf
                     [Select](start, 0)
                 End If
             End Set
         End Property
+
+        ''' <summary>The rich text with a mark (character 127) after each run of text of its body that a control word, a group
+        ''' or a \uN? ends: Mono's RichTextBox gives a run of one character read within a line (each Korean character, written as
+        ''' \uN?, is read as one) the formatting of the text before it, so that no character is read alone; Unmark takes the
+        ''' marks out.</summary>
+        Private Shared Function Marked(rtf As String) As String
+            Dim body = rtf.IndexOf("\pard", StringComparison.Ordinal), text = False
+            If body < 0 Then Return rtf
+            Return rtf.Remove(body) & System.Text.RegularExpressions.Regex.Replace(rtf.Substring(body),
+                "(?<u>\\u-?\d+ ?(\\'[0-9a-fA-F]{2}|[^\\{}])?)|\\'[0-9a-fA-F]{2}|\\[^a-z*]|(?<word>\\[a-z]+-?\d* ?|\\\*|[{}])|[^\\{}\r\n]",
+                Function(m)
+                    Dim word = m.Groups("word").Success, mark = If((word OrElse m.Groups("u").Success) AndAlso text, "\'7f", "")
+                    text = Not word
+                    Return mark & m.Value
+                End Function)
+        End Function
+
+        ''' <summary>Takes the marks out, the layout of the text put off until all are gone (Mono lays out the whole text again
+        ''' after each).</summary>
+        Private Sub Unmark()
+            Const bf = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public
+            Dim document = GetType(TextBoxBase).GetField("document", bf).GetValue(Me)
+            document.GetType().GetMethod("SuspendRecalc", bf).Invoke(document, Nothing)
+            Dim marks = Text.Select(Function(c, i) If(c = ChrW(127), i, -1)).Where(Function(i) i >= 0).ToList()
+            For n = 0 To marks.Count - 1
+                [Select](marks(n) - n, 1)
+                MyBase.SelectedText = ""
+            Next
+            document.GetType().GetMethod("ResumeRecalc", bf).Invoke(document, {True})
+        End Sub
 
         ''' <summary>Mono's rich text up to its closing brace, each line break of the text written as a paragraph mark:
         ''' Mono's RichTextBox writes a line's break with its text and a \par only where one of its own lines ends, and a rich
@@ -53,6 +86,24 @@ Namespace DevComponents.DotNetBar.Controls
             Dim lines = System.Text.RegularExpressions.Regex.Replace(rtf.Substring(body, ends - body), "(?<!\\)\\par\r?\n", "")
             Return rtf.Remove(body) & System.Text.RegularExpressions.Regex.Replace(lines, "\r?\n", "\par" & vbLf)
         End Function
+
+        ''' <summary>Sets the rich text again once the window is made, the selection kept: Mono's RichTextBox drops the
+        ''' character formatting (bold, italic, underline, colour, size) of a rich text set before its window is made.</summary>
+        Protected Overrides Sub OnHandleCreated(e As EventArgs)
+            Dim keep = Rtf, start = SelectionStart, length = SelectionLength
+            MyBase.OnHandleCreated(e)
+            Rtf = keep
+            [Select](start, length)
+        End Sub
+
+        ''' <summary>Ctrl+C and Ctrl+V copy and paste through Copy and Paste once the KeyDown handlers have run (Mono's
+        ''' RichTextBox copies a part of a line with a paragraph mark after it and pastes that mark as a line).</summary>
+        Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
+            MyBase.OnKeyDown(e)
+            If e.Handled OrElse e.Modifiers <> Keys.Control Then Return
+            If e.KeyCode = Keys.C Then Copy() : e.Handled = True
+            If e.KeyCode = Keys.V AndAlso Not [ReadOnly] Then Paste() : e.Handled = True
+        End Sub
 
         ''' <summary>Selects all the text (Mono's RichTextBox selects none in a box with no window yet after a rich text
         ''' was set).</summary>
@@ -67,9 +118,10 @@ Namespace DevComponents.DotNetBar.Controls
             Clipboard.SetDataObject(data)
         End Sub
 
-        ''' <summary>Pastes at the caret and puts the caret after what was pasted (Mono's RichTextBox puts it before the
-        ''' last character pasted at the end of a line).</summary>
+        ''' <summary>Pastes at the caret and puts the caret after what was pasted: a rich text as SelectedRtf sets it, a
+        ''' text as Mono's RichTextBox pastes it (which puts the caret before the last character pasted at the end of a line).</summary>
         Public Shadows Sub Paste()
+            If Clipboard.ContainsData(DataFormats.Rtf) Then SelectedRtf = CStr(Clipboard.GetData(DataFormats.Rtf)) : Return
             Dim after = TextLength - SelectionStart - SelectionLength
             MyBase.Paste()
             SelectionStart = TextLength - after
