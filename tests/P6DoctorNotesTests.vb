@@ -210,6 +210,28 @@ Public Class P6DoctorNotesTests
     End Sub
 
     <Fact>
+    Public Sub DoctorRecords_NoteWithLinesInOtherFontsAndSizes_OpensInAWindowAndSavesThem()
+        Dim h = RoomVisit("H50T001")
+        Dim rtf = "{\rtf1\ansi\ansicpg1252\deff0\deflang1033" & vbLf & "{\fonttbl{\f0\fnil\fcharset0 DejaVu Sans;}{\f1\fnil\fcharset0 NanumGothic;}}" & vbLf &
+            "{\*\generator Mono RichTextBox;}\pard\f0\fs20 R7 seen today XseenY\par" & vbLf & "\fs18 MORE WBC 12\u215?10 BP \u177?10 \u-10696?\u-14332?\par" & vbLf &
+            "T 38\u176?C \u946?-blocker \u-17163?\u-14679?\par" & vbLf & "\f1 R5 \u-19376?\u-11851? \u-10696?\u-15988? 3\u-14468? \u-13888?\u-15987? R7D\par" & vbLf & "}"
+        Exec("INSERT INTO progressnote (prog_gubun, prog_saup, prog_weibgu, prog_chart, prog_yuhyung, prog_jinchal, prog_ymd, prog_dup, prog_time, prog_progress, prog_rtf, prog_dc) " &
+             $"VALUES ('A', '01', '2', 'H50T001', '04', '01', '20261210', 1, '100000', 'R7', '{rtf.Replace("\", "\\")}', '0')")
+        Dim f = Notes(h)
+        Using window As New Form With {.Size = New Size(1300, 850)}
+            f.Dock = DockStyle.Fill
+            window.Controls.Add(f)
+            window.Show()
+            Dim editor = CType(f.Controls.Find("txtProgress", True)(0), DevComponents.DotNetBar.Controls.RichTextBoxEx)
+            Assert.Equal("R7 seen today XseenY" & vbLf & "MORE WBC 12×10 BP ±10 호전" & vbLf & "T 38°C β-blocker 복용" & vbLf & "R5 두통 호소 3일 지속 R7D", editor.Text)
+            Assert.True(f.mSave(h.JR, False))
+        End Using
+        Dim saved = My_SELECT(DbConnection, "SELECT prog_rtf FROM progressnote WHERE prog_chart = 'H50T001' AND prog_dc <> '1'", WSREC.DBDir).Rows(0)(0) & ""
+        Assert.Contains("\fs18 MORE", saved)
+        Assert.Contains("\f1 R5 \u-19376?", saved)
+    End Sub
+
+    <Fact>
     Public Sub DoctorRecords_PartOfALineCopiedAndPastedWithTheKeys_GoesInAtTheCaretWithNoLineAdded()
         Dim h = RoomVisit("H47T002")
         Dim f = Notes(h), editor = CType(f.Controls.Find("txtProgress", True)(0), RichTextBox)

@@ -5,6 +5,28 @@ Namespace DevComponents.DotNetBar.Controls
 
         Public ReadOnly Property BackgroundStyle As New DevComponents.DotNetBar.ElementStyle
 
+        ''' <summary>Mono's text boxes keep, in a table of the process, each font whose line they measure as a whole, and add
+        ''' a line's first font there when its width does not add up; a line that wraps or joins the next while it is laid out
+        ''' can have another first font by then, one already in the table, and the adding ends the program. The table takes a
+        ''' font already there as it is.</summary>
+        Shared Sub New()
+            Dim fonts = GetType(TextBoxBase).Assembly.GetType("System.Windows.Forms.Line").GetField("kerning_fonts",
+                Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic)
+            fonts.SetValue(Nothing, New KerningFonts(CType(fonts.GetValue(Nothing), Hashtable)))
+        End Sub
+
+        Private Class KerningFonts
+            Inherits Hashtable
+
+            Public Sub New(fonts As Hashtable)
+                MyBase.New(fonts)
+            End Sub
+
+            Public Overrides Sub Add(key As Object, value As Object)
+                Me(key) = value
+            End Sub
+        End Class
+
         ''' <summary>The rich text, its characters above 127 written as RTF's \uN? (see UnicodeRtf), so that a Korean note
         ''' stored and set again reads as written, and each line break as a paragraph mark (see Paragraphs); a rich text set
         ''' is read as given, its closing paragraph mark ending the text (Mono's RichTextBox reads one more, empty line from
