@@ -934,6 +934,11 @@ Partial Class frmFirstChart
         CType(Me.BarManager1, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.pop화면저장, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
+        ' Mono's RichTextBox drops the character formatting (sizes, bold, colour) of a rich text set before its window is
+        ' made, and DataLoad sets the chart's texts before the form shows: the boxes' windows are made with the view.
+        For Each box In {Me.txtCC, Me.txtPI, Me.txtPHX, Me.txtSHX, Me.txtFHX, Me.txtROS, Me.txtPLAN, Me.txtSE, Me.txtLAB, Me.txtDIAG}
+            Dim made = box.Handle
+        Next
 
     End Sub
 

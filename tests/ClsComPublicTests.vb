@@ -55,11 +55,11 @@ Public Class ClsComPublicTests
 
     ''' <summary>Opens the inpatient first chart of chart on 2026-12-14 ("headache") as the example host opens it for the
     ''' doctor room, runs act on it (its message boxes answered Yes or OK) and closes it; returns its row and its log.</summary>
-    Private Shared Function InFirstChart(chart As String, act As Action(Of frmFirstChart)) As String()
+    Private Shared Function InFirstChart(chart As String, act As Action(Of frmFirstChart), Optional ccRtf As String = "") As String()
         Visit(chart)
         Exec("DELETE FROM member WHERE user_id = 'fc26'; INSERT INTO member (user_id, user_name, user_bu, user_jinchal) VALUES ('fc26', '김의사', '01', '01');" &
              $"DELETE FROM firstchartlog WHERE fc_chart = '{chart}'; DELETE FROM firstchart WHERE fc_chart = '{chart}';" &
-             $"INSERT INTO firstchart (fc_saup, fc_chart, fc_weibgu, fc_yuhyung, fc_jinchal, fc_fymd, fc_cc, fc_dc) VALUES ('01', '{chart}', '1', '04', '01', '20261214', 'headache', '0')")
+             $"INSERT INTO firstchart (fc_saup, fc_chart, fc_weibgu, fc_yuhyung, fc_jinchal, fc_fymd, fc_cc, fc_dc, fc_ccrtf) VALUES ('01', '{chart}', '1', '04', '01', '20261214', 'headache', '0', '{ccRtf.Replace("\", "\\")}')")
         My_EXECUTE(DbConnection, $"CREATE TABLE IF NOT EXISTS jr202612 LIKE jr; DELETE FROM jr202612 WHERE jr_chart = '{chart}';" &
                    $"INSERT INTO jr202612 (jr_saup, jr_chart, jr_ymd, jr_weibgu, jr_yuhyung, jr_jinchal, jr_suname, jr_dc) VALUES ('01', '{chart}', '20261214', '1', '04', '01', '김공용', '0')", WSREC.JinryoDir & "01")
         Dim host As New ComPublicStart.MainForm
@@ -112,6 +112,23 @@ Public Class ClsComPublicTests
                               End Sub)
         Assert.StartsWith("headache|no fever||{\rtf1", first)
         Assert.Equal(first, Saved())
+    End Sub
+
+    <Fact>
+    Public Sub FirstChartLoad_ChartInThreeSizes_OpensInThem_AndALineTypedIsSavedWithThem()
+        Dim rtf = "{\rtf1\ansi\ansicpg1252\deff0\deflang1033" & vbLf & "{\fonttbl{\f0\fnil\fcharset0 DejaVu Sans;}}" & vbLf &
+            "{\*\generator Mono RichTextBox;}\pard\f0\fs20 R7 seen today XseenY\par" & vbLf & "\fs18 MORE WBC 12\u215?10 BP \u177?10 \u-10696?\u-14332?\par" & vbLf &
+            "T 38\u176?C \u946?-blocker \u-17163?\u-14679?\par" & vbLf & "\fs24 R5 \u-19376?\u-11851? \u-10696?\u-15988? 3\u-14468? \u-13888?\u-15987? R7D\par" & vbLf & "}"
+        InFirstChart("FC53A", Sub(f)
+                                  Dim cc = Find(Of RichTextBox)(f, "txtCC")
+                                  cc.Select(cc.TextLength, 0)
+                                  cc.SelectedText = " Z53"
+                                  Find(Of Button)(f, "btnSave").PerformClick()
+                              End Sub, rtf)
+        Dim saved = My_SELECT(DbConnection, "SELECT fc_ccrtf FROM firstchart WHERE fc_chart = 'FC53A'", WSREC.DBDir).Rows(0)(0) & ""
+        Assert.Contains("\fs20 R7 seen today", saved)
+        Assert.Contains("\fs18 MORE WBC 12\u215?10", saved)
+        Assert.Contains("\fs24 R5 \u-19376?\u-11851? \u-10696?\u-15988? 3\u-14468? \u-13888?\u-15987? R7D Z53", saved)
     End Sub
 
     <Fact>

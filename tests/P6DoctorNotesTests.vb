@@ -232,6 +232,25 @@ Public Class P6DoctorNotesTests
     End Sub
 
     <Fact>
+    Public Sub ElapsedRecord_NoteWithALongLineInThreeFontsAndSizes_OpensAndSavesThem()
+        Dim h = Visit("H53T001")
+        Dim rtf = "{\rtf1\ansi\deff0{\fonttbl{\f0\fnil DejaVu Sans;}{\f1\fnil NanumGothic;}{\f2\fnil DejaVu Serif;}}\pard\f0\fs16 R8A DejaVu 8pt first run of a long line that goes on well past the width of the note editor box so it must wrap " &
+            "\f1\fs20 \u-21000?\u-18004?\u-21280? \u-20328?\u-19948?\u-21280?\u-19179? 10pt \u-19376?\u-11851? \u-10696?\u-15988? 3\u-14468? \u-13888?\u-15987? \u-17380?\u-14860? 38\u176?C \u-10696?\u-14332? \u177?2 WBC 12\u215?10 \u946?-blocker \u-17163?\u-14679? \u-14063? \u-15651?\u-16212? \u-14959?\u-10696? \u-15848?\u-17804? \u-14959?\u-10696? " &
+            "\f2\fs28 then DejaVu Serif 14pt large words that wrap again R8A-END\par" & vbLf & "}"
+        Exec("INSERT INTO progressnote (prog_gubun, prog_saup, prog_weibgu, prog_chart, prog_yuhyung, prog_jinchal, prog_ymd, prog_dup, prog_time, prog_progress, prog_rtf, prog_dc) " &
+             $"VALUES ('A', '01', '2', 'H53T001', '04', '01', '20261210', 1, '100000', 'R8A', '{rtf.Replace("\", "\\")}', '0')")
+        Dim f = Elapsed(h)
+        f.Show()
+        Application.DoEvents()
+        Assert.EndsWith("양호 then DejaVu Serif 14pt large words that wrap again R8A-END", Document(f).Text.TrimEnd())
+        Assert.True(f.mSave(h.JR))
+        f.Close()
+        Dim saved = My_SELECT(DbConnection, "SELECT prog_rtf FROM progressnote WHERE prog_chart = 'H53T001' AND prog_dc <> '1'", WSREC.DBDir).Rows(0)(0) & ""
+        Assert.Contains("must wrap \f1\fs20 \u-21000?", saved)
+        Assert.Contains("\f2\fs28 then DejaVu Serif 14pt large words that wrap again R8A-END", saved)
+    End Sub
+
+    <Fact>
     Public Sub DoctorRecords_PartOfALineCopiedAndPastedWithTheKeys_GoesInAtTheCaretWithNoLineAdded()
         Dim h = RoomVisit("H47T002")
         Dim f = Notes(h), editor = CType(f.Controls.Find("txtProgress", True)(0), RichTextBox)

@@ -8,6 +8,12 @@ Namespace cspControls
         Private ReadOnly _size As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList, .Width = 48, .Dock = DockStyle.Left}
         Private ReadOnly _bar As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .WrapContents = False}
 
+        ''' <summary>Mono's table of fonts takes a font already there as it is before the boxes the bar formats lay out their
+        ''' text, as for RichTextBoxEx (see there).</summary>
+        Shared Sub New()
+            DevComponents.DotNetBar.Controls.RichTextBoxEx.KeepKerningFonts()
+        End Sub
+
         Public Sub New()
             For Each s In {8, 9, 10, 11, 12, 14, 16, 18, 20}
                 _size.Items.Add(s)

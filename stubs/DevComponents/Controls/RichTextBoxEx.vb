@@ -10,6 +10,10 @@ Namespace DevComponents.DotNetBar.Controls
         ''' can have another first font by then, one already in the table, and the adding ends the program. The table takes a
         ''' font already there as it is.</summary>
         Shared Sub New()
+            KeepKerningFonts()
+        End Sub
+
+        Friend Shared Sub KeepKerningFonts()
             Dim fonts = GetType(TextBoxBase).Assembly.GetType("System.Windows.Forms.Line").GetField("kerning_fonts",
                 Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic)
             fonts.SetValue(Nothing, New KerningFonts(CType(fonts.GetValue(Nothing), Hashtable)))
@@ -87,7 +91,8 @@ Namespace DevComponents.DotNetBar.Controls
         End Function
 
         ''' <summary>Takes the marks out, the layout of the text put off until all are gone (Mono lays out the whole text again
-        ''' after each).</summary>
+        ''' after each), and joins again the runs of one formatting that the marks parted: when Mono's layout joins a wrapped
+        ''' line to the next, it joins such runs and goes on with one no longer in the line, which ends up in two lines.</summary>
         Private Sub Unmark()
             Const bf = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public
             Dim document = GetType(TextBoxBase).GetField("document", bf).GetValue(Me)
@@ -96,6 +101,11 @@ Namespace DevComponents.DotNetBar.Controls
             For n = 0 To marks.Count - 1
                 [Select](marks(n) - n, 1)
                 MyBase.SelectedText = ""
+            Next
+            Dim lines = document.GetType().GetProperty("Lines", bf).GetValue(document)
+            For n = 1 To CInt(lines)
+                Dim line = document.GetType().GetMethod("GetLine", bf).Invoke(document, {n})
+                line.GetType().GetMethod("Streamline", bf).Invoke(line, {lines})
             Next
             document.GetType().GetMethod("ResumeRecalc", bf).Invoke(document, {True})
         End Sub
