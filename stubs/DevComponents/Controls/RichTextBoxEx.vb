@@ -103,9 +103,10 @@ Namespace DevComponents.DotNetBar.Controls
                 MyBase.SelectedText = ""
             Next
             Dim lines = document.GetType().GetProperty("Lines", bf).GetValue(document)
+            Dim getLine = document.GetType().GetMethod("GetLine", bf)
+            Dim streamline = GetType(TextBoxBase).Assembly.GetType("System.Windows.Forms.Line").GetMethod("Streamline", bf)
             For n = 1 To CInt(lines)
-                Dim line = document.GetType().GetMethod("GetLine", bf).Invoke(document, {n})
-                line.GetType().GetMethod("Streamline", bf).Invoke(line, {lines})
+                streamline.Invoke(getLine.Invoke(document, {n}), {lines})
             Next
             document.GetType().GetMethod("ResumeRecalc", bf).Invoke(document, {True})
         End Sub
