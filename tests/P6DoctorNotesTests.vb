@@ -209,14 +209,24 @@ Public Class P6DoctorNotesTests
         Next
     End Sub
 
+    ''' <summary>A note of chart on 2026-12-10 at 10:00 with its text and rich text.</summary>
+    Private Shared Sub RichNote(chart As String, progress As String, rtf As String)
+        Exec("INSERT INTO progressnote (prog_gubun, prog_saup, prog_weibgu, prog_chart, prog_yuhyung, prog_jinchal, prog_ymd, prog_dup, prog_time, prog_progress, prog_rtf, prog_dc) " &
+             $"VALUES ('A', '01', '2', '{chart}', '04', '01', '20261210', 1, '100000', '{progress}', '{rtf.Replace("\", "\\")}', '0')")
+    End Sub
+
+    ''' <summary>The rich text of chart's note that is not deleted.</summary>
+    Private Shared Function SavedRtf(chart As String) As String
+        Return My_SELECT(DbConnection, $"SELECT prog_rtf FROM progressnote WHERE prog_chart = '{chart}' AND prog_dc <> '1'", WSREC.DBDir).Rows(0)(0) & ""
+    End Function
+
     <Fact>
     Public Sub DoctorRecords_NoteWithLinesInOtherFontsAndSizes_OpensInAWindowAndSavesThem()
         Dim h = RoomVisit("H50T001")
         Dim rtf = "{\rtf1\ansi\ansicpg1252\deff0\deflang1033" & vbLf & "{\fonttbl{\f0\fnil\fcharset0 DejaVu Sans;}{\f1\fnil\fcharset0 NanumGothic;}}" & vbLf &
             "{\*\generator Mono RichTextBox;}\pard\f0\fs20 R7 seen today XseenY\par" & vbLf & "\fs18 MORE WBC 12\u215?10 BP \u177?10 \u-10696?\u-14332?\par" & vbLf &
             "T 38\u176?C \u946?-blocker \u-17163?\u-14679?\par" & vbLf & "\f1 R5 \u-19376?\u-11851? \u-10696?\u-15988? 3\u-14468? \u-13888?\u-15987? R7D\par" & vbLf & "}"
-        Exec("INSERT INTO progressnote (prog_gubun, prog_saup, prog_weibgu, prog_chart, prog_yuhyung, prog_jinchal, prog_ymd, prog_dup, prog_time, prog_progress, prog_rtf, prog_dc) " &
-             $"VALUES ('A', '01', '2', 'H50T001', '04', '01', '20261210', 1, '100000', 'R7', '{rtf.Replace("\", "\\")}', '0')")
+        RichNote("H50T001", "R7", rtf)
         Dim f = Notes(h)
         Using window As New Form With {.Size = New Size(1300, 850)}
             f.Dock = DockStyle.Fill
@@ -226,7 +236,7 @@ Public Class P6DoctorNotesTests
             Assert.Equal("R7 seen today XseenY" & vbLf & "MORE WBC 12×10 BP ±10 호전" & vbLf & "T 38°C β-blocker 복용" & vbLf & "R5 두통 호소 3일 지속 R7D", editor.Text)
             Assert.True(f.mSave(h.JR, False))
         End Using
-        Dim saved = My_SELECT(DbConnection, "SELECT prog_rtf FROM progressnote WHERE prog_chart = 'H50T001' AND prog_dc <> '1'", WSREC.DBDir).Rows(0)(0) & ""
+        Dim saved = SavedRtf("H50T001")
         Assert.Contains("\fs18 MORE", saved)
         Assert.Contains("\f1 R5 \u-19376?", saved)
     End Sub
@@ -237,15 +247,14 @@ Public Class P6DoctorNotesTests
         Dim rtf = "{\rtf1\ansi\deff0{\fonttbl{\f0\fnil DejaVu Sans;}{\f1\fnil NanumGothic;}{\f2\fnil DejaVu Serif;}}\pard\f0\fs16 R8A DejaVu 8pt first run of a long line that goes on well past the width of the note editor box so it must wrap " &
             "\f1\fs20 \u-21000?\u-18004?\u-21280? \u-20328?\u-19948?\u-21280?\u-19179? 10pt \u-19376?\u-11851? \u-10696?\u-15988? 3\u-14468? \u-13888?\u-15987? \u-17380?\u-14860? 38\u176?C \u-10696?\u-14332? \u177?2 WBC 12\u215?10 \u946?-blocker \u-17163?\u-14679? \u-14063? \u-15651?\u-16212? \u-14959?\u-10696? \u-15848?\u-17804? \u-14959?\u-10696? " &
             "\f2\fs28 then DejaVu Serif 14pt large words that wrap again R8A-END\par" & vbLf & "}"
-        Exec("INSERT INTO progressnote (prog_gubun, prog_saup, prog_weibgu, prog_chart, prog_yuhyung, prog_jinchal, prog_ymd, prog_dup, prog_time, prog_progress, prog_rtf, prog_dc) " &
-             $"VALUES ('A', '01', '2', 'H53T001', '04', '01', '20261210', 1, '100000', 'R8A', '{rtf.Replace("\", "\\")}', '0')")
+        RichNote("H53T001", "R8A", rtf)
         Dim f = Elapsed(h)
         f.Show()
         Application.DoEvents()
         Assert.EndsWith("양호 then DejaVu Serif 14pt large words that wrap again R8A-END", Document(f).Text.TrimEnd())
         Assert.True(f.mSave(h.JR))
         f.Close()
-        Dim saved = My_SELECT(DbConnection, "SELECT prog_rtf FROM progressnote WHERE prog_chart = 'H53T001' AND prog_dc <> '1'", WSREC.DBDir).Rows(0)(0) & ""
+        Dim saved = SavedRtf("H53T001")
         Assert.Contains("must wrap \f1\fs20 \u-21000?", saved)
         Assert.Contains("\f2\fs28 then DejaVu Serif 14pt large words that wrap again R8A-END", saved)
     End Sub
