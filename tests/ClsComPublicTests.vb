@@ -132,6 +132,18 @@ Public Class ClsComPublicTests
     End Sub
 
     <Fact>
+    Public Sub FirstChartLoad_AWordDraggedOverGivenBoldInItsSize_IsSavedWithBoth()
+        InFirstChart("FC56A", Sub(f)
+                                  Dim cc = Find(Of RichTextBox)(f, "txtCC")
+                                  cc.Focus()
+                                  Drag(cc, 4, 7)
+                                  Find(Of Control)(f, "RichTextBoxFontControler1").Controls(0).Controls.OfType(Of Button).First(Function(b) b.Text = "B").PerformClick()
+                                  Find(Of Button)(f, "btnSave").PerformClick()
+                              End Sub, "{\rtf1\ansi\deff0{\fonttbl{\f0\fnil DejaVu Sans;}}\pard\f0\fs16 one \fs36 two\fs16  three\par" & vbLf & "}")
+        Assert.Contains("\fs36 \b two", My_SELECT(DbConnection, "SELECT fc_ccrtf FROM firstchart WHERE fc_chart = 'FC56A'", WSREC.DBDir).Rows(0)(0) & "")
+    End Sub
+
+    <Fact>
     Public Sub FirstChartLoad_TheTimeShownInItsTimeBox_IsTheTimeSaved()
         Dim shown = ""
         InFirstChart("FC44B", Sub(f)

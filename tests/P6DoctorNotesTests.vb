@@ -260,6 +260,21 @@ Public Class P6DoctorNotesTests
     End Sub
 
     <Fact>
+    Public Sub ElapsedRecord_AWordDraggedOverGivenASizeThenBold_IsSavedWithBoth()
+        Dim h = Visit("H56T001"), f = Elapsed(h), d = Document(f)
+        Dim item = Function(name As String) f.GetType().GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
+        f.Show()
+        d.Text = "one two three"
+        Drag(d, 4, 7)
+        Dim size = CType(item("com_FontSize"), DevComponents.DotNetBar.ComboBoxItem)
+        size.SelectedItem = size.Items.Cast(Of Object).First(Function(i) i.ToString() = "13")
+        CType(item("btn_FontBold"), DevComponents.DotNetBar.ButtonItem).RaiseClick()
+        Assert.True(f.mSave(h.JR))
+        f.Close()
+        Assert.Contains("\fs26 \b two", SavedRtf("H56T001"))
+    End Sub
+
+    <Fact>
     Public Sub DoctorRecords_PartOfALineCopiedAndPastedWithTheKeys_GoesInAtTheCaretWithNoLineAdded()
         Dim h = RoomVisit("H47T002")
         Dim f = Notes(h), editor = CType(f.Controls.Find("txtProgress", True)(0), RichTextBox)

@@ -43,7 +43,7 @@ Namespace cspControls
 
         Private Sub Apply(change As Func(Of Font, Font))
             If MyControl Is Nothing Then Return
-            MyControl.SelectionFont = change(If(MyControl.SelectionFont, MyControl.Font))
+            MyControl.SelectionFont = change(If(DevComponents.DotNetBar.Controls.RichTextBoxEx.SelectedFont(MyControl), MyControl.Font))
             MyControl.Focus()
         End Sub
 

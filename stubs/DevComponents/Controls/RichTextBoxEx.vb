@@ -31,6 +31,25 @@ Namespace DevComponents.DotNetBar.Controls
             End Sub
         End Class
 
+        ''' <summary>The selection's font, Nothing where it holds several (see SelectedFont).</summary>
+        Public Shadows Property SelectionFont As Font
+            Get
+                Return SelectedFont(Me)
+            End Get
+            Set(value As Font)
+                MyBase.SelectionFont = value
+            End Set
+        End Property
+
+        ''' <summary>The font of a box's selection: Mono's RichTextBox reads it with the selection's length as last set in
+        ''' code, not as made with the keys or the mouse, and so reads a selection that starts where a run starts from the
+        ''' run before; the length it keeps is made the selection's own first.</summary>
+        Friend Shared Function SelectedFont(box As RichTextBox) As Font
+            GetType(TextBoxBase).GetField("selection_length", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
+                SetValue(box, If(box.SelectionLength = 0, -1, box.SelectionLength))
+            Return box.SelectionFont
+        End Function
+
         ''' <summary>The rich text, its characters above 127 written as RTF's \uN? (see UnicodeRtf), so that a Korean note
         ''' stored and set again reads as written, and each line break as a paragraph mark (see Paragraphs); a rich text set
         ''' is read as given, its closing paragraph mark ending the text (Mono's RichTextBox reads one more, empty line from
