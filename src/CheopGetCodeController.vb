@@ -7,15 +7,15 @@ Public Class CheopGetCodeController
     Private _cds As List(Of HCheopDataModel)
 
     Private Function GetCds(ByVal id As String) As List(Of HCheopDataModel)
-        ' Matching is a case-insensitive substring test, so id "ab" also matches user "abc".
+        ' Matching is a case-insensitive whole-id comparison, so id "ab" does not match user "abc".
         ' Entries with no user give Nothing, which counts as False and drops them.
-        Return _cds.FindAll(Function(x) x.user?.IndexOf(id, StringComparison.OrdinalIgnoreCase) > -1)
+        Return _cds.FindAll(Function(x) x.user?.Equals(id, StringComparison.OrdinalIgnoreCase))
     End Function
 
     Private ReadOnly Property AnotherCds As List(Of HCheopDataModel)
         Get
             ' Null users are dropped here too, because Not Nothing stays Nothing.
-            Return _cds.FindAll(Function(x) Not x.user?.IndexOf(_mUsrR.ID, StringComparison.OrdinalIgnoreCase) > -1)
+            Return _cds.FindAll(Function(x) Not x.user?.Equals(_mUsrR.ID, StringComparison.OrdinalIgnoreCase))
         End Get
     End Property
 
