@@ -256,7 +256,7 @@ Namespace CodeSearch.Controller
                 ' Saving proceeds only when a version of the code dated on or before Jr.Ymd is
                 ' found. Its names, chcode and kwamok are copied into the favourite row.
                 Dim skm As SkModel = SkData.GetModel(SkTbl, "max(sk_ymd) as sk_ymd, sk_kormyung, sk_engmyung, sk_chcode, sk_kwamok",
-                    $"AND sk_code = '{EscapeSql(Code)}' AND sk_ymd <= '{Jr.Ymd}'  ORDER BY sk_ymd DESC")
+                    $"AND sk_code = '{EscapeSql(Code)}' AND sk_ymd = (SELECT MAX(sk_ymd) FROM {SkTbl} WHERE sk_code = '{EscapeSql(Code)}' AND sk_ymd <= '{Jr.Ymd}')  ORDER BY sk_ymd DESC")
 
                 If skm.ymd <> "" Then
 
@@ -340,7 +340,7 @@ AND sk_jinchal = '{EscapeSql(Jinchal)}' "
                 Dim bottomRow = view.sprSeek2.GetViewportBottomRow(0)
                 ' The next page is requested only when the viewport bottom reaches the last row.
                 ' The bottomRow > 0 check keeps an empty sheet from triggering a load.
-                If bottomRow > 0 AndAlso bottomRow = DetailSheet.RowCount Then
+                If bottomRow > 0 AndAlso bottomRow = DetailSheet.RowCount - 1 Then
                     Dim Code = Trim(CellX(DetailSheet, DetailSheet.RowCount - 1, "코드").Value)
                     LoadData(view.cmbSeek2.Text, Code, True)
                 End If
@@ -550,7 +550,7 @@ GROUP BY sk_code "
                     Select Case sGubun
                         Case "코드", "과목"
                             If sGubun = "코드" Then CanTopChange = True
-                            If IsDetailSH Then
+                            If IsDetailSH AndAlso ctr.Is진료상병 Then
                                 sortlist.AddRange({"sk_code", "skn_ilyun", "skn_ymd DESC"})
                             Else
                                 sortlist.AddRange({"sk_code", $"{SkYmdColumnName} DESC"})
