@@ -77,7 +77,7 @@ Public Class UserSkCodeSearch
     Private Sub opt_jSang1_CheckedChanged(sender As Object, e As EventArgs) Handles opt전체상병.CheckedChanged
         If FormLoadChk Then
             ' Skipped while no chart is loaded.
-            If Public_Main.JR.Chart = "" Then Exit Sub
+            If Public_Main Is Nothing OrElse Public_Main.JR.Chart = "" Then Exit Sub
             CodeSearch()
         End If
     End Sub
@@ -85,7 +85,7 @@ Public Class UserSkCodeSearch
 
     Private Sub chk_Engmyung_CheckedChanged(sender As Object, e As EventArgs) Handles chk_Engmyung.CheckedChanged
         If FormLoadChk Then
-            If Public_Main.JR.Chart = "" Then Exit Sub
+            If Public_Main Is Nothing OrElse Public_Main.JR.Chart = "" Then Exit Sub
             CodeSearch()
         End If
     End Sub
