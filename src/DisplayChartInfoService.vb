@@ -221,7 +221,11 @@ Public Class DisplayChartInfoService
         Try
             Dim wjs = WjData.GetList(Nothing, "wj_chart, wj_etc8", $"AND wj_chart IN ('{QuotedCharts()}')", False)
             For Each jdR In _jdRList
-                Dim wjBohun = wjs.Find(Function(x) x.chart = jdR.Chart).etc8
+                Dim wj = wjs.Find(Function(x) x.chart = jdR.Chart)
+                If wj Is Nothing Then
+                    Continue For
+                End If
+                Dim wjBohun = wj.etc8
                 _view.DisplayChartInfoBohun(jdR.Row, wjBohun)
             Next
         Catch ex As Exception
