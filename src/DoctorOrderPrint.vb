@@ -218,10 +218,10 @@ Public Class DoctorOrderPrint
             doR.EYmd = Ymd
             doR.SusulYmd = PoRepository.GetSusulYmd(JR.Chart, It.Ibymd)
 
-            ' The page count is the ceiling of (rows - 1) / 36. For example, 40 rows give 39,
-            ' which makes 2 pages.
-            doR.AllPage = dLen \ 36
-            If dLen Mod 36 > 0 Then doR.AllPage += 1
+            ' The page count is the ceiling of rows / 37, matching the 37 rows printed per page.
+            ' For example, 74 rows make 2 pages.
+            doR.AllPage = (dLen + 1) \ 37
+            If (dLen + 1) Mod 37 > 0 Then doR.AllPage += 1
 
             doR.Page = 0
 
@@ -378,8 +378,9 @@ Public Class DoctorOrderPrint
             Else
                 ' 본문 그려지는 곳
                 DrawPrescriptions(dPrt, jy, sSchul)
+                If jy.Gubun.ToUpper = "JY" AndAlso (jy.Hcode = "14" Or jy.Hcode = "15") AndAlso (jy.ExtendCode <> "" And jy.ExtendCode <> "-") Then sSchul += 3
             End If
-            ' Every row, title or not, takes 3 units. The line at 145 closes the page.
+            ' Every row, title or not, takes 3 units, and a note takes 3 more. The line at 145 closes the page.
             sSchul += 3
         Next
 
@@ -412,6 +413,7 @@ Public Class DoctorOrderPrint
 
         Select Case jy.Gubun.ToUpper
             Case "PRN"
+                dPrt.Font("굴림", 10, FontStyle.Regular, GraphicsUnit.Point, 1, False)
                 dPrt.myText_ForVB(jy.Dupprn & "· " & jy.Myung, y1, y2, myungPo.X1, myungPo.X2, "L", , , , 1)
                 dPrt.myText_ForVB(GetStr(jy.Yongbup, 0), y1, y2, ilsuPo.X1, ilsuPo.X2, "L")
                 dPrt.myText_ForVB(GetStr(CStr(jy.Ilto), 0), y1, y2, haesuPo.X1, haesuPo.X2, "L")
@@ -466,6 +468,7 @@ Public Class DoctorOrderPrint
                 ' units lower.
                 If (jy.Hcode = "14" Or jy.Hcode = "15") AndAlso (jy.ExtendCode <> "" And jy.ExtendCode <> "-") Then
                     y1 += 3
+                    y2 = y1 + 1
                     dPrt.myText_ForVB("☞ " & jy.ExtendCode, y1, y2, 10, 87, "L")
                 End If
             Case "TEWONYAK"
