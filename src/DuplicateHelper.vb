@@ -114,10 +114,11 @@ Public Class DuplicateHelper
         End If
 
         ' The callback is the only place _dataList is set.
-        Dim frm As New FrmDuplicateChecking(_dupJyList, Sub(dataList As List(Of DuplicateJy)) _dataList = dataList)
-        ': 리스트 받아오기..액션
+        Using frm As New FrmDuplicateChecking(_dupJyList, Sub(dataList As List(Of DuplicateJy)) _dataList = dataList)
+            ': 리스트 받아오기..액션
 
-        frm.ShowDialog()
+            frm.ShowDialog()
+        End Using
     End Sub
 End Class
 
