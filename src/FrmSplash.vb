@@ -16,7 +16,9 @@ Public Class FrmSplash
     End Sub
 
     Private Sub FrmSplash_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
-        e.Graphics.DrawRectangle(New Pen(Brushes.DeepSkyBlue, 2), 1, 1, Me.Width - 2, Me.Height - 2)
+        Using borderPen As New Pen(Brushes.DeepSkyBlue, 2)
+            e.Graphics.DrawRectangle(borderPen, 1, 1, Me.Width - 2, Me.Height - 2)
+        End Using
     End Sub
 
     ''' <summary>
