@@ -117,10 +117,11 @@ DELETE FROM hcheopdatalist WHERE cdl_cdauto = {cdAuto};"
 
     ''' <summary>
     ''' Copies fromID's prescription under toID as a new header, then re-points every line at the
-    ''' new key. Always returns True.
+    ''' new key. Returns False, copying nothing, when fromID has no such code; otherwise True.
     ''' </summary>
     Public Shared Function Copy(chCode As String, toID As String, fromID As String) As Boolean
         Dim fromAuto As Long = HCheopDataRepository.GetAutoInHCheopdata(chCode, fromID)
+        If fromAuto <= 0 Then Return False
 
         Dim head As cspModCommon.HCheopDataModel = cspModCommon.HCheopDataData.GetModel("*", $"AND cd_auto = {fromAuto}")
         Dim list = cspModCommon.HCheopDataListData.GetList("*", $"AND cdl_cdauto = {fromAuto}")
