@@ -13,6 +13,7 @@ Public Class HbA1cForm
     Dim Ymd As String
     Dim Yuhyung As String
     Dim Hanbang As Boolean
+    Dim SearchNo As Integer
 #End Region
 
 #Region " 폼의 이벤트 처리 부분 "
@@ -67,6 +68,10 @@ Public Class HbA1cForm
         Dim chJungsang As String
         Dim chExists As Boolean
 
+        ' A search started while an earlier one is still filling the grid takes the grid over.
+        SearchNo += 1
+        Dim mySearchNo As Integer = SearchNo
+
         ' The grid is cleared before the early exits so an earlier patient's results never stay on
         ' screen.
         ResultSpread.Sheets(0).RowCount = 0
@@ -112,6 +117,7 @@ Public Class HbA1cForm
             saveYmd = ""
             For Each row As DataRow In dt.Rows
                 Application.DoEvents()
+                If mySearchNo <> SearchNo Then Exit Sub
                 chWeibgu = Trim(row("dd_weibgu") & "")
                 chJinchal = Trim(row("dd_jinchal") & "")
                 chYmd = Trim(row("dd_ymd") & "")
