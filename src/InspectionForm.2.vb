@@ -201,9 +201,9 @@ Partial Public Class InspectionForm
 
         For nIdx = 0 To 13
             nInx += 1
-            ReDim Preserve ndR(nIdx)
-            ndR(nIdx) = New nsDRGRecord
-            With ndR(nIdx)
+            ReDim Preserve ndR(nInx)
+            ndR(nInx) = New nsDRGRecord
+            With ndR(nInx)
                 .Auto = 0
                 .nsAuto = nsAuto
                 .Ymd = Trim(Ymd)
