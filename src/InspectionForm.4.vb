@@ -420,7 +420,7 @@ Partial Public Class InspectionForm
                         sSql &= vbLf & "     , nsd_bigo, nsd_dc, nsd_indate, nsd_update, nsd_dcdate, nsd_inuser, nsd_upuser, nsd_dcuser, nsd_insign, nsd_upsign, nsd_dcsign"
                         sSql &= vbLf & "     , nsd_incert, nsd_upcert, nsd_dccert, nsd_comname, nsd_etc1, nsd_etc2, nsd_etc3, nsd_etc4, nsd_etc5 ) "
                         sSql &= vbLf & " VALUES ("
-                        sSql &= vbLf & "        Null, " & .nsAuto & ", '" & Symd & "', '" & wsStd.Chart & "', '" & wsStd.Suname & "', '" & wsStd.Sex & "', '" & wsStd.Age & "'"
+                        sSql &= vbLf & "        Null, " & .nsAuto & ", '" & Symd & "', '" & wsStd.Chart & "', '" & wsStd.Suname & "', '" & Gan.Sex & "', '" & Gan.Nai & "'"
                         sSql &= vbLf & "     , '" & wsStd.bsCode & "', '" & .Code & "', '" & .Neyong & "',  '" & .Chk & "', '" & .Value & "', '', '0'"
                         sSql &= vbLf & "     , DATE_FORMAT(Now(), '%Y%m%d%H%i%s'), '', '', '" & mUsrR.ID & "', '','', '" & Public_Main.EMRSignAuto & "', Null, Null, '', '', ''"
                         sSql &= vbLf & "     , '" & COMNAME & "', '', '', '', '', '' ) "
