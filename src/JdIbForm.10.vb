@@ -107,7 +107,7 @@ Partial Public Class JdIbForm
                 info.auto = CInt(item.auto)
                 info.Saup = item.saup
                 info.Chart = item.chart
-                info.Suname = item.chart
+                info.Suname = item.suname
                 info.Yuhyung = item.yuhyung
                 info.Jinchal = item.jinchal
                 info.BsCode = ""
@@ -291,6 +291,7 @@ Partial Public Class JdIbForm
             For Each tRow As DataRow In tData.Rows
                 Dim info As New JdIbRecord
 
+                gbValue = ""
                 info.auto = Trim(tRow("ej_auto"))
                 info.Chart = Trim(tRow("ej_chart") & "")
 
