@@ -137,6 +137,7 @@ Partial Public Class JdIbForm
             jdR.Suname = Trim(dtRow("jsd_suname") & "")
             jdR.Sex = Trim(dtRow("jsd_sex") & "")
             jdR.Nai = Trim(dtRow("jsd_nai") & "")
+            jdR.BirthDay = wjBirthSeek(jdR.Chart, jdR.Sex)
 
             row += 1
             ' The record and its key string ride on cell tags so later handlers can recover the
@@ -401,7 +402,7 @@ Partial Public Class JdIbForm
             If WSREC.ARinterlockP = "1" Then '가입원 제외
                 SQL &= " AND ((jd_etc6 = '1' AND jd_etc12 = '1') OR (IFNULL(jd_etc6, '') <> '1' AND IFNULL(jd_etc12, '') = '')) "
             ElseIf WSREC.ARinterlockP = "2" Then '가퇴원 제외
-                SQL &= " AND  ((jd_etc14 = '1' AND jd_etc16 = '1') OR (jd_etc14 <> '1' AND IFNULL(jd_etc16, '') = '' )) "
+                SQL &= " AND  ((jd_etc14 = '1' AND jd_etc16 = '1') OR (IFNULL(jd_etc14, '') <> '1' AND IFNULL(jd_etc16, '') = '' )) "
             End If
         End If
 
