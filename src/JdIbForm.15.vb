@@ -360,6 +360,8 @@ Partial Public Class JdIbForm
 
             If sSearch = "" Then Continue For
 
+            rowHeaderCount = 0
+
             For row As Integer = 0 To spr.RowCount - 1
                 If spr.Rows(row).Visible = False Then Continue For
 
