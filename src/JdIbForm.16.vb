@@ -253,6 +253,13 @@ Partial Public Class JdIbForm
     End Sub
 
 
+    Private _stayOverBoldFont As Font
+
+    Private Sub JdIbForm_StayOverFontDisposed(sender As Object, e As EventArgs) Handles MyBase.Disposed
+        If _stayOverBoldFont IsNot Nothing Then _stayOverBoldFont.Dispose()
+        _stayOverBoldFont = Nothing
+    End Sub
+
     '// 외박자 명단
     Private Sub StayOverListLoad()
         '타이틀에 외박명단
@@ -293,7 +300,8 @@ Partial Public Class JdIbForm
             Next
         End If
 
-        Dim obj = New Font(sprList.Font, FontStyle.Bold)
+        If _stayOverBoldFont Is Nothing Then _stayOverBoldFont = New Font(sprList.Font, FontStyle.Bold)
+        Dim obj = _stayOverBoldFont
         ShSet.Cells(0, column.Index, ShSet.RowCount - 1, column.Index).Value = Nothing
         ShSet.Cells(0, column.Index, ShSet.RowCount - 1, column.Index).Tag = Nothing
         For i As Integer = 0 To ShSet.RowCount - 1
