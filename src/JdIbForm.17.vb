@@ -409,8 +409,9 @@ GROUP BY sn_chart, sn_yuhyung, sn_jinchal "
             Return True
 
         Catch ex As Exception
-            ' Any failure returns False with no message. The caller does not check the result and
-            ' refreshes the list either way.
+            ' Any failure shows the error message and returns False. The caller does not check the
+            ' result and refreshes the list either way.
+            Msg("취소 중 오류가 발생했습니다." & vbCrLf & ex.Message, MessageBoxButtons.OK, 1, "")
             Return False
 
         End Try
