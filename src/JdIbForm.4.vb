@@ -245,8 +245,8 @@ Partial Public Class JdIbForm
         Dim dayOld As Integer
         Dim FmDate As DateTime
 
-        ' A birth date after today's clock date returns Nothing. A failed parse only shows a
-        ' message, and the calculation still runs.
+        ' A birth date after today's clock date returns Nothing. A failed parse shows a
+        ' message and returns Nothing.
         If Birth > today Then
             Return Nothing
         End If
@@ -254,10 +254,12 @@ Partial Public Class JdIbForm
         ' Parse the dates into DateTime objects
         If Not DateTime.TryParseExact(Birth, "yyyyMMdd", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, birthDate) Then
             modCommon.Msg(String.Format("생년월일 형식이 잘못되었습니다. 차트번호 : {0}", Chart), MessageBoxButtons.OK, 1, "")
+            Return Nothing
         End If
 
         If Not DateTime.TryParseExact(Ymd, "yyyyMMdd", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, todayDate) Then
             modCommon.Msg("현재 날짜 형식이 잘못되었습니다.", MessageBoxButtons.OK, 1, "")
+            Return Nothing
         End If
 
         ' Calculate months and days difference
@@ -284,7 +286,7 @@ Partial Public Class JdIbForm
         Dim age As TimeSpan
 
 
-        ' TryParseExact does not throw, so a bad date leaves the default DateTime value rather
+        ' TryParseExact does not throw, so a bad date returns 0 rather
         ' than reaching Catch.
         If Birth > today Then
             AgeByDays = 0
@@ -292,14 +294,14 @@ Partial Public Class JdIbForm
         End If
 
         Try
-            DateTime.TryParseExact(Birth, "yyyyMMdd",
+            If Not DateTime.TryParseExact(Birth, "yyyyMMdd",
                            Globalization.CultureInfo.InvariantCulture, ' 날짜 형식 설정
                            Globalization.DateTimeStyles.None,
-                           birthDate)
-            DateTime.TryParseExact(Ymd, "yyyyMMdd",
+                           birthDate) Then Return 0
+            If Not DateTime.TryParseExact(Ymd, "yyyyMMdd",
                            Globalization.CultureInfo.InvariantCulture, ' 날짜 형식 설정
                            Globalization.DateTimeStyles.None,
-                           todayDate)
+                           todayDate) Then Return 0
 
 
         Catch ex As Exception
@@ -366,7 +368,7 @@ Partial Public Class JdIbForm
         End If
 
         ' 폐렴 관련 수정사항은 lDrg 자체가 변경되지 않으므로 따로 chEtc9 값을 이용해서 처리
-        rtnR(1) = If(rtnR(1) IsNot Nothing, ColorTranslator.FromOle(rtnR(1)), Nothing)
+        rtnR(1) = If(rtnR(1) IsNot Nothing, CObj(ColorTranslator.FromOle(rtnR(1))), Nothing)
         Return rtnR
     End Function
 
