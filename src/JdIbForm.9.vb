@@ -233,6 +233,7 @@ Partial Public Class JdIbForm
                 If (c.ChEtc9 = "1") Then findrec.ChEtc9 = "1"
                 If (Val(c.ChEtc4) <> 0) Then findrec.LdrgIndex = IchEtc4ToArray(c.ChEtc4, c.ChEtc9)
                 grouped.Add(findrec)
+                dic(key) = findrec
             Else
                 dic.Add(key, rec)
                 grouped.Add(rec)
@@ -259,6 +260,7 @@ Partial Public Class JdIbForm
                 If (c.chEtc9 = "1") Then findrec.chEtc9 = "1"
                 If (Val(c.chEtc4) <> 0) Then findrec.ldrgIndex = IchEtc4ToArray(c.chEtc4, c.chEtc9)
                 grouped.Add(findrec)
+                dic(key) = findrec
             Else
                 dic.Add(key, rec)
                 grouped.Add(rec)
