@@ -296,8 +296,8 @@ AND jr_etc4 = '2' "
 
     ''' <summary>
     ''' Builds one query per month from _ymd to endYmd and joins them with UNION ALL. A month
-    ''' whose table does not exist is skipped. With no tables present, the subquery text is
-    ''' empty.
+    ''' whose table does not exist is skipped. With no tables present, a query that returns no
+    ''' rows is used.
     ''' </summary>
     Private Function GetQueryStringOfPickupRange(jr As String, endYmd As String, isCount As Boolean) As String
         Dim dateYmd As DateTime = getDate(_ymd, DateTime.MinValue)
@@ -354,6 +354,8 @@ GROUP BY jr_auto, jr_saup, jr_chart, jr_jinchal, jr_yuhyung, it_ibymd ",
                 sqls.Add(result)
             End If
         Next
+
+        If sqls.Count = 0 Then Return "SELECT 1 FROM DUAL WHERE 1 = 0"
 
         ' The outer grouping leaves jr_auto out. Rows for the same patient, stay, saup,
         ' yuhyung and jinchal from different months or orders collapse to one, so the range
@@ -697,6 +699,7 @@ GROUP BY jr_auto, jr_saup, jr_chart, jr_jinchal, jr_yuhyung, it_ibymd ", ymd, ym
                 result.Add(jdibModel)
             Loop
         End Using
+        docFind?.Dispose()
         SetSortConsult(result)
         Return result
     End Function
