@@ -23,8 +23,8 @@ Public Class JdIbSearch
     End Function
 
     Public Function GetUserName(id As String) As String
-        ' A missed visit lookup returns Nothing, and passing Nothing here makes TryGetValue throw
-        ' ArgumentNullException.
+        ' A missed visit lookup returns Nothing, and passing Nothing here returns no name
+        ' (Nothing).
         Return _user.GetUserName(id)
     End Function
 
@@ -74,7 +74,7 @@ Public Class JdIbSearch
 
         Public Function GetUserName(id As String) As String
             Dim name As String = Nothing
-            Me.Dict.TryGetValue(id, name)
+            If id IsNot Nothing Then Me.Dict.TryGetValue(id, name)
             Return name
         End Function
     End Class
