@@ -153,7 +153,7 @@ AND jy_dc <> '1' "
     End Function
     Public Function GetJisiOrders(saup As String, chart As String, ymd As String, weibgu As String, yuhyung As String) As List(Of String)
         Dim sql As String = $" 
-SELECT DISTINCT jy_myung  
+SELECT jy_myung  
 FROM {_table} 
 WHERE jy_saup = '{saup}' 
 AND jy_weibgu = '{weibgu}' 
@@ -162,7 +162,8 @@ AND jy_yuhyung = '{yuhyung}'
 AND jy_ymd = '{ymd}' 
 AND jy_yscode   = ''  
 AND jy_dc <> '1' 
-ORDER BY jy_dd ASC, jy_dup ASC "
+GROUP BY jy_myung 
+ORDER BY MIN(jy_dd) ASC, MIN(jy_dup) ASC "
         Using reader = MyReader(DbConnection, sql, _database)
             Dim jisiOrders As New List(Of String)
             While reader.Read()
