@@ -123,7 +123,7 @@ Friend Class NewBsService
     strSQL &= $")
     SELECT {columnList}, NULL AS jyr_auto, NULL AS jyr_ilto, NULL AS jyr_haesu, NULL AS jyr_oilto, NULL AS jyr_ohaesu FROM base_data
     UNION ALL
-    SELECT *
+    SELECT {columnList}, jyr_auto, jyr_ilto, jyr_haesu, jyr_oilto, jyr_ohaesu
     FROM base_data
     WHERE jyr_ilto IS NOT NULL OR jyr_haesu IS NOT NULL OR jyr_oilto IS NOT NULL OR jyr_ohaesu IS NOT NULL; "
 
