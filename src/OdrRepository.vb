@@ -85,6 +85,7 @@ ORDER BY or_ymd, or_gubun, or_dup "
                            ")
             isFirst = False
         Next
+        If isFirst Then Return result
         Using rder = MyReader(DbConnection, sql.ToString, WSREC.DBDir)
             Do While rder.Read
                 If result Is Nothing Then
