@@ -190,7 +190,7 @@ Partial Public Class frm당직일지
 
         ' Without odlAuto the entry fields keep the current time, so a new treatment is started.
         If odlAuto > 0 Then
-            strSql = $"SELECT odl_auto, odl_ymd, odl_time, odl_gubun, odl_text FROM ondutylist
+            strSql = $"SELECT odl_auto, odl_ymd, odl_time, odl_gubun, odl_weibgu, odl_ibymd, odl_text FROM ondutylist
                     WHERE odl_auto = '{odlAuto}' "
             MyData = MyReader(DbConnection, strSql, WSREC.DBDir)
             If MyData.HasRows Then
@@ -200,6 +200,8 @@ Partial Public Class frm당직일지
                 odR.odlR.time = MyData.Item("odl_time")
                 odR.odlR.Gubun = MyData.Item("odl_gubun")
                 odR.odlR.text = MyData.Item("odl_text")
+                odR.odlR.Weibgu = MyData.Item("odl_weibgu")
+                odR.odlR.ibymd = MyData.Item("odl_ibymd")
 
                 dtiPYmd.Value = getDate(odR.odlR.Ymd, Date.MinValue)
                 dtiPTime.Value = getDate(odR.odlR.time, Date.MinValue)
