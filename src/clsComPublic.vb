@@ -36,6 +36,11 @@ Public Class clsComPublic
                         .FirstChartSave()
                     End If
                 End If
+                If .ByEntryOpen Then
+                    .btnSave.Enabled = True
+                    .btnDelete.Enabled = True
+                    .ByEntryOpen = False
+                End If
             End With
         End If
 
@@ -99,8 +104,9 @@ Public Class clsComPublic
         End With
     End Sub
     ''' <summary>
-    ''' This works like FirstChartLoad but opens read-only, with save and delete disabled. It does
-    ''' not prompt about unsaved edits, and the flags are also set on a reused window.
+    ''' This works like FirstChartLoad but opens read-only, with save and delete disabled. It
+    ''' prompts about unsaved edits in a reused window that is not read-only, and the flags are
+    ''' also set on a reused window.
     ''' </summary>
     Public Sub FirstChartLoadByEntry(mainForm As Form, tUsrR As userRecord, JrR As jrRecord, PGName As String,
                                      EMRSignAuto As String)
@@ -116,6 +122,11 @@ Public Class clsComPublic
         Else
             frmFirstChart = CType(newForm, frmFirstChart)
             NewLoad = False
+            If frmFirstChart.ValueChanged AndAlso Not frmFirstChart.ByEntryOpen Then
+                If Msg(frmFirstChart.ChartRecord.Suname & "(" & frmFirstChart.ChartRecord.Chart & ")님의 작성중인 초진차트가 존재합니다." & vbCrLf & "저장하시겠습니까?", MessageBoxButtons.YesNo, 1, "") = DialogResult.Yes Then
+                    frmFirstChart.FirstChartSave()
+                End If
+            End If
         End If
 
         frmFirstChart.btnSave.Enabled = False
@@ -184,6 +195,7 @@ Public Class clsComPublic
         dlg.IT = IT
 
         dlg.ShowDialog()
+        dlg.Dispose()
     End Sub
 #End Region
 
@@ -511,9 +523,9 @@ Public Class clsComPublic
                         carGubun = If(lwArr.IndexOf("gtt") > -1, 2, 0)
                     End If
                     carText = lwArr?.Replace("cc/hr", "")?.Replace("gtt", "")
-                    ' Only the part between the first and second hyphen is kept. A prefix without
-                    ' cc/hr or gtt is dropped, so "abc-def" keeps only "def".
-                    chamgoText = arr(1)
+                    ' Everything after the first hyphen is kept. A prefix without cc/hr or gtt
+                    ' stays part of the note, so "abc-def" is kept whole.
+                    chamgoText = If(carGubun = 0 AndAlso arr(0) <> "", Chamgo, Mid(Chamgo, InStr(1, Chamgo, "-") + 1))
                 End If
                 Select Case carGubun
                     Case 1
@@ -535,6 +547,7 @@ Public Class clsComPublic
                 ' empty.
                 YongbupLoad = dlg.Yongbup & Chr(1) & dlg.ExtendCode & Chr(1) & Join(dlg.ActingArr, ",") ' ActingTime 추가 
             End If
+            dlg.Dispose()
         Else
             Dim oSeek As Object = DllReflection("cspSeek.dll", "clsSeek")
             Dim Data As String = ""
