@@ -110,6 +110,8 @@ TableCheck:
             If isTableChecked = False Then
                 isTableChecked = TableChecked(sDt, eDt, database)
                 GoTo TableCheck
+            Else
+                System.Windows.Forms.MessageBox.Show(ex.Message, Me.Text, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
             End If
         End Try
 
