@@ -96,9 +96,9 @@ Partial Public Class frmCalendarList
     Private Sub spr_Now_CellClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles spr_Now.CellClick
         If e.Button = MouseButtons.Right Then
             If e.Column Mod 2 = 0 Then
-                ' The day text is joined to the label's year-month to build the date that
-                ' YeyakInsert reads. The previous-month grid has no right-click handler.
-                YeYakYmd = Mtrim(lbl_NowYM.Text) & spr_Now.Sheets(0).Cells(e.Row, e.Column).Value
+                ' The cell's yyyyMMdd tag gives the date that YeyakInsert reads.
+                ' The previous-month grid has no right-click handler.
+                YeYakYmd = spr_Now.Sheets(0).Cells(e.Row, e.Column).Tag & ""
                 ContextMenuBar1.SetContextMenuEx(spr_Now, pop_Menu)
             End If
         End If
@@ -107,7 +107,7 @@ Partial Public Class frmCalendarList
     Private Sub spr_Next_CellClick(ByVal sender As Object, ByVal e As CellClickEventArgs) Handles spr_Next.CellClick
         If e.Button = MouseButtons.Right Then
             If e.Column Mod 2 = 0 Then
-                YeYakYmd = Mtrim(lbl_NextYM.Text) & spr_Next.Sheets(0).Cells(e.Row, e.Column).Value
+                YeYakYmd = spr_Next.Sheets(0).Cells(e.Row, e.Column).Tag & ""
                 ContextMenuBar1.SetContextMenuEx(spr_Next, pop_Menu)
             End If
         End If
