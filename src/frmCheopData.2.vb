@@ -29,6 +29,7 @@ Partial Public Class frmCheopData
 
         InitializeComponent()
         _currentUser = tUsrR
+        JrData = JrR
 
         Clear()
 
