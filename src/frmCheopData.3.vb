@@ -65,6 +65,7 @@ Partial Public Class frmCheopData
         If FormloadChk = False Then Exit Sub
 
         ' The first category returns to its "all" entry before the list reloads.
+        cmbBunryu2.Text = "▒ 전체분류2 ▒"
         cmbBunryu1.SelectedIndex = 0
         ListLoad()
     End Sub
@@ -72,6 +73,7 @@ Partial Public Class frmCheopData
     Private Sub cmbBunryu1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbBunryu1.SelectedIndexChanged, cmbBunryu2.SelectedIndexChanged
 
         If FormloadChk = False Then Exit Sub
+        If sender Is cmbBunryu1 Then cmbBunryu2.Text = "▒ 전체분류2 ▒"
 
         ListLoad()
 
@@ -310,9 +312,10 @@ Partial Public Class frmCheopData
             End If
         End If
 
-        ' The grouped subquery keeps one row per code and first category. Joining hcheoplist then
-        ' yields one row per herb line, ordered by gubun, categories and code.
-        SQL = " SELECT * FROM hcheop A, ( SELECT * FROM hcheopbunryu GROUP BY chb_chcode, chb_bunryu1 ) B, hcheoplist C "
+        ' The grouped subquery keeps one row per code and first category (and second category when
+        ' one is chosen, so the filter below meets every match). Joining hcheoplist then yields one
+        ' row per herb line, ordered by gubun, categories and code.
+        SQL = " SELECT * FROM hcheop A, ( SELECT * FROM hcheopbunryu GROUP BY chb_chcode, chb_bunryu1" & IIf(Bunryu2 <> "", ", chb_bunryu2", "") & " ) B, hcheoplist C "
         SQL = SQL & " WHERE A.ch_code = B.chb_chcode AND A.ch_code = C.chl_chcode "
         If chGubun <> "" Then
             SQL = SQL & " AND ch_gubun = '" & SqlStr(chGubun, 0) & "' "
