@@ -439,17 +439,18 @@ Partial Public Class frmCheopData
     ''' returns False.
     ''' </summary>
     Public Shared Function herbsCarContentShow(Chart As String, Ymd As String, ousrR As clsVarSetup.userRecord) As Boolean
-        Dim nForm As New frmHerbsCarConsent
-        With nForm
-            .Chart = Chart
-            .Ymd = Ymd
-            .addConsent = False
-            .musrR = ousrR
-            .firstSetting()
-            .ShowDialog()
+        Using nForm As New frmHerbsCarConsent
+            With nForm
+                .Chart = Chart
+                .Ymd = Ymd
+                .addConsent = False
+                .musrR = ousrR
+                .firstSetting()
+                .ShowDialog()
 
-            Return .addConsent
-        End With
+                Return .addConsent
+            End With
+        End Using
     End Function
 
     ''' <summary>
