@@ -88,7 +88,7 @@ Partial Public Class frmCheopData
             txtSearchUser.ImeMode = ImeMode.Hangul
         End If
     End Sub
-    Private Sub cmbSearch_Enter(sender As Object, e As EventArgs) Handles cmbSearch.Enter
+    Private Sub cmbSearch_Enter(sender As Object, e As EventArgs) Handles cmbSearch.Enter, cmbSearch.SelectedIndexChanged
         If cmbSearch.SelectedIndex = 1 Then
             txtSearch.ImeMode = ImeMode.Alpha
         Else
