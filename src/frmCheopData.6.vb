@@ -77,6 +77,9 @@ Partial Public Class frmCheopData
 
     Private Sub spr_EditModeOff(sender As Object, e As EventArgs) Handles spr.EditModeOff
         With spr.Sheets(0)
+            If .ActiveColumnIndex = .Columns("용량").Index Then
+                GetAmount()
+            End If
             If .ActiveColumnIndex = .Columns("약제명").Index Then
                 Dim mSql As String
 
@@ -108,6 +111,9 @@ Partial Public Class frmCheopData
                     CellX(spr.Sheets(0), CurRow, "약제코드").Value = Trim(iDt.Rows.Item(0)("hyj_code") & "")
                     CellX(spr.Sheets(0), CurRow, "성분코드").Value = SearchStr
 
+                Else
+                    CellX(spr.Sheets(0), CurRow, "약제코드").Value = ""
+                    CellX(spr.Sheets(0), CurRow, "성분코드").Value = ""
                 End If
 
                 CellX(spr.Sheets(0), CurRow, "단위").Value = "g"
@@ -254,7 +260,7 @@ Partial Public Class frmCheopData
                 If minCash < 0 Then
                     If (Strings.Left(sender.Text, 1) = Chr(45)) Then
                         sender.Text = Mid(sender.Text, 2)
-                        sender.SelectionStart = inspoint - 1
+                        sender.SelectionStart = Math.Max(0, inspoint - 1)
                     Else
                         Dim ChkText As String = e.KeyChar & sender.Text
                         If Not IsNumeric(ChkText) OrElse CDec(ChkText) >= minCash Then
@@ -534,6 +540,7 @@ Partial Public Class frmCheopData
         Dim fform = New FrmCheopGetCode
         Dim FUc = New CheopGetCodeController(fform, _currentUser)
         fform.ShowDialog()
+        fform.Dispose()
 
         ' The user list is reloaded only if its tab is showing.
         If tabList.SelectedTab.Text = "사용자처방" Then ListLoad_User("", False)
@@ -559,7 +566,7 @@ Partial Public Class frmCheopData
 
     Private Sub herbsCarCodesShow(ByVal codeIndex As String)
 
-        Dim vform = New frmHerbsCarCodes With {.codeIndex = codeIndex, .classCode = ""}
+        Using vform As New frmHerbsCarCodes With {.codeIndex = codeIndex, .classCode = ""}
         vform.firstSetting()
         vform.ShowDialog()
 
@@ -580,6 +587,7 @@ Partial Public Class frmCheopData
             Case "변증코드" : csCombo.SelectedValue(cmb변증코드, 0) = classCode
             Case Else : csCombo.SelectedValue(cmb처방방제분류, 0) = classCode
         End Select
+        End Using
     End Sub
 
 
