@@ -283,6 +283,7 @@ Partial Public Class frmCodeSearch
                         Dim lgroupname As String = Trim(dr.Item("scb_lclassname"))
                         Dim mgroup As String = Trim(dr.Item("scb_mclass") & "")
                         Dim mgroupname As String = Trim(dr("scb_mclassname") & "")
+                        Dim isNewLGroup As Boolean = Trim(prevLGroup) <> Trim(lgroup)
 
                         ' The row that opens a new lclass only creates the top-level node. Its own
                         ' mclass gets no child node, because the mclass test is an ElseIf.
@@ -298,7 +299,7 @@ Partial Public Class frmCodeSearch
                         End If
 
                         If BaseListR.EMR인증.사용 Then
-                            If lgroup = "03" Then
+                            If lgroup = "03" AndAlso isNewLGroup Then
                                 Dim ltemp As List(Of BrModel) = BrData.GetList("*", "AND br_code LIKE '01%' ", blnHanbang)
 
                                 Dim ltemp2 As List(Of BrModel) = ltemp.Where(
