@@ -172,9 +172,9 @@ Partial Public Class frmCodeSearch
 
             ' A non-empty sebuCode overrides hCode, SearchIdx and SearchValue.
             If sebuCode <> "" Then
-                ' Every "0" is removed, not only trailing ones: "1200" becomes "12" and "0102"
-                ' also becomes "12". The result is then used as a LIKE prefix.
-                sebuCode = sebuCode.Replace("0", "")
+                ' Only trailing zeros are removed: "1200" becomes "12" and "0102" stays
+                ' "0102". The result is then used as a LIKE prefix.
+                sebuCode = sebuCode.TrimEnd("0"c)
                 SQL &= String.Format(" AND mid_code LIKE '{0}%' ORDER BY mid_code ASC", SqlLiteral(sebuCode))
             Else
                 SQL = SQL & " AND mid_hcode = '" & SqlLiteral(hCode) & "'"
