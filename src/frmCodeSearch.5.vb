@@ -128,7 +128,7 @@ Partial Public Class frmCodeSearch
                     .Cells(i, 0, i, .ColumnCount - 1).ForeColor = Blue
                 End If
 
-                If (Trim(hCode) = "03" Or Trim(hCode) = "04") And Tejang > "0" And Trim(YyGu) = "3" Then
+                If (Trim(hCode) = "03" Or Trim(hCode) = "04") And Val(Tejang) > 0 And Trim(YyGu) = "3" Then
                     .Cells(i, 0, i, .ColumnCount - 1).BackColor = Silver
                 End If
 
