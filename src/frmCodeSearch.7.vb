@@ -151,7 +151,7 @@ Partial Public Class frmCodeSearch
                     End If
                 End If
 
-                If chk_Detail.Checked Then
+                If chk_Detail.Checked AndAlso opt_jSang Then
                     sCode = sCode & "  ORDER BY sk_code ASC, skn_ilyun ASC, skn_ymd DESC "
                 Else
                     sCode = sCode & $" ORDER BY sk_code ASC, {skYmd} DESC "
@@ -169,7 +169,7 @@ Partial Public Class frmCodeSearch
                     sCode = sCode & "  AND sk_kwamok = '" & EscapeSqlLiteral(sTmpSkCode) & "' "
                 End If
                 sCode = sCode & " GROUP BY sk_code "
-                If chk_Detail.Checked Then
+                If chk_Detail.Checked AndAlso opt_jSang Then
                     sCode = sCode & "  ORDER BY sk_code ASC, skn_ilyun ASC, skn_ymd DESC "
                 Else
                     sCode = sCode & $" ORDER BY sk_code ASC, {skYmd} DESC "
@@ -221,7 +221,7 @@ Partial Public Class frmCodeSearch
 
                     ' In detail mode the key includes skn_ilyun, so one code can fill several
                     ' rows.
-                    If chk_Detail.Checked Then
+                    If chk_Detail.Checked AndAlso dr.Table.Columns.Contains("skn_ilyun") Then
                         sCode2 = Trim(sCode) & dr("skn_ilyun")
                     End If
 
