@@ -96,7 +96,7 @@ Partial Public Class frmCodeSearch
             ' queries.
             Code = Replace(.Cells(aaa, .Columns("코드").Index).Value, ".", "")
             If opt_jSang1.Checked Then
-                Sql = " SELECT max(sk_ymd) as sk_ymd, sk_kormyung, sk_engmyung, sk_chcode, sk_kwamok "
+                Sql = " SELECT sk_ymd, sk_kormyung, sk_engmyung, sk_chcode, sk_kwamok "
                 Sql &= " FROM " & SKTABLE
                 Sql &= " WHERE sk_code = '" & SqlValue(Code) & "'"
                 ' Ymd is the schedule date in yyyyMMdd form, so the string comparison keeps only
