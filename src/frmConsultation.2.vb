@@ -322,6 +322,8 @@ Partial Public Class frmConsultation
             com_Chamgo.DataSource = New BindingSource(myDict, Nothing)
             com_Chamgo.DisplayMember = "Value"
             com_Chamgo.ValueMember = "Key"
+        Else
+            com_Chamgo.DataSource = Nothing
         End If
         dt = Nothing
 
