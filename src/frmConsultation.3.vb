@@ -156,6 +156,7 @@ Partial Public Class frmConsultation
                 ' MT013, MT031 and JT007 are the only codes that have a pattern and are also set
                 ' to multiple lines.
                 Me.mTxt_chamgo.SetMask("000/000/AAAA/A/000/000/A/A/AAAAAA/A/A/A/A/A/A/AAAAAAAA/00000000", "___/___/____/_/___/___/_/_/______/_/_/_/_/_/_/________/________")
+                Me.mTxt_chamgo.MaxLength = 63
                 Me.mTxt_chamgo.MultiLine = True
                 Call modCommon.HanOff(Me.mTxt_chamgo)
             Case "MT014"
