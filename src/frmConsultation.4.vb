@@ -284,7 +284,7 @@ Partial Public Class frmConsultation
 
             Dim nDate3 = Format(DateAdd("m", 3, Date.Now), "yyyyMMdd")
             If Mid(rtnYmd2, 1, 6) > Mid(nDate3, 1, 6) Then
-                rtnYmd2 = Mid(nDate3, 1, 6) & "31"
+                rtnYmd2 = Mid(nDate3, 1, 6) & NalsuGaesan2(Mid(nDate3, 1, 4), Mid(nDate3, 5, 2))
             End If
         Else
             rtnYmd1 = Mid(ymd, 1, 6) & "01" '입력된 년월의 1일
@@ -325,7 +325,7 @@ Partial Public Class frmConsultation
         Dim ss As SheetView = sprChamgo.ActiveSheet
         If ss.RowCount = 0 Then Return
         Dim v = sprChamgo.GetViewportBottomRow(0)
-        If ss.RowCount <> v Then Return
+        If ss.RowCount - 1 <> v Then Return
         Me.JcRead("-", isSelectButtonClicked:=False, topChanged:=True)
     End Sub
 
