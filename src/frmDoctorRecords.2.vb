@@ -377,7 +377,7 @@ ORDER BY prog_dup DESC "
                 dtiTime.Value = CDate(Format(Val(Ymd), "0000-00-00") & " " & Format(Val(Time), "00:00"))
             End If
 
-            SelectRemember(Format(dtiTime.Value, "yyyy년 MM일 dd일 HH시 mm분 데이터가 선택됨."), aut)
+            SelectRemember(Format(dtiTime.Value, "yyyy년 MM월 dd일 HH시 mm분 데이터가 선택됨."), aut)
 
             _loadingText = txtProgress.Text
         End If
