@@ -177,7 +177,7 @@ Partial Public Class frmDoctorRecords
                     End If
             End Select
         Catch ex As Exception
-
+            Msg(ex.Message, MessageBoxButtons.OK, 1, "")
         End Try
         ControlEanbled(True)
     End Sub
