@@ -293,6 +293,7 @@ Partial Public Class frmDoctorRecords
         Dim n = New frmProgressNoteLog()
         n.ListLoad(ls)
         n.ShowDialog()
+        n.Dispose()
     End Sub
 
     'sprHis 중요기록
@@ -359,7 +360,7 @@ Partial Public Class frmDoctorRecords
                                 dtiTime.Value = t
 
                                 chkImportant.Checked = p.etc3 = "1"
-                                SelectRemember(Format(t, "yyyy년 MM일 dd일 HH시 mm분 데이터가 선택됨."), p.auto)
+                                SelectRemember(Format(t, "yyyy년 MM월 dd일 HH시 mm분 데이터가 선택됨."), p.auto)
 
                             Catch
 
