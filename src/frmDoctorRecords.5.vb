@@ -79,7 +79,7 @@ Partial Public Class frmDoctorRecords
         Dim activeRow As Integer = sprHis.GetViewportBottomRow(0)
         With sprHis.Sheets(0)
             If .RowCount < 1 Then Exit Sub
-            If activeRow <> sprHis.Sheets(0).RowCount Then Exit Sub
+            If activeRow <> sprHis.Sheets(0).RowCount - 1 Then Exit Sub
             ' The last row's Tag must be a note, and its ymd is handed to ProgressRead as the
             ' point to continue from.
             If Not TypeOf .Cells.Item(.RowCount - 1, 1).Tag Is ProgressNoteModel Then Exit Sub
