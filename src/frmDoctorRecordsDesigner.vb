@@ -40,7 +40,7 @@ Partial Public Class frmDoctorRecords
             mSave = False : Exit Function
         End If
         Dim sEtc4 As String
-        Dim txt As String = SqlStr(RTrim(txtProgress.Text), 0)
+        Dim txt As String = RTrim(txtProgress.Text)
         If Trim(txt) = "" Then
             mSave = False : Exit Function
         End If
