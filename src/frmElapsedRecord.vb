@@ -345,9 +345,10 @@ Public Class frmElapsedRecord
 
                 Dim TreeNode = New Node
 
-                ' BeforeExpand matches this text against cc_bunryu, with 미등록 mapped to ''. Tag 1
+                ' BeforeExpand matches Name against cc_bunryu, with 미등록 mapped to '' or NULL. Tag 1
                 ' marks a category node and Tag 2 a code node.
                 TreeNode.Text = Bunryu
+                TreeNode.Name = SELECT_Table.Rows(listCount)("cc_bunryu")
                 TreeNode.Tag = 1
                 Tree.Nodes.Add(TreeNode)
 
@@ -378,6 +379,10 @@ Public Class frmElapsedRecord
     Private Sub sgc_History_RowDoubleClick(sender As Object, e As DevComponents.DotNetBar.SuperGrid.GridRowDoubleClickEventArgs) Handles sgc_History.RowDoubleClick
         Dim gridRow1 As DevComponents.DotNetBar.SuperGrid.GridRow
         gridRow1 = DirectCast(sgc_History.PrimaryGrid.ActiveRow, DevComponents.DotNetBar.SuperGrid.GridRow)
+        If gridRow1.Cells.Count < 6 Then
+            e.Cancel = True
+            Exit Sub
+        End If
         If Public_Main.PGName = "병동등록" Then
             If gridRow1.Cells("LV").Value = 2 Then
                 gridRow1.Cells("Myung").ReadOnly = True
@@ -438,9 +443,9 @@ Public Class frmElapsedRecord
             Sql = Sql & vbLf & "FROM cc"
             Sql = Sql & vbLf & "WHERE cc_gubun = '03'"
             If CodeListNode.Text = "미등록" Then
-                Sql = Sql & vbLf & " and cc_bunryu = ''"
+                Sql = Sql & vbLf & " and (cc_bunryu = '' or cc_bunryu is null)"
             Else
-                Sql = Sql & vbLf & " and cc_bunryu = '" & SqlEscape(CodeListNode.Text) & "'"
+                Sql = Sql & vbLf & " and cc_bunryu = '" & SqlEscape(CodeListNode.Name) & "'"
             End If
             SelectTable = My_SELECT(DbConnection, Sql, WSREC.DBDir)
 
@@ -475,9 +480,9 @@ Public Class frmElapsedRecord
             Sql = Sql & vbLf & "FROM cc"
             Sql = Sql & vbLf & "WHERE cc_gubun = '03'"
             If CodeListNode.Text = "미등록" Then
-                Sql = Sql & vbLf & " and cc_bunryu = ''"
+                Sql = Sql & vbLf & " and (cc_bunryu = '' or cc_bunryu is null)"
             Else
-                Sql = Sql & vbLf & " and cc_bunryu = '" & SqlEscape(CodeListNode.Text) & "'"
+                Sql = Sql & vbLf & " and cc_bunryu = '" & SqlEscape(CodeListNode.Name) & "'"
             End If
             ' Tab index 2 is 진료실약속조회. It limits codes to the current jinchal, the same way
             ' ConferCCLoad limits the categories.
@@ -487,7 +492,7 @@ Public Class frmElapsedRecord
             SelectTable = My_SELECT(DbConnection, Sql, WSREC.DBDir)
 
             If SelectTable.Rows.Count > 0 Then
-                adt_CodeList.BeginUpdate()
+                adt_JinchalList.BeginUpdate()
                 For i As Integer = 0 To SelectTable.Rows.Count - 1
                     Dim Temp = New Node
                     Temp.Tag = 2
@@ -498,7 +503,7 @@ Public Class frmElapsedRecord
                     CodeListNode.Nodes.Add(Temp)
                 Next
             End If
-            adt_CodeList.EndUpdate()
+            adt_JinchalList.EndUpdate()
             SelectTable = Nothing
         End If
     End Sub
@@ -617,14 +622,15 @@ Public Class frmElapsedRecord
     End Sub
 
     Private Sub com_FontSize_SelectedIndexChanged(sender As Object, e As EventArgs) Handles com_FontSize.SelectedIndexChanged
-        If com_FontSize IsNot Nothing AndAlso com_FontSize.SelectedItem IsNot Nothing Then
+        If com_FontSize IsNot Nothing AndAlso com_FontSize.SelectedItem IsNot Nothing AndAlso txt_Document.SelectionFont IsNot Nothing Then
             '선택한 사이즈로 변경
-            Dim font = New Font(txt_Document.SelectionFont.FontFamily, Integer.Parse(com_FontSize.SelectedItem.ToString()))
+            Dim font = New Font(txt_Document.SelectionFont.FontFamily, Single.Parse(com_FontSize.SelectedItem.ToString()))
             txt_Document.SelectionFont = font
         End If
     End Sub
 
     Private Sub btn_FontBold_Click(sender As Object, e As EventArgs) Handles btn_FontBold.Click
+        If txt_Document.SelectionFont Is Nothing Then Exit Sub
         If txt_Document.SelectionFont.Bold Then
             ' Clears only the bold bit and keeps the other styles. For example, Bold Or Italic (3)
             ' becomes 3 And Not 1 = 2, which is Italic.
@@ -635,6 +641,7 @@ Public Class frmElapsedRecord
     End Sub
 
     Private Sub btn_FontItalic_Click(sender As Object, e As EventArgs) Handles btn_FontItalic.Click
+        If txt_Document.SelectionFont Is Nothing Then Exit Sub
         If txt_Document.SelectionFont.Italic Then
             txt_Document.SelectionFont = New Font(txt_Document.SelectionFont, txt_Document.SelectionFont.Style And Not (txt_Document.SelectionFont.Style And FontStyle.Italic))
         Else
@@ -643,6 +650,7 @@ Public Class frmElapsedRecord
     End Sub
 
     Private Sub btn_Underline_Click(sender As Object, e As EventArgs) Handles btn_Underline.Click
+        If txt_Document.SelectionFont Is Nothing Then Exit Sub
         If txt_Document.SelectionFont.Underline Then
             txt_Document.SelectionFont = New Font(txt_Document.SelectionFont, txt_Document.SelectionFont.Style And Not (txt_Document.SelectionFont.Style And FontStyle.Underline))
         Else
@@ -651,6 +659,7 @@ Public Class frmElapsedRecord
     End Sub
 
     Private Sub btn_FontStrike_Click(sender As Object, e As EventArgs) Handles btn_FontStrike.Click
+        If txt_Document.SelectionFont Is Nothing Then Exit Sub
         If txt_Document.SelectionFont.Strikeout Then
             txt_Document.SelectionFont = New Font(txt_Document.SelectionFont, txt_Document.SelectionFont.Style And Not (txt_Document.SelectionFont.Style And FontStyle.Strikeout))
         Else
