@@ -8,7 +8,7 @@ Partial Class frmFirstChart
     Private Sub HistoryLoad()
         sprHistory.Sheets(0).RowCount = 0
 
-        Dim Fnt As New Font(sprHistory.Font, FontStyle.Bold)
+        Static Fnt As New Font(sprHistory.Font, FontStyle.Bold)
 
         '초진 내역을 읽는다.
         Dim SqlText As String = ""
