@@ -73,11 +73,11 @@ Partial Public Class frmFirstChart_
                         firstChartDataLoad(mFcR, False)
 
                     Case 2
-                        FormLoadChk = False '데이터로드시 날짜변경 이벤트에 데이터로드 재수행 방지
                         If CalculationRecord.Jinchal <> mFcR.Jinchal Then
                             Msg("다른 진료실의 초진차트를 수정할 수 없습니다.", MessageBoxButtons.OK, 1, "")
                             Exit Sub
                         End If
+                        FormLoadChk = False '데이터로드시 날짜변경 이벤트에 데이터로드 재수행 방지
                         ' A stored date such as "20240315" becomes "2024-03-15". IsDate skips the
                         ' picker update when fymd is not a valid yyyymmdd value.
                         Dim strDate = Format(Val(mFcR.fymd), "0000-00-00")
