@@ -318,6 +318,8 @@ Partial Public Class frmFoodHistory
         Call SaveExcel("식이과거내역", sprFoodHistory, True)
     End Sub
 
+    Private Shared ReadOnly sumRowFont As New Font("굴림", 10, System.Drawing.FontStyle.Bold)
+
     Private Sub MakeSum()
         ' Sheet 1 is fully rebuilt from sheet 0 on every call, so it never keeps old counts.
         sprFoodHistory.Sheets(1).RowCount = 0
@@ -430,7 +432,7 @@ Partial Public Class frmFoodHistory
                                 .Cells(row, .Columns(whenText & person & doneText).Index).Value = ToString(cnt)
 
                                 If row = allNames.Count Then
-                                    .Cells(row, 0, row, .ColumnCount - 1).Font = New Font("굴림", 10, System.Drawing.FontStyle.Bold)
+                                    .Cells(row, 0, row, .ColumnCount - 1).Font = sumRowFont
                                     .Cells(row, 0, row, .ColumnCount - 1).BackColor = Color.LightGray
                                 End If
                             Next
@@ -459,6 +461,7 @@ Partial Public Class frmFoodHistory
                     ' The change dialog is modal, so the row is reloaded only after it closes.
                     Dim f As Form = modCommon.DllRef("ComPublic.dll", "frmFoodChange", fUsrR, blAuto)
                     f.ShowDialog()
+                    f.Dispose()
                     Call DisplayRows(blAuto, e.Row)
                 End If
             End With
@@ -487,7 +490,7 @@ Partial Public Class frmFoodHistory
 
         ' When scrolling reaches the end of the loaded rows, FoodLoad(True) is called. A search
         ' calls FoodLoad(False).
-        If sheet.RowCount = bottomRow Then
+        If bottomRow >= sheet.RowCount - 1 Then
             Call FoodLoad(True)
         End If
     End Sub
