@@ -511,6 +511,7 @@ Public Class frmFoods
 
             'blRecord 가 없을경우 저장하지 않아야함.
             If TypeOf ws.Cells(R, 0).Tag IsNot blRecord Then
+                btnSave.Enabled = True
                 Exit Sub
             End If
 
@@ -642,7 +643,7 @@ UPDATE besiklist SET
 , bl_l_name = '{modCommon.SqlStr(blR(2).Name)}'
 , bl_l_bgubun = '{modCommon.SqlStr(blR(2).bGubun)}'
 , bl_l_bname = '{modCommon.SqlStr(blR(2).bName)}'
-, bl_l_calory = '{blR(2).Calory}' 
+, bl_l_calory = '{modCommon.SqlStr(blR(2).Calory)}' 
 , bl_l_upuser = '{modCommon.SqlStr(usrR.ID)}'
 , bl_l_update = DATE_FORMAT(now(),'%Y%m%d%H%i%s')
 , bl_l_memo = '{modCommon.SqlStr(blR(2).Memo)}'
