@@ -313,9 +313,9 @@ Public Class frmHerbsCarCodes
     ''' This handles both combos, so a change in either one reloads the list.
     ''' </summary>
     Private Sub cmbLClass_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbLClass.SelectedIndexChanged, cmbMClass.SelectedIndexChanged
-        listLoad()
+        If (sender Is Me.cmbLClass) Then Me.cmbMClass.Text = ""
 
-        Me.cmbMClass.Text = ""
+        listLoad()
     End Sub
 
     ''' <summary>
