@@ -120,7 +120,7 @@ Partial Public Class frmHerbsCarConsent
         imgSign.Image = Nothing
         imgSign.Tag = ""
 
-        signFile = BasePath & "\tmp\herbcarsign.jpg"
+        signFile = BasePath & "\tmp\hiesign.jpg"
         If File.Exists(signFile) Then
             File.Delete(signFile)
         End If
@@ -142,9 +142,14 @@ Partial Public Class frmHerbsCarConsent
 
         signFile = BasePath & "\tmp\hiesign.jpg"
         ' FileMode.Open throws if the signature form left no file at this path.
+        If Not File.Exists(signFile) Then
+            Exit Sub
+        End If
         Dim fs As New System.IO.FileStream(signFile, IO.FileMode.Open, IO.FileAccess.Read)
 
-        imgSign.Image = System.Drawing.Bitmap.FromStream(fs)
+        Using srcImage As Image = System.Drawing.Image.FromStream(fs)
+            imgSign.Image = New System.Drawing.Bitmap(srcImage)
+        End Using
         imgSign.Tag = signFile
 
         fs.Close()
