@@ -269,11 +269,12 @@ Partial Public Class frmHistorys
             HisTable_YMD.Dispose()
 
 
-            CaComboAdd(Limited, Not (HistoryAfterNow = 0))
+            CaComboAdd(If(HistoryAfterNow = 0, Limited, HistoryAfterNow = 1), Not (HistoryAfterNow = 0))
 
 
             FormLoadChk = True
         End If
+        FormLoadChk = True
     End Sub
 
     Private Sub CaComboAdd(Limited As Boolean, Optional HistoryAfterNow As Boolean = False)
@@ -287,6 +288,8 @@ Partial Public Class frmHistorys
                         SqlQuery += String.Format(" AND ca_ymd <= '{0}' ", JR.Ymd)
                     End If
                 End If
+            ElseIf Limited Then
+                SqlQuery += String.Format(" AND ca_ymd <= '{0}' ", JR.Ymd)
             End If
             SqlQuery += " GROUP BY ca_ymd "
 
@@ -424,8 +427,8 @@ Partial Public Class frmHistorys
 
     Public Sub spreadGroupSetting(Sv As FarPoint.Win.Spread.SheetView, Row As Integer, Col As Integer, Gu As String, NodeKey As String, Optional Extend As String = "", Optional nHistory As Boolean = False)
         Dim bView = False
-        Dim folderOpenImageFile As Image = New Bitmap(My.Resources.Plus_mini)
-        Dim folderClosedImageFile As Image = New Bitmap(My.Resources.Minus_mini)
+        Static folderOpenImageFile As Image = New Bitmap(My.Resources.Plus_mini)
+        Static folderClosedImageFile As Image = New Bitmap(My.Resources.Minus_mini)
 
         If nHistory Then
             If UCase(Gu) = "M" Then
