@@ -19,6 +19,7 @@ Partial Public Class frmHistorys
                 Await frmPrescriptions.MediInfoLoad(Public_Main.durClient, JR.Saup, info.Item1, info.Item2, info.Item3, Hanbang)
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
