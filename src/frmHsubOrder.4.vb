@@ -15,7 +15,12 @@ Partial Public Class frmHsubOrder
 
         ' With both boxes unchecked there is nothing to validate. This also ends the re-entry
         ' caused when one box unchecks the other.
-        If chk_Ghyul0.CheckState = CheckState.Unchecked And chk_Ghyul1.CheckState = CheckState.Unchecked Then Exit Sub
+        If chk_Ghyul0.CheckState = CheckState.Unchecked And chk_Ghyul1.CheckState = CheckState.Unchecked Then
+            chk_Ghyul0.TextColor = Color.Black
+            chk_Ghyul1.TextColor = Color.Black
+            pnl경혈침술.Enabled = False
+            Exit Sub
+        End If
 
 
         Dim iIDX As Integer = 0
@@ -58,24 +63,24 @@ Partial Public Class frmHsubOrder
         ' cbSpreadCount(1). For example, 2 + 2 = 4 warns, while 2 + 1 = 3 passes.
         If chimCheckedCount() + cbSpreadCount(1) > 3 Then
             If Msg("침술은 1일 3종까지 인정됩니다.!!" & vbCrLf & " 그래도, 계속하시겠습니까?", MessageBoxButtons.YesNo) = DialogResult.No Then
-                CType(sender, Object).Checked = False
+                CType(FindControlByName("chk_Ghyul" & iIDX & "", Me), DevComponents.DotNetBar.Controls.CheckBoxX).Checked = False
                 Exit Sub
             End If
         End If
 
 
         CType(sender, Object).ForeColor = Color.Magenta
-        ' The pair is exclusive. When both are checked, chk_Ghyul0 wins.
-        If chk_Ghyul0.Checked = True Then
+        ' The pair is exclusive. When both are checked, the box just checked wins.
+        If iIDX = 0 Then
             chk_Ghyul1.Checked = False
-        ElseIf chk_Ghyul1.Checked = True Then
+        Else
             chk_Ghyul0.Checked = False
         End If
 
 
         ' Tag holds the code name. It is used both to count existing rows and to open the code
         ' list.
-        sCodemyung = CType(sender, Object).Tag
+        sCodemyung = CType(FindControlByName("chk_Ghyul" & iIDX & "", Me), DevComponents.DotNetBar.Controls.CheckBoxX).Tag
 
         If Trim(sCodemyung) <> "" Then
 
@@ -86,7 +91,7 @@ Partial Public Class frmHsubOrder
             ' starts at 1.
             If (Trim(CurrentJr.Weibgu) = "1" And iRow > 1) Or (Trim(CurrentJr.Weibgu) = "2" And iRow > 0) Then
                 If Msg("경혈침술 " & CType(sender, Object).Text & "은 외래 1일1회, 입원 1일2회만 인정됩니다.!!" & vbCrLf & " 그래도, 계속하시겠습니까?", MessageBoxButtons.YesNo) = DialogResult.No Then
-                    CType(sender, Object).Checked = False
+                    CType(FindControlByName("chk_Ghyul" & iIDX & "", Me), DevComponents.DotNetBar.Controls.CheckBoxX).Checked = False
                     Exit Sub
                 End If
             End If
@@ -261,7 +266,7 @@ Partial Public Class frmHsubOrder
         ' already coloured as selected.
         If chimCheckedCount() + cbSpreadCount(1) > 3 Then
             If Msg("침술은 1일 3종까지 인정됩니다.!!" & vbCrLf & " 그래도, 계속하시겠습니까?", MessageBoxButtons.YesNo) = DialogResult.No Then
-                CType(sender, Object).Checked = False
+                checkbox.Checked = False
                 Exit Sub
             End If
         End If
@@ -273,7 +278,7 @@ Partial Public Class frmHsubOrder
             ' starts at 1.
             If (sweibgu = "1" And iRow > 1) Or (sweibgu = "2" And iRow > 0) Then
                 If Msg(CType(sender, Object).Text & "은 외래 1일1회, 입원 1일2회만 인정됩니다.!!" & vbCrLf & " 그래도, 계속하시겠습니까?", MessageBoxButtons.YesNo) = DialogResult.No Then
-                    CType(sender, Object).Checked = False
+                    checkbox.Checked = False
                     Exit Sub
                 End If
             End If
