@@ -268,6 +268,7 @@ Partial Public Class frmHsubOrder
 
         '// Delete 했을경우 Text Clear
         If frm부항코드관리화면.DelBool Then txtBuhangCode.Text = ""
+        frm부항코드관리화면.Dispose()
     End Sub
 
 #End Region
