@@ -327,7 +327,7 @@ Partial Public Class frmIOSheet
             .out_Spare2 = CDbl(dR("io_out_spare2"))
             .out_Spare3 = CDbl(dR("io_out_spare3"))
             .out_Spare4 = CDbl(dR("io_out_spare4"))
-            .out_Spare5 = CDbl(dR("io_out_spare1"))
+            .out_Spare5 = CDbl(dR("io_out_spare5"))
             .Dc = Trim(dR("io_dc") & "")
             .inDate = Trim(dR("io_indate") & "")
             .Update = Trim(dR("io_update") & "")
