@@ -139,7 +139,7 @@ Partial Public Class frmIOSheet
             s = $" {vbCrLf}" &
                 $"SELECT SUM(io_in_dietcal + io_in_etccal) AS dietcal, SUM(io_in_fluid) AS fluidcal, SUM(CASE WHEN io_in_index NOT IN ('O', 'N') THEN io_in_dietg END) as dietg,{vbCrLf}" &
                 $"SUM(CASE WHEN io_in_index NOT IN ('O', 'N') THEN io_in_dietcc END) as dietcc,{vbCrLf}" &
-                $" (SUM(CASE WHEN io_in_index NOT IN ('O', 'N') THEN io_in_water + io_in_etccc END) + SUM(io_in_fluidcc)) watercc {vbCrLf}" &
+                $" (IFNULL(SUM(CASE WHEN io_in_index NOT IN ('O', 'N') THEN io_in_water + io_in_etccc END), 0) + IFNULL(SUM(io_in_fluidcc), 0)) watercc {vbCrLf}" &
                 $"      From nsiosheet {vbCrLf}" &
                 $" WHERE io_chart = '{SqlText(WardRecord.Chart)}' {vbCrLf}" &
                 $"  AND io_ymd >= '{SD:yyyyMMdd}' {vbCrLf}" &
