@@ -127,7 +127,7 @@ Partial Public Class frmIOSheet
                 sSql = ""
                 sSql = sSql & vbCrLf & " UPDATE nsiosheet SET "
                 sSql = sSql & vbCrLf & "  io_shift = '" & Rec.Shift & "' "
-                sSql = sSql & vbCrLf & ", io_etc2 = '" & Rec.Etc2 & "'"
+                sSql = sSql & vbCrLf & ", io_etc2 = '" & SqlText(Rec.Etc2) & "'"
                 sSql = sSql & vbCrLf & ", io_ibymd = '" & Rec.Ibymd & "'"
                 sSql = sSql & vbCrLf & ", io_check = '" & Rec.Check & "'"
                 sSql = sSql & vbCrLf & ", io_saup = '" & Rec.Saup & "'"
@@ -138,18 +138,18 @@ Partial Public Class frmIOSheet
                 sSql = sSql & vbCrLf & ", io_nai = '" & Rec.Nai & "'"
                 sSql = sSql & vbCrLf & ", io_sex = '" & Rec.Sex & "'"
                 sSql = sSql & vbCrLf & ", io_ibterm = " & Rec.ibTerm
-                sSql = sSql & vbCrLf & ", io_time = '" & Rec.ioTime & "'"
-                sSql = sSql & vbCrLf & ", io_nurse = '" & Rec.Nurse & "'"
+                sSql = sSql & vbCrLf & ", io_time = '" & SqlText(Rec.ioTime) & "'"
+                sSql = sSql & vbCrLf & ", io_nurse = '" & SqlText(Rec.Nurse) & "'"
                 sSql = sSql & vbCrLf & ", io_in_index = '" & Rec.in_Index & "'"
                 sSql = sSql & vbCrLf & ", io_in_dietg = " & Rec.in_DietG
                 sSql = sSql & String.Format(", io_in_dietcc = {0} ", Rec.in_DietCC)
                 sSql = sSql & vbCrLf & ", io_in_dietcal = " & Rec.in_DietCal
                 sSql = sSql & vbCrLf & ", io_in_water = " & Rec.in_Water
-                sSql = sSql & vbCrLf & ", io_in_etc = '" & Rec.in_Etc & "'"
+                sSql = sSql & vbCrLf & ", io_in_etc = '" & SqlText(Rec.in_Etc) & "'"
                 sSql = sSql & vbCrLf & ", io_in_etccc = " & Rec.in_EtcCc
                 sSql = sSql & vbCrLf & ", io_in_etccal = " & Rec.in_EtcCal
-                sSql = sSql & vbCrLf & ", io_in_fluidname = '" & Rec.in_FluidName & "'"
-                sSql = sSql & vbCrLf & ", io_in_fluidtime = '" & Rec.in_FluidTime & "'"
+                sSql = sSql & vbCrLf & ", io_in_fluidname = '" & SqlText(Rec.in_FluidName) & "'"
+                sSql = sSql & vbCrLf & ", io_in_fluidtime = '" & SqlText(Rec.in_FluidTime) & "'"
                 sSql = sSql & vbCrLf & ", io_in_fluidcc = " & Rec.in_FluidCc
                 sSql = sSql & vbCrLf & ", io_in_fluid = " & Rec.in_Fluid
                 sSql = sSql & vbCrLf & ", io_in_totalcc = " & Rec.in_TotalCc
@@ -162,8 +162,8 @@ Partial Public Class frmIOSheet
                 sSql = sSql & vbCrLf & ", io_out_total = " & Rec.out_Total
                 sSql = sSql & vbCrLf & ", io_update = DATE_FORMAT(now(),'%Y%m%d%H%i%s')"
                 sSql = sSql & vbCrLf & ", io_upuser = '" & _currentUser.ID & "' "
-                sSql = sSql & vbCrLf & ", io_etc1 = '" & Rec.Etc1 & "' "
-                sSql = sSql & vbCrLf & ", io_etc2 = '" & Rec.Etc2 & "' "
+                sSql = sSql & vbCrLf & ", io_etc1 = '" & SqlText(Rec.Etc1) & "' "
+                sSql = sSql & vbCrLf & ", io_etc2 = '" & SqlText(Rec.Etc2) & "' "
                 sSql = sSql & vbCrLf & ", io_etc3 = '" & Rec.out_StoolNum & "' "
                 sSql = sSql & vbCrLf & "WHERE io_auto = " & Rec.Auto & " "
                 My_EXECUTE(DbConnection, sSql, WSREC.DBDir)
@@ -179,12 +179,12 @@ Partial Public Class frmIOSheet
                 sSql = sSql & vbCrLf & " VALUES ( "
                 sSql = sSql & vbCrLf & "  " & Rec.Auto & ", " & Rec.itAuto & ", '" & Rec.Ibymd & "', '" & Rec.Ymd & "', '" & Rec.Check & "', '" & Rec.Saup & "', '" & Rec.Chart & "', '" & Rec.Yuhyung & "'"
                 sSql = sSql & vbCrLf & ", '" & Rec.Jinchal & "', '" & Rec.bsCode & "', '" & Rec.Suname & "', '" & Rec.Nai & "', '" & Rec.Sex & "', '', " & Rec.ibTerm & ", '" & Rec.Shift & "'"
-                sSql = sSql & vbCrLf & ", '" & Rec.ioTime & "', '" & Rec.Nurse & "', '" & Rec.Batch & "', '" & Rec.batchTime & "', '" & Rec.in_Index & "', " & Rec.in_DietG & ", " & Rec.in_DietCC & ", " & Rec.in_DietCal
-                sSql = sSql & vbCrLf & ", " & Rec.in_Water & ", '" & Rec.in_Etc & "', " & Rec.in_EtcCc & ", " & Rec.in_EtcCal & ", '" & Rec.in_FluidName & "', '" & Rec.in_FluidTime & "'"
+                sSql = sSql & vbCrLf & ", '" & SqlText(Rec.ioTime) & "', '" & SqlText(Rec.Nurse) & "', '" & Rec.Batch & "', '" & SqlText(Rec.batchTime) & "', '" & Rec.in_Index & "', " & Rec.in_DietG & ", " & Rec.in_DietCC & ", " & Rec.in_DietCal
+                sSql = sSql & vbCrLf & ", " & Rec.in_Water & ", '" & SqlText(Rec.in_Etc) & "', " & Rec.in_EtcCc & ", " & Rec.in_EtcCal & ", '" & SqlText(Rec.in_FluidName) & "', '" & SqlText(Rec.in_FluidTime) & "'"
                 sSql = sSql & vbCrLf & ", " & Rec.in_FluidCc & ", " & Rec.in_Fluid & ", " & Rec.in_TotalCc & ", " & Rec.in_TotalCal & ", " & Rec.in_Spare1 & ", " & Rec.in_Spare2 & ", " & Rec.in_Spare3
                 sSql = sSql & vbCrLf & ", " & Rec.in_Spare4 & ", " & Rec.in_Spare5 & ", " & Rec.out_UrineFreq & ", " & Rec.out_Urine & ", " & Rec.out_Stool & ", " & Rec.out_Vomit & ", " & Rec.out_Etc
                 sSql = sSql & vbCrLf & ", " & Rec.out_Total & ", " & Rec.out_Spare1 & ", " & Rec.out_Spare2 & ", " & Rec.out_Spare3 & ", " & Rec.out_Spare4 & ", " & Rec.out_Spare5 & ", '" & Rec.Dc & "'"
-                sSql = sSql & vbCrLf & ", DATE_FORMAT(now(),'%Y%m%d%H%i%s'), '', '', '" & Rec.inUser & "', '', '', '', '', '', '', '', '', '" & Rec.Etc1 & "', '" & Rec.Etc2 & "', '" & Rec.out_StoolNum & "', '', '' ) "
+                sSql = sSql & vbCrLf & ", DATE_FORMAT(now(),'%Y%m%d%H%i%s'), '', '', '" & SqlText(Rec.inUser) & "', '', '', '', '', '', '', '', '', '" & SqlText(Rec.Etc1) & "', '" & SqlText(Rec.Etc2) & "', '" & Rec.out_StoolNum & "', '', '' ) "
 
                 My_EXECUTE(DbConnection, sSql, WSREC.DBDir)
             End If
