@@ -314,8 +314,8 @@ Partial Public Class frmIOSheet
 
 
         If sp.RowCount < 1 Then Exit Sub
-        ' More history loads only when the viewport's bottom row index equals RowCount.
-        If lastRow <> sprIOHistory.Sheets(0).RowCount Then
+        ' More history loads only when the viewport's bottom row index is the last row.
+        If lastRow <> sprIOHistory.Sheets(0).RowCount - 1 Then
             Exit Sub
         End If
 
