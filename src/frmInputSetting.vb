@@ -52,7 +52,7 @@ Public Class frmInputSetting
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         With sprInput.Sheets(0)
-            Dim vm As inputViewModel = New inputViewModel(Gubun)
+            Dim vm As inputViewModel = New inputViewModel("S")
             Dim mModel As inputModel = vm.GetHeaderModel("1")
             Dim mModel2 As inputModel = vm.GetHeaderModel("2")
 
