@@ -88,8 +88,8 @@ Public Class frmInsulin
                     GridRow1.Cells.Add(New DevComponents.DotNetBar.SuperGrid.GridCell(""))
                 Else
                     GridRow1.Cells.Add(New DevComponents.DotNetBar.SuperGrid.GridCell(False))
-                    GridRow1.Cells.Add(New DevComponents.DotNetBar.SuperGrid.GridCell("혈당"))
                     GridRow1.Cells.Add(New DevComponents.DotNetBar.SuperGrid.GridCell(""))
+                    GridRow1.Cells.Add(New DevComponents.DotNetBar.SuperGrid.GridCell("혈당"))
                     GridRow1.Cells.Add(New DevComponents.DotNetBar.SuperGrid.GridCell(""))
                     GridRow1.Cells.Add(New DevComponents.DotNetBar.SuperGrid.GridCell(""))
                     GridRow1.Cells.Add(New DevComponents.DotNetBar.SuperGrid.GridCell(""))
