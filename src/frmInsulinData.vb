@@ -204,7 +204,7 @@ Public Class frmInsulinData
         dt.Dispose()
 
         If PatientSetupRecords(CInt(Val(ijR.Saup))).kSetup11 <> "Y" Then
-            Dim sTable As String = $"jy{Strings.Left(Ymd, 6)}"
+            Dim sTable As String = $"jy{Strings.Left(ijR.Ymd, 6)}"
             Dim jeDir As String = WSREC.JinryoDir & ijR.Saup
 
             SQL = $"SELECT jy_yscode, jy_myung FROM {sTable}
@@ -239,7 +239,7 @@ Public Class frmInsulinData
         With sprInsulinHistory.Sheets(0)
             If .RowCount < 1 Then Exit Sub
 
-            If ViewportBottomRow = sprInsulinHistory.Sheets(0).RowCount Then
+            If ViewportBottomRow = sprInsulinHistory.Sheets(0).RowCount - 1 Then
                 Dim isR As insulinRecord = .Cells(.RowCount - 1, 0).Tag
                 Dim Ymd As String = isR.Ymd
                 Call ListLoad_History(Ymd, True)
@@ -400,7 +400,7 @@ Public Class frmInsulinData
                     End If
 
                     isR.Part = SqlText(Trim(.Cells(i, .Columns("부위").Index).Value))
-                    If Val(isR.Part) < 1 Or Val(isR.Part) > 64 Then
+                    If Val(isR.Part) < 1 Or Val(isR.Part) > 36 Then
                         EmptyRow = True
                         If Not RowDisplay.ContainsKey(irArr.Count) Then
                             RowDisplay.Add(irArr.Count, "1")
@@ -484,6 +484,7 @@ Public Class frmInsulinData
 
                     idx += 1
                     Call NtprSave(ysAuto, Ymd, .Time, .Blood, .Myung, .Volume, idx)
+                    If ysAuto = 0 Then ysAuto = DpQueryFirst(Of Integer)(DbConnection, " SELECT ntpr_auto FROM nstpr WHERE ntpr_ymd = @Ymd AND ntpr_chart = @Chart ", New With {Ymd, .Chart = ijR.Chart}, WSREC.DBDir)
                 End If
             End With
         Next
@@ -524,6 +525,8 @@ Public Class frmInsulinData
             End If
         End If
         dt = Nothing
+
+        If DC And vsAuto <= 0 Then Exit Sub
 
         If DC And vsAuto > 0 Then
             If OtherData = False Then
@@ -644,7 +647,7 @@ Public Class frmInsulinData
         SQL += " ntpr_vstime3, ntpr_vstime4, ntpr_ninsulin1, ntpr_ninsulin2, ntpr_ninsulin3, ntpr_ninsulin4, "
         SQL += " ntpr_ekgstart, ntpr_ekgend, ntpr_ekgspo2 "
         SQL += " ) VALUES ( "
-        SQL += " '" & SqlText(ijR.IbYmd) & "', '" & SqlText(ijR.Ymd) & "', '0', '0', '" & SqlText(ijR.Saup) & "', '" & SqlText(ijR.Chart) & "', "
+        SQL += " '" & SqlText(ijR.IbYmd) & "', '" & SqlText(Ymd) & "', '0', '0', '" & SqlText(ijR.Saup) & "', '" & SqlText(ijR.Chart) & "', "
         SQL += " '" & SqlText(ijR.Yuhyung) & "', '" & SqlText(ijR.Jinchal) & "', '" & SqlText(ijR.BsCode) & "', '" & SqlText(ijR.Suname) & "', '" & SqlText(ijR.Nai) & "', '" & SqlText(ijR.Sex) & "', "
         SQL += " '', " & DayCount & ", '', '', '', '', "
         SQL += " '', '', '', '', '', '', "
@@ -1049,12 +1052,12 @@ Public Class frmInsulinData
                     bm = False
                 Next
             End If
-
-            With sprInsulin.Sheets(0)
-                .Cells(Row, .Columns("코드").Index).CellType = ComboCommand
-            End With
-            AutoItX.Send("!{Down}", 0)
         End If
+
+        With sprInsulin.Sheets(0)
+            .Cells(Row, .Columns("코드").Index).CellType = ComboCommand
+        End With
+        AutoItX.Send("!{Down}", 0)
     End Sub
 
 #End Region
@@ -1232,8 +1235,7 @@ Public Class frmInsulinData
 
     Private Sub DrawCircle(Part As String)
         picInsulin.Refresh()
-        Dim g As Graphics = picInsulin.CreateGraphics
-        Dim p As New Pen(Brushes.Blue, 7)
+        Using g As Graphics = picInsulin.CreateGraphics, p As New Pen(Brushes.Blue, 7)
 
         Dim NumArr() As Point = Get_NumArr()
 
@@ -1244,6 +1246,7 @@ Public Class frmInsulinData
         Dim Height As Integer = 40
         g.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
         g.DrawEllipse(p, mPoint.X - (Width \ 2), mPoint.Y - (Height \ 2), Width, Height)
+        End Using
     End Sub
 
     Private Sub sprInsulin_EditChange(sender As Object, e As FarPoint.Win.Spread.EditorNotifyEventArgs) Handles sprInsulin.EditChange
