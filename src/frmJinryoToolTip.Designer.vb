@@ -479,7 +479,7 @@ Partial Class frmJinryoToolTip
         Me.FpSpread1_Sheet1.Cells.Get(5, 4).VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
         Me.FpSpread1_Sheet1.Cells.Get(5, 5).Border = ComplexBorder7
         Me.FpSpread1_Sheet1.Cells.Get(5, 5).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Left
-        Me.FpSpread1_Sheet1.Cells.Get(5, 5).Value = "저장"
+        Me.FpSpread1_Sheet1.Cells.Get(5, 5).Value = "재저장"
         Me.FpSpread1_Sheet1.Cells.Get(5, 5).VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
         Me.FpSpread1_Sheet1.Cells.Get(5, 6).Border = ComplexBorder6
         Me.FpSpread1_Sheet1.Cells.Get(5, 6).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Left
