@@ -216,7 +216,7 @@ Partial Public Class frmJiwonResult
             Else
                 Dim dicTemp() As String
                 dicTemp = Split(com_LabCode.SelectedValue, ",")
-                If UBound(dicTemp) <= 1 Then
+                If UBound(dicTemp) < 1 Then
                     Part1 = "00"
                     Part2 = "00"
                 Else
