@@ -37,6 +37,7 @@ Partial Public Class frmJiwonResult
 			.RowCount = 0
 			.ColumnCount = 4
 		End With
+		If strUnion = "" Then Exit Sub
 
 		strSql = ""
 		' DISTINCT yields one grid row per item. These four fields fill the four fixed columns.
@@ -133,8 +134,8 @@ Partial Public Class frmJiwonResult
 						If IsNumeric(RtnDtl.Rows(i).Item("la_values")) Then
 							Dim tmpGndr As String = Public_Main.JR.Sex
 							Dim tmpAgeNum As String = Val(tmpAge)
-							Dim tmpysCode As String = ysCode
-							Dim tmpsubCode As String = subCode
+							Dim tmpysCode As String = RtnDtl.Rows(i).Item("la_yscode").ToString()
+							Dim tmpsubCode As String = RtnDtl.Rows(i).Item("la_subcode").ToString()
 							Dim tmpValue As String = RtnDtl.Rows(i).Item("la_values")
 							Dim tmpSug As String = ""
 
