@@ -125,7 +125,7 @@ Partial Public Class frmJiwonResult
                 Sql = Sql & vbLf & "WHERE gd_saup = '" & SqlText(mSaup) & "' "
                 Sql = Sql & vbLf & "  AND gd_weibgu = '" & SqlText(mWeibgu) & "'  "
                 Sql = Sql & vbLf & "  AND gd_chart = '" & SqlText(Public_Main.JR.Chart) & "'  "
-                Sql = Sql & vbLf & "  AND gd_yuhyung = '" & SqlText(Public_Main.JR.Yuhyung) & "'  "
+                Sql = Sql & vbLf & "  AND gd_yuhyung = '" & SqlText(mYuhyung2) & "'  "
                 Sql = Sql & vbLf & "  AND gd_jinchal = '" & SqlText(mChart2) & "'  "
                 Sql = Sql & vbLf & "  AND gd_ymd = '" & SqlText(mYmd) & "'  "
                 Sql = Sql & vbLf & "  AND gd_gubun = '09'  "
@@ -262,9 +262,9 @@ Partial Public Class frmJiwonResult
 
         SaveFileDialog1.FileName = ".xls"
 
-        If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
+        SaveFileDialog1.Title = sheetName & "저장"
 
-            SaveFileDialog1.Title = sheetName & "저장"
+        If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
 
             excelFileName = SaveFileDialog1.FileName
 
@@ -336,7 +336,7 @@ Partial Public Class frmJiwonResult
         tmpSpr.Sheets.Add(tmpSheet)
 
         ' An empty sheet prints nothing and shows no message.
-        If tmpSpr.Sheets(0).RowCount = 0 Then Exit Sub
+        If tmpSpr.Sheets(0).RowCount = 0 Then tmpSpr.Dispose() : Exit Sub
 
         mChkColor = opt_Col.Checked
 
@@ -402,6 +402,8 @@ Partial Public Class frmJiwonResult
         tmpSpr.Sheets(0).PrintInfo = mPrtInfo
 
         tmpSpr.PrintSheet(0)
+
+        tmpSpr.Dispose()
 
     End Sub
 
