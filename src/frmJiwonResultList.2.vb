@@ -56,7 +56,7 @@ Partial Public Class frmJiwonResultList
         End If
 
         '과별 진료의 셋팅
-        If Trim(JiwonRusrR.Bu) = "06" And JiwonRusrR.Jinchal <= "00" Then
+        If Trim(JiwonRusrR.Bu) = "06" And Trim(JiwonRusrR.Jinchal) <> "00" Then
 
             Me.cmbJinchal.Text = JiwonRusrR.Jinchal + " " + jinchalMyungSeek(JiwonRusrR.Jinchal, sDate, "")
 
