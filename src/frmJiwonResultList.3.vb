@@ -66,8 +66,6 @@ Partial Public Class frmJiwonResultList
                 .SetColumnMerge(.Columns("진료실").Index, FarPoint.Win.Spread.Model.MergePolicy.Always)
                 For i = 0 To ds.Rows.Count - 1
                     Application.DoEvents()
-                    spr_GamsaResult.Sheets(0).AddRows(spr_GamsaResult.Sheets(0).RowCount, 1)
-                    xCRow = spr_GamsaResult.Sheets(0).RowCount - 1
                     strTRow = CType(ds.Rows(i)("gd_ymd"), String)
                     ' Result tables are split by month and named from the first 6 characters of
                     ' gd_ymd. For example, "20240315" gives "ch202403" and "la202403". Both tables
@@ -94,6 +92,8 @@ Partial Public Class frmJiwonResultList
 
                     With spr_GamsaResult.Sheets(0)
                         If ChartDataTable.Rows.Count > 0 Then
+                            spr_GamsaResult.Sheets(0).AddRows(spr_GamsaResult.Sheets(0).RowCount, 1)
+                            xCRow = spr_GamsaResult.Sheets(0).RowCount - 1
                             For TrowPoint = 0 To ChartDataTable.Rows.Count - 1
                                 Application.DoEvents()
                                 Nvalue = ""
@@ -158,8 +158,10 @@ Partial Public Class frmJiwonResultList
                                 .Cells(xCRow, .Columns("gdauto").Index).Value = ds.Rows(i)("gd_auto")
                                 .Cells(xCRow, .Columns("laauto").Index).Value = ChartDataTable.Rows(TrowPoint)("la_auto")
                                 .Cells(xCRow, .Columns("lachk").Index).Value = ChartDataTable.Rows(TrowPoint)("la_chk")
-                                .AddRows(.RowCount, 1)
-                                xCRow = .RowCount - 1
+                                If TrowPoint < ChartDataTable.Rows.Count - 1 Then
+                                    .AddRows(.RowCount, 1)
+                                    xCRow = .RowCount - 1
+                                End If
                             Next
                         End If
                     End With
@@ -209,37 +211,37 @@ Partial Public Class frmJiwonResultList
         End If
         ds = Nothing
 
-        Dim THigh As Single
-        Dim TLow As Single
+        Dim THigh As Double
+        Dim TLow As Double
         '소아정상치는 따로 셋업한다.
         If CInt(Nai) < 8 Then
             THigh = 0
             If IsNumeric(mChildhigh) Then
-                THigh = CSng(mChildhigh)
+                THigh = CDbl(mChildhigh)
             End If
             TLow = 0
             If IsNumeric(mChildlow) Then
-                TLow = CSng(mChildlow)
+                TLow = CDbl(mChildlow)
             End If
         Else
             ' Any sex other than "M", including blank, uses the female limits.
             If Trim(Sex) = "M" Then
                 THigh = 0
                 If IsNumeric(mMalehigh) Then
-                    THigh = CSng(mMalehigh)
+                    THigh = CDbl(mMalehigh)
                 End If
                 TLow = 0
                 If IsNumeric(mMalelow) Then
-                    TLow = CSng(mMalelow)
+                    TLow = CDbl(mMalelow)
                 End If
             Else
                 THigh = 0
                 If IsNumeric(mFemalehigh) Then
-                    THigh = CSng(mFemalehigh)
+                    THigh = CDbl(mFemalehigh)
                 End If
                 TLow = 0
                 If IsNumeric(mFemalelow) Then
-                    TLow = CSng(mFemalelow)
+                    TLow = CDbl(mFemalelow)
                 End If
             End If
         End If
@@ -247,7 +249,7 @@ Partial Public Class frmJiwonResultList
         ' Both limits at 0 means no range is set up, so the stored abnormal flag decides.
         ' Otherwise, with male limits 13 to 17 and a value of 12.5, the sign is "↓" and the result
         ' is True. A value above the limit gets "↑".
-        If Not (THigh = 0 And TLow = 0) And (CDbl(Values) > THigh Or CDbl(Values) < TLow) Then
+        If Not (THigh = 0 And TLow = 0) And ((THigh <> 0 And CDbl(Values) > THigh) Or CDbl(Values) < TLow) Then
             If CDbl(Values) > THigh Then
                 oSign = "↑"
             End If
