@@ -59,7 +59,8 @@ Partial Public Class frmJiwonResultList
 
         GovRs = modCommon.My_SELECT(modCommon.DbConnection, sSql, modCommon.WSREC.DBDir)
 
-        ' When no order matches, the sheet is not cleared and the previous results stay on screen.
+        spr_GamsaResult.Sheets(0).RowCount = 0
+        ' When no order matches, the sheet is left empty.
         If GovRs.Rows.Count > 0 Then
             With spr_GamsaResult.Sheets(0)
                 'row count reset
@@ -235,9 +236,9 @@ Partial Public Class frmJiwonResultList
 
         GovRs = modCommon.My_SELECT(modCommon.DbConnection, sSql, modCommon.WSREC.DBDir)
 
+        'row count reset
+        spr_BangsaResult.Sheets(0).RowCount = 0
         If GovRs.Rows.Count > 0 Then
-            'row count reset
-            spr_BangsaResult.Sheets(0).RowCount = 0
 
             ' Unlike labResult, this loop has no DoEvents, so the form does not repaint until the
             ' fill ends.
