@@ -39,11 +39,9 @@ Partial Public Class frmJiwonResultList
 
         dt = My_SELECT(DbConnection, Sql, WSREC.DBDir)
 
+        spr_PanDokResult.Sheets(0).RowCount = 0
         If dt.Rows.Count > 0 Then
-            spr_PanDokResult.Sheets(0).RowCount = 0
             For i = 0 To dt.Rows.Count - 1
-                spr_PanDokResult.Sheets(0).AddRows(spr_PanDokResult.Sheets(0).RowCount, 1)
-                sRow = spr_PanDokResult.Sheets(0).RowCount - 1
 
                 Sql = ""
                 Sql = Sql & vbLf & "SELECT bre_num, bre_yscode, bre_myung, bre_balhangymd, bre_result, bre_docname"
@@ -56,6 +54,8 @@ Partial Public Class frmJiwonResultList
 
                 If dt1.Rows.Count > 0 Then
                     For pp As Integer = 0 To dt1.Rows.Count - 1
+                        spr_PanDokResult.Sheets(0).AddRows(spr_PanDokResult.Sheets(0).RowCount, 1)
+                        sRow = spr_PanDokResult.Sheets(0).RowCount - 1
 
                         spr_PanDokResult.Sheets(0).Cells(sRow, 0).Value = Dtrim(dt.Rows(i)("gd_ymd"))
                         spr_PanDokResult.Sheets(0).Cells(sRow, 1).Value = Bstrim(dt.Rows(i)("gd_bscode"), 1)
@@ -71,9 +71,6 @@ Partial Public Class frmJiwonResultList
                         spr_PanDokResult.Sheets(0).Cells(sRow, 10).Value = dt1.Rows(pp)("bre_num")
                         spr_PanDokResult.Sheets(0).Cells(sRow, 11).Value = dt1.Rows(pp)("bre_result")
                         spr_PanDokResult.Sheets(0).Cells(sRow, 12).Value = dt1.Rows(pp)("bre_docname")
-
-                        spr_PanDokResult.Sheets(0).AddRows(spr_PanDokResult.Sheets(0).RowCount, 1)
-                        sRow = spr_PanDokResult.Sheets(0).RowCount - 1
                     Next pp
                 End If
                 dt1 = Nothing
@@ -120,9 +117,9 @@ Partial Public Class frmJiwonResultList
 
         dt = My_SELECT(DbConnection, Sql, WSREC.DBDir)
 
+        spr_BloodResult.Sheets(0).RowCount = 0
         If dt.Rows.Count > 0 Then
 
-            spr_BloodResult.Sheets(0).RowCount = 0
             spr_BloodResult.Sheets(0).RowCount = dt.Rows.Count
 
 
