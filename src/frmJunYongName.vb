@@ -220,9 +220,9 @@ Public Class frmJunYongName
         If arr.Count > 1 Then
             With sprList.Sheets(0)
                 ' A field count divisible by 4 is read as rows with a dispensary code, and
-                ' anything else as 3-field rows. Four code-less rows (12 fields) are therefore
-                ' read as three 4-field rows.
-                If arr.Count Mod 4 = 0 Then
+                ' anything else as 3-field rows. A count divisible by both (e.g. 12) follows
+                ' CalYmd.
+                If arr.Count Mod 4 = 0 AndAlso (arr.Count Mod 3 <> 0 OrElse CalYmd >= "20250428") Then
                     For i As Integer = 0 To arr.Count - 1 Step 4
                         CellX(sv2, j, "조제탕전실기호").Value = arr(iLoc)
                         iLoc += 1
@@ -235,7 +235,7 @@ Public Class frmJunYongName
                         j += 1
                     Next
                 Else
-                    For i As Integer = 0 To arr.Count - 1 Step 3
+                    For i As Integer = 0 To arr.Count - 3 Step 3
                         CellX(sv2, j, "약침액명").Value = arr(iLoc)
                         iLoc += 1
                         CellX(sv2, j, "시술부위").Value = arr(iLoc)
@@ -251,8 +251,8 @@ Public Class frmJunYongName
 
     Private Sub sprJY_CellDoubleClick(sender As Object, e As FarPoint.Win.Spread.CellClickEventArgs) Handles sprJY.CellDoubleClick
         With sv1
-            JunyongMyung = CellX(sv1, e.Row, "준용명칭").Value
-            Dim arr() As String = Split(JunyongMyung, "/")
+            Dim Preset As String = CellX(sv1, e.Row, "준용명칭").Value
+            Dim arr() As String = Split(Preset, "/")
             Dim iRow As Integer
             With sv2
                 ' A 3-part preset predates the dispensary code. Anything else is read as
