@@ -115,7 +115,7 @@ Public Class frmMedication
             viewBotRow = sprActing.GetViewportBottomRow(0)
             Dim rSheet As SheetView = sprActing.Sheets(1)
             If rSheet.RowCount >= 1 Then
-                If viewBotRow = rSheet.RowCount Then
+                If viewBotRow >= rSheet.RowCount - 1 Then
                     Dim Ymd As String = Replace(rSheet.Cells(rSheet.RowCount - 1, 27).Value, "-", "")
                     History(Ymd, True)
                 End If
