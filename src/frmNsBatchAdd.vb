@@ -129,7 +129,7 @@ Public Class frmNsBatchAdd
     Public Sub CodeRecord2(Chk As String, NurseString1 As String, NurseString2 As String)
         If GanhoGubun = "1" Then            'GanhoGubun 1인 경우 간호문제 txtNeyong1 panel 내부 컨트롤로 변경
             Dim words1() As String = Split(NurseString1, vbLf)
-            Dim words2() As String
+            Dim words2() As String = {}
             If NurseString2 <> "" Then
                 words2 = Split(NurseString2, vbLf)
             End If
@@ -143,12 +143,13 @@ Public Class frmNsBatchAdd
 
             If aRow = -1 Then aRow = 0
             If aRow >= sSheet.RowCount Then sSheet.RowCount += 50
-            sSheet.AddRows(aRow, words1.Length)
+            sSheet.AddRows(aRow, words1.Length + words2.Length)
             For i As Integer = 0 To UBound(words1)
                 sSheet.Cells(aRow, sSheet.Columns("내용").Index).Value = words1(i)
-                If NurseString2 <> "" Then
-                    CellX(sSheet, aRow, "내용").Value = words2(i)
-                End If
+                aRow += 1
+            Next
+            For i As Integer = 0 To UBound(words2)
+                CellX(sSheet, aRow, "내용").Value = words2(i)
                 aRow += 1
             Next
             sSheet = Nothing
