@@ -166,7 +166,7 @@ Public Class frmNurseCode
         Dim Mgroup As String = Keys(1)
         Dim Sgroup As String = Keys(2)
         mCancel()
-        If IsOut Then
+        If IsOut AndAlso chkOutNursing.Checked Then
             OutNurseList(False, "", "", Lgroup, Mgroup, Sgroup)
             Return
         End If
@@ -588,6 +588,10 @@ Public Class frmNurseCode
         If e.KeyCode = Keys.Enter Then
             Dim seekCode = Trim(txtSearch1.Text)
             Dim seekGubun As String = (cmbSearch1.SelectedIndex + 1).ToString
+            If IsOut AndAlso chkOutNursing.Checked Then
+                LoadOutpatientNurse(True, seekGubun, seekCode)
+                Return
+            End If
             nurseSoLoad(True, seekGubun, seekCode)
         End If
     End Sub
@@ -952,11 +956,11 @@ Public Class frmNurseCode
     End Sub
 
     ''' <summary>
-    ''' Reads cc_gubun '22' rows, the set the outpatient lists use. No cc_jinchal condition is added
-    ''' here.
+    ''' Reads cc_gubun '22' rows, the set the outpatient lists use, with the same station condition
+    ''' as the other queries.
     ''' </summary>
     Private Function BuildSqlQuery(soSeek As Boolean, seekGubun As String, seekCode As String) As String
-        Dim sql As String = "SELECT * FROM cc WHERE cc_gubun = '22' "
+        Dim sql As String = "SELECT * FROM cc WHERE cc_gubun = '22' " & GetCcStationQuery()
 
         If soSeek AndAlso Trim(seekCode) <> "" Then
             Select Case Trim(seekGubun)
