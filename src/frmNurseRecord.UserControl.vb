@@ -495,8 +495,8 @@ AND nsA.ns_dc <> '1'",
         With sprNurseRecord1.Sheets(0)
             If .RowCount < 1 Then Exit Sub
             Dim RowCount As Integer = .RowCount
-            ' Paging is triggered only when GetViewportBottomRow equals RowCount.
-            If BottomRow <> RowCount Then Exit Sub
+            ' Paging is triggered only when GetViewportBottomRow is the last row.
+            If BottomRow <> RowCount - 1 Then Exit Sub
 
             Dim mNursingRecord As New NursingRecord
             ' If the last row's Tag is not a NursingRecord, the empty record stops paging at the
