@@ -75,11 +75,13 @@ Public Class frmNurseRecordLoad
         ' value gets dashes after its fourth and sixth digits.
         Me.lblInfo.Text = "이름: " & pData.Suname & "(" & pData.Chart & ")" & If(pData.Ibymd <> "", "   최초입원일자: " & Format(Val(pData.Ibymd), "0000-00-00"), "")
 
+        ' The date is kept so the important-only filter reloads this patient's history too.
+        Me.Ymd = pData.Ymd
         Select Case OptionIdx
             Case 0
-                frmNurseRecords.History(Me.Ymd, False, False)
+                frmNurseRecords.History(pData.Ymd, False, False)
             Case 1
-                frmNurseRecords.History1(Me.Ymd, False, False, False)
+                frmNurseRecords.History1(pData.Ymd, False, False, False)
         End Select
     End Sub
 
