@@ -147,7 +147,7 @@ Partial Public Class frmNurseRecords
             mSpd1.Cells(Row, mSpd1.Columns("내용").Index).Value = Lines1(i)
 
             ' Lines1 sets the row count. Empty activity lines leave 내용2 untouched.
-            If Lines2(i).Length > 0 Then mSpd1.Cells(Row, mSpd1.Columns("내용2").Index).Value = Lines2(i)
+            If i <= UBound(Lines2) AndAlso Lines2(i).Length > 0 Then mSpd1.Cells(Row, mSpd1.Columns("내용2").Index).Value = Lines2(i)
 
             Row += 1
         Next
@@ -436,7 +436,7 @@ Partial Public Class frmNurseRecords
         Dim SQL As String
         Dim dt As DataTable
 
-        SQL = "SELECT LAST_INSERT_ID() AS nsauto FROM ns "
+        SQL = "SELECT ns_auto AS nsauto FROM ns "
         SQL = SQL & " WHERE ns_chart = '" & SqlText(Chart) & "' "
         SQL = SQL & "  AND ns_ymd = '" & SqlText(Ymd) & "' "
         SQL = SQL & "  AND ns_time = '" & SqlText(nsTime) & "' "
