@@ -513,15 +513,17 @@ nsDayDelete_GanhoYmd:
 
     Private Function SameDataExists(ByVal time As String, ByVal value1 As String, ByVal value2 As String) As Boolean
         Dim value1Curr As String, value2Curr As String
+        Dim sheet As FarPoint.Win.Spread.SheetView = sprNurseRecord.Sheets(0)
+        If spread0 IsNot Nothing Then sheet = spread0
 
-        With sprNurseRecord.Sheets(0)
+        With sheet
             For i As Integer = 0 To .RowCount - 1
-                value1Curr = Trim(modComSpread.CellX(sprNurseRecord.Sheets(0), i, "간호문제").Value)
-                value2Curr = Trim(modComSpread.CellX(sprNurseRecord.Sheets(0), i, "간호활동").Value)
+                value1Curr = Trim(modComSpread.CellX(sheet, i, "간호문제").Value)
+                value2Curr = Trim(modComSpread.CellX(sheet, i, "간호활동").Value)
                 ' Rows with both text columns blank are skipped. Matching compares the colon-free
                 ' time and the trimmed text exactly.
                 If value1Curr <> "" OrElse value2Curr <> "" Then
-                    Dim timeCurrent As String = Replace(modComSpread.CellX(sprNurseRecord.Sheets(0), i, "시간").Text, ":", "")
+                    Dim timeCurrent As String = Replace(modComSpread.CellX(sheet, i, "시간").Text, ":", "")
 
                     If time = timeCurrent AndAlso value1Curr = value1 AndAlso value2Curr = value2 Then Return True
                 End If
