@@ -90,6 +90,8 @@ Partial Public Class frmNurseRecords
             nsRecord2 = .nsRecord2
         End With
 
+        frm.Dispose()
+
         Return Ret
     End Function
 
@@ -275,7 +277,7 @@ AND ns_dc <> '1' ",
                 NursingTable, CurrentRecord.Chart, rng.Item1, rng.Item2)
 
             ' A keyword matches if it appears in either ns_neyong1 or ns_neyong2.
-            If keywordList.Count > 0 Then
+            If keywordList.Count > 0 AndAlso makeKeywordSelect("ns_neyong1") <> "" Then
                 strSQL &= " AND (" & makeKeywordSelect("ns_neyong1")
                 strSQL &= " OR " & makeKeywordSelect("ns_neyong2") & ") "
             End If
