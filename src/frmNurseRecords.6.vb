@@ -174,7 +174,7 @@ Partial Public Class frmNurseRecords
         End If
 
         sSql &= " GROUP BY ns_ymd  ORDER BY ns_ymd DESC )
-    SELECT ns_ymd, EXISTS(SELECT 1 FROM gh WHERE gh_saup = '00' AND gh_ymd = ns_ymd) ghexists FROM nsJ "
+    SELECT ns_ymd, EXISTS(SELECT 1 FROM gh WHERE gh_saup = '00' AND gh_ymd = ns_ymd) ghexists FROM nsJ ORDER BY ns_ymd DESC "
 
 
         Dim dt = modCommon.My_SELECT(modCommon.DbConnection, sSql, WSREC.DBDir)
