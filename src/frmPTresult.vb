@@ -51,8 +51,7 @@ Public Class frmPTresult
 
         LastYmd = JRt.Ymd
 
-        ' With an empty visit date nothing runs, and the grid keeps whatever rows it showed
-        ' before.
+        ' With an empty visit date no query runs, and both sheets are cleared.
         If Trim(JRt.Ymd) <> "" Then
             If Trim(JRt.Weibgu) = "1" Then '입원이면...
                 '최초입원 조회년월 2달 전 부터
@@ -260,6 +259,9 @@ Public Class frmPTresult
 
                 MyTable = Nothing
             End If
+        Else
+            sprPT.Sheets(0).RowCount = 0
+            sprPT.Sheets(1).RowCount = 0
         End If
 
     End Sub
