@@ -184,7 +184,7 @@ Linje:
     Function FluidCheck(ByVal ysCode As String, ByVal Myung As String, ByVal Row As Integer,
                         Optional ByVal brGubun As String = "", Optional ByVal mCode As String = "",
                         Optional ByVal Yongbup As String = "", Optional ByVal Extend As String = "", Optional ByVal Haesu As Integer = 0) As Boolean
-        Dim Yongbup_frm As New frmYongbupChamgo
+        Using Yongbup_frm As New frmYongbupChamgo
         With Yongbup_frm
             .Haesu = Haesu
             .Hanbang = Me.Hanbang
@@ -222,6 +222,7 @@ Linje:
                 Return True
             End If
         End With
+        End Using
     End Function
 
     '###############################################################################################
