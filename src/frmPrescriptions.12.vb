@@ -697,7 +697,7 @@ Partial Public Class frmPrescriptions
                     Case System.Windows.Forms.Keys.Insert
                         .AddRows(i, 1)
                         Dim yymmdd As String
-                        If i = Col_.Invoke("일자") Then
+                        If j = Col_.Invoke("일자") Then
                             yymmdd = Trim(Replace(.Cells(i + 1, Col_.Invoke("날짜")).Text, "-", ""))
                             If yymmdd = "" Then
                                 yymmdd = Schedule
