@@ -247,7 +247,7 @@ Partial Public Class frmPrescriptions
             ' both branches.
             .Cells(Row, CQ("일투")).Value = IIf(Ilto > 0.0F, Ilto, YRR.Ilto)
             .Cells(Row, CQ("D")).Value = IIf(Haesu > 0, Haesu, YRR.Haesu)
-            .Cells(Row, CQ("총투")).Value = 1
+            .Cells(Row, CQ("총투")).Value = IIf(Chongto > 0, Chongto, 1)
             .Cells(Row, CQ("용법")).Value = IIf(Trim(Yongbup) <> "", Yongbup, YRR.Yongbup)
             ' The three dosing-limit columns are written only on the PRN sheet.
             If SheetName = "PRN" Then
