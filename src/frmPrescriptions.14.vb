@@ -404,7 +404,7 @@ Partial Public Class frmPrescriptions
     Public Function yongbupHaesuMistake(Yongbup As String, Haesu As Integer) As Boolean
         Dim toyakHaesu As Integer
 
-        If Trim(Yongbup) = "" Then yongbupHaesuMistake = False
+        If Trim(Yongbup) = "" Then yongbupHaesuMistake = False : Exit Function
 
 
         ' Frequency codes are stored with a "13" prefix.
