@@ -14,7 +14,7 @@ Partial Public Class frmPrescriptions
         myYmd = Format(Public_Main.Schedule, "yyyyMMdd")
         Dim ColIdx As Func(Of String, Integer) = Function(TagStr As String) PrescriptionSpread.Sheets("진료내역").Columns(TagStr).Index
         With PrescriptionSpread.Sheets("진료내역")
-            Dim Mycode As String = Trim(CStr(.Cells(Row, ColIdx("코드.")).Value))
+            Dim Mycode As String = Trim(CStr(.Cells(Row, ColIdx("코드")).Value))
             Dim MyMyung As String = Trim(CStr(.Cells(Row, ColIdx("명칭")).Value))
             Dim MyG As String = Trim(CStr(.Cells(Row, ColIdx("G")).Value))
             Dim MyUser As String = Trim(CStr(.Cells(Row, ColIdx("User")).Value))
