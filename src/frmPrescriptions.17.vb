@@ -308,7 +308,7 @@ Partial Public Class frmPrescriptions
                             Dim sMok As String = Trim(.Cells(r, GetCol("목")).Value)
                             If sJang = "03" And (sMok = "10" Or sMok = "90") Then
                                 Dim Ma As String = Trim(.Cells(r, GetCol("코드.")).Value)
-                                Dim sAuto As Integer = Trim(.Cells(r, GetCol("Auto")).Value)
+                                Dim sAuto As Integer = Convert.ToInt32(NumericV(.Cells(r, GetCol("Auto")), 0))
                                 If Not Hanbang Then
                                     Dim sChart, sYmd, sSchok As String
                                     Dim Weight As Double
