@@ -31,7 +31,7 @@ Partial Public Class frmPrescriptions
             If ListolR IsNot Nothing Then
                 Dim strResult As String = ListolR.getChangedOrderString()
                 e.TipText = strResult
-                e.ShowTip = (strResult <> "") Or (e.TipText IsNot Nothing)
+                e.ShowTip = (strResult <> "")
             End If
         End Sub)
 
@@ -191,7 +191,7 @@ Partial Public Class frmPrescriptions
                 ' tActing is 1 when every timed slot is checked and 2 when only some are.
                 ' Otherwise it keeps the value the record was created with. For example, C1=1,
                 ' C2=2, C3=0 (all timed) gives tActing 2 and actingHaesu 1.
-                If tActingALL = True Then
+                If tActingALL = True AndAlso tActing = True Then
                     mdR.tActing = 1
                 ElseIf tActing = True Then
                     mdR.tActing = 2
