@@ -53,7 +53,7 @@ Partial Public Class frmPrescriptions
                 Dim tag As String = Trim(Public_Main.frmJd_Ib.Tab_Main.SelectedTab.Tag)
                 ' And and AndAlso bind tighter than OrElse, so this is two alternatives: a 진료내역
                 ' click on a LIST or CONSULT tab, or a click on P on the PICKUP tab.
-                If sh.SheetName = "진료내역" And (tag = "LIST" Or tag = "CONSULT") AndAlso (e.Column = 0 OrElse e.Column = sh.Columns("가루X").Index OrElse sh.Columns("따로포장").Index <> 0) OrElse tag = "PICKUP" AndAlso e.Column = sh.Columns("P").Index Then
+                If sh.SheetName = "진료내역" And (tag = "LIST" Or tag = "CONSULT") AndAlso (e.Column = 0 OrElse e.Column = sh.Columns("가루X").Index OrElse e.Column = sh.Columns("따로포장").Index) OrElse tag = "PICKUP" AndAlso e.Column = sh.Columns("P").Index Then
                     Exit Sub
                 ElseIf tag = "ACTING" Then
                     Exit Sub
