@@ -401,7 +401,7 @@ Partial Public Class frmPrescriptions
 
             mSql = " UPDATE " & mTable & " SET "
             '지시건수
-            mSql = mSql & "  ch_etc3 = '" & SqlText(jyR.Bs) & " '"
+            mSql = mSql & "  ch_etc3 = '" & SqlText(jyR.Bs) & "' "
             mSql = mSql & "  WHERE ch_jyauto = " & jyR.Auto & " "
             mSql = mSql & "  AND ch_chart = '" & SqlText(jrR.Chart) & "' "
             mSql = mSql & "  AND ch_ymd = '" & SqlText(jrR.Ymd) & "' "
@@ -496,7 +496,7 @@ Partial Public Class frmPrescriptions
 
 
         ' The history table is left alone when Setup4 is "Y" and PGNAME ends in 처방등록. The history
-        ' update has no chojae or dc filter.
+        ' update has no dc filter. "부분수정" limits it to types 5 to 8, as for the visit rows.
         If modCommon.WSREC.Setup4 = "Y" And Strings.Right(PGNAME, 4) = "처방등록" Then Exit Sub
 
         mSql.Clear()
@@ -511,6 +511,10 @@ Partial Public Class frmPrescriptions
         mSql.AppendLine(" AND dd_yuhyung = '" & SqlText(JrR.Yuhyung) & "' ")
         mSql.AppendLine(" AND dd_jinchal <> '" & SqlText(JrR.Jinchal) & "' ")
         mSql.AppendLine(" AND dd_ymd = '" & SqlText(Ymd) & "' ")
+        Select Case Another_ChojaeChange
+            Case "부분수정"
+                mSql.AppendLine(" AND dd_chojae IN ('5', '6', '7', '8') ")
+        End Select
 
         cspModCommon.modCommon.My_EXECUTE(DbConnection, mSql.ToString, WSREC.DBDir)
 
