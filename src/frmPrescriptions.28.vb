@@ -9,7 +9,7 @@ Partial Public Class frmPrescriptions
     Implements IByEntrySettingsObserver, IHCheop
 
     ''' <summary>
-    ''' Returns True right away for any Weibgu other than "2". For "2" it returns False when no
+    ''' Returns False right away for any Weibgu other than "2". For "2" it returns False when no
     ''' overlapping history is found, when the total is 214 days or less, or when the day-list
     ''' dialog reports Ok. It returns True only when that dialog is not confirmed.
     ''' </summary>
@@ -22,7 +22,7 @@ Partial Public Class frmPrescriptions
         Dim DSet As DataTable
 
         If Not ojrR.Weibgu = "2" Then
-            medDayMaxHigh = True
+            medDayMaxHigh = False
             Exit Function
         End If
 
