@@ -205,6 +205,7 @@ Partial Public Class frmPrescriptions
 
         Dim na As String = "0"
         If ch.Gubun = "01" OrElse ch.Gubun = "02" OrElse ch.Gubun = "20" Then
+            If DicYakguk Is Nothing Then DicYakguk = New Dictionary(Of String, String)
             If Not DicYakguk.Keys.Contains(Ymd) Then
                 Select Case ch.Gubun
                     Case "01", "02", "20"
@@ -297,9 +298,9 @@ ChartInsert:
                     ", '0'" & _
                     ", '" & ch.orderDay & "'" & _
                     ", " & ch.orderChongto & _
-                    ", 0, 0, 0" & _
-                    ", ''" & _
-                    ", '0'" & _
+                    ", " & ch.oIlto & ", " & ch.oHaesu & ", " & ch.oChongto & _
+                    ", '" & SqlStr(ch.oYongbup) & "'" & _
+                    ", '" & ch.oSutak & "'" & _
                     ", ''" & _
                     ", ''"
             SQL = SQL & vbLf & " , DATE_FORMAT(now(),'%Y%m%d%H%i%s')" & _
