@@ -115,11 +115,15 @@ Partial Public Class frmPrescriptions
     ''' filled in.
     ''' </summary>
     Private Function MdTimeExists(ByVal ysCode As String, ByVal jyAuto As Double) As Boolean
+        Return MdTimeExistsAt(CurrentRecord.Saup & "", CurrentRecord.Ymd & "", ysCode, jyAuto)
+    End Function
+
+    Private Function MdTimeExistsAt(ByVal saup As String, ByVal ymd As String, ByVal ysCode As String, ByVal jyAuto As Double) As Boolean
         Try
             Return MdData.GetModel(
                 "md_auto",
                 $"
-AND md_saup = '{MySql.Data.MySqlClient.MySqlHelper.EscapeString(CurrentRecord.Saup & "")}' AND md_chart = '{MySql.Data.MySqlClient.MySqlHelper.EscapeString(CurrentRecord.Chart & "")}' AND md_ymd = '{MySql.Data.MySqlClient.MySqlHelper.EscapeString(CurrentRecord.Ymd & "")}'
+AND md_saup = '{MySql.Data.MySqlClient.MySqlHelper.EscapeString(saup & "")}' AND md_chart = '{MySql.Data.MySqlClient.MySqlHelper.EscapeString(CurrentRecord.Chart & "")}' AND md_ymd = '{MySql.Data.MySqlClient.MySqlHelper.EscapeString(ymd & "")}'
 AND md_yscode = '{MySql.Data.MySqlClient.MySqlHelper.EscapeString(ysCode & "")}' AND md_jyauto = {jyAuto} AND md_dc <> '1'
 AND (md_time1 <> '' OR md_time2 <> '' OR md_time3 <> '' OR md_time4 <> '' OR md_time5 <> '' OR md_time6 <> '') ",
                 Hanbang) _
@@ -144,6 +148,8 @@ CONT:
         If CurrentRecord.Chart = "" OrElse CurrentRecord.Weibgu <> "1" OrElse (Val(CurrentRecord.Saup) < 1 Or Val(CurrentRecord.Saup) > 4) Then Return False
 
         If CanDataUpdate = True AndAlso Is입원수납별도생성 = False Then
+            Dim mdSaup As String = CurrentRecord.Saup & ""
+            Dim mdYmd As String = CurrentRecord.Ymd & ""
             Dim fctJyWasAccting As DatabaseTableAutoFunc(Of String, String, Integer, Boolean) =
                     Function(Database As String, jyTable As String, jyAuto As Integer)
                         Dim query As String
@@ -159,7 +165,7 @@ CONT:
 
                             Dim YsCode As String = Trim(dt.Rows(0)("jy_yscode") & "")
                             If result = 1 Then
-                                If MdTimeExists(YsCode, jyAuto) = False Then result = 0
+                                If MdTimeExistsAt(mdSaup, mdYmd, YsCode, jyAuto) = False Then result = 0
                             End If
                         End If
 
@@ -215,6 +221,8 @@ CONT:
                                 Dim TablesYmd As String = Trim(tbls(0))
                                 Auto = 0 : Auto = CType(Val(tbls(2)), Integer)
                                 Dim jyTable As String = "jy" & Strings.Left(TablesYmd, 6)
+                                mdSaup = JY.Saup & ""
+                                mdYmd = TablesYmd
 
                                 If fctJyWasAccting(rtnDb, jyTable, Auto) = True Then
 
