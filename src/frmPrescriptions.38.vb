@@ -221,7 +221,7 @@ Partial Public Class frmPrescriptions
 
                         ' 1 means every timed slot was acted and 2 means some were. Otherwise the
                         ' value stays as the constructor set it.
-                        If allActed Then
+                        If allActed AndAlso hasActed Then
                             mR.tActing = 1
 
                         ElseIf hasActed Then
@@ -377,6 +377,7 @@ Partial Public Class frmPrescriptions
                                                                                   With {
                                                                                       .row = row,
                                                                                       .col = col,
+                                                                                      .check = Val(sv.Cells(row, col).Value),
                                                                                       .col_time = .col + 2,
                                                                                       .time = Replace(sv.Cells(row, col + 2).Text, ":", "")?.Trim()
                                                                                   })
@@ -590,7 +591,7 @@ Partial Public Class frmPrescriptions
 
         Dim mdTable As String = JYTABLE & Strings.Left(CurrentRecord.Ymd, 6)
         ' Counts same-day, same-Jinchal, non-DC rows in the current month table. With GROUP BY, no
-        ' match yields no result row, so the row check below is what produces 0.
+        ' match yields no result row, so the sum below stays 0.
         Dim sql As String = $" 
 SELECT IFNULL(COUNT(*), 0) AS cnt FROM {mdTable}, {WSREC.DBDir}.yj 
 WHERE jy_yscode = ys_code 
@@ -601,9 +602,9 @@ AND jy_dc <> '1'
 GROUP BY jk_ycode "
         Dim dt As DataTable = My_SELECT(DbConnection, sql, DBNAME & CurrentRecord.Saup)
 
-        If dt.Rows.Count() > 0 Then
-            result = dt.Rows(0).Item("cnt")
-        End If
+        For Each r As DataRow In dt.Rows
+            result += r.Item("cnt")
+        Next
         dt.Dispose()
 
         Return result
