@@ -292,8 +292,6 @@ Partial Public Class frmPrescriptions
 
                 ' The stored Seq lets a later edit find this row again through GetRow_Seq.
                 cdR.Seq = Val(CellX(PrescriptionSpread.Sheets(0), crow, "순번").Value)
-
-                addByungRow()
             Else
                 crow = GetRow_Seq(cdR.Seq)
                 If crow > -1 Then
