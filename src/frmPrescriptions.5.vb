@@ -24,8 +24,8 @@ Partial Public Class frmPrescriptions
         If Ymd = "" Then Exit Sub
         sPos = 0
         Jinryo = False
-        Jysql = "ji" & Mid(CurrentRecord.Ymd, 1, 6)
-        JyiTable = JYTABLE & Mid(CurrentRecord.Ymd, 1, 6)
+        Jysql = "ji" & Mid(Ymd, 1, 6)
+        JyiTable = JYTABLE & Mid(Ymd, 1, 6)
 
         ' In oriental-medicine mode both names point to the jy table, so the inpatient branch
         ' reads the same table.
@@ -51,7 +51,7 @@ Partial Public Class frmPrescriptions
             Cmd = Cmd & " AND jy_jinchal = '" & MySqlHelper.EscapeString(CurrentRecord.Jinchal & "") & "' "
         End If
 
-        Cmd = Cmd & " AND jy_ymd = '" & MySqlHelper.EscapeString(CurrentRecord.Ymd & "") & "' "
+        Cmd = Cmd & " AND jy_ymd = '" & MySqlHelper.EscapeString(Ymd & "") & "' "
         '[입원]자동차보험인경우 유효기간 잡지않으면 그냥 등록
         If Trim(CurrentRecord.Weibgu) = "2" And
          UCase(WSREC.Setup122) = "Y" And
