@@ -162,7 +162,7 @@ Partial Public Class frmPrescriptions
                     End If
                 End If
 
-                If Strings.Left(wJy.Sungbun, 4) = "2323" And Mid(wJy.Sungbun, 7) = "A" Then
+                If Strings.Left(wJy.Sungbun, 4) = "2323" And Mid(wJy.Sungbun, 7, 1) = "A" Then
                     ContainLiquid = False
                 End If
 
