@@ -89,9 +89,8 @@ Partial Public Class frmPrescriptions
         rJy.phCode = Trim(CellX(sht, row, "p항").Value)                   ' 처방선호 hang
         rJy.pmCode = Trim(CellX(sht, row, "p목").Value)                    ' 처방선호 mok
         rJy.Yakgu = Trim(CellX(sht, row, "약구").Value)                    ' 약구
-        ' This step sees Gu only as read above. A row that becomes "M" later, from its Extendcode,
-        ' keeps its grid Yakgu.
-        If rJy.Gu = "M" Then rJy.Yakgu = CStr(0)
+        ' A row that becomes "M" later, from its Extendcode, is zeroed there.
+        If UCase(rJy.Gu) = "M" Then rJy.Yakgu = CStr(0)
         rJy.Danga = CDbl(NumericV(CellX(sht, row, "점수"), 0))                ' 점수
         rJy.NotJumsu = Trim(CellX(sht, row, "Not").Value)             '점수놋
         rJy.Gasan = Trim(CellX(sht, row, "I/II").Value)                ' I/II
@@ -314,6 +313,7 @@ Partial Public Class frmPrescriptions
         ' becomes "M" when its Extendcode is "M".
         If UCase(rJy.Extendcode) = "M" And Trim(rJy.Gu) <> "8" Then
             rJy.Gu = "M"
+            rJy.Yakgu = CStr(0)
         End If
 
         ' Group "7" is kept only for Yuhyung "07". A Gu of "M" set just above is not affected.
