@@ -37,8 +37,8 @@ Partial Public Class frmPrescriptions
                 MaxGyobuQuery = Dt.Rows(0)(0) + 1
             End If
         Catch ex As Exception
-            ' Any query failure also returns 1.
-            MaxGyobuQuery = 1
+            ' Any query failure is passed on to the caller.
+            Throw
         End Try
         Dt = Nothing
     End Function
