@@ -235,6 +235,7 @@ Partial Public Class frmPrescriptions
                             ' stay on the sheet.
                             If Not BaseListOrderPrescriptionChk("신병동_처방순서", "감량처방") Then
                                 Msg("관리자설정 병동 처방순서를 저장해주세요!!", MessageBoxButtons.OK, 1, "")
+                                .Dispose()
                                 Exit Sub
                             End If
 
@@ -371,11 +372,13 @@ Partial Public Class frmPrescriptions
                                 End If
                             ElseIf headerText = "감량처방" Then
                                 ' The first ordinary row after a 감량처방 block reopens an hCode
-                                ' section with this row's hCode and clears reduced_rows.
+                                ' section with this row's hCode and clears reduced_rows and the
+                                ' collected reduce records.
                                 it1_setter.Invoke(itemJyModel.hCode, "항코드별")
                                 headerText = "항코드별"
 
                                 reduced_rows = 0
+                                reducceds.Clear()
                             End If
 
                             ' These trackers store the values of the row just kept. The section
