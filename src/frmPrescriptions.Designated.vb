@@ -21,7 +21,7 @@ Partial Public Class frmPrescriptions
 
         Dim GetIndex As New Func(Of String, Integer)(Function(tagStr As String) (sprSpray.Columns(tagStr).Index))
 
-        Dim Code = Trim(sprSpray.Cells(Row, GetIndex("코드.")).Value)
+        Dim Code = Trim(sprSpray.Cells(Row, GetIndex("코드")).Value)
         Dim Myung = Trim(sprSpray.Cells(Row, GetIndex("명칭")).Value)
         Dim Ye = Trim(sprSpray.Cells(Row, GetIndex("예")).Value)
         Dim IlTo As Double
