@@ -121,7 +121,7 @@ Partial Public Class frmPrescriptions
                     If UCase(Trim(WSREC.Setup60)) = "Y" Then
                         With Public_Main.txt_Jungsang
                             If Trim(.Text) = "" Then
-                                .Text = Jeon
+                                .Text = chamgo
                             Else
                                 .Text = .Text & vbCrLf & chamgo
                             End If
