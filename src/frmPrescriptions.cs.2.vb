@@ -345,7 +345,7 @@ Partial Public Class frmPrescriptions
                                     If repChongto = 0 Then repChongto = 1
                                     jonY = HisRepeat(Cod, repChongto, str8) : '200102
                                     If jonY = False Then
-                                        If LeaveFocus = False Then
+                                        If LeaveFocus = True Then
                                             LeaveFocus = True
                                             Msg("반복할 자료가 없습니다.!!!", MessageBoxButtons.OK, 1, "")
                                         End If
