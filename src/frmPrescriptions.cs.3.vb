@@ -266,7 +266,7 @@ Partial Public Class frmPrescriptions
 
         ' Printing applies only when a Setup flag is Y, and saveGubun is 1, or is 2 with
         ' Setup40 character 9 set to Y. JINSU must also equal WSREC.NonYn.
-        If ((L_SpecPrint(1) = "Y") Or (L_SpecPrint(2) = "Y") Or (L_SpecPrint(3) = "Y") Or (L_SpecPrint(4) = "Y") Or (L_SpecPrint(5) = "Y") Or (L_SpecPrint(1) = "Y")) AndAlso
+        If ((L_SpecPrint(1) = "Y") Or (L_SpecPrint(2) = "Y") Or (L_SpecPrint(3) = "Y") Or (L_SpecPrint(4) = "Y") Or (L_SpecPrint(5) = "Y") Or (L_SpecPrint(9) = "Y")) AndAlso
             (((saveGubun = 1 Or (saveGubun = 2 And UCase(Mid(WSREC.Setup40, 9, 1)) = "Y"))) And
             ((JINSU = False And WSREC.NonYn = False) Or (JINSU = True And WSREC.NonYn = True))) Then
 
