@@ -162,6 +162,9 @@ Partial Public Class frmPrescriptions
         dto.hyul1 = hyul1
         dto.hyul2 = hyul2
         dto.hyul3 = hyul3
+        dto.oneDose = oneDose
+        dto.interval = interval
+        dto.maxHaesu = maxHaesu
 
         OrderInsert_Ys(dto)
     End Sub
