@@ -234,8 +234,10 @@ Partial Public Class frmPrescriptions
                 Case "개월"
                     If tmp = "1" Then
                         StYmd = Format(Ymd, "yyyy-MM-") & DateTime.DaysInMonth(Ymd.Year, Ymd.Month)
+                        endYmd = New Date(Ymd.Year, Ymd.Month, 1).AddMonths(1 - Day)
+                    Else
+                        endYmd = StYmd.AddMonths(-Day).AddDays(1)
                     End If
-                    endYmd = StYmd.AddMonths(-Day).AddDays(1)
                 Case "년"
                     If tmp = "1" Then
                         StYmd = Format(Ymd, "yyyy-12-31")
