@@ -59,9 +59,7 @@ Partial Public Class frmPrescriptions
 
                     With .Rows(iRowIdx)
 
-                        Using RowFont As New Font("Arial", 10, FontStyle.Bold)
-                            .Font = RowFont
-                        End Using
+                        .Font = New Font("Arial", 10, FontStyle.Bold)
                         .ForeColor = Color.White
                         .BackColor = Color.SteelBlue
                         .VerticalAlignment = CellVerticalAlignment.Center
