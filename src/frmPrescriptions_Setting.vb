@@ -27,7 +27,7 @@ Partial Public Class frmPrescriptions
                 AND jy_chart = '{EscapeSql(.Chart)}' 
                 AND jy_yuhyung = '{EscapeSql(.Yuhyung)}' 
                 AND jy_jinchal = '{EscapeSql(.Jinchal)}' 
-                AND jy_ymd = '{EscapeSql(.Ymd)}' 
+                AND jy_ymd = '{EscapeSql(Ymd)}' 
                 AND jy_dc = '1' "
 
             ' DCQuery builds both the existence check and the list query, so this filter keeps the
