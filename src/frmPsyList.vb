@@ -95,9 +95,9 @@ Public Class frmPsyList
             sYmd = dtpYmd.Value.ToString("yyyyMMdd")
             Eymd = DateTime.Now.ToString("yyyyMMdd")
         Else
-            ' Paging window: the end date is the oldest loaded note and the start is three months
-            ' earlier. For example, "20240315" gives "20231215" to "20240315", with both ends
-            ' included.
+            ' Paging window: the end date is the day before the oldest loaded note and the start is
+            ' three months before that note. For example, "20240315" gives "20231215" to
+            ' "20240314", with both ends included.
             sYmd = Eymd
             Dim SearchDate As DateTime = DateTime.ParseExact(sYmd, "yyyyMMdd", Nothing)
             SearchDate = SearchDate.AddMonths(-3)
@@ -108,6 +108,7 @@ Public Class frmPsyList
             If It.Ibymd >= Eymd Then
                 GoTo EndLine
             End If
+            Eymd = DateTime.ParseExact(Eymd, "yyyyMMdd", Nothing).AddDays(-1).ToString("yyyyMMdd")
         End If
 
 
@@ -136,7 +137,7 @@ Public Class frmPsyList
                    ELSE (SELECT pg_ymd FROM psygrouptherapy WHERE pg_auto = ps_pgauto)
               END
              )
-             ORDER BY doctor_ymd DESC) doctor_myung 
+             ORDER BY doctor_ymd DESC LIMIT 1) doctor_myung 
              FROM psysingletherapy 
              WHERE ps_saup = '{0}' 
              AND ps_chart = '{1}'
@@ -152,7 +153,7 @@ Public Class frmPsyList
                            WHERE doctor_code = ps_jinchal 
                            AND doctor_ymd <= ps_ymd
                            AND (doctor_jungji = '' or doctor_jungji >= ps_ymd)
-                           ORDER BY doctor_ymd DESC) doctor_myung
+                           ORDER BY doctor_ymd DESC LIMIT 1) doctor_myung
               FROM psysingletherapy 
               WHERE ps_saup = '{0}' 
               AND ps_chart = '{1}'
@@ -167,7 +168,7 @@ Public Class frmPsyList
                          (SELECT doctor_name FROM doctor WHERE doctor_code = (SELECT pg_jinchal FROM psygrouptherapy WHERE pg_auto = ps_pgauto)
                          AND  doctor_ymd <= (SELECT pg_ymd FROM psygrouptherapy WHERE pg_auto = ps_pgauto)
                          AND (doctor_jungji = '' or doctor_jungji >= (SELECT pg_ymd FROM psygrouptherapy WHERE pg_auto = ps_pgauto))
-                         ORDER BY doctor_ymd DESC) doctor_myung 
+                         ORDER BY doctor_ymd DESC LIMIT 1) doctor_myung 
                FROM psysingletherapy 
                WHERE ps_gubun IN ('NN021', 'NN022', 'NN023', 'NN040', 'NN062', 'NN090') 
                AND ps_saup = '{0}' 
@@ -228,10 +229,10 @@ Public Class frmPsyList
                     ElseIf chkGubun = "1" Then
                         sModel.Jinchal = CStr(myReader("ps_jinchal"))
                     ElseIf chkGubun = "2" Then
-                        sModel.Jinchal = CStr(myReader("pgJinchal"))
+                        sModel.Jinchal = myReader("pgJinchal").ToString
                     End If
 
-                    Baek = CStr(myReader("doctor_myung"))
+                    Baek = myReader("doctor_myung").ToString
 
                     ' Both rows of a pair carry the model in this Tag. sprPsyList_TopChange reads
                     ' it from the last row, which is always a detail row. The 치료정보 Tag marks the
@@ -369,6 +370,7 @@ ResumeLine:
     ''' </summary>
     Private Sub chkAll_CheckedChanged(sender As Object, e As EventArgs) Handles chkAll.CheckedChanged
         If FormLoadChk = False Then Exit Sub
+        If Public_Main Is Nothing Then Exit Sub
 
         sv.RowCount = 0
         Dim Jr As cspCalculateStructure.clsCalculateStructure.jrRecord = Public_Main.Jr
@@ -377,6 +379,8 @@ ResumeLine:
     End Sub
 
     Private Sub chkIndi_CheckedChanged(sender As Object, e As EventArgs) Handles chkIndi.CheckedChanged
+        If FormLoadChk = False Then Exit Sub
+        If Public_Main Is Nothing Then Exit Sub
         sv.RowCount = 0
         Dim Jr As cspCalculateStructure.clsCalculateStructure.jrRecord = Public_Main.Jr
         Dim It As cspCalculateStructure.clsCalculateStructure.ittRecord = Public_Main.It
@@ -384,6 +388,8 @@ ResumeLine:
     End Sub
 
     Private Sub chkGroup_CheckedChanged(sender As Object, e As EventArgs) Handles chkGroup.CheckedChanged
+        If FormLoadChk = False Then Exit Sub
+        If Public_Main Is Nothing Then Exit Sub
         sv.RowCount = 0
         Dim Jr As cspCalculateStructure.clsCalculateStructure.jrRecord = Public_Main.Jr
         Dim It As cspCalculateStructure.clsCalculateStructure.ittRecord = Public_Main.It
@@ -481,6 +487,7 @@ ResumeLine:
 
         Dim sheet As FarPoint.Win.Spread.SheetView = sprPsyList.Sheets(0)
         With sheet
+            Dim HeadTag As Object = CellX(sheet, 0, "작성일자").Tag
             .RowCount = 0
             ' The sheet was just emptied, so this starts at row 0.
             Dim RowNo As Integer = .GetLastNonEmptyRow + 1
@@ -501,6 +508,7 @@ ResumeLine:
                 sNode_Create(sprPsyList.Sheets(0), RowNo, .Columns("C").Index, CStr(ps.Auto), "", PlusImage, MinusImage)
 
                 CellX(sheet, RowNo, "작성일자").Value = Format(Val(ps.Ymd), "0000-00-00")
+                If RowNo = 0 Then CellX(sheet, RowNo, "작성일자").Tag = HeadTag
 
                 If Regex.IsMatch(ps.Gubun, GroupGubun) = True Then
                     Gubun = "집단"
@@ -610,9 +618,8 @@ ResumeLine:
         Dim psm As PsySingleTherapyModel = Nothing
 
         With sprPsyList.Sheets(0)
-            ' Row 0 must be a header row written by ListLoad. Header rows written by
-            ' History_SpreadDisplay get no Tag here, so a second search straight after a keyword
-            ' search returns Nothing through the message below.
+            ' Row 0 must be a header row written by ListLoad. History_SpreadDisplay carries that
+            ' row's model over to its own row 0, so a later search finds it here as well.
             psm = CellX(sprPsyList.Sheets(0), 0, "작성일자").Tag
 
             If psm Is Nothing Then
@@ -659,7 +666,7 @@ ResumeLine:
                    ELSE (SELECT pg_ymd FROM psygrouptherapy WHERE pg_auto = ps_pgauto)
               END
              )
-             ORDER BY doctor_ymd DESC) doctor_myung 
+             ORDER BY doctor_ymd DESC LIMIT 1) doctor_myung 
              FROM psysingletherapy 
              WHERE ps_saup = '{SqlText(psm.Saup)}' 
              AND ps_chart = '{SqlText(psm.Chart)}'
@@ -675,7 +682,7 @@ ResumeLine:
                            WHERE doctor_code = ps_jinchal 
                            AND doctor_ymd <= ps_ymd
                            AND (doctor_jungji = '' or doctor_jungji >= ps_ymd)
-                           ORDER BY doctor_ymd DESC) doctor_myung
+                           ORDER BY doctor_ymd DESC LIMIT 1) doctor_myung
               FROM psysingletherapy 
               WHERE ps_saup = '{SqlText(psm.Saup)}' 
               AND ps_chart = '{SqlText(psm.Chart)}'
@@ -693,7 +700,7 @@ ResumeLine:
                          (SELECT doctor_name FROM doctor WHERE doctor_code = (SELECT pg_jinchal FROM psygrouptherapy WHERE pg_auto = ps_pgauto)
                          AND  doctor_ymd <= (SELECT pg_ymd FROM psygrouptherapy WHERE pg_auto = ps_pgauto)
                          AND (doctor_jungji = '' or doctor_jungji >= (SELECT pg_ymd FROM psygrouptherapy WHERE pg_auto = ps_pgauto))
-                         ORDER BY doctor_ymd DESC) doctor_myung 
+                         ORDER BY doctor_ymd DESC LIMIT 1) doctor_myung 
                FROM psysingletherapy 
                WHERE ps_gubun IN ('NN021', 'NN022', 'NN023', 'NN040', 'NN062', 'NN090') 
                AND ps_saup = '{SqlText(psm.Saup)}' 
