@@ -104,9 +104,9 @@ Partial Public Class frmReading
                     If Ch_RTime = "" Then Ch_RTime = xrayR.RTime
 
                     Dim rtf As String
-                    ' Readings now holds this row's text after SqlStr, not the editor text checked
+                    ' Readings now holds this row's text, not the editor text checked
                     ' above. That same value goes into key.Result for the certification request.
-                    Readings = SqlStr(RTrim(.Cells(Row, .Columns("Readings").Index).Value))
+                    Readings = RTrim(.Cells(Row, .Columns("Readings").Index).Value)
                     rtf = SqlStr(.Cells(Row, .Columns("rtf").Index).Value)
 
                     Dim mode As SaveLogKind
@@ -123,7 +123,7 @@ Partial Public Class frmReading
                         If r.breAuto > 0 Then '-- update ----------
                             strSql = $"UPDATE breport SET 
                                   bre_gdauto = {GdAuto}
-                                , bre_result = '{Readings}'
+                                , bre_result = '{SqlStr(Readings)}'
                                 , bre_rtf = '{rtf}' 
                                 , bre_balhangymd = '{SqlStr(Ch_Rymd)}'
                                 , bre_pandokjinchal = '{SqlStr(jinchal)}'
@@ -147,7 +147,7 @@ Partial Public Class frmReading
                                     VALUES ( 
                                     {r.breAuto}, {GdAuto}, {xrayR.jrAuto}, {r.jyAuto}, '{SqlStr(xrayR.YeonNO)}', '{SqlStr(xrayR.Saup)}', '{SqlStr(xrayR.Weibgu)}', '{SqlStr(xrayR.Chart)}'
                                     , '{SqlStr(xrayR.Yuhyung)}', '{SqlStr(xrayR.Jinchal)}', '{SqlStr(xrayR.Ymd)}', '{GubunO}', '{GubunT}', {r.Dup}, '{SqlStr(r.ysCode)}', '{SqlStr(r.Myung)}'
-                                    , '{SqlStr(xrayR.Suname)}', '', '{SqlStr(xrayR.Tel)}', '{SqlStr(xrayR.Post)}', '{SqlStr(xrayR.Juso)}', '{Readings}', '{SqlStr(Ch_Rymd)}'
+                                    , '{SqlStr(xrayR.Suname)}', '', '{SqlStr(xrayR.Tel)}', '{SqlStr(xrayR.Post)}', '{SqlStr(xrayR.Juso)}', '{SqlStr(Readings)}', '{SqlStr(Ch_Rymd)}'
                                     , '{SqlStr(jinchal)}', '{SqlStr(xrayR.Meonheo)}', '{SqlStr(xrayR.DoctorName)}', '{SqlStr(mUsrR.ID)}', '{SqlStr(xrayR.Cymd)}', '{SqlStr(Ch_Rymd)}', '{SqlStr(Ch_RTime)}', '', '', 0
                                     , DATE_FORMAT(Now(), '%Y%m%d%H%i%s'), DATE_FORMAT(Now(), '%Y%m%d%H%i%s'), '{SqlStr(mUsrR.ID)}', Null, '','{rtf}' ) "
                             My_EXECUTE(DbConnection, strSql, WSREC.DBDir, r.breAuto)
