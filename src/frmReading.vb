@@ -159,6 +159,8 @@ Partial Public Class frmReading
             .Cells(.ActiveRowIndex, .Columns("rtf").Index).Value = ""
         End With
 
+        tab_main.Tabs(0).Enabled = True
+        tab_main.Tabs(1).Enabled = False
         tab_main.SelectedTabIndex = 0
 
         Call ReadingsInput()
