@@ -69,7 +69,9 @@ Public Class frmReadingList
                 comboSource.Add("00", "00 전체") ' 2022-02-16
             End If
             For Each myRow As DataRow In myTable.Rows
-                comboSource.Add(myRow.Item("Code"), myRow.Item("Code") & " " & myRow.Item("Myung"))
+                If Not comboSource.ContainsKey(CStr(myRow.Item("doctor_code"))) Then
+                    comboSource.Add(myRow.Item("doctor_code"), myRow.Item("doctor_code") & " " & myRow.Item("doctor_myung"))
+                End If
             Next
             Me.com_Jinchal.DataSource = New BindingSource(comboSource, Nothing)
             Me.com_Jinchal.DisplayMember = "Value"
@@ -370,12 +372,17 @@ Public Class frmReadingList
 
         End With
 
+        fom.Dispose()
+
         Call ListLoad()
 
     End Sub
 
     Private Sub cmdPrinter_Click(sender As Object, e As EventArgs) Handles cmdPrinter.Click
         Dim pd As New PrintDialog
-        pd.ShowDialog()
+        If pd.ShowDialog() = DialogResult.OK Then
+            Me.sprList.Sheets(0).PrintInfo.Printer = pd.PrinterSettings.PrinterName
+        End If
+        pd.Dispose()
     End Sub
 End Class
