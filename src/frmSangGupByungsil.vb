@@ -65,7 +65,7 @@ Public Class frmSangGupByungsil
                 Str &= vbLf & " jr_toyak = '" & IIf(.Cells(i, .Columns("미적용").Index).Value = True, 1, 0) & "' "
                 Str &= vbLf & " WHERE jr_auto = " & Val(vArr(6)) & " "
                 Str &= vbLf & " AND jr_ymd = '" & SqlText(Replace(vArr(1), "-", "")) & "' "
-                My_EXECUTE(DbConnection, Str, wsRec.JinryoDir & Public_Main.jr.saup)
+                My_EXECUTE(DbConnection, Str, (If(PatientSetupRecords(Public_Main.jr.saup).kSetup11 = "Y", WSREC.MisDir, WSREC.JinryoDir)) & Public_Main.jr.saup)
             Next
         End With
         Me.Enabled = True
@@ -139,7 +139,7 @@ Public Class frmSangGupByungsil
                 Str &= vbLf & " AND jr_dd <= '" & SqlText(EndDay) & "' "
                 Str &= vbLf & " AND jr_dc <> '1' "
                 Str &= vbLf & " ORDER BY jr_dd ASC, jr_jinchal ASC "
-                di = My_SELECT(DbConnection, Str, wsRec.JinryoDir & Public_Main.jr.saup)
+                di = My_SELECT(DbConnection, Str, (If(PatientSetupRecords(Public_Main.jr.saup).kSetup11 = "Y", WSREC.MisDir, WSREC.JinryoDir)) & Public_Main.jr.saup)
                 ' An empty month jumps to next_loop so the month still advances; skipping the
                 ' increment would loop forever.
                 If di.Rows.Count = 0 Then di = Nothing : GoTo next_loop
@@ -169,7 +169,7 @@ Public Class frmSangGupByungsil
                         .Rows(il).Tag &= .Cells(il, .Columns("진료실").Index).Value.ToString & "|"
                         .Cells(il, .Columns("진료실명칭").Index).Value = JinchalName
                         .Rows(il).Tag &= .Cells(il, .Columns("진료실명칭").Index).Value.ToString & "|"
-                        .Cells(il, .Columns("초재진").Index).Value = chojaeNameSeek(Public_Main.jr.weibgu, s_chojae, Public_Main.jr.ymd)
+                        .Cells(il, .Columns("초재진").Index).Value = chojaeNameSeek(Public_Main.jr.weibgu, s_chojae, s_ymd)
                         .Rows(il).Tag &= .Cells(il, .Columns("초재진").Index).Value.ToString & "|"
                         .Cells(il, .Columns("진료시간").Index).Value = Format(Val(s_time), "00:00")
                         .Rows(il).Tag &= .Cells(il, .Columns("진료시간").Index).Value.ToString & "|"
