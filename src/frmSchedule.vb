@@ -37,7 +37,6 @@ Public Class frmSchedule
         ' Doubling quotes keeps a chart number containing an apostrophe inside the SQL literal; a
         ' Nothing chart matches as empty.
         sql += vbLf & "where ps_chart = '" & If(Chart, "").Replace("'", "''") & "'"
-        sql += vbLf & " and ps_ymd LIKE '2018%'"
 
         dt = My_SELECT(DbConnection, sql, WSREC.DBDir)
 
