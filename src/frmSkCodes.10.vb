@@ -159,7 +159,7 @@ Partial Public Class frmSkCodes
         Dim cellTypeArray = New GcComboCellController(300, 700, 0, 0)
         cellTypeArray.ColumnAdd("", 300)
 
-        GetSanghaeList(CurrentJrRecord.Weibgu, CurrentJrRecord.Yuhyung).ForEach(Sub(x) cellTypeArray.ColumnAdd("", 300))
+        GetSanghaeList(CurrentJrRecord.Weibgu, CurrentJrRecord.Yuhyung).ForEach(Sub(x) cellTypeArray.ColumnInsert(0, x))
 
         SkSpread.Sheets(0).Cells(Row, Col).CellType = cellTypeArray.gcComboCellType
     End Sub
@@ -168,7 +168,7 @@ Partial Public Class frmSkCodes
         Dim cellTypeArray = New GcComboCellController(120, 600, 0, 0)
         cellTypeArray.ColumnAdd("결", 120)
 
-        Array.ForEach(GetResultArray, Sub(x) cellTypeArray.ColumnAdd("", 120))
+        Array.ForEach(GetResultArray, Sub(x) cellTypeArray.ColumnInsert(0, x))
 
         With SkSpread.Sheets(0)
             Dim kyeolCol As Integer = .Columns("결").Index
