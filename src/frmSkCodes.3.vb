@@ -220,7 +220,7 @@ NextIdx1:
             Dim fields = GetType(jsRecord).GetFields()
             For Each field In fields
                 Dim value As Object = Trim(field.GetValue(JS) & "")
-                If value = JS.inDate Then Continue For
+                If String.Equals(field.Name, NameOf(JS.inDate), StringComparison.OrdinalIgnoreCase) Then Continue For
                 If value IsNot Nothing AndAlso value <> "" Then
                     Dim jValue As Object = Trim(field.GetValue(jst) & "")
                     If Not Object.Equals(value, jValue) Then
