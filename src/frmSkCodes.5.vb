@@ -17,6 +17,7 @@ Partial Public Class frmSkCodes
     Public Function Jinryo_JsRead(ByVal Saup As String, ByVal Weibgu As String, ByVal Chart As String, ByVal Yuhyung As String, ByVal Jinchal As String, ByVal Ymd As String, Optional ByVal Jymd As String = "", Optional ByVal reLoad As Boolean = False, Optional ByVal ojrAuto As Double = 0) As Boolean
 
         Dim jrAuto As Double
+        Dim jrAutos(0) As Double
         Dim CheoFr2 As String
         Dim CheoFr1 As String
         Dim PubDate As String
@@ -180,6 +181,7 @@ Partial Public Class frmSkCodes
 
                 jInt = jInt + 1
                 ReDim Preserve JS(jInt)
+                ReDim Preserve jrAutos(jInt)
                 With JS(jInt)
 
                     jrAuto = dr("js_jrauto")
@@ -229,6 +231,7 @@ Partial Public Class frmSkCodes
                         .Js4 = oYoyang2
                         jrAuto = 0
                     End If
+                    jrAutos(jInt) = jrAuto
 
 
 
@@ -322,7 +325,7 @@ Partial Public Class frmSkCodes
 
                     .Cells(RCount, ColumnIndex("면허종류")).Value = jsRow.Js3
                     .Cells(RCount, ColumnIndex("면허번호")).Value = jsRow.Js4
-                    .Cells(RCount, ColumnIndex("jrAuto")).Value = jrAuto
+                    .Cells(RCount, ColumnIndex("jrAuto")).Value = jrAutos(jInt)
                     .Cells(RCount, ColumnIndex("감염병구분")).Value = jsRow.Js8
                     .Cells(RCount, ColumnIndex("감염병코드")).Value = jsRow.Js9
                     .Cells(RCount, ColumnIndex("감염병이름")).Value = jsRow.Js10
@@ -341,7 +344,7 @@ Partial Public Class frmSkCodes
 
                     If UCase(jsRow.Jungji) = "NOT" Then .Cells(RCount, ColumnIndex("코드")).ForeColor = Color.Magenta
 
-                    If Trim(jsRow.Symd) >= Trim(jsRow.Jungji) Then
+                    If Trim(jsRow.Jungji) <> "" AndAlso Trim(jsRow.Symd) >= Trim(jsRow.Jungji) Then
                         ' If the user declines, the row is removed and one row is appended so
                         ' RowCount does not shrink. RCount steps back so the next record reuses
                         ' the slot.
@@ -349,7 +352,7 @@ Partial Public Class frmSkCodes
                             .RemoveRows(RCount, 1)
                             .RowCount += 1
                             RCount -= 1
-                            If RCount < 0 Then RCount = 0
+                            If RCount < -1 Then RCount = -1
                             Continue For
                         End If
                         .Cells(RCount, ColumnIndex("명칭")).ForeColor = Color.Red
