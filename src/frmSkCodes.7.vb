@@ -183,7 +183,7 @@ Partial Public Class frmSkCodes
                                 Case Keys.Enter
                                     Select Case nCol
                                         Case ColInfo("검사일자")    '20140507
-                                            If (nRow = 0 And Trim(.Cells(nRow, ColInfo("검사일자")).Text) = " ") Then
+                                            If (nRow = 0 And Trim(.Cells(nRow, ColInfo("검사일자")).Text) = "") Then
                                                 .Cells(nRow, ColInfo("검사일자")).Value = Date.Now
                                                 .Cells(nRow, ColInfo("시간")).Value = Date.Now
                                             End If
@@ -218,7 +218,7 @@ Partial Public Class frmSkCodes
                                 Case Keys.Insert
                                     ' Insert is allowed on an empty sheet or on a row whose date
                                     ' is filled.
-                                    If .RowCount = 0 Or Trim(CType(.Cells(nRow, ColInfo("검사일자")).Value, String)) <> "" Then
+                                    If .RowCount = 0 OrElse Trim(CType(.Cells(nRow, ColInfo("검사일자")).Value, String)) <> "" Then
                                         .AddRows(nRow, 1)
                                     End If
 
@@ -323,7 +323,7 @@ Partial Public Class frmSkCodes
                                 Case Keys.Enter
                                     Select Case nCol
                                         Case ColInfo("검사일자")    '20140507
-                                            If (nRow = 0 And Trim(.Cells(nRow, ColInfo("검사일자")).Text) = " ") Then
+                                            If (nRow = 0 And Trim(.Cells(nRow, ColInfo("검사일자")).Text) = "") Then
                                                 .Cells(nRow, ColInfo("검사일자")).Value = Date.Now
                                                 .Cells(nRow, ColInfo("시간")).Value = Date.Now
                                             End If
