@@ -238,8 +238,8 @@ Public Class frmSpecialCodeList
 
                 sbSQL.AppendLine($"
                 SELECT js_jrauto, js_ymd, js_chart, js_weibgu, js_yuhyung, js_jinchal, js_skcode, js_symd, js_result, js_sanghae, js_specialcode
-                       , (SELECT it_ibymd FROM {WSREC.DBDir}.it WHERE it_chart = js_chart AND it_ibymd <= js_ymd and (it_teymd = '' or it_teymd >= js_ymd) ORDER BY js_ymd DESC LIMIT 1) ibymd
-                       , (SELECT bsh_bscode FROM {WSREC.DBDir}.bsh WHERE bsh_chart = js_chart AND bsh_ymd <= js_ymd AND bsh_ibymd <= js_ymd ORDER BY js_ymd DESC LIMIT 1) bscode
+                       , (SELECT it_ibymd FROM {WSREC.DBDir}.it WHERE it_chart = js_chart AND it_ibymd <= js_ymd and (it_teymd = '' or it_teymd >= js_ymd) ORDER BY it_ibymd DESC LIMIT 1) ibymd
+                       , (SELECT bsh_bscode FROM {WSREC.DBDir}.bsh WHERE bsh_chart = js_chart AND bsh_ymd <= js_ymd AND bsh_ibymd <= js_ymd ORDER BY bsh_ymd DESC LIMIT 1) bscode
                        , (SELECT br_myung FROM {WSREC.DBDir}.br WHERE br_code = CONCAT('06', js_specialcode)) brmyung
                        , (SELECT wj_suname FROM {WSREC.DBDir}.wj WHERE wj_chart = js_chart LIMIT 1) suname 
                 FROM {sTable}
