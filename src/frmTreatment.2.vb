@@ -124,18 +124,18 @@ Partial Public Class frmTreatment
         ' The patient check runs before the permission check, so a missing patient is reported
         ' first.
         If Trim(CurrentPatient.Chart) = "" Then
-            Msg("선택된 환자가 없습니다.", MessageBoxButtons.OK, 1, "")
+            If ShowMsg Then Msg("선택된 환자가 없습니다.", MessageBoxButtons.OK, 1, "")
             Exit Sub
         End If
 
         ' Saving needs aInsert to be exactly "1" after trimming.
         If Trim(Public_Main.mUsrR.aInsert) <> "1" Then
-            Msg(Public_Main.mUsrR.Name & "님은 `입력`권한이 없습니다.!!" & vbCrLf & vbCrLf & "권한관리자에게 문의하세요.!!", MessageBoxButtons.OK, 1, "")
+            If ShowMsg Then Msg(Public_Main.mUsrR.Name & "님은 `입력`권한이 없습니다.!!" & vbCrLf & vbCrLf & "권한관리자에게 문의하세요.!!", MessageBoxButtons.OK, 1, "")
             Exit Sub
         End If
 
         If NTPSave() Then
-            DevComponents.DotNetBar.ToastNotification.Show(Me, "저장되었습니다.", DevComponents.DotNetBar.eToastPosition.MiddleCenter)
+            If ShowMsg Then DevComponents.DotNetBar.ToastNotification.Show(Me, "저장되었습니다.", DevComponents.DotNetBar.eToastPosition.MiddleCenter)
             ' Reloads only after a successful save, so the sheet shows what was stored.
             mSearch()
         End If
