@@ -175,8 +175,8 @@ Partial Public Class frmTreatment
                         nJyauto = jyAdd(nJyauto, ChungFlag, ysSpecial, ysName, nydose, Gonghyu, nurse, strTime, Jyauto, ysCode, dupTime)
                     Else
                         If nJyauto > 0 Then
-                            nJyauto = 0
                             jyDelete(nJyauto, ChungFlag, ysSpecial, ysName, nydose, Gonghyu, nurse, strTime)
+                            nJyauto = 0
                         End If
                     End If
                 End If
