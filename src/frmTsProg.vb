@@ -202,8 +202,8 @@ Public Class frmTsProg
         RemoveHandler sv.FpSpread.TopChange, AddressOf TopChangedEvent
 
         ' The handler was just removed, so it is never attached twice. It is attached only for an
-        ' open-ended first load, where older dates are fetched page by page while scrolling.
-        If eYmd = "" AndAlso topChanged = False Then
+        ' open-ended load, where older dates are fetched page by page while scrolling.
+        If eYmd = "" Then
             AddHandler sv.FpSpread.TopChange, AddressOf TopChangedEvent
         End If
 
@@ -445,8 +445,8 @@ LIMIT 20 "
             Dim lastRow As Integer = sv.RowCount - 1
 
             bottomRow = fp.GetViewportBottomRow(0)
-            ' The next page loads only when the viewport bottom row index equals RowCount.
-            If bottomRow = sv.RowCount Then
+            ' The next page loads only when the viewport bottom row index is the last row.
+            If bottomRow = lastRow Then
                 ' The last row is always a body row, and its column 1 Tag holds the last note
                 ' shown. That note's date is the anchor for the next page.
                 Dim first As ProgressNoteRecord = sv.Cells(lastRow, 1).Tag
