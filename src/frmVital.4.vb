@@ -116,14 +116,21 @@ Partial Public Class frmVital
                 r.Jumin = _admission.Jumin
 
                 ' The schedule and overnight-stay warnings apply only to new rows and only when
-                ' Setup153 is "Y". Answering No returns False, but rows inserted earlier in the
-                ' loop stay saved, and no nursing record or certification follows.
+                ' Setup153 is "Y". Answering No stops the loop; rows inserted earlier in the
+                ' loop still get the nursing record and certification, and if none were inserted
+                ' False is returned.
                 If UCase(WSREC.Setup153) = "Y" And r.Auto = 0 Then
                     If ptScheduleCheck(r.Chart, r.Ymd, r.Time, checkMsg) Then
-                        If Msg(r.Suname + "님은 " + checkMsg + vbCrLf + vbCrLf + "그래도 계속하시겠습니까?", MessageBoxButtons.YesNo, 2, "") = Windows.Forms.DialogResult.No Then Return False
+                        If Msg(r.Suname + "님은 " + checkMsg + vbCrLf + vbCrLf + "그래도 계속하시겠습니까?", MessageBoxButtons.YesNo, 2, "") = Windows.Forms.DialogResult.No Then
+                            If isOK Then Exit For
+                            Return False
+                        End If
                     End If
                     If stayOverCheck(r.Chart, Ymd, r.Time, checkMsg) Then
-                        If Msg(r.Suname + "님은 " + checkMsg + vbCrLf + vbCrLf + "그래도 계속하시겠습니까?", MessageBoxButtons.YesNo, 2, "") = Windows.Forms.DialogResult.No Then Return False
+                        If Msg(r.Suname + "님은 " + checkMsg + vbCrLf + vbCrLf + "그래도 계속하시겠습니까?", MessageBoxButtons.YesNo, 2, "") = Windows.Forms.DialogResult.No Then
+                            If isOK Then Exit For
+                            Return False
+                        End If
                     End If
                 End If
 
