@@ -223,6 +223,10 @@ Rtn_Renamed:
                     Next
                     Dim tRow As Integer = Get_EmptyRow()
                     With sprVital.Sheets(0)
+                        If tRow < 0 Then
+                            tRow = .RowCount
+                            .RowCount += 1
+                        End If
                         ' An existing time is kept. Only a blank one gets the current time.
                         If Trim(Replace(.Cells(tRow, .Columns("시간").Index).Text, ":", "")) = "" Then
                             .Cells(tRow, .Columns("시간").Index).Value = GetTime
