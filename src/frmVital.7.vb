@@ -209,7 +209,7 @@ Partial Public Class frmVital
     End Sub
 
     ''' <summary>
-    ''' Loads the next page of history once the viewport's bottom row reaches the sheet's row count.
+    ''' Loads the next page of history once the viewport's bottom row reaches the sheet's last row.
     ''' </summary>
     Private Sub sprVitalHis_TopChange(sender As Object, e As FarPoint.Win.Spread.TopChangeEventArgs) Handles sprVitalHis.TopChange
         Dim nBottom As Integer = sprVitalHis.GetViewportBottomRow(0)
@@ -219,7 +219,7 @@ Partial Public Class frmVital
             ' An empty sheet has no last row to take a date from, so no further page is requested.
             If .RowCount >= 1 Then
 
-                If nBottom = sprVitalHis.Sheets(0).RowCount Then
+                If nBottom = sprVitalHis.Sheets(0).RowCount - 1 Then
 
                     ' The last history row's 일자 cell Tag must hold a vitalSignRecord, or
                     ' DirectCast throws. Its Ymd is the oldest date loaded so far and becomes the
