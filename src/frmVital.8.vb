@@ -442,7 +442,13 @@ Partial Public Class frmVital
         If pSprVital IsNot Nothing Then
             Dim pSheetView = pSprVital.Sheets(0)
             Dim dDate = Trim(Replace(CStr(pSheetView.Cells(pSheetView.ActiveRowIndex, pSheetView.Columns("일자").Index).Value), "-", ""))
-            ' When the row's date cell is blank, the admission Ymd is used as the record date.
+            ' Both grids show the date only on the first row of each date, so look upward for it.
+            Dim dRow = pSheetView.ActiveRowIndex
+            Do While dDate = "" AndAlso dRow > 0
+                dRow -= 1
+                dDate = Trim(Replace(CStr(pSheetView.Cells(dRow, pSheetView.Columns("일자").Index).Value), "-", ""))
+            Loop
+            ' When no date is found for the row, the admission Ymd is used as the record date.
             If dDate = "" Then dDate = _admission.Ymd
             Dim dTime = Trim(Replace(CStr(pSheetView.Cells(pSheetView.ActiveRowIndex, pSheetView.Columns("시간").Index).Value), ":", ""))
             Dim itxt = GetVitalText()
