@@ -40,13 +40,14 @@ Partial Public Class frmYeChasu
             lbl_Myung.Text = ""
             strKtKita = ""
         Else
-            lbl_Myung.Text = dt.Rows(0)("kt_myung")
+            lbl_Myung.Text = dt.Rows(0)("kt_myung") & ""
             strKtKita = Trim(dt.Rows(0)("kt_kita") & "")
         End If
         dt = Nothing
 
         If strKtKita = "" Then
             Me.Close()
+            Exit Sub
         End If
 
         com_Chasu.Items.Clear()
