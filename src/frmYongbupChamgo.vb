@@ -118,10 +118,15 @@ Public Class frmYongbupChamgo
                 gtt = ""
                 chamgo = tExtend
             Else
-                ' Only the parts before the first and second "-" are loaded, and "Gtt" is stripped
-                ' from the first part.
-                Dim strs() As String = Split(tExtend, "-")
-                gtt = Replace(strs(0), "Gtt", "")
+                ' The part before the first "-" is the rate, with "cc/hr" or "Gtt" stripped, and
+                ' everything after it is the note.
+                Dim strs() As String = Split(tExtend, "-", 2)
+                If InStr(1, strs(0), "cc/hr") > 0 Then
+                    txtCc.Text = Trim(Replace(strs(0), "cc/hr", ""))
+                    gtt = ""
+                Else
+                    gtt = Replace(strs(0), "Gtt", "")
+                End If
                 chamgo = strs(1)
             End If
             txtGtt.Text = Trim(gtt)
