@@ -152,7 +152,7 @@ Public Class frmYscode
             ' The room condition sits in the ON clause, not in WHERE, so codes with no colour row
             ' for that room still come back, with yc_color turned into '' by IFNULL. Moving it
             ' into WHERE would drop every uncoloured code.
-            Qry = Qry & vbLf & "      LEFT OUTER JOIN yscolor ON  ys_code = yc_code  "
+            Qry = Qry & vbLf & "      LEFT OUTER JOIN " & IIf(Public_Main.HANBANG = False, "yscolor", "hyscolor") & " ON  ys_code = yc_code  "
             If YsJinchal <> "" Then
                 Qry = Qry & vbLf & "  AND yc_jinchal = '" & SqlText(YsJinchal) & "' "
             Else
@@ -249,6 +249,7 @@ Public Class frmYscode
             ' An empty room list shows the message, and setting the table to Nothing makes the
             ' full-list query below run instead.
             If YakSugaTable.Rows.Count = 0 Then
+                If PageNum <> 0 Then Exit Sub
                 YakSugaTable = Nothing
                 cspModCommon.modCommon.Msg("진료실에 등록된 약수가코드가 존재하지 않습니다.", MessageBoxButtons.OK, 1, "")
             End If
@@ -266,7 +267,7 @@ Public Class frmYscode
             End If
 
             Qry = Qry & vbLf & "FROM " & YJTABLE
-            Qry = Qry & vbLf & "      LEFT OUTER JOIN yscolor on ys_code = yc_code"
+            Qry = Qry & vbLf & "      LEFT OUTER JOIN " & IIf(Public_Main.HANBANG = False, "yscolor", "hyscolor") & " on ys_code = yc_code"
 
             Select Case Trim(Public_Main.PGName)
                 ' Only these programs use the current room's colours. Every other caller shows the
