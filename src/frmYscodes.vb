@@ -192,7 +192,7 @@ GOTO_ReplaceYs:
 
         If fDt.Rows.Count = 0 Then
             fDt.Dispose()
-            If dataExistGubun Then
+            If dataExistGubun AndAlso PageNum = 0 Then
                 Msg("진료실에 등록된 약수가코드가 존재하지 않습니다.", MessageBoxButtons.OK, 1, "")
                 dataExistGubun = False
                 GoTo GOTO_ReplaceYs
@@ -555,7 +555,7 @@ ORDER BY MID(kt_code, 3, 2) ASC "
             End If
         End If
 
-        YsSeek()
+        YsSeek(, sChar, eChar)
 
     End Sub
 
@@ -823,7 +823,7 @@ ORDER BY kt_code ASC "
         sheet = Me.sprCode.ActiveSheet
         If sheet.RowCount < 1 Then
             Exit Sub
-        ElseIf lCount <> sheet.RowCount Then
+        ElseIf lCount <> sheet.RowCount - 1 Then
             Exit Sub
         Else
             YsSeek(sheet.RowCount, sChar, eChar)
