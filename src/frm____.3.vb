@@ -103,6 +103,8 @@ Public Class frm당직인계
             odtoR.Ymd = MyRs("odto_ymd")
             odtoR.ingye = MyRs("odto_ingye")
             txtTo.Text = odtoR.ingye
+        Else
+            txtTo.Text = ""
         End If
         MyRs.Close()
         MyRs.Dispose()
