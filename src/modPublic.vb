@@ -11,7 +11,7 @@ Imports DevComponents.DotNetBar.SuperGrid.Style
 Imports cspModels
 Imports cspModels.Jinryo
 Module modPublic
-    Public Declare Function timeGetTime Lib "winmm.dll" () As Long
+    Public Declare Function timeGetTime Lib "winmm.dll" () As Integer
     Public TimeStampRecords(5) As modDataSeek.TimeStampRecord
     Public GumsaNames As GumsaMyung
     Structure GumsaMyung
@@ -251,9 +251,9 @@ Module modPublic
             LoadDT = modCommon.My_SELECT(DbConnection, SQL, WSREC.DBDir)
             If LoadDT.Rows.Count > 0 Then
                 For wI = 0 To LoadDT.Rows.Count - 1
-                    spcAge = Trim(LoadDT.Rows(0)("spc_age") & "")
-                    spcAgeUnit = Trim(LoadDT.Rows(0)("spc_age_unit") & "")
-                    agePrscndcd = Trim(LoadDT.Rows(0)("age_prs_cnd_cd") & "")
+                    spcAge = Trim(LoadDT.Rows(wI)("spc_age") & "")
+                    spcAgeUnit = Trim(LoadDT.Rows(wI)("spc_age_unit") & "")
+                    agePrscndcd = Trim(LoadDT.Rows(wI)("age_prs_cnd_cd") & "")
                     If DurAgeCheck(Ymd, wWj.Jumin, spcAge, spcAgeUnit, agePrscndcd, wJy.yCode, wJy.Myung,
                                     mgsg) = True Then
                         If Msg(mgsg + vbCrLf + vbCrLf + "그래도 처방하시겠습니까?", MessageBoxButtons.YesNo) = DialogResult.No Then
@@ -521,7 +521,7 @@ Module modPublic
 
         DDtable = modDataSeek.DDTABLESeek(Chart, True)
         ysCode = modCommon.NumFormat(ysCode)
-        sDate = Format(DateAdd("d", -6, Dtrim(Ymd)), "yyyyMMdd")
+        sDate = Format(DateAdd("d", -(nDay - 1), Dtrim(Ymd)), "yyyyMMdd")
         eDate = Ymd
 
         SQL = ""
@@ -1344,8 +1344,8 @@ Module modPublic
 
     Public Sub spreadGroupSetting(SETUPGROUPTREE As String, Sv As SheetView, Row As Integer, Col As Integer, Gu As String, NodeKey As String, Optional ByVal Extend As String = "", Optional ByVal nHistory As Boolean = False)
         Dim Grp As Boolean = False
-        Dim img1 As Image = New Bitmap(My.Resources.Plus_mini)
-        Dim img2 As Image = New Bitmap(My.Resources.Minus_mini)
+        Dim img1 As Image = Nothing
+        Dim img2 As Image = Nothing
 
         If nHistory = True Then
             If UCase(Gu) = "M" Then Grp = True
@@ -1359,6 +1359,8 @@ Module modPublic
                     .Cells(Row, 0).CellType = Nothing
                 Case Else
                     If Grp = True Then
+                        img1 = New Bitmap(My.Resources.Plus_mini)
+                        img2 = New Bitmap(My.Resources.Minus_mini)
                         Select Case UCase(SETUPGROUPTREE)
                             Case "D"    'DropDown
                                 If nHistory = False Then Node_Create(Sv, Row, Col, NodeKey, "", img1, img2)
@@ -1544,7 +1546,7 @@ AND jy_dc <> '1' "
                         Exit Function
                     End If
                 Else
-                    result = "0"
+                    If result <> "1" Then result = "0"
                 End If
             Next
         End If
