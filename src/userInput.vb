@@ -353,13 +353,14 @@ Public Class userInput
                         ' day is reloaded.
                         Dup += 1
 
-                        ' Unchanged stored rows are skipped. A row that only moved position still
-                        ' differs in Dup and is saved again.
-                        If inR.Auto > 0 AndAlso ValueExists(i, True) = False Then Continue For
-
                         Dim time As Date = .Cells(i, .Columns("시간").Index).Value
 
                         If time = Nothing Then time = Date.Now
+
+                        ' Unchanged stored rows are skipped. A row that only moved position still
+                        ' differs in Dup and is saved again.
+                        If inR.Auto > 0 AndAlso ValueExists(i, True) = False AndAlso time.ToString("HHmm") = inR.Time Then Continue For
+
                         ' The time is stored as "HHmm", for example 14:08 gives "1408".
                         inR.Time = time.ToString("HHmm")
 
@@ -423,6 +424,7 @@ Public Class userInput
                 Case Keys.Insert
                     ' With no active row, the new row goes at the top.
                     .AddRows(If(myRow < 0, 0, myRow), 1)
+                    inputDayClear()
                 Case Keys.Delete
                     Dim inR As inputModel = GetInputModelFromRow(myRow)
 
@@ -448,6 +450,7 @@ Public Class userInput
 
                     ' This keeps the count of trailing blank rows after a delete.
                     .RowCount += 1
+                    inputDayClear()
 
                 Case Keys.Up, Keys.Down
                     If e.Shift AndAlso e.Alt Then
