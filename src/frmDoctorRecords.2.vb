@@ -181,9 +181,9 @@ Partial Public Class frmDoctorRecords
         Next
 
         If doctors.Count > 0 Then
-            cmbJinchal.DataSource = New BindingSource(dicCodeMyung, Nothing)
             cmbJinchal.DisplayMember = "Value"
             cmbJinchal.ValueMember = "Key"
+            cmbJinchal.DataSource = New BindingSource(dicCodeMyung, Nothing)
 
             If Public_Main.PJINCHAL <> "" Then
                 cmbJinchal.SelectedValue = Public_Main.PJINCHAL
