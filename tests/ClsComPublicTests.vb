@@ -53,6 +53,20 @@ Public Class ClsComPublicTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub FirstChartLoad_AfterAReadOnlyOpenOfTheSameWindow_CanSaveAndDeleteAgain()
+        Dim jr = Visit("CPF002"), host As New Form
+        Try
+            Call New clsComPublic().FirstChartLoadByEntry(host, User, jr, "진료실", "0")
+            Call New clsComPublic().FirstChartLoad(host, User, jr, "진료실", "0")
+            Dim f = Application.OpenForms.OfType(Of frmFirstChart)().Single()
+            Assert.True(Find(Of Control)(f, "btnSave").Enabled)
+            Assert.True(Find(Of Control)(f, "btnDelete").Enabled)
+        Finally
+            CloseAll()
+        End Try
+    End Sub
+
     ''' <summary>Opens the inpatient first chart of chart on 2026-12-14 ("headache") as the example host opens it for the
     ''' doctor room, runs act on it (its message boxes answered Yes or OK) and closes it; returns its row and its log.</summary>
     Private Shared Function InFirstChart(chart As String, act As Action(Of frmFirstChart), Optional ccRtf As String = "") As String()
