@@ -157,6 +157,15 @@ Public Class P6DoctorNotesTests
     End Sub
 
     <Fact>
+    Public Sub DoctorRecords_NoteWithAnApostropheIsSavedAsWritten()
+        Dim h = RoomVisit("H59T001")
+        Dim f = Notes(h)
+        CType(f.Controls.Find("txtProgress", True)(0), RichTextBox).Text = "patient's cough"
+        Assert.True(f.mSave(h.JR, False))
+        Assert.Equal("patient's cough", My_SELECT(DbConnection, "SELECT prog_progress FROM progressnote WHERE prog_chart = 'H59T001'", WSREC.DBDir).Rows(0)(0) & "")
+    End Sub
+
+    <Fact>
     Public Sub DoctorRecords_PhraseWithSignsAndKoreanIsInsertedAsWritten()
         Dim h = RoomVisit("H35T001")
         Exec("DELETE FROM cc WHERE cc_gubun = '03'; INSERT INTO cc (cc_gubun, cc_code, cc_myung, cc_bunryu) VALUES ('03', 'H35', 'WBC 12×10 BP ±10 38°C β 호전', 'A')")
