@@ -68,6 +68,24 @@ Public Class P6DoctorNotesTests
     End Sub
 
     <Fact>
+    Public Sub ElapsedRecord_ConferenceCategoryShownByItsName_ListsItsCodes()
+        Dim h = Visit("H59T002")
+        h.txt_Chart.Text = "H59T002"
+        Exec("DELETE FROM kt WHERE kt_code = 'A5Q5'; INSERT INTO kt (kt_code, kt_myung) VALUES ('A5Q5', '회진');" &
+             "DELETE FROM cc WHERE cc_gubun = '03'; INSERT INTO cc (cc_gubun, cc_code, cc_myung, cc_bunryu) VALUES ('03', 'Q59', '아침 회진', 'Q5')")
+        Dim f = Elapsed(h) : f.Show()
+        Try
+            Dim tabs = CType(f.Controls.Find("tab_Main", True)(0), DevComponents.DotNetBar.SuperTabStrip)
+            tabs.SelectedTab = tabs.Tabs.OfType(Of DevComponents.DotNetBar.SuperTabItem)().First(Function(t) t.Text = "약속조회")
+            Dim node = CType(f.Controls.Find("adt_CodeList", True)(0), DevComponents.AdvTree.AdvTree).Nodes(0)
+            Assert.Equal("회진", node.Text)
+            Assert.Equal(1, node.Nodes.Count)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ElapsedRecord_BlankNoteSavesNothing()
         Dim h = Visit("P6T002"), f = Elapsed(h)
         Document(f).Text = "   "
