@@ -199,11 +199,15 @@ Linje:
                     Gtt = ""
                     Chamgo = Extend
                 Else
-                    ' Extend has the form "Gtt<n>-<note>". Only the first two pieces are used, so
-                    ' "Gtt20-slow" fills Gtt "20" and Chamgo "slow", and any text after a second
-                    ' "-" is dropped.
-                    Dim ArrExtend() As String = Split(Extend, "-")
-                    Gtt = Replace(ArrExtend(0), "Gtt", "")
+                    ' Extend has the form "<n>Gtt-<note>" or "<n>cc/hr-<note>". The rate goes to
+                    ' its own box and everything after the first "-" is the note.
+                    Dim ArrExtend() As String = Split(Extend, "-", 2)
+                    If InStr(1, ArrExtend(0), "cc/hr") > 0 Then
+                        .txtCc.Text = Trim(Replace(ArrExtend(0), "cc/hr", ""))
+                        Gtt = ""
+                    Else
+                        Gtt = Replace(ArrExtend(0), "Gtt", "")
+                    End If
                     Chamgo = ArrExtend(1)
                 End If
                 .txtGtt.Text = Trim(Gtt)
