@@ -119,6 +119,13 @@ Public Class P12OrderDialogTests
     End Sub
 
     <Fact>
+    Public Sub Yongbup_ReopenedOnASavedRate_KeepsTheCcRateAndTheWholeRemark()
+        Dim f = Yongbup("14", 0)
+        Answering(Sub() f.YongbupChamgoShow("P1CC", "수액", 0, "14", "", "01", "20cc/hr-좌측-천천히"), Press("확인"))
+        Assert.Equal("20cc/hr-좌측-천천히", Field(f, "ExtendCode"))
+    End Sub
+
+    <Fact>
     Public Sub Cupping_SaveShowsAgainOnReopening_DeleteClearsBoth()
         Exec("DELETE FROM baselist WHERE bl_gubun = '한방부항술코드'")
         Dim f As New ComPublic.frmCuppingCodeSave

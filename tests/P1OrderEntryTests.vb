@@ -305,6 +305,18 @@ Public Class P1OrderEntryTests
     End Sub
 
     <Fact>
+    Public Sub SubstituteName_WithASlashInADose_StillOpensTheDialog()
+        Dim host = Pharmacopuncture("P1O012")
+        P1.Sheet(host).Cells(0, P1.Sheet(host).Columns("준용명칭").Index).Value = "12345678/중성어혈/요추부/1/2cc"
+        Dim opened = False
+        SubstituteNames(host, Sub(d)
+                                  opened = True
+                                  Run(d, "btnCancel_Click", Nothing, EventArgs.Empty)
+                              End Sub)
+        Assert.True(opened)
+    End Sub
+
+    <Fact>
     Public Sub SubstituteName_SavedAgainAsAPreset_IsRefused()
         Dim host = Pharmacopuncture("P1O011")
         SubstituteNames(host, Sub(d)
