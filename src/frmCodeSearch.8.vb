@@ -202,9 +202,9 @@ Partial Public Class frmCodeSearch
         Dim row As Integer = sprSeek2.GetViewportBottomRow(0)
         Dim sp As FarPoint.Win.Spread.SheetView = sprSeek2.ActiveSheet
 
-        ' More rows are fetched only when the viewport's bottom row equals the sheet's RowCount,
+        ' More rows are fetched only when the viewport's bottom row is the sheet's last row,
         ' so ordinary scrolling higher up does nothing.
-        If row <= 0 OrElse row <> sp.RowCount Then Exit Sub
+        If row <= 0 OrElse row <> sp.RowCount - 1 Then Exit Sub
 
         Select Case fGubun
             Case "상병별"
