@@ -274,13 +274,13 @@ Partial Public Class frmCodeSearch
     ''' </summary>
     Private Sub opt_jSang1_CheckedChanged(sender As Object, e As EventArgs) Handles opt_jSang1.CheckedChanged
         If FormLoadChk = False Then Exit Sub
-        If Public_Main.JR.Chart = "" Then Exit Sub
+        If Public_Main Is Nothing OrElse Public_Main.JR.Chart = "" Then Exit Sub
 
         CodeSearch()
     End Sub
     Private Sub chk_Engmyung_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chk_Engmyung.CheckedChanged
         If FormLoadChk = False Then Exit Sub
-        If Public_Main.JR.Chart = "" Then Exit Sub
+        If Public_Main Is Nothing OrElse Public_Main.JR.Chart = "" Then Exit Sub
 
         CodeSearch()
     End Sub
