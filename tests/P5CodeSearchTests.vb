@@ -194,6 +194,40 @@ Public Class P5CodeSearchTests
         Assert.Equal(2, sheet.RowCount)
     End Sub
 
+    ''' <summary>The full list searched by code with the detail box on lists the codes from the one typed.</summary>
+    <Fact>
+    Public Sub SkCodeSearch_CodeSearchWithDetail_ListsTheCodesFromTheOneTyped()
+        Exec("DELETE FROM sk WHERE sk_code LIKE 'P5D%';" &
+             "INSERT INTO sk (sk_code, sk_ymd, sk_kormyung, sk_etc1) VALUES ('P5D1', '20200101', 'P5상세 하나', ''), ('P5D2', '20200101', 'P5상세 둘', '')")
+        Dim c As New CodeSearch.UserSkCodeSearch With {.Public_Main = New Host}
+        c.Environment_Setting()
+        Obj(c, "opt전체상병").Checked = True
+        Obj(c, "chk_Detail").Checked = True
+        Obj(c, "cmbSeek2").Text = "코드"
+        Obj(c, "txtSeek2").Text = "P5D"
+        Run(c, "txtSeek2_KeyDown", Nothing, Enter())
+        Dim sheet = Ctl(Of FarPoint.Win.Spread.FpSpread)(c, "sprSeek2").Sheets(0)
+        Assert.Equal({"P5D1", "P5D2"}, Texts(sheet, "코드").Take(2))
+    End Sub
+
+    ''' <summary>A code saved to the room's list from the full list takes the name of its latest version on or before the visit.</summary>
+    <Fact>
+    Public Sub SkFavourites_SaveFromTheFullList_TakesTheNameOfTheCodesLatestVersion()
+        Exec("DELETE FROM sk WHERE sk_code = 'P5N1'; DELETE FROM sknames WHERE skn_code = 'P5N1'; DELETE FROM skquery WHERE sk_code = 'P5N1';" &
+             "INSERT INTO sk (sk_code, sk_ymd, sk_kormyung, sk_etc1) VALUES ('P5N1', '20200101', 'P5옛이름', ''), ('P5N1', '20250101', 'P5새이름', '');" &
+             "INSERT INTO sknames (skn_code, skn_ymd, skn_kormyung, skn_ilyun) VALUES ('P5N1', '20250101', 'P5새이름', '1')")
+        Dim c As New CodeSearch.UserSkCodeSearch With {.Public_Main = New Host("98")}
+        c.Environment_Setting()
+        Obj(c, "opt전체상병").Checked = True
+        Obj(c, "txtSeek2").Text = "P5새이름"
+        Run(c, "txtSeek2_KeyDown", Nothing, Enter())
+        Dim sheet = Ctl(Of FarPoint.Win.Spread.FpSpread)(c, "sprSeek2").Sheets(0)
+        sheet.SetActiveCell(Texts(sheet, "코드").IndexOf("P5N1"), 0)
+        Answering(Sub() Run(Field(c, "ctr"), "진료실상병으로저장"), Press("OK"))
+        Dim saved = My_SELECT(DbConnection, "SELECT sk_kormyung FROM skquery WHERE sk_code = 'P5N1' AND sk_jinchal = '98'", WSREC.DBDir)
+        Assert.Equal({"P5새이름"}, saved.Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
+    End Sub
+
     ''' <summary>The room's symptom list, and a double-click on a symptom: to the host's Read_Symptom, or (setup 60) a new line in its 당일증상 box.</summary>
     <Fact>
     Public Sub Symptom_RoomListShowsTheRoomsSymptoms_APickGoesToTheHost_OrIsAddedAsALine()
