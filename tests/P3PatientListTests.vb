@@ -144,6 +144,14 @@ Public Class P3PatientListTests
         Assert.Equal({"69세", "38세"}, {"H25W01", "H25W02"}.Select(Function(c) Trim(s.Cells(charts.IndexOf(c), s.Columns("나이").Index).Value & "")))
     End Sub
 
+    ''' <summary>The ward's pickups over a range of days whose months have no visit table yet count nought.</summary>
+    <Fact>
+    Public Sub WardList_PickupsOverDaysWithoutAVisitTable_AreNone()
+        JdRows("20310105")
+        Dim repo As New ComPublic.JdIbRepository(New cspVarSetup.clsVarSetup.userRecord With {.ID = "p3"}, "20310105", "01", False, "병동등록")
+        Assert.Equal(0, repo.GetCountOfPickupRange("jr", "20310107"))
+    End Sub
+
     <Fact>
     Public Sub InpatientRoom_DoneTabCountsTheMonthsDischargesByKind_AndTheWaitingTabListsTheDaysAdmissionWaits()
         Admissions("20290515", {"P3K011|20290510||", "P3K012|20290501|20290512|2", "P3K013|20290502|20290513|1", "P3K014|20290503|20290514|2", "P3K018|20290515||"}, {"P3K011|0|0"})
