@@ -93,6 +93,16 @@ Public Class P2SkCodesTests
         Assert.Equal("J20.9|급성 기관지염", Row(sk, 0, "코드", "명칭"))
     End Sub
 
+    ''' <summary>The result cell of a row offers the results of an outpatient visit to pick from.</summary>
+    <Fact>
+    Public Sub TheResultCellOffersTheResultsToPickFrom()
+        Dim sk = Open("P2S0007")
+        sk.skKyulkwaComboSet(0)
+        Dim s = sk.SkSpread.Sheets(0)
+        Dim ct = CType(s.Cells(0, s.Columns("결").Index).CellType, GrapeCity.Win.Spread.InputMan.CellType.GcComboBoxCellType)
+        Assert.Equal({"", "1    계속", "2    이송", "3    회송", "4    사망", "9    퇴원(종결)"}, ct.Items.Select(Function(i) Trim(CStr(i.SubItem(0)))).OrderBy(Function(t) t))
+    End Sub
+
     <Fact>
     Public Sub ARowMovesUpAndTheChosenRowIsDeleted()
         Dim sk = Open("P2S0002")
