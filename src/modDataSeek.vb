@@ -341,8 +341,8 @@ Public Module modDataSeek
             hi = Val(dt.Rows(0)(col & "high") & "")
             lo = Val(dt.Rows(0)(col & "low") & "")
         End If
-        If IsNumeric(Values) AndAlso Not (hi = 0 And lo = 0) AndAlso (CDbl(Values) > hi Or CDbl(Values) < lo) Then
-            oSign = If(CDbl(Values) > hi, "↑", "↓")
+        If IsNumeric(Values) AndAlso Not (hi = 0 And lo = 0) AndAlso ((hi <> 0 And CDbl(Values) > hi) Or CDbl(Values) < lo) Then
+            oSign = If(CDbl(Values) < lo, "↓", "↑")
             Return True
         End If
         Return Trim(tabNormal) = "1"
