@@ -51,7 +51,8 @@ Partial Public Class frmJiwonResultList
         '2021-01-12 퇴사자 삭제된것도 표시
         MySql = MySql & ControlChars.Lf & "ORDER BY gd_ymd ASC, gd_bscode ASC, gd_chart ASC, gd_yuhyung ASC, gd_weibgu ASC, gd_jinchal ASC "
         ds = My_SELECT(DbConnection, MySql, WSREC.DBDir)
-        ' With no matching orders the sheet is left as it was, not cleared.
+        spr_GamsaResult.Sheets(0).RowCount = 0
+        ' When no order matches, the sheet is left empty.
         If ds.Rows.Count > 0 Then
             With spr_GamsaResult.Sheets(0)
                 .RowCount = 0
