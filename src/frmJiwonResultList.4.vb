@@ -80,12 +80,6 @@ Partial Public Class frmJiwonResultList
                     ' run before the fill is finished.
                     Application.DoEvents()
 
-                    ' A row is added before the items and again after each item. An order with n
-                    ' items therefore takes n+1 rows, the last one blank. That blank row stops
-                    ' merges from joining two orders and remains even when an order has no items.
-                    spr_GamsaResult.Sheets(0).AddRows(spr_GamsaResult.Sheets(0).RowCount, 1)
-                    GovCount = spr_GamsaResult.Sheets(0).RowCount - 1
-
                     '--> 해당 데이터가 있는 table 위치 찾아서 처리
                     gdYmd = GovRs.Rows(i)("gd_ymd")
                     ' Items are stored in monthly tables named from the first six characters of
@@ -111,6 +105,8 @@ Partial Public Class frmJiwonResultList
                         If DiffRs.Rows.Count > 0 Then
                             For j As Integer = 0 To DiffRs.Rows.Count - 1
                                 Application.DoEvents()
+                                .AddRows(.RowCount, 1)
+                                GovCount = .RowCount - 1
 
                                 .Cells(GovCount, .Columns("처방일자").Index).Value = Dtrim(GovRs.Rows(i)("gd_ymd"))
                                 .Cells(GovCount, .Columns("병동").Index).Value = Bstrim(GovRs.Rows(i)("gd_bscode"), 1)
@@ -176,11 +172,6 @@ Partial Public Class frmJiwonResultList
                                     Case "G"
                                         .Cells(GovCount, 7, GovCount, 19).ForeColor = Color.Black
                                 End Select
-
-                                ' This adds the next item's row or, after the last item, the blank
-                                ' row that ends the block.
-                                .AddRows(.RowCount, 1)
-                                GovCount = .RowCount - 1
                             Next
                         End If
 
@@ -244,11 +235,6 @@ Partial Public Class frmJiwonResultList
             ' fill ends.
             For i As Integer = 0 To GovRs.Rows.Count - 1
 
-                ' Same row scheme as labResult: n items give n+1 rows, the last one blank,
-                ' including for an order with no items.
-                spr_BangsaResult.Sheets(0).AddRows(spr_BangsaResult.Sheets(0).RowCount, 1)
-                GovCount = spr_BangsaResult.Sheets(0).RowCount - 1
-
                 '--> 해당 데이터가 있는 table 위치 찾아서 처리
                 gdYmd = GovRs.Rows(i)("gd_ymd")
                 ' Same monthly table rule as labResult: "ch" followed by the yyyymm part of
@@ -268,6 +254,8 @@ Partial Public Class frmJiwonResultList
 
                 If DiffRs.Rows.Count > 0 Then
                     For j As Integer = 0 To DiffRs.Rows.Count - 1
+                        spr_BangsaResult.Sheets(0).AddRows(spr_BangsaResult.Sheets(0).RowCount, 1)
+                        GovCount = spr_BangsaResult.Sheets(0).RowCount - 1
 
                         spr_BangsaResult.Sheets(0).Cells(GovCount, 0).Value = Dtrim(GovRs.Rows(i)("gd_ymd"))
                         spr_BangsaResult.Sheets(0).Cells(GovCount, 1).Value = Bstrim(GovRs.Rows(i)("gd_bscode"), 1)
@@ -320,9 +308,6 @@ Partial Public Class frmJiwonResultList
                                 spr_BangsaResult.Sheets(0).Cells(GovCount, 7, GovCount, 15).ForeColor = Color.Black
                         End Select
 
-                        spr_BangsaResult.Sheets(0).AddRows(spr_BangsaResult.Sheets(0).RowCount, 1)
-                        GovCount = spr_BangsaResult.Sheets(0).RowCount - 1
-
                     Next
                 End If
 
@@ -332,7 +317,7 @@ Partial Public Class frmJiwonResultList
 
         GovRs = Nothing
         ' The merges are set after the fill and by index, so columns 0 to 6 must stay the order
-        ' columns. Rows from the same order merge, and the blank row ends each block.
+        ' columns. Equal cells of neighbouring rows merge.
         spr_BangsaResult.Sheets(0).SetColumnMerge(0, FarPoint.Win.Spread.Model.MergePolicy.Always)
         spr_BangsaResult.Sheets(0).SetColumnMerge(1, FarPoint.Win.Spread.Model.MergePolicy.Always)
         spr_BangsaResult.Sheets(0).SetColumnMerge(2, FarPoint.Win.Spread.Model.MergePolicy.Always)
