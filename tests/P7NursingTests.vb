@@ -64,6 +64,21 @@ Public Class P7NursingTests
     End Sub
 
     <Fact>
+    Public Sub InspectionForm_Save_StoresThePatientsSexAndAgeWithTheCheckedItems()
+        Exec("DELETE FROM ns WHERE ns_chart = 'T7INS03'; DELETE FROM nsdrg WHERE nsd_chart = 'T7INS03'")
+        Dim host As New P7Host With {.Gan = New GanhoRec With {.Saup = "01", .Chart = "T7INS03", .Ymd = "20261211", .Suname = "검사환자", .Sex = "2", .Nai = "80"}}
+        Dim shift As New TextBox With {.Text = "D 데이"}
+        Dim f As New InspectionForm(shift) With {.Public_Main = host}
+        Dim w As New Form : w.Controls.Add(f) : w.Show()
+        Find(Of CheckBox)(f, "CriterionACheckBox").Checked = True
+
+        Assert.True(f.nsDRGSave("20261211", shift))
+        w.Close()
+        Dim drg = My_SELECT(DbConnection, "SELECT nsd_sex, nsd_nai FROM nsdrg WHERE nsd_chart = 'T7INS03'", WSREC.DBDir)
+        Assert.Equal("2|80", drg.Rows(0)("nsd_sex") & "|" & drg.Rows(0)("nsd_nai"))
+    End Sub
+
+    <Fact>
     Public Sub InspectionForm_ImportOfTheChecklist_FillsTheFormFromThePatientsLatestRow()
         Exec("DELETE FROM ltcdrglist WHERE ldl_chart = 'H25INS01';" &
              "INSERT INTO ltcdrglist (ldl_chart, ldl_c5_a) VALUES ('H25INS01', '2'); INSERT INTO ltcdrglist (ldl_chart, ldl_c5_a, ldl_c5_c, ldl_d1) VALUES ('H25INS01', '1', '3', '4')")
