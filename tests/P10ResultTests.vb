@@ -144,6 +144,43 @@ Public Class P10ResultTests
         Assert.Contains("MT057|6.8/20261110", Lines(notes, notes.Columns("분류").Index, notes.Columns("참고사항").Index))
     End Sub
 
+    <Fact>
+    Public Sub LabResults_WithOnlyALowerLimitSetUp_FlagOnlyValuesBelowIt()
+        Connect()
+        Exec("DELETE FROM kgs WHERE gs_code = 'P10B4'; INSERT INTO kgs (gs_code, gs_subcode, gs_malehigh, gs_malelow, gs_femalehigh, gs_femalelow) VALUES ('P10B4', 'ALB', '', '3.5', '', '3.5'), ('P10B4', 'GLB', '', '2.0', '', '2.0')")
+        Lab("P10R0008", "M", "46", "P10B4", "ALB=4.0", "GLB=1.0")
+        Dim rows = Lines(Sheet(Open("P10R0008", "03"), "spr_GamsaResult"), 5, 6)
+        Assert.Contains("ALB|4.0", rows)
+        Assert.Contains("GLB|↓1.0", rows)
+    End Sub
+
+    <Fact>
+    Public Sub LabHistory_ByDate_MarksValuesOutOfTheItemsRangeInRed()
+        Connect()
+        Exec("DELETE FROM kgs WHERE gs_code = 'P10B5'; INSERT INTO kgs (gs_code, gs_subcode, gs_malehigh, gs_malelow, gs_femalehigh, gs_femalelow) VALUES ('P10B5', 'HB', '17', '13', '16', '12')")
+        Lab("P10R0009", "M", "46", "P10B5", "HB=11")
+        Dim f = Open("P10R0009", "03")
+        CType(f.Public_Main, Host).JR.birthDay = "19800101"
+        f.opt_List.Checked = False
+        f.ReportStartDate.Value = New Date(2026, 11, 1) : f.dt_Geymd.Value = New Date(2026, 11, 30)
+        f.mSearch()
+        Dim s = Sheet(f, "spr_GamsaResult", 1)
+        Dim hb = Enumerable.Range(0, s.RowCount).First(Function(r) s.Cells(r, 3).Value & "" = "HB")
+        Assert.Equal("11", s.Cells(hb, 4).Value & "")
+        Assert.Equal(Color.Red, s.Cells(hb, 4).ForeColor)
+    End Sub
+
+    <Fact>
+    Public Sub LabHistory_OverMonthsWithoutResults_ShowsAnEmptyTable()
+        Connect()
+        Lab("P10R0010", "M", "46", "P10B5", "HB=14")
+        Dim f = Open("P10R0010", "03")
+        f.opt_List.Checked = False
+        f.ReportStartDate.Value = New Date(2001, 1, 1) : f.dt_Geymd.Value = New Date(2001, 2, 28)
+        f.mSearch()
+        Assert.Equal(0, Sheet(f, "spr_GamsaResult", 1).RowCount)
+    End Sub
+
     ''' <summary>The list made as the host makes it, searched over the day on the tab given.</summary>
     Private Shared Function List(tab As Integer, ward As String) As ComPublic.frmJiwonResultList
         Dim f As New ComPublic.frmJiwonResultList With {.Public_Main = New Host, .VisitType = "2",
@@ -168,6 +205,27 @@ Public Class P10ResultTests
         Dim rows = Lines(s, s.Columns("차트번호").Index, s.Columns("검사명칭").Index, s.Columns("결과치").Index)
         Assert.Contains("P10L0001|HB|↓11", rows)
         Assert.DoesNotContain(rows, Function(r) r.StartsWith("P10L0002"))
+    End Sub
+
+    <Fact>
+    Public Sub List_WithOnlyALowerLimitSetUp_FlagsOnlyValuesBelowIt()
+        Connect()
+        Exec("DELETE FROM kgs WHERE gs_code = 'P10L2'; INSERT INTO kgs (gs_code, gs_subcode, gs_malehigh, gs_malelow, gs_femalehigh, gs_femalelow) VALUES ('P10L2', 'ALB', '', '3.5', '', '3.5')")
+        Lab("P10L0003", "M", "46", "P10L2", "ALB=4.0")
+        Dim s = Sheet(List(0, ""), "spr_GamsaResult")
+        Assert.Contains("P10L0003|ALB|4.0", Lines(s, s.Columns("차트번호").Index, s.Columns("검사명칭").Index, s.Columns("결과치").Index))
+    End Sub
+
+    <Fact>
+    Public Sub List_SearchOfADayWithoutOrders_LeavesNoRowsOfTheSearchBefore()
+        Connect()
+        Lab("P10L0004", "M", "46", "P10L3", "HB=14")
+        Dim f = List(0, "")
+        Dim s = Sheet(f, "spr_GamsaResult")
+        Assert.Contains("P10L0004", Lines(s, s.Columns("차트번호").Index))
+        f.dt_Symd.Value = New Date(2001, 1, 2) : f.EndDate.Value = New Date(2001, 1, 2)
+        Ctl(Of Button)(f, "btn_mSearch").PerformClick()
+        Assert.Empty(Lines(s, s.Columns("차트번호").Index))
     End Sub
 
     <Fact>

@@ -130,6 +130,21 @@ Public Class P6DoctorNotesTests
             Assert.Contains(Enumerable.Range(0, s.ColumnCount).Select(Function(c) s.Cells(0, c).Text), Function(x) x = "24")
         End Using
     End Sub
+    <Fact>
+    Public Sub PsyList_NoteOfADoctorRegisteredTwice_IsListedUnderTheLaterName()
+        Dim h = Visit("P6T006")
+        Dim ymd = Format(Date.Now.AddDays(-1), "yyyyMMdd")
+        Exec("DELETE FROM psysingletherapy WHERE ps_chart = 'P6T006'; DELETE FROM doctor WHERE doctor_code = 'P6';" &
+             "INSERT INTO doctor (doctor_code, doctor_name, doctor_ymd, doctor_jungji) VALUES ('P6', '박의사', '20200101', ''), ('P6', '최의사', '20240101', '');" &
+             $"INSERT INTO psysingletherapy (ps_gubun, ps_saup, ps_weibgu, ps_chart, ps_jinchal, ps_ymd, ps_ysmyung, ps_content) VALUES ('NN010', '01', '2', 'P6T006', 'P6', '{ymd}', '개인정신치료', '불안 호소')")
+        Dim f As New ComPublic.frmPsyList With {.Public_Main = h}
+        f.mSearch(h.JR, New ittRecord)
+        Dim s = CType(f.Controls.Find("sprPsyList", True)(0), FarPoint.Win.Spread.FpSpread).Sheets(0)
+        Assert.Equal(2, s.RowCount)
+        Assert.Contains("P6 최의사", s.Cells(0, 2).Text)
+        Assert.Equal("불안 호소", s.Cells(1, 1).Text)
+    End Sub
+
     ''' <summary>A visit of chart seen in the doctor room 01, with a doctor in office.</summary>
     Private Shared Function RoomVisit(chart As String) As Host
         Dim h = Visit(chart)
