@@ -278,9 +278,9 @@ Public Class P8VitalSignTests
             s.Cells(r, s.Columns("용량").Index).Value = "4"
         Next
         s.Cells(0, s.Columns("부위").Index).Value = "65"
-        s.Cells(1, s.Columns("부위").Index).Value = "64"
+        s.Cells(1, s.Columns("부위").Index).Value = "36"
         P2BatchChamgoTests.Answering(Sub() Click(d, "btnSave"))
-        Assert.Equal("1200|64", Row("SELECT GROUP_CONCAT(is_time), GROUP_CONCAT(is_part) FROM insulin WHERE is_chart = 'P8IN02'"))
+        Assert.Equal("1200|36", Row("SELECT GROUP_CONCAT(is_time), GROUP_CONCAT(is_part) FROM insulin WHERE is_chart = 'P8IN02'"))
     End Sub
 
     <Fact>
