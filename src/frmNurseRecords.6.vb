@@ -246,7 +246,7 @@ Partial Public Class frmNurseRecords
     End Sub
 
     ''' <summary>
-    ''' Endless scroll on the 과거내역 sheet. When the viewport bottom reaches the row count, the next
+    ''' Endless scroll on the 과거내역 sheet. When the viewport bottom reaches the last row, the next
     ''' batch is loaded from the last row's date. This is disabled after a keyword search so the
     ''' search results are not mixed with further pages.
     ''' </summary>
@@ -258,7 +258,7 @@ Partial Public Class frmNurseRecords
 
             With sprNurseRecord.Sheets(1)
                 If .RowCount < 1 Then GoTo 바닥
-                If IsBottom = sprNurseRecord.Sheets(1).RowCount Then
+                If IsBottom = sprNurseRecord.Sheets(1).RowCount - 1 Then
                     Dim ym As String = Replace(.Cells(.RowCount - 1, .Columns("작성일자").Index).Text, "-", "")
                     If Trim$(ym) = "" Then GoTo 바닥
                     If ImportantChk = True Then
