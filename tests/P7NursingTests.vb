@@ -234,6 +234,24 @@ Public Class P7NursingTests
         Assert.Equal("수면 양호", ns.Rows(1)("ns_neyong1") & "")
         w.Close()
     End Sub
+
+    <Fact>
+    Public Sub NsBatchAdd_InLineEntry_APhraseHandedBackKeepsItsProblemAndItsActivity()
+        Dim was = WSREC.GanhoGubun
+        WSREC.GanhoGubun = "1"
+        Try
+            Dim b As New frmNsBatchAdd
+            Dim w As New Form : w.Controls.Add(b) : w.Show()
+            b.BaseSetting(New P7Host().mUsrR, 0, "", "")
+            b.CodeRecord2("1", "낙상 위험", "침상 난간 올림")
+            With Find(Of FarPoint.Win.Spread.FpSpread)(b, "sprNeyong1").Sheets(0)
+                Assert.Equal("낙상 위험|침상 난간 올림", .Cells(0, 0).Text & "|" & .Cells(1, 0).Text)
+            End With
+            w.Close()
+        Finally
+            WSREC.GanhoGubun = was
+        End Try
+    End Sub
 End Class
 
 Public Class P7NursingEntryTests

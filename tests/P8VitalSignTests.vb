@@ -209,6 +209,21 @@ Public Class P8VitalSignTests
         Assert.Equal("20261214|0800|" & text, String.Join("|", Rows("SELECT ns_ymd, ns_time, ns_neyong2 FROM ns WHERE ns_chart = 'P8VS07'").Rows(0).ItemArray))
     End Sub
 
+    <Fact>
+    Public Sub Vital_AHistoryRowSavedAsANursingNote_TakesTheDateOfItsDay()
+        Clean("P8VS09")
+        Db.Exec("DELETE FROM ns WHERE ns_chart = 'P8VS09'")
+        VsRow("P8VS09", "20261212", "0800", "120", "70")
+        VsRow("P8VS09", "20261212", "2000", "135", "75")
+        Dim v = Vital("P8VS09", "20261214")
+        ' the morning reading of the 12th, listed under the evening one, whose row shows the date
+        Grid(v, "sprVitalHis").SetActiveCell(1, 0)
+        Find(v, "CellContextMenu").Tag = Find(v, "sprVitalHis")
+        WSREC.GanhoDESC = False
+        P2BatchChamgoTests.Answering(Sub() CType(Find(v, "간호기록으로저장"), ToolStripMenuItem).PerformClick())
+        Assert.Equal("20261212|0800", String.Join("|", Rows("SELECT ns_ymd, ns_time FROM ns WHERE ns_chart = 'P8VS09'").Rows(0).ItemArray))
+    End Sub
+
     ''' <summary>frmInsulinData (insulin doses and glucose readings) opened as the ward host opens it.</summary>
     Private Function Insulin(chart As String) As ComPublic.frmInsulinData
         Db.Connect()
@@ -248,6 +263,20 @@ Public Class P8VitalSignTests
         Dim h = Named(Insulin("P8IN01"), "sprInsulinHistory")
         Assert.Equal("2026-12-14", h.Cells(0, 0).Value & "")
         Assert.Equal("07:00|INS02|10|5", $"{h.Cells(1, h.Columns("시간").Index).Value}|{h.Cells(1, h.Columns("코드").Index).Value}|{h.Cells(1, h.Columns("용량").Index).Value}|{h.Cells(1, h.Columns("부위").Index).Value}")
+    End Sub
+
+    <Fact>
+    Public Sub InsulinData_TwoDosesOfADay_GoToTheDaysOneTprRow_InTheFirstTwoSlots()
+        Db.Exec("DELETE FROM insulin WHERE is_chart = 'P8IN05'; DELETE FROM vs WHERE vs_chart = 'P8IN05'; DELETE FROM nstpr WHERE ntpr_chart = 'P8IN05'")
+        Dim s = Named(Insulin("P8IN05"), "sprInsulin")
+        For Each r In {0, 1}
+            For Each kv In {If(r = 0, "시간=07:00", "시간=17:00"), If(r = 0, "Blood=140", "Blood=210"), "코드=INS02", "명칭=란투스", If(r = 0, "용량=10", "용량=6"), "부위=5"}
+                s.Cells(r, s.Columns(kv.Split("="c)(0)).Index).Value = kv.Split("="c)(1)
+            Next
+        Next
+        Click(Opened(0), "btnSave")
+        Assert.Equal("1|0700|10|140|1700|6|210", Row("SELECT COUNT(*), MIN(ntpr_insulintime1), MIN(ntpr_insulin1), MIN(ntpr_glucose1), " &
+                                                   "MIN(ntpr_insulintime2), MIN(ntpr_insulin2), MIN(ntpr_glucose2) FROM nstpr WHERE ntpr_chart = 'P8IN05'"))
     End Sub
 
     <Fact>
