@@ -403,9 +403,9 @@ ResumeLine:
 
         With sv
             If .RowCount < 1 Then Exit Sub
-            ' Paging fires only when the viewport bottom equals RowCount and the last row holds a
+            ' Paging fires only when the viewport bottom is the last row and the last row holds a
             ' PsySingleTherapyModel. The oldest loaded date becomes the next window's end.
-            If bottemrowNo = sprPsyList.Sheets(0).RowCount AndAlso TypeOf .Cells(.RowCount - 1, 1).Tag Is PsySingleTherapyModel Then
+            If bottemrowNo = sprPsyList.Sheets(0).RowCount - 1 AndAlso TypeOf .Cells(.RowCount - 1, 1).Tag Is PsySingleTherapyModel Then
                 ' Public_Main is Object, so its members are bound at run time. VB late binding
                 ' ignores case, so it.ibymd and It.Ibymd name the same member. Paging stops once
                 ' the oldest loaded note is earlier than ibymd.
