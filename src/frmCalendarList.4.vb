@@ -65,11 +65,10 @@ Partial Public Class frmCalendarList
                                     .Sheets(0).Cells(RowCount, J * 2).BackColor = Color.FromArgb(255, 192, 192)
                                     .Sheets(0).Cells(RowCount, J * 2 - 1).Value = RS.Rows(I).Item("jr_caltext")
 
-                                    ' A different visit type gets the same colour as code "D", so
-                                    ' only the Tag holding the type tells them apart.
+                                    ' A different visit type gets the same colour as code "D". The
+                                    ' cell's Tag keeps the day's yyyyMMdd date that the clicks read.
                                     If Trim(RS.Rows(I).Item("jr_yuhyung")) <> Trim(JR.Yuhyung) Then
                                         .Sheets(0).Cells(RowCount, J * 2).BackColor = ConvertToRbg("DEFAB8")
-                                        .Sheets(0).Cells(RowCount, J * 2).Tag = Trim(RS.Rows(I).Item("jr_yuhyung"))
                                     Else
                                         ' UCase lets lower-case letter codes match the cases.
                                         Select Case UCase(RS.Rows(I).Item("jr_chojae"))
