@@ -468,7 +468,7 @@ Partial Public Class frmHistorys
         With sprHistory.ActiveSheet
             If e.NewTop < e.OldTop Then Exit Sub
 
-            If Me.sprHistory.GetViewportBottomRow(0) = .RowCount Then
+            If Me.sprHistory.GetViewportBottomRow(0) = .RowCount - 1 Then
                 mSearch(New ComPublicMSearchArgs With {.ReLoad = True, .DdText = ""})
             End If
         End With
