@@ -44,11 +44,12 @@ Partial Public Class frmPrescriptions
             약구 = Trim(.Cells(SearchedIndex, SearchColumnIndex.Invoke("약구")).Value)
             전산코드 = Trim(.Cells(SearchedIndex, SearchColumnIndex.Invoke("전산코드")).Value)
         End With
-        ' This is an Async Sub, so an uncaught exception would reach the UI thread; any lookup
-        ' failure ends the click silently.
+        ' This is an Async Sub, so an uncaught exception would reach the UI thread; a lookup
+        ' failure is shown to the user instead.
         Try
             Await MediInfoLoad(Public_Main.durClient, CurrentRecord.Saup, 전산코드, 항, 약구, Hanbang)
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -82,6 +83,7 @@ Partial Public Class frmPrescriptions
             Try
                 Await MediInfoLoad(Public_Main.durClient, CurrentRecord.Saup, 전산코드, 항, 약구, Hanbang)
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
             End Try
         End With
     End Sub
