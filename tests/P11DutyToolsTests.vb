@@ -142,6 +142,23 @@ Public Class P11DutyToolsTests
         Assert.Equal(1, Rows($"SELECT * FROM inputlog WHERE in_auto = {saved.Rows(0)("in_auto")} AND in_loggubun = 'D'").Rows.Count)
     End Sub
 
+    <Fact>
+    Public Sub UserInput_ATimeChangedOnAStoredRow_IsSaved()
+        Exec("DELETE FROM input WHERE in_gubun = 'P11V'; INSERT INTO input (in_gubun, in_header, in_var1) VALUES ('P11V', '1', '시력')")
+        Dim u As New ComPublic.userInput("P11V")
+        u.DataLoad(Doctor("p11i2"), "P11I2", "20261211")
+        Dim sv = Ctl(Of FarPoint.Win.Spread.FpSpread)(u, "sprInput").Sheets(0)
+        sv.Cells(0, sv.Columns("var1").Index).Value = "0.8"
+        sv.Cells(0, sv.Columns("시간").Index).Value = "09:00"
+        Run(u, "Save")
+        Dim again As New ComPublic.userInput("P11V")
+        again.DataLoad(Doctor("p11i2"), "P11I2", "20261211")
+        Dim sv2 = Ctl(Of FarPoint.Win.Spread.FpSpread)(again, "sprInput").Sheets(0)
+        sv2.Cells(0, sv2.Columns("시간").Index).Value = "10:30"
+        Run(again, "Save")
+        Assert.Equal("1030", Rows("SELECT in_time FROM input WHERE in_gubun = 'P11V' AND in_chart = 'P11I2' AND in_dc = '0'").Rows(0)(0))
+    End Sub
+
     Public Class SanhuHost
         Public JR As cspCalculateStructure.clsCalculateStructure.jrRecord
         Public mUsrR As userRecord
