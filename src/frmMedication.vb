@@ -653,11 +653,11 @@ Public Class frmMedication
                                     Md.actingHaesu = Md.Haesu
                                 End If
                             Next
-                            ' tActing is 1 when no slot that has a time is left unchecked. That
-                            ' includes a row with no times at all. It is 2 when at least one timed
-                            ' slot is checked and another timed slot is not. Otherwise it keeps
+                            ' tActing is 1 when at least one timed slot is checked and none is
+                            ' left unchecked, and 2 when a timed slot is checked and another timed
+                            ' slot is not. Otherwise (a row with no times at all included) it keeps
                             ' the value Md started with.
-                            If iActing Then
+                            If iActing AndAlso iDactingTime Then
                                 Md.tActing = 1
                             ElseIf iDactingTime Then
                                 Md.tActing = 2
