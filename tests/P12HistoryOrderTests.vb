@@ -288,6 +288,22 @@ Public Class P12HistoryOrderTests
     End Sub
 
     <Fact>
+    Public Sub OrderSheet_73LinesUnderATitleFillTwoFullPages_WithNoBlankThirdPage()
+        Connect()
+        Dim site = WSREC.JinryoDir & "01"
+        Dim lines = String.Join(", ", Enumerable.Range(1, 73).Select(Function(i) $"('01', '1', 'P12O3', '04', '01', '20261203', {i}, 'T{i:000}', '약{i}', '', 1, 1, 1, '', '03', '', '', '', '0', '03')"))
+        Exec($"CREATE TABLE IF NOT EXISTS {site}.jy202612 LIKE {site}.jy; DELETE FROM {site}.jy202612 WHERE jy_chart = 'P12O3';" &
+             $"INSERT INTO {site}.jy202612 (jy_saup, jy_weibgu, jy_chart, jy_yuhyung, jy_jinchal, jy_ymd, jy_dup, jy_yscode, jy_myung, jy_yongbup, jy_ilto, jy_haesu, jy_chongto, jy_extendcode, jy_hcode, jy_mcode, jy_gu, jy_tewonyak, jy_dc, jy_dd) VALUES {lines}")
+        Dim jr As New jrRecord With {.Saup = "01", .Weibgu = "1", .Chart = "P12O3", .Yuhyung = "04", .Jinchal = "01", .Ymd = "20261203"}
+        Dim p As New ComPublic.DoctorOrderPrint(jr, New ittRecord With {.Saup = "01", .Chart = "P12O3", .Ibymd = "20261201", .Startymd = "20261201", .Yuhyung = "04"},
+                                                New wjtRecord With {.Suname = "인쇄", .Jumin = "8001011234567"}) With {.Preview = False}
+        p.OrderPrintReady("20261203")
+        Dim doR = CType(p.GetType().GetField("doR", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(p), ComPublic.DoctorOrderRecord)
+        Assert.Equal(74, doR.Jys.Count)                               ' two pages of 37 rows
+        Assert.Equal({2, 2}, {doR.AllPage, doR.Page})
+    End Sub
+
+    <Fact>
     Public Sub SubOrder_AcupunctureWithoutAnAcupoint_GetsTheCodesMessage_SendsNothing_AndKeepsTheChoice()
         Dim h = SubOrderHostOf("P12H03")
         Dim said As New List(Of String)
