@@ -52,6 +52,18 @@ Public Class P4HerbalTests
         Assert.Equal(2, Count("SELECT COUNT(*) FROM hcheopdatalist JOIN hcheopdata ON cdl_cdauto = cd_auto WHERE cd_chart = 'P4T00002'"))
     End Sub
 
+    ''' <summary>Opened for an auto-insurance visit (08), the herbal screen shows that visit type's claim code.</summary>
+    <Fact>
+    Public Sub CheopData_OpenedForAnAutoInsuranceVisit_ShowsItsClaimCode()
+        Exec("DELETE FROM hcheopdata WHERE cd_index = 2;" &
+             "INSERT INTO hcheopdata (cd_index, cd_yscode, cd_syscode, cd_byscode, cd_tyscode) VALUES (2, 'P4Y07', 'P4Y08', 'P4B', 'P4T')")
+        Dim jr As New jrRecord With {.Chart = "P4T00009", .Ymd = "20261214", .Saup = "01", .Yuhyung = "08", .Weibgu = "2", .Suname = "시험"}
+        Using f As New frmCheopData(New cspVarSetup.clsVarSetup.userRecord With {.ID = "p4user"}, jr, New wjtRecord, New ittRecord,
+                                    New List(Of hCheopDataRecord), New jsRecord() {})
+            Assert.Equal("P4Y08", f.Controls.Find("txtjYsCode", True)(0).Text)
+        End Using
+    End Sub
+
     ''' <summary>The consent screen shows the latest consent on or before the day; a withdrawn one is not shown.</summary>
     <Fact>
     Public Sub Consent_ShowsLatestConsentOnOrBeforeTheDay_NotWithdrawn()
