@@ -35,6 +35,14 @@ Public Class P4HerbalTests
         Assert.Equal(1, Count("SELECT COUNT(*) FROM hcheopdata WHERE cd_user = 'p4to1' AND cd_chcode = 'TC1'"))
     End Sub
 
+    ''' <summary>Copying a code that the other user does not have copies nothing.</summary>
+    <Fact>
+    Public Sub CopyTemplate_ThatTheOtherUserDoesNotHave_CopiesNothing()
+        Exec("DELETE FROM hcheopdata WHERE cd_user IN ('p4from2', 'p4to2')")
+        Assert.False(HCheopDataRepository.Copy("TC9", "p4to2", "p4from2"))
+        Assert.Equal(0, Count("SELECT COUNT(*) FROM hcheopdata WHERE cd_user = 'p4to2'"))
+    End Sub
+
     ''' <summary>Saving the herbal order of a visit twice updates its one row and rewrites its herbs.</summary>
     <Fact>
     Public Sub CheopDataSave_SecondSaveUpdatesTheSameOrder()
