@@ -88,6 +88,25 @@ Public Class P4HerbalTests
         End Using
     End Sub
 
+    ''' <summary>Signing again and closing the mouse signature pad without signing leaves no signature: the file of the
+    ''' earlier signature is not read back.</summary>
+    <Fact>
+    Public Sub Consent_SigningAgainAndClosingThePadUnsigned_LeavesNoSignature()
+        Exec("DELETE FROM herbscarconsent WHERE hcc_chart = 'P4T00006'")
+        Dim signFile = IO.Path.Combine(BasePath, "tmp", "hiesign.jpg")
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(signFile))
+        Using b As New Drawing.Bitmap(20, 10) : b.Save(signFile, Drawing.Imaging.ImageFormat.Jpeg) : End Using
+        Using f As New frmHerbsCarConsent
+            SetFriend(f, "Chart", "P4T00006") : SetFriend(f, "Ymd", "20261214")
+            f.firstSetting()
+            Dim img = CType(GetFriend(f, "_imgSign"), PictureBox)
+            img.Image = New Drawing.Bitmap(20, 10) : img.Tag = signFile      ' the earlier signature, shown
+            ClsComPublicTests.WhenOpen(Of frmHIESignForm)(Sub(d) d.Close())
+            f.GetType().GetMethod("btnSign_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {Nothing, EventArgs.Empty})
+            Assert.Null(img.Image)
+        End Using
+    End Sub
+
     ''' <summary>With no consent on file a new one starts from the patient: not agreed, the patient signs as 본인, a
     ''' child gets the guardian fields.</summary>
     <Fact>
