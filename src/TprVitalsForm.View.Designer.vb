@@ -1,5 +1,5 @@
 ' View of TprVitalsForm: its controls, created and laid out for the fields that TprVitalsForm.vb and
-' TprVitalsForm.2.vb declare (the form had no InitializeComponent of its own).
+' TprVitalsForm.Load.vb declare (the form had no InitializeComponent of its own).
 Partial Class TprVitalsForm
 
     <System.Diagnostics.DebuggerStepThrough()>
@@ -124,7 +124,7 @@ Partial Class TprVitalsForm
         ' each day takes four columns, and up to 16 days (15 stored plus today) are shown.
         Me.spr_Tpr_Sheet1.RowCount = 56
         Me.spr_Tpr_Sheet1.ColumnCount = 64
-        ' The row labels of a day's readings (the rows that TprVitalsForm.2.vb and .5.vb read and write).
+        ' The row labels of a day's readings (the rows that TprVitalsForm.Load.vb and TprVitalsForm.Save.vb read and write).
         For Each rowLabel In New Dictionary(Of Integer, String) From {{0, "날짜"}, {1, "입원일수"}, {2, "혈압(수축)"}, {3, "혈압(이완)"}, {4, "맥박"}, {5, "호흡"}, {6, "체온"}, {7, "측정시간"}, {8, "혈당시간"}, {9, "혈당"}, {10, "인슐린시간"}, {11, "인슐린종류"}, {12, "인슐린"}, {15, "경구섭취"}, {16, "비경구섭취"}, {17, "총섭취량"}, {19, "소변"}, {20, "대변"}, {21, "대변횟수"}, {22, "배액"}, {23, "총배설량"}, {24, "수액1"}, {25, "수액2"}, {26, "수액3"}, {27, "혼합1"}, {28, "혼합2"}, {29, "혼합3"}, {31, "아침/Tube"}, {32, "점심/Tube"}, {33, "저녁/Tube"}, {35, "CPR 시작/종료"}, {37, "산소 유지/제거"}, {38, "산소"}, {40, "인공호흡 유지/제거"}, {42, "EKG 시작/종료"}, {43, "SpO2"}, {44, "T-tube"}, {45, "L-tube"}, {46, "C-line"}, {47, "Foley"}, {48, "오더1"}, {49, "오더2"}, {50, "오더3"}, {51, "오더4"}, {52, "서명1"}, {53, "서명2"}, {54, "서명3"}}
             Me.spr_Tpr_Sheet1.Rows(rowLabel.Key).Label = rowLabel.Value
         Next
