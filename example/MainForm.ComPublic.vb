@@ -17,7 +17,7 @@ Partial Public Class MainForm
                 c.DementiaLoad(mUsrR, JR, IT)
             Case "NurseRecordLoad"
                 ' From the ward's nursing-note screen: its first sheet (Spread0) takes the rows copied from the history.
-                Dim n = OpenP7("frmNurseRecords")
+                Dim n = OpenNursingScreen("frmNurseRecords")
                 AddHandler n.Shown, Sub()
                                         c.Spread0 = CType(n.Controls.Find("sprNurseRecord", True)(0), FarPoint.Win.Spread.FpSpread).Sheets(0)
                                         c.NurseRecordLoad(mUsrR, Gan.Saup, If(Weibgu = "2", "2", "1"), Gan.Chart, Gan.Suname, Gan.Yuhyung, Gan.Ymd, Gan.Jinchal, Gan.Ibymd)
@@ -53,7 +53,7 @@ Partial Public Class MainForm
                 c.ShowChamgoInput(Sub(t) ShowArrived("참고사항", t.Item1 & " " & t.Item2))
             Case "Show고혈압당뇨병참고사항입력"
                 ' The notes added go into the host's note window, shown with them.
-                Dim notes = OpenP2("frmConsultation")
+                Dim notes = OpenDiagnosisScreen("frmConsultation")
                 c.Show고혈압당뇨병참고사항입력(frmChamgo, JR.Chart, JR.Ymd, True, True, False, False)
                 Return notes
             Case "herbsCarContent"

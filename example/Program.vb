@@ -15,26 +15,26 @@ Public Module Program
         ' common
         Screens("FrmSplash") = Function() New ComPublic.FrmSplash With {.Public_Main = MainWindow}
 
-        ' P1 prescription entry
-        Screens("frmPrescriptions") = Function() MainWindow.OpenP1("frmPrescriptions")
-        Screens("frmEMRHYDayList") = Function() MainWindow.OpenP1("frmEMRHYDayList")
-        Screens("frmJunYongName") = Function() MainWindow.OpenP1("frmJunYongName")
-        Screens("frmYeChasu") = Function() MainWindow.OpenP1("frmYeChasu")
+        ' prescription entry
+        Screens("frmPrescriptions") = Function() MainWindow.OpenPrescriptionScreen("frmPrescriptions")
+        Screens("frmEMRHYDayList") = Function() MainWindow.OpenPrescriptionScreen("frmEMRHYDayList")
+        Screens("frmJunYongName") = Function() MainWindow.OpenPrescriptionScreen("frmJunYongName")
+        Screens("frmYeChasu") = Function() MainWindow.OpenPrescriptionScreen("frmYeChasu")
 
-        ' P2 diagnoses and claim notes
-        Screens("frmConsultation") = Function() MainWindow.OpenP2("frmConsultation")
-        Screens("frmSkCodes") = Function() MainWindow.OpenP2("frmSkCodes")
-        Screens("frmKichoGumsa") = Function() MainWindow.OpenP2("frmKichoGumsa")
-        Screens("frmBatchChamgo") = Function() MainWindow.OpenP2("frmBatchChamgo")
+        ' diagnoses and claim notes
+        Screens("frmConsultation") = Function() MainWindow.OpenDiagnosisScreen("frmConsultation")
+        Screens("frmSkCodes") = Function() MainWindow.OpenDiagnosisScreen("frmSkCodes")
+        Screens("frmKichoGumsa") = Function() MainWindow.OpenDiagnosisScreen("frmKichoGumsa")
+        Screens("frmBatchChamgo") = Function() MainWindow.OpenDiagnosisScreen("frmBatchChamgo")
 
-        ' P3 patient list and visit calendar
+        ' patient list and visit calendar
         Screens("frmSpecialCodeList") = Function() New ComPublic.frmSpecialCodeList
         Screens("JdIbForm") = Function() Docked(MainWindow.PatientList())
         Screens("JdIbFormWard") = Function() Docked(MainWindow.PatientList("병동등록"))
         Screens("frmCalendar") = Function() MainWindow.Calendar()
         Screens("frmCalendarList") = Function() MainWindow.CalendarList()
 
-        ' P4 herbal decoction and auto-insurance herbal
+        ' herbal decoction and auto-insurance herbal
         Screens("frmCheopData") = Function() New ComPublic.frmCheopData(MainWindow.mUsrR, MainWindow.JR, MainWindow.WJ, New cspCalculateStructure.clsCalculateStructure.ittRecord, New List(Of cspCalculateStructure.clsCalculateStructure.hCheopDataRecord), New cspCalculateStructure.clsCalculateStructure.jsRecord() {})
         Screens("FrmCheopGetCode") = Function() (Function(f As ComPublic.FrmCheopGetCode) If(New ComPublic.CheopGetCodeController(f, MainWindow.mUsrR) Is Nothing, Nothing, f))(New ComPublic.FrmCheopGetCode)
         Screens("frmHerbsCarCodes") = Function() (Function(f As ComPublic.frmHerbsCarCodes) If(f.firstSetting(), f, f))(New ComPublic.frmHerbsCarCodes)
@@ -42,7 +42,7 @@ Public Module Program
         Screens("frmHerbsCarConsentList") = Function() MainWindow.CallComPublic("herbsCarContentList")
         Screens("frmHerbsCarReasons") = Function() (Function(f As ComPublic.frmHerbsCarReasons) If(f.firstSetting(), f, f))(New ComPublic.frmHerbsCarReasons)
 
-        ' P5 code search and pickers
+        ' code search and pickers
         Screens("frmYscode") = Function() MainWindow.YsBrowser(New ComPublic.frmYscode)
         Screens("frmYscodes") = Function() MainWindow.YsBrowser(New ComPublic.frmYscodes)
         Screens("UserSkCodeSearch") = Function() Docked(MainWindow.SkCodeSearch())
@@ -50,69 +50,69 @@ Public Module Program
         Screens("frmSymptom") = Function() MainWindow.Symptom()
         Screens("frmNurseCode") = Function() MainWindow.NurseCode()
 
-        ' P6 doctor notes and charts
-        Screens("frmTsProg") = Function() MainWindow.OpenP6("frmTsProg")
-        Screens("frmPTresult") = Function() MainWindow.OpenP6("frmPTresult")
-        Screens("frmPsyList") = Function() MainWindow.OpenP6("frmPsyList")
-        Screens("frmElapsedRecord") = Function() MainWindow.OpenP6("frmElapsedRecord")
-        Screens("frmDementialLoad") = Function() MainWindow.OpenP6("frmDementialLoad")
+        ' doctor notes and charts
+        Screens("frmTsProg") = Function() MainWindow.OpenDoctorNotesScreen("frmTsProg")
+        Screens("frmPTresult") = Function() MainWindow.OpenDoctorNotesScreen("frmPTresult")
+        Screens("frmPsyList") = Function() MainWindow.OpenDoctorNotesScreen("frmPsyList")
+        Screens("frmElapsedRecord") = Function() MainWindow.OpenDoctorNotesScreen("frmElapsedRecord")
+        Screens("frmDementialLoad") = Function() MainWindow.OpenDoctorNotesScreen("frmDementialLoad")
         Screens("frmFirstChart") = Function() MainWindow.CallComPublic("FirstChartLoad")
-        Screens("frmFirstChart_") = Function() MainWindow.OpenP6("frmFirstChart_")
-        Screens("frmDoctorRecords") = Function() MainWindow.OpenP6("frmDoctorRecords")
+        Screens("frmFirstChart_") = Function() MainWindow.OpenDoctorNotesScreen("frmFirstChart_")
+        Screens("frmDoctorRecords") = Function() MainWindow.OpenDoctorNotesScreen("frmDoctorRecords")
 
-        ' P7 nursing notes
+        ' nursing notes
         Screens("InspectionForm") = Function() Docked(New ComPublic.InspectionForm(MainWindow.WardLoaded().cmbNShift) With {.Public_Main = MainWindow})
-        Screens("frmNurseRecords") = Function() MainWindow.OpenP7("frmNurseRecords")
-        Screens("frmNurseRecords2") = Function() MainWindow.OpenP7("frmNurseRecords2")
-        Screens("frmNurseRecordLoad") = Function() MainWindow.OpenP7("frmNurseRecordLoad")
-        Screens("frmNsBatchAdd") = Function() MainWindow.OpenP7("frmNsBatchAdd")
+        Screens("frmNurseRecords") = Function() MainWindow.OpenNursingScreen("frmNurseRecords")
+        Screens("frmNurseRecords2") = Function() MainWindow.OpenNursingScreen("frmNurseRecords2")
+        Screens("frmNurseRecordLoad") = Function() MainWindow.OpenNursingScreen("frmNurseRecordLoad")
+        Screens("frmNsBatchAdd") = Function() MainWindow.OpenNursingScreen("frmNsBatchAdd")
 
-        ' P8 vitals and nursing flowsheets
-        Screens("frmIOSheet") = Function() MainWindow.OpenP8("frmIOSheet")
-        Screens("TprVitalsForm") = Function() MainWindow.OpenP8("TprVitalsForm")
+        ' vitals and nursing flowsheets
+        Screens("frmIOSheet") = Function() MainWindow.OpenVitalsScreen("frmIOSheet")
+        Screens("TprVitalsForm") = Function() MainWindow.OpenVitalsScreen("TprVitalsForm")
         Screens("frmInsulin") = Function() New ComPublic.frmInsulin With {.Public_Main = MainWindow}
-        Screens("frmInsulinData") = Function() MainWindow.OpenP8("frmInsulinData")
-        Screens("frmVital") = Function() MainWindow.OpenP8("frmVital")
+        Screens("frmInsulinData") = Function() MainWindow.OpenVitalsScreen("frmInsulinData")
+        Screens("frmVital") = Function() MainWindow.OpenVitalsScreen("frmVital")
 
-        ' P9 treatment, medication and meals
-        Screens("frmTreatment") = Function() MainWindow.OpenP9("frmTreatment")
-        Screens("frmHTreatment") = Function() MainWindow.OpenP9("frmHTreatment")
-        Screens("frmMedication") = Function() MainWindow.OpenP9("frmMedication")
-        Screens("frmHMedication") = Function() MainWindow.OpenP9("frmHMedication")
-        Screens("frmFoodHistory") = Function() MainWindow.OpenP9("frmFoodHistory")
-        Screens("frmFoodChange") = Function() MainWindow.OpenP9("frmFoodChange")
-        Screens("frmFoods") = Function() MainWindow.OpenP9("frmFoods")
+        ' treatment, medication and meals
+        Screens("frmTreatment") = Function() MainWindow.OpenTreatmentScreen("frmTreatment")
+        Screens("frmHTreatment") = Function() MainWindow.OpenTreatmentScreen("frmHTreatment")
+        Screens("frmMedication") = Function() MainWindow.OpenTreatmentScreen("frmMedication")
+        Screens("frmHMedication") = Function() MainWindow.OpenTreatmentScreen("frmHMedication")
+        Screens("frmFoodHistory") = Function() MainWindow.OpenTreatmentScreen("frmFoodHistory")
+        Screens("frmFoodChange") = Function() MainWindow.OpenTreatmentScreen("frmFoodChange")
+        Screens("frmFoods") = Function() MainWindow.OpenTreatmentScreen("frmFoods")
 
-        ' P10 support-department results and radiology reading
+        ' support-department results and radiology reading
         Screens("frmReadingList") = Function() New ComPublic.frmReadingList With {.Public_Main = MainWindow, .mUsrR = MainWindow.mUsrR}
         Screens("frmShowHbA1c") = Function() MainWindow.HbA1cWindow()
         Screens("frmJiwonResult") = Function() MainWindow.JiwonResultWindow()
         Screens("frmJiwonResultList") = Function() MainWindow.JiwonResultListWindow()
 
-        ' P11 duty log and other tools
-        Screens("frm당직일지") = Function() MainWindow.OpenP11("frm당직일지")
-        Screens("frm당직인계") = Function() MainWindow.OpenP11("frm당직인계")
-        Screens("Frm당직일지리스트") = Function() MainWindow.OpenP11("Frm당직일지리스트")
-        Screens("frm당직환자구분") = Function() MainWindow.OpenP11("frm당직환자구분")
-        Screens("frm마약류의료쇼핑방지등록") = Function() MainWindow.OpenP11("frm마약류의료쇼핑방지등록")
-        Screens("userInput") = Function() MainWindow.OpenP11("userInput")
-        Screens("frmInputSetting") = Function() MainWindow.OpenP11("frmInputSetting")
-        Screens("frmJinryoChart") = Function() MainWindow.OpenP11("frmJinryoChart")
-        Screens("frmJinryoImage") = Function() MainWindow.OpenP11("frmJinryoImage")
-        Screens("frmJinryoToolTip") = Function() MainWindow.OpenP11("frmJinryoToolTip")
-        Screens("frmSchedule") = Function() MainWindow.OpenP11("frmSchedule")
-        Screens("frmSanhu") = Function() MainWindow.OpenP11("frmSanhu")
-        Screens("frmSangGupByungsil") = Function() MainWindow.OpenP11("frmSangGupByungsil")
+        ' duty log and other tools
+        Screens("frm당직일지") = Function() MainWindow.OpenDutyToolsScreen("frm당직일지")
+        Screens("frm당직인계") = Function() MainWindow.OpenDutyToolsScreen("frm당직인계")
+        Screens("Frm당직일지리스트") = Function() MainWindow.OpenDutyToolsScreen("Frm당직일지리스트")
+        Screens("frm당직환자구분") = Function() MainWindow.OpenDutyToolsScreen("frm당직환자구분")
+        Screens("frm마약류의료쇼핑방지등록") = Function() MainWindow.OpenDutyToolsScreen("frm마약류의료쇼핑방지등록")
+        Screens("userInput") = Function() MainWindow.OpenDutyToolsScreen("userInput")
+        Screens("frmInputSetting") = Function() MainWindow.OpenDutyToolsScreen("frmInputSetting")
+        Screens("frmJinryoChart") = Function() MainWindow.OpenDutyToolsScreen("frmJinryoChart")
+        Screens("frmJinryoImage") = Function() MainWindow.OpenDutyToolsScreen("frmJinryoImage")
+        Screens("frmJinryoToolTip") = Function() MainWindow.OpenDutyToolsScreen("frmJinryoToolTip")
+        Screens("frmSchedule") = Function() MainWindow.OpenDutyToolsScreen("frmSchedule")
+        Screens("frmSanhu") = Function() MainWindow.OpenDutyToolsScreen("frmSanhu")
+        Screens("frmSangGupByungsil") = Function() MainWindow.OpenDutyToolsScreen("frmSangGupByungsil")
 
-        ' P12 order side panels and dialogs
-        Screens("frmsprSunap") = Function() MainWindow.OpenP12("frmsprSunap")
-        Screens("frmYongbupChamgo") = Function() MainWindow.OpenP12("frmYongbupChamgo")
-        Screens("frmJyUpdateChk") = Function() MainWindow.OpenP12("frmJyUpdateChk")
-        Screens("frmDuplicationChk") = Function() MainWindow.OpenP12("frmDuplicationChk")
-        Screens("frmCuppingCodeSave") = Function() MainWindow.OpenP12("frmCuppingCodeSave")
-        Screens("frmHistorys") = Function() MainWindow.OpenP12("frmHistorys")
-        Screens("frmHsubOrder") = Function() MainWindow.OpenP12("frmHsubOrder")
-        Screens("DoctorOrderPrint") = Function() MainWindow.OpenP12("DoctorOrderPrint")
+        ' order side panels and dialogs
+        Screens("frmsprSunap") = Function() MainWindow.OpenOrderPanelsScreen("frmsprSunap")
+        Screens("frmYongbupChamgo") = Function() MainWindow.OpenOrderPanelsScreen("frmYongbupChamgo")
+        Screens("frmJyUpdateChk") = Function() MainWindow.OpenOrderPanelsScreen("frmJyUpdateChk")
+        Screens("frmDuplicationChk") = Function() MainWindow.OpenOrderPanelsScreen("frmDuplicationChk")
+        Screens("frmCuppingCodeSave") = Function() MainWindow.OpenOrderPanelsScreen("frmCuppingCodeSave")
+        Screens("frmHistorys") = Function() MainWindow.OpenOrderPanelsScreen("frmHistorys")
+        Screens("frmHsubOrder") = Function() MainWindow.OpenOrderPanelsScreen("frmHsubOrder")
+        Screens("DoctorOrderPrint") = Function() MainWindow.OpenOrderPanelsScreen("DoctorOrderPrint")
 
         ' clsComPublic calls
         Screens("FirstChartLoad") = Function() MainWindow.CallComPublic("FirstChartLoad")

@@ -14,7 +14,7 @@ Partial Public Class P11DutyToolsTests
              "('01', 'P24B1', '20261214', '14', '2', '08', '0', '1100', '0', '0')")
         Dim host As New ComPublicStart.MainForm
         host.LoadPatient("p24", "P24B1", "20261214")
-        Using f = host.OpenP11("frmSanhu")
+        Using f = host.OpenDutyToolsScreen("frmSanhu")
             f.Show() : Application.DoEvents()                  ' its Load lists the month's three visits
             Dim grid = Ctl(Of FarPoint.Win.Spread.FpSpread)(f, "sprSanHu").Controls.OfType(Of DataGridView).Single()
             Dim mouse = Function(r As Integer, c As Integer, clicks As Integer)

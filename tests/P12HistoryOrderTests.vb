@@ -134,7 +134,7 @@ Public Class P12HistoryOrderTests
         My_EXECUTE(DbConnection, site & $"DELETE FROM jr202612 WHERE jr_chart = '{chart}'; INSERT INTO jr202612 (jr_saup, jr_chart, jr_ymd, jr_weibgu, jr_yuhyung, jr_jinchal, jr_kwamok, jr_suname, jr_dc, jr_dd) VALUES ('01', '{chart}', '20261210', '2', '01', '01', '01', '반복', '0', '10')", WSREC.JinryoDir & "01")
         Dim host As New ComPublicStart.MainForm
         host.LoadPatient("p12", chart, "20261210")
-        Dim win = host.OpenP12("frmHistorys")
+        Dim win = host.OpenOrderPanelsScreen("frmHistorys")
         Return (host, win.Controls.OfType(Of ComPublic.frmHistorys).Single())
     End Function
 
@@ -230,7 +230,7 @@ Public Class P12HistoryOrderTests
                    $"DELETE FROM jr202612 WHERE jr_chart = '{chart}'; INSERT INTO jr202612 (jr_saup, jr_chart, jr_ymd, jr_weibgu, jr_yuhyung, jr_jinchal, jr_kwamok, jr_suname, jr_dc, jr_dd) VALUES ('01', '{chart}', '20261210', '2', '01', '01', '01', '한방', '0', '10')", WSREC.JinryoDir & "01")
         Dim host As New ComPublicStart.MainForm
         host.LoadPatient("p12", chart, "20261210")
-        Dim win = host.OpenP12("frmHsubOrder")
+        Dim win = host.OpenOrderPanelsScreen("frmHsubOrder")
         Return (host, win.Controls.OfType(Of ComPublic.frmHsubOrder).Single())
     End Function
 

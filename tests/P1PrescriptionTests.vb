@@ -24,7 +24,7 @@ Public Class P1PrescriptionTests
              $"INSERT INTO jr{m} (jr_saup, jr_chart, jr_ymd, jr_weibgu, jr_yuhyung, jr_jinchal, jr_kwamok, jr_suname, jr_dc) VALUES ('01', '{chart}', '{ymd}', '2', '01', '01', '01', '시험환자', '0')")
         Dim host As New ComPublicStart.MainForm
         host.LoadPatient("p1", chart, ymd)
-        host.OpenP1("frmPrescriptions")
+        host.OpenPrescriptionScreen("frmPrescriptions")
         Return host
     End Function
 
@@ -75,7 +75,7 @@ Public Class P1PrescriptionTests
     Friend Shared Function Reopen(chart As String, ymd As String, Optional hanbang As String = "0") As ComPublicStart.MainForm
         Dim host As New ComPublicStart.MainForm With {.Hanbang = hanbang}
         host.LoadPatient("p1", chart, ymd)
-        host.OpenP1("frmPrescriptions")
+        host.OpenPrescriptionScreen("frmPrescriptions")
         Return host
     End Function
 

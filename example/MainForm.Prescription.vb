@@ -70,7 +70,7 @@ Partial Public Class MainForm
         SunapVisit()
     End Sub
 
-    Public Function OpenP1(name As String) As Form
+    Public Function OpenPrescriptionScreen(name As String) As Form
         Dim saup = If(JR.Saup, "01")
         Select Case name
             Case "frmPrescriptions"
@@ -88,7 +88,7 @@ Partial Public Class MainForm
                 ' The doctor room holds the diagnosis panel above the order sheets and hands it to the prescription screen.
                 Dim sk As New ComPublic.frmSkCodes With {.Public_Main = Me, .DBNAME = WSREC.JinryoDir, .JRTABLE = JRTABLE, .JSTABLE = "js", .Dock = DockStyle.Top, .Height = 220}
                 ' and the note panel (frmChamgo) that the order lines add their notes to.
-                If frmChamgo Is Nothing Then OpenP2("frmConsultation")
+                If frmChamgo Is Nothing Then OpenDiagnosisScreen("frmConsultation")
                 Dim p As New ComPublic.frmPrescriptions With {.Public_Main = Me, .frmSkCodes = sk, .frmConsultation = frmChamgo}
                 frmPrescription = p : frmSkcodes = sk
                 Dim f = Program.Docked(p)

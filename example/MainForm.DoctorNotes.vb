@@ -1,12 +1,12 @@
 Imports System.Reflection
 
-''' <summary>What the doctor-note and chart screens (P6) read of the main window: the visit (JR), the admission (IT,
-''' MainForm.P9), the user's room (PJINCHAL), the chart box and the doctor's sign; and how each is opened.</summary>
+''' <summary>What the doctor-note and chart screens read of the main window: the visit (JR), the admission (IT,
+''' MainForm.Treatment), the user's room (PJINCHAL), the chart box and the doctor's sign; and how each is opened.</summary>
 Partial Public Class MainForm
     Public EMRDocSignAuto As String = "0"
 
     ''' <summary>Opens a screen of the doctor-note part the way the host (or clsComPublic) opens it.</summary>
-    Public Function OpenP6(name As String) As Form
+    Public Function OpenDoctorNotesScreen(name As String) As Form
         LoadWardPatient()
         Select Case name
             Case "frmTsProg"

@@ -8,7 +8,7 @@ Partial Public Class MainForm
     Public JS() As cspCalculateStructure.clsCalculateStructure.jsRecord
 
     ''' <summary>Opens a screen of the diagnosis and claim-note part the way the host does.</summary>
-    Public Function OpenP2(name As String) As Form
+    Public Function OpenDiagnosisScreen(name As String) As Form
         LoadWardPatient()
         Select Case name
             Case "frmConsultation"
@@ -18,7 +18,7 @@ Partial Public Class MainForm
                 Return frmChamgo
             Case "frmSkCodes"
                 ' The diagnosis panel sits in the doctor room above the order sheets, which take each code it looks up.
-                Return OpenP1("frmPrescriptions")
+                Return OpenPrescriptionScreen("frmPrescriptions")
             Case "frmKichoGumsa"
                 ' The diagnosis panel of the 진료실 program, kept as Public_Main.frmSkcodes and loaded with the visit's diagnoses.
                 PGNAME = "진료실"

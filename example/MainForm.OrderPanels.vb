@@ -23,7 +23,7 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>Opens a panel or dialog of the order part as the prescription screen does.</summary>
-    Public Function OpenP12(name As String) As Form
+    Public Function OpenOrderPanelsScreen(name As String) As Form
         Select Case name
             Case "frmsprSunap"
                 Return Program.Docked(SunapPanel())
@@ -59,12 +59,12 @@ Partial Public Class MainForm
             Case "frmHistorys"
                 ' The history panel sits beside the prescription screen (the host's frmPrescription), whose order sheet a
                 ' repeated visit goes to: the visits of the chart up to the day.
-                Return OpenP1("frmPrescriptions")
+                Return OpenPrescriptionScreen("frmPrescriptions")
             Case "frmHsubOrder"
                 ' The sub-order panel of the Korean-medicine doctor room beside its prescription screen (the host's
                 ' frmPrescription), to which the picked codes go.
                 Hanbang = "1"
-                Dim p = OpenP1("frmPrescriptions")
+                Dim p = OpenPrescriptionScreen("frmPrescriptions")
                 p.Width = Math.Max(p.Width, 1600)
                 p.Controls.Add(New ComPublic.frmHsubOrder With {.Public_Main = Me, .Dock = DockStyle.Right, .Width = 420})
                 Return p

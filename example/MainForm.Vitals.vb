@@ -1,6 +1,6 @@
-''' <summary>Opens the vital and nursing flowsheet screens (P8) the way the ward host does, on the admitted patient (Gan).</summary>
+''' <summary>Opens the vital and nursing flowsheet screens the way the ward host does, on the admitted patient (Gan).</summary>
 Partial Public Class MainForm
-    Public Function OpenP8(name As String) As Form
+    Public Function OpenVitalsScreen(name As String) As Form
         LoadWardPatient()
         PGNAME = "병동기록지"
         Gan.Nai = CStr(JR.Age)

@@ -36,7 +36,7 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>Opens a screen of the treatment, medication and meal part the way the ward host does.</summary>
-    Public Function OpenP9(name As String) As Form
+    Public Function OpenTreatmentScreen(name As String) As Form
         LoadWardPatient()
         Select Case name
             Case "frmTreatment"

@@ -63,7 +63,7 @@ Partial Public Class MainForm
         Return f
     End Function
 
-    Private Sub P5_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub RoomCombo_Load(sender As Object, e As EventArgs) Handles Me.Load
         Dim jinchal = If(Trim(JR.Jinchal & "") <> "", JR.Jinchal, mUsrR.Jinchal & "")
         Dim rooms As New List(Of KeyValuePair(Of String, String))
         Using r = Query(WSREC.DBDir, "SELECT doctor_code, doctor_myung FROM doctor GROUP BY doctor_code, doctor_myung ORDER BY doctor_code")

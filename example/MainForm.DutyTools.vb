@@ -1,10 +1,10 @@
 Imports cspModCommon
 
 ''' <summary>The duty log, input and visit tool screens, opened as the host opens them (the user's part, which they read,
-''' comes with the signed-in user; JINSU is in MainForm.P5).</summary>
+''' comes with the signed-in user; JINSU is in MainForm.Pickers).</summary>
 Partial Public Class MainForm
     ''' <summary>Opens a screen of the duty log and other tools the way the host does.</summary>
-    Public Function OpenP11(name As String) As Form
+    Public Function OpenDutyToolsScreen(name As String) As Form
         Select Case name
             Case "frm당직일지" : Call New ComPublic.clsOnDuty().ondutyLoad(mUsrR)
             Case "frm당직인계" : Call New ComPublic.clsOnDuty().ondutytoLoad(mUsrR)

@@ -12,7 +12,7 @@ Partial Public Class MainForm
     ''' (with its dates in the combo); the note window (frmChamgo) stays beside it as in the host.</summary>
     Public Function JiwonResultWindow() As ComPublic.frmJiwonResult
         LoadWardPatient()
-        If frmChamgo Is Nothing Then OpenP2("frmConsultation")
+        If frmChamgo Is Nothing Then OpenDiagnosisScreen("frmConsultation")
         Dim f As New ComPublic.frmJiwonResult With {.Public_Main = Me, .CurrentUser = mUsrR}
         f.txt_Chart.Text = JR.Chart : f.txt_SuName.Text = WJ.Suname : f.txt_Jumin.Text = WJ.Jumin
         f.txt_age.Text = NaiGaesan(JR.Ymd, WJ.Jumin) : f.txt_Byungsil.Text = IT.Bscode & ""

@@ -1,6 +1,6 @@
 Imports cspModCommon
 
-''' <summary>What the nursing screens (P7) read of the main window besides the ward patient (MainForm.P9): the shift.</summary>
+''' <summary>What the nursing screens read of the main window besides the ward patient (MainForm.Treatment): the shift.</summary>
 Partial Public Class MainForm
     Public cmbNShift As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
 
@@ -13,7 +13,7 @@ Partial Public Class MainForm
     End Function
 
     ''' <summary>Opens a nursing-note screen the way the ward host does, for the patient of the chart and day.</summary>
-    Public Function OpenP7(name As String) As Form
+    Public Function OpenNursingScreen(name As String) As Form
         WardLoaded()
         PGNAME = "병동기록지"
         ' The workstation's nursing-note layout (0 grid, 1 line entry), as the host reads it from its settings.

@@ -31,7 +31,7 @@ Partial Public Class MainForm
         PGNAME = page
         If page = "병동등록" Then Weibgu = "1" : WSREC.Setup153 = If(Environment.GetEnvironmentVariable("SETUP153"), Configuration.ConfigurationManager.AppSettings("setup153") & "")
         If com_Jinchal.BindingContext Is Nothing Then com_Jinchal.BindingContext = New BindingContext
-        If com_Jinchal.DataSource Is Nothing Then P5_Load(Me, EventArgs.Empty)
+        If com_Jinchal.DataSource Is Nothing Then RoomCombo_Load(Me, EventArgs.Empty)
         sTab_Main.TabPages.Add("진료내역")
         Dim c = Activator.CreateInstance(Type.GetType("ComPublic.JdIbForm, ComPublic", True))
         c.Public_Main = Me
@@ -70,7 +70,7 @@ Partial Public Class MainForm
     ''' <summary>The visit calendar as the host keeps it beside the prescription screen and the patient list (a day is
     ''' deleted through the prescription screen): its tables, then the patient's month.</summary>
     Public Function Calendar() As Form
-        If frmPrescription Is Nothing Then OpenP1("frmPrescriptions")
+        If frmPrescription Is Nothing Then OpenPrescriptionScreen("frmPrescriptions")
         txt_chart.Text = JR.Chart & ""
         txt_tdbTime.Text = Format(Now, "HH:mm")
         With frmCalendar
