@@ -122,7 +122,7 @@ ALTER TABLE herbsrx ADD COLUMN IF NOT EXISTS hrx_jrauto DOUBLE, ADD COLUMN IF NO
 CREATE TABLE IF NOT EXISTS herbsrxl (hrxl_auto INT AUTO_INCREMENT PRIMARY KEY);
 ALTER TABLE herbsrxl ADD COLUMN IF NOT EXISTS hrxl_rxauto DOUBLE;
 
--- P1 prescription entry ----------------------------------------------------------------------------------------
+-- prescription entry -------------------------------------------------------------------------------------------
 -- substitute names of an order line (baselist 약침술) and vaccine dose rounds (irpckind) of the order dialogs
 CREATE TABLE IF NOT EXISTS baselist (bl_auto INT AUTO_INCREMENT PRIMARY KEY);
 ALTER TABLE baselist ADD COLUMN IF NOT EXISTS bl_gubun VARCHAR(50) NOT NULL DEFAULT '', ADD COLUMN IF NOT EXISTS bl_code VARCHAR(100) NOT NULL DEFAULT '',
@@ -264,7 +264,7 @@ ALTER TABLE inroll ADD COLUMN IF NOT EXISTS ir_ilyun INT DEFAULT 0, ADD COLUMN I
   ADD COLUMN IF NOT EXISTS ir_weibgu VARCHAR(1) DEFAULT '', ADD COLUMN IF NOT EXISTS ir_chart VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS ir_yuhyung VARCHAR(4) DEFAULT '',
   ADD COLUMN IF NOT EXISTS ir_jinchal VARCHAR(4) DEFAULT '';
 
--- P2 diagnoses and claim notes ---------------------------------------------------------------------------------
+-- diagnoses and claim notes ------------------------------------------------------------------------------------
 -- claim-statement notes (jc + yyyyMM in the site database, made from jc)
 CREATE TABLE IF NOT EXISTS jc (jc_saup VARCHAR(4));
 ALTER TABLE jc ADD COLUMN IF NOT EXISTS jc_jrauto DOUBLE DEFAULT 0, ADD COLUMN IF NOT EXISTS jc_weibgu VARCHAR(1),
@@ -353,7 +353,7 @@ CREATE FUNCTION IF NOT EXISTS usf_bsh_latestdata(chart VARCHAR(20), ymd VARCHAR(
 CREATE FUNCTION IF NOT EXISTS usf_bsh_conv(kind VARCHAR(20), data VARCHAR(40)) RETURNS VARCHAR(20)
   DETERMINISTIC RETURN IFNULL(TRIM(IF(kind = 'bscode', LEFT(data, 9), SUBSTRING(data, 10))), '');
 
--- P3 patient list and visit calendar ---------------------------------------------------------------------------
+-- patient list and visit calendar ------------------------------------------------------------------------------
 -- diagnoses of the claim statement (js + yyyyMM in the site database, made from js) with their special codes (br 06 + code)
 CREATE TABLE IF NOT EXISTS js (js_auto INT AUTO_INCREMENT PRIMARY KEY);
 ALTER TABLE js ADD COLUMN IF NOT EXISTS js_jrauto VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS js_ymd VARCHAR(8) DEFAULT '',
@@ -555,7 +555,7 @@ ALTER TABLE jsd ADD COLUMN IF NOT EXISTS jsd_saup VARCHAR(4) DEFAULT '', ADD COL
   ADD COLUMN IF NOT EXISTS jsd_sex VARCHAR(1) DEFAULT '', ADD COLUMN IF NOT EXISTS jsd_nai VARCHAR(10) DEFAULT '',
   ADD COLUMN IF NOT EXISTS jsd_gubun VARCHAR(1) DEFAULT '', ADD COLUMN IF NOT EXISTS jsd_chk VARCHAR(2) DEFAULT '0';
 
--- P4 herbal decoction and auto-insurance herbal ----------------------------------------------------------------
+-- herbal decoction and auto-insurance herbal -------------------------------------------------------------------
 -- herbal prescriptions: prescription books (hcheop*), saved prescriptions and user templates (hcheopdata, cd_index
 -- 0 template, 1 order, 2 claim-code settings) with their herbs (hcheopdatalist)
 CREATE TABLE IF NOT EXISTS hcheop (ch_code VARCHAR(20));
@@ -804,7 +804,7 @@ ALTER TABLE wj ADD COLUMN IF NOT EXISTS wj_etc24 VARCHAR(100) NOT NULL DEFAULT '
 -- the 한방 order history table whose presence turns on the history tab
 CREATE TABLE IF NOT EXISTS hdd (dd_chart VARCHAR(20));
 
--- P5 code search and pickers -----------------------------------------------------------------------------------
+-- code search and pickers --------------------------------------------------------------------------------------
 -- fee/drug codes (ys, yj: the price list; ysquery: a doctor room's list; yscolor: colour marks), 한방 h-tables alike
 CREATE TABLE IF NOT EXISTS ys (ys_code VARCHAR(20));
 ALTER TABLE ys ADD COLUMN IF NOT EXISTS ys_myung VARCHAR(200) DEFAULT '', ADD COLUMN IF NOT EXISTS ys_hcode VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS ys_mcode VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS ys_yewe VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS ys_jungji VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS ys_bunryu VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS ys_yakgu VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS ys_wechk VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS ys_etc1 VARCHAR(200) DEFAULT '', ADD COLUMN IF NOT EXISTS ys_etc2 VARCHAR(200) DEFAULT '', ADD COLUMN IF NOT EXISTS ys_etc3 VARCHAR(200) DEFAULT '', ADD COLUMN IF NOT EXISTS ys_etc4 VARCHAR(200) DEFAULT '', ADD COLUMN IF NOT EXISTS ys_jinchal VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS ys_hmcode VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS ys_sutakgu VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS ys_sungbun VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS ys_class VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS ys_lclass VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS ys_mclass VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS ys_sclass VARCHAR(20) DEFAULT '';
@@ -861,7 +861,7 @@ ALTER TABLE groupbase ADD COLUMN IF NOT EXISTS gb_gubun VARCHAR(20) DEFAULT '', 
 CREATE TABLE IF NOT EXISTS doctor (doctor_code VARCHAR(20));
 ALTER TABLE doctor ADD COLUMN IF NOT EXISTS doctor_myung VARCHAR(200) DEFAULT '', ADD COLUMN IF NOT EXISTS doctor_ymd VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS doctor_jungji VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS doctor_saup VARCHAR(20) DEFAULT '';
 
--- P6 doctor notes and charts -----------------------------------------------------------------------------------
+-- doctor notes and charts --------------------------------------------------------------------------------------
 -- progress notes (frmDoctorRecords, frmElapsedRecord, frmTsProg, frmPTresult) and their change log
 CREATE TABLE IF NOT EXISTS progressnote (prog_auto INT AUTO_INCREMENT PRIMARY KEY);
 ALTER TABLE progressnote ADD COLUMN IF NOT EXISTS prog_gubun VARCHAR(40) DEFAULT '', ADD COLUMN IF NOT EXISTS prog_saup VARCHAR(40) DEFAULT '',
@@ -962,7 +962,7 @@ CREATE TABLE IF NOT EXISTS me (me_neyong TEXT);
 ALTER TABLE me ADD COLUMN IF NOT EXISTS me_ymd VARCHAR(8) DEFAULT '', ADD COLUMN IF NOT EXISTS me_bu VARCHAR(4) DEFAULT '',
   ADD COLUMN IF NOT EXISTS me_station VARCHAR(4) DEFAULT '', ADD COLUMN IF NOT EXISTS me_gubun VARCHAR(4) DEFAULT '';
 
--- P7 nursing notes ---------------------------------------------------------------------------------------------
+-- nursing notes ------------------------------------------------------------------------------------------------
 -- nursing notes (ns) with the sign and change columns the screens write; check records (nsdrg) and the
 -- long-term-care classification list (ltcdrglist) of InspectionForm; admission (it) and nursing setup (gh)
 CREATE TABLE IF NOT EXISTS ns (ns_auto INT AUTO_INCREMENT PRIMARY KEY);
@@ -1044,7 +1044,7 @@ CREATE TABLE IF NOT EXISTS jsd (jsd_chart VARCHAR(20) DEFAULT '');
 ALTER TABLE jsd ADD COLUMN IF NOT EXISTS jsd_ymd VARCHAR(8) DEFAULT '', ADD COLUMN IF NOT EXISTS jsd_time VARCHAR(6) DEFAULT '',
   ADD COLUMN IF NOT EXISTS jsd_chk VARCHAR(2) DEFAULT '', ADD COLUMN IF NOT EXISTS jsd_gubun VARCHAR(1) DEFAULT '', ADD COLUMN IF NOT EXISTS jsd_saup VARCHAR(4) DEFAULT '';
 
--- P8 vitals and nursing flowsheets -----------------------------------------------------------------------------
+-- vitals and nursing flowsheets --------------------------------------------------------------------------------
 -- intake/output sheet (frmIOSheet)
 CREATE TABLE IF NOT EXISTS nsiosheet (io_auto INT AUTO_INCREMENT PRIMARY KEY);
 ALTER TABLE nsiosheet ADD COLUMN IF NOT EXISTS io_ibymd VARCHAR(40) DEFAULT '', ADD COLUMN IF NOT EXISTS io_ymd VARCHAR(40) DEFAULT '',
@@ -1331,7 +1331,7 @@ ALTER TABLE baselist ADD COLUMN IF NOT EXISTS bl_gubun VARCHAR(50) NOT NULL DEFA
   ADD COLUMN IF NOT EXISTS bl_myung TEXT, ADD COLUMN IF NOT EXISTS bl_etc1 VARCHAR(255) NOT NULL DEFAULT '';
 ALTER TABLE baselist ADD UNIQUE KEY IF NOT EXISTS bl_key (bl_gubun, bl_code, bl_etc1);
 
--- P9 treatment, medication and meals ---------------------------------------------------------------------------
+-- treatment, medication and meals ------------------------------------------------------------------------------
 -- treatment plan (ntp/ntps/ntpcode), medication records (md, hmd for herbal, and logs), the order tables they read
 CREATE TABLE IF NOT EXISTS md (md_auto INT AUTO_INCREMENT PRIMARY KEY);
 ALTER TABLE md ADD COLUMN IF NOT EXISTS md_bscode VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS md_cert1 TEXT, ADD
@@ -1618,7 +1618,7 @@ ALTER TABLE jy ADD COLUMN IF NOT EXISTS jy_bubcode TEXT, ADD COLUMN IF NOT EXIST
 ALTER TABLE jk ADD COLUMN IF NOT EXISTS jk_jbdanga DOUBLE DEFAULT 0, ADD COLUMN IF NOT EXISTS jk_ildanga DOUBLE DEFAULT 0, ADD COLUMN IF NOT EXISTS jk_bokdanga DOUBLE DEFAULT 0, ADD COLUMN IF NOT EXISTS jk_bogasan DOUBLE DEFAULT 0, ADD COLUMN IF NOT EXISTS jk_jbgasan DOUBLE DEFAULT 0, ADD COLUMN IF NOT EXISTS jk_sjgasan DOUBLE DEFAULT 0, ADD COLUMN IF NOT EXISTS jk_tejang DOUBLE DEFAULT 0, ADD COLUMN IF NOT EXISTS jk_age VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS jk_agedanwi VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS jk_daeche VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS jk_dur VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS jk_etc1 VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS jk_etc2 VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS jk_etc3 VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS jk_etc4 VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS jk_etc5 VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS jk_extend VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS jk_jbgu VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS jk_macheck VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS jk_naicheck VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS jk_noincheck VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS jk_sjgu VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS jk_smcheck VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS jk_xraycheck VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS jk_ycodecheck VARCHAR(20) DEFAULT '';
 ALTER TABLE ys ADD COLUMN IF NOT EXISTS ys_amp VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS ys_etc8 VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS ys_etc9 VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS ys_yoyangno VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS ys_maxilto DOUBLE DEFAULT 0;
 
--- P10 support-department results and radiology reading ---------------------------------------------------------
+-- support-department results and radiology reading -------------------------------------------------------------
 -- radiology readings (breport, gd09, ch), the visit's exams (jy), lab values (ch/la + yyyyMM from ch/la), doctors,
 -- code tables, the order history (dd, hdd) and nursing stations (bsbase: index 1 the station, 2 its wards)
 ALTER TABLE breport ADD COLUMN IF NOT EXISTS bre_gdauto INT DEFAULT 0,
@@ -1791,7 +1791,7 @@ ALTER TABLE bloodin ADD COLUMN IF NOT EXISTS bi_testymd VARCHAR(14) DEFAULT '', 
 CREATE TABLE IF NOT EXISTS pt (pt_post VARCHAR(10));
 ALTER TABLE pt ADD COLUMN IF NOT EXISTS pt_myung VARCHAR(100) DEFAULT '';
 
--- P11 duty log and other tools ---------------------------------------------------------------------------------
+-- duty log and other tools -------------------------------------------------------------------------------------
 -- 당직일지 (onduty header, ondutylist treatments, ondutyto handover) and their log copies (clsOnDuty.LogSave)
 CREATE TABLE IF NOT EXISTS onduty (od_auto INT AUTO_INCREMENT PRIMARY KEY);
 ALTER TABLE onduty ADD COLUMN IF NOT EXISTS od_id VARCHAR(20) DEFAULT '', ADD COLUMN IF NOT EXISTS od_name VARCHAR(40) DEFAULT '',
@@ -1938,7 +1938,7 @@ ALTER TABLE jr ADD COLUMN IF NOT EXISTS jr_dd VARCHAR(2) DEFAULT '', ADD COLUMN 
   ADD COLUMN IF NOT EXISTS jr_sjhuhyu VARCHAR(1) DEFAULT '0', ADD COLUMN IF NOT EXISTS jr_sjgubun VARCHAR(1) DEFAULT '0',
   ADD COLUMN IF NOT EXISTS jr_toyak VARCHAR(1) DEFAULT '';
 
--- P12 order side panels and dialogs ----------------------------------------------------------------------------
+-- order side panels and dialogs --------------------------------------------------------------------------------
 -- usage codes (frmYongbupChamgo), acting-time slots kt 2546, payment waiting (frmsprSunap: sd, jd, jr/jy + yyyyMM)
 CREATE TABLE IF NOT EXISTS br (br_code VARCHAR(20));
 ALTER TABLE br ADD COLUMN IF NOT EXISTS br_myung VARCHAR(200) DEFAULT '', ADD COLUMN IF NOT EXISTS br_toyak VARCHAR(20) DEFAULT '',
@@ -2040,5 +2040,5 @@ CREATE TABLE IF NOT EXISTS yeolram (yr_auto INT AUTO_INCREMENT PRIMARY KEY, yr_u
 -- clsComPublic.ColorSave: REPLACE INTO keeps one colour a room and code
 ALTER TABLE yscolor ADD UNIQUE INDEX IF NOT EXISTS yc_key (yc_jinchal, yc_code);
 ALTER TABLE hyscolor ADD UNIQUE INDEX IF NOT EXISTS yc_key (yc_jinchal, yc_code);
--- clsComPublic.ShowBatchChamgo (frmBatchChamgo): the month's inpatient insurance periods (ich; usf_bsh_* in the P2 block)
+-- clsComPublic.ShowBatchChamgo (frmBatchChamgo): the month's inpatient insurance periods (ich; usf_bsh_* in the diagnoses and claim notes block)
 ALTER TABLE ich ADD COLUMN IF NOT EXISTS ch_saup VARCHAR(4) DEFAULT '', ADD COLUMN IF NOT EXISTS ch_jabo VARCHAR(1) DEFAULT '';
