@@ -138,6 +138,17 @@ Public Class P2SkCodesTests
         Assert.Equal(2, UBound(CType(again.Public_Main, Host).JS))
     End Sub
 
+    <Fact>
+    Public Sub ABatchSaveOfACodeTheVisitAlreadyHas_AddsNoSecondRow()
+        Dim sk = Open("P2S0010")
+        sk.LookupSkCode("J209", 0, False)
+        Dim host As Host = sk.Public_Main
+        Assert.True(sk.JsSave(host.JR, host.IT))
+        Assert.False(sk.JsSave(host.JR, host.IT))
+        Dim site = $"`{WSREC.JinryoDir}01`"
+        Assert.Equal("1", CStr(My_SELECT(DbConnection, $"SELECT COUNT(*) FROM {site}.js202612 WHERE js_chart = 'P2S0010'", WSREC.DBDir).Rows(0)(0)))
+    End Sub
+
     <Theory>
     <InlineData("", 0)>
     <InlineData("Y", 1)>

@@ -11,9 +11,9 @@ Namespace cspModCommon
                 dt.Load(Dapper.SqlMapper.ExecuteReader(c, $"SELECT {f} FROM {table} WHERE 1=1 {where}", param))
             End Using
             Return dt.Rows.Cast(Of DataRow).Select(Function(r)
-                                                     Dim m As Object = New T
-                                                     ConvenientLib.Common.Sqls.DataReaderEx.SetProperties(m, r)
-                                                     Return CType(m, T)
+                                                     Dim m As New T
+                                                     ConvenientLib.Common.Sqls.DataReaderEx.SetFieldsFromStruct(m, r)
+                                                     Return m
                                                  End Function).ToList()
         End Function
         Friend Function Scalar(sql As String, param As Object, Optional db As String = Nothing) As String
