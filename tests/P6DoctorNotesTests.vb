@@ -135,7 +135,7 @@ Public Class P6DoctorNotesTests
         Dim h = Visit("P6T006")
         Dim ymd = Format(Date.Now.AddDays(-1), "yyyyMMdd")
         Exec("DELETE FROM psysingletherapy WHERE ps_chart = 'P6T006'; DELETE FROM doctor WHERE doctor_code = 'P6';" &
-             "INSERT INTO doctor (doctor_code, doctor_name, doctor_ymd, doctor_jungji) VALUES ('P6', '박의사', '20200101', ''), ('P6', '최의사', '20240101', '');" &
+             "INSERT INTO doctor (doctor_code, doctor_name, doctor_ymd, doctor_jungji, doctor_saup) VALUES ('P6', '박의사', '20200101', '', '01'), ('P6', '최의사', '20240101', '', '01');" &
              $"INSERT INTO psysingletherapy (ps_gubun, ps_saup, ps_weibgu, ps_chart, ps_jinchal, ps_ymd, ps_ysmyung, ps_content) VALUES ('NN010', '01', '2', 'P6T006', 'P6', '{ymd}', '개인정신치료', '불안 호소')")
         Dim f As New ComPublic.frmPsyList With {.Public_Main = h}
         f.mSearch(h.JR, New ittRecord)
