@@ -193,26 +193,7 @@ Linje:
             .txtMCode.Text = Trim(mCode)
             .txtBrGubun.Text = Trim(brGubun)
             .cmbYongbup.Text = Trim(Yongbup)
-            If Trim(Extend) <> "" Then
-                Dim Gtt As String, Chamgo As String
-                If InStr(1, Extend, "-") = 0 Then
-                    Gtt = ""
-                    Chamgo = Extend
-                Else
-                    ' Extend has the form "<n>Gtt-<note>" or "<n>cc/hr-<note>". The rate goes to
-                    ' its own box and everything after the first "-" is the note.
-                    Dim ArrExtend() As String = Split(Extend, "-", 2)
-                    If InStr(1, ArrExtend(0), "cc/hr") > 0 Then
-                        .txtCc.Text = Trim(Replace(ArrExtend(0), "cc/hr", ""))
-                        Gtt = ""
-                    Else
-                        Gtt = Replace(ArrExtend(0), "Gtt", "")
-                    End If
-                    Chamgo = ArrExtend(1)
-                End If
-                .txtGtt.Text = Trim(Gtt)
-                .txtChamgo.Text = Trim(Chamgo)
-            End If
+            .ExtendLoad(Extend)
             .ShowDialog()
             ' If the dialog returns neither 용법 nor an extension code, the row is left as it was.
             If .Yongbup = "" And .ExtendCode = "" Then

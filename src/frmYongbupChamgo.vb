@@ -112,6 +112,21 @@ Public Class frmYongbupChamgo
 
         cmbYongbup.Text = Trim(tYongbup)
 
+        ExtendLoad(tExtend)
+
+        ' Blocks until the form closes. Cancel leaves Yongbup and ExtendCode as they were, "" on a
+        ' fresh instance.
+        Me.ShowDialog()
+
+        rYongbup = Yongbup
+        rExtendCode = ExtendCode
+
+    End Sub
+
+    ''' <summary>
+    ''' Fills the rate and note boxes from a saved extension, e.g. "20cc/hr-slow" or "20Gtt-slow".
+    ''' </summary>
+    Friend Sub ExtendLoad(tExtend As String)
         If Trim(tExtend) <> "" Then
             Dim gtt As String, chamgo As String
             If InStr(1, tExtend, "-") = 0 Then
@@ -132,14 +147,6 @@ Public Class frmYongbupChamgo
             txtGtt.Text = Trim(gtt)
             txtChamgo.Text = Trim(chamgo)
         End If
-
-        ' Blocks until the form closes. Cancel leaves Yongbup and ExtendCode as they were, "" on a
-        ' fresh instance.
-        Me.ShowDialog()
-
-        rYongbup = Yongbup
-        rExtendCode = ExtendCode
-
     End Sub
 
     Private Function SqlText(value As String) As String
