@@ -111,14 +111,10 @@ Partial Public Class frmPrescriptions
     End Function
 
     ''' <summary>
-    ''' True means an active md entry for this drug and order has at least one administration time
-    ''' filled in.
+    ''' True means an active md entry for this drug and order, on the entry's business and date,
+    ''' has at least one administration time filled in.
     ''' </summary>
-    Private Function MdTimeExists(ByVal ysCode As String, ByVal jyAuto As Double) As Boolean
-        Return MdTimeExistsAt(CurrentRecord.Saup & "", CurrentRecord.Ymd & "", ysCode, jyAuto)
-    End Function
-
-    Private Function MdTimeExistsAt(ByVal saup As String, ByVal ymd As String, ByVal ysCode As String, ByVal jyAuto As Double) As Boolean
+    Private Function MdTimeExists(ByVal saup As String, ByVal ymd As String, ByVal ysCode As String, ByVal jyAuto As Double) As Boolean
         Try
             Return MdData.GetModel(
                 "md_auto",
@@ -165,7 +161,7 @@ CONT:
 
                             Dim YsCode As String = Trim(dt.Rows(0)("jy_yscode") & "")
                             If result = 1 Then
-                                If MdTimeExistsAt(mdSaup, mdYmd, YsCode, jyAuto) = False Then result = 0
+                                If MdTimeExists(mdSaup, mdYmd, YsCode, jyAuto) = False Then result = 0
                             End If
                         End If
 
