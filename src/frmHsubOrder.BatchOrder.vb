@@ -26,8 +26,8 @@ Partial Public Class frmHsubOrder
         CType(com_Hyul8, System.Windows.Forms.ComboBox).SelectedIndex = -1
         chk_Hyul8.Checked = False
         chk_Hyul9.Checked = False
-        CType(FindControlByName("txt_Hyul9", Me), DevComponents.DotNetBar.Controls.TextBoxX).Text = ""
-        CType(FindControlByName("txt_Hyul9", Me), DevComponents.DotNetBar.Controls.TextBoxX).Tag = ""
+        txt_Hyul9.Text = ""
+        txt_Hyul9.Tag = ""
 
         tab.SelectedTabPageIndex = 0
         chk_Gusul0.Checked = False
