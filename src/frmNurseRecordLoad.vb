@@ -79,9 +79,9 @@ Public Class frmNurseRecordLoad
         Me.Ymd = pData.Ymd
         Select Case OptionIdx
             Case 0
-                frmNurseRecords.History(pData.Ymd, False, False)
+                frmNurseRecords.History(Me.Ymd, False, False)
             Case 1
-                frmNurseRecords.History1(pData.Ymd, False, False, False)
+                frmNurseRecords.History1(Me.Ymd, False, False, False)
         End Select
     End Sub
 
