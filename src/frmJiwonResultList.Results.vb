@@ -121,8 +121,8 @@ Partial Public Class frmJiwonResultList
                                 .Cells(GovCount, .Columns("검사명칭").Index).Value = DiffRs.Rows(j)("ch_submyung")
                                 If IsNumeric(DiffRs.Rows(j)("ch_values")) = True Then
                                     abnormalMark = ""
-                                    If abNormalCheck(GovRs.Rows(i)("gd_sex"), Val(GovRs.Rows(i)("gd_nai")), DiffRs.Rows(j)("ch_yscode"), DiffRs.Rows(j)("la_subcode"),
-                                                     DiffRs.Rows(j)("la_values"), abnormalMark, DiffRs.Rows(j)("la_abnormal")) = True Then
+                                    If abNormalCheck(GovRs.Rows(i)("gd_sex"), Val(GovRs.Rows(i)("gd_nai")), DiffRs.Rows(j)("ch_yscode"), DiffRs.Rows(j)("ch_subcode"),
+                                                     DiffRs.Rows(j)("ch_values"), abnormalMark) = True Then
                                         Select Case Trim(abnormalMark)
                                             Case "↑"
                                                 .Cells(GovCount, .Columns("결과치").Index).ForeColor = Color.Red

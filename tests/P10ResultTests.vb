@@ -217,6 +217,20 @@ Public Class P10ResultTests
     End Sub
 
     <Fact>
+    Public Sub List_LabValuesKeptOnTheOrderedItem_AreShownAndFlaggedOutOfRange()
+        Connect()
+        Exec("DELETE FROM kgs WHERE gs_code = 'P10L5'; INSERT INTO kgs (gs_code, gs_subcode, gs_malehigh, gs_malelow, gs_femalehigh, gs_femalelow) VALUES ('P10L5', 'HB', '17', '13', '16', '12')")
+        Lab("P10L0005", "M", "46", "P10L5")
+        Lab("P10L0006", "M", "46", "P10L5")
+        Exec("UPDATE ch202611 SET ch_subcode = 'HB', ch_submyung = 'HB', ch_values = IF(ch_chart = 'P10L0005', '11', '15') WHERE ch_chart IN ('P10L0005', 'P10L0006')")
+        Dim f = List(0, "")
+        GetType(ComPublic.frmJiwonResultList).GetMethod("labResult", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {"00", "00", Ymd, Ymd, ""})
+        Dim s = Sheet(f, "spr_GamsaResult")
+        Dim rows = Lines(s, s.Columns("차트번호").Index, s.Columns("검사명칭").Index, s.Columns("결과치").Index)
+        Assert.Contains("P10L0005|HB|↓11", rows)
+    End Sub
+
+    <Fact>
     Public Sub List_SearchOfADayWithoutOrders_LeavesNoRowsOfTheSearchBefore()
         Connect()
         Lab("P10L0004", "M", "46", "P10L3", "HB=14")
