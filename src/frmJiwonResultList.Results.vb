@@ -129,10 +129,10 @@ Partial Public Class frmJiwonResultList
                                             Case "↓"
                                                 .Cells(GovCount, .Columns("결과치").Index).ForeColor = Color.Blue
                                         End Select
-                                        ' The arrow is put in front of the value, so a high 12.5
-                                        ' is shown as "↑12.5".
-                                        .Cells(GovCount, .Columns("결과치").Index).Value = abnormalMark & DiffRs.Rows(j)("ch_values")
                                     End If
+                                    ' The arrow is put in front of the value, so a high 12.5
+                                    ' is shown as "↑12.5".
+                                    .Cells(GovCount, .Columns("결과치").Index).Value = abnormalMark & DiffRs.Rows(j)("ch_values")
                                 Else
                                     '위탁 & 재검사 컬러 처리
                                     If Trim(DiffRs.Rows(j)("ch_sutakchk")) <> "1" And Trim(DiffRs.Rows(j)("ch_savechk") & "") = "1" Then

@@ -228,6 +228,7 @@ Public Class P10ResultTests
         Dim s = Sheet(f, "spr_GamsaResult")
         Dim rows = Lines(s, s.Columns("차트번호").Index, s.Columns("검사명칭").Index, s.Columns("결과치").Index)
         Assert.Contains("P10L0005|HB|↓11", rows)
+        Assert.Contains("P10L0006|HB|15", rows)
     End Sub
 
     <Fact>
