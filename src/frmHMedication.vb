@@ -71,7 +71,7 @@ Public Class frmHMedication
 
             If myDt.Rows.Count > 0 Then
                 With spr_HMedication.Sheets("당일내역")
-                    .RowCount += myDt.Rows.Count
+                    .RowCount = myDt.Rows.Count
                     For i = 0 To myDt.Rows.Count - 1
                         .Cells(i + j, .Columns("코드").Index).Value = myDt.Rows(i).Item("md_yscode")         '//토탈코드
                         .Cells(i + j, .Columns("처방명칭").Index).Value = myDt.Rows(i).Item("md_etc1")       '//명칭

@@ -187,6 +187,19 @@ Public Class P9TreatmentMedicationTests
     End Sub
 
     <Fact>
+    Public Sub HerbalMedication_ASecondSearchShowsTodaysRecordsOnce_WithNoBlankRowsBelow()
+        Dim today = Format(Now, "yyyyMMdd")
+        Exec($"DELETE FROM hmd WHERE md_chart = 'P9T108'; INSERT INTO hmd (md_saup, md_chart, md_ibymd, md_ymd, md_dup, md_hcode, md_yscode, md_etc1, md_ilto, md_haesu) " &
+             $"VALUES ('01', 'P9T108', '20261201', '{today}', 1, '03', 'H001', '보중익기탕', 3, 3), ('01', 'P9T108', '20261201', '{today}', 2, '03', 'H002', '십전대보탕', 2, 2)")
+        Dim f As New ComPublic.frmHMedication With {.Public_Main = Patient("P9T108", today)}
+        f.Environment_Setting()
+        f.mSearch()
+        f.mSearch()
+        Dim s = CType(f.Controls.Find("spr_HMedication", True)(0), FarPoint.Win.Spread.FpSpread).Sheets(0)
+        Assert.Equal("H001|H002", String.Join("|", Enumerable.Range(0, s.RowCount).Select(Function(r) s.Cells(r, s.Columns("코드").Index).Value & "")))
+    End Sub
+
+    <Fact>
     Public Sub HerbalMedication_ASaveKeepsTheDoseCount_AndAPastDoseShowsItsTime()
         Dim today = Format(Now, "yyyyMMdd")
         Exec($"DELETE FROM hmd WHERE md_chart = 'I28H01'; INSERT INTO hmd (md_saup, md_chart, md_ibymd, md_ymd, md_dup, md_hcode, md_mcode, md_yscode, md_etc1, md_chamgo, md_ilto, md_haesu, md_chk1, md_user1, md_time1) " &
