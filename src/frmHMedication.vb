@@ -636,7 +636,7 @@ Public Class frmHMedication
                     strSql = strSql & vbLf & "  AND jy_gu <> 'M' "
                     strSql = strSql & vbLf & "  AND jy_yscode <> '' "
                     strSql = strSql & vbLf & "  AND jy_bs <> '2'"
-                    strSql = strSql & vbLf & "  AND jy_bilto < 1 "
+                    strSql = strSql & vbLf & "  AND jy_bilto >= 1 "
                     strSql = strSql & vbLf & "  AND jy_dc <> '1' "
                     strSql = strSql & vbLf & "LIMIT 1 "
                     myDt = My_SELECT(DbConnection, strSql, WSREC.MisDir & Han_Saup)
