@@ -205,11 +205,6 @@ Partial Public Class frmPrescriptions
                     End If
                 End If
 
-                ' The stored total is capped at 1 per row.
-                If wPrn.Chongto > 1 Then
-                    wPrn.Chongto = 1
-                End If
-
                 mCount = mCount + 1
                 ' Dup numbers only the rows kept in this call, starting at 1.
                 wPrn.Dup = mCount

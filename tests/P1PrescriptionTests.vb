@@ -134,4 +134,19 @@ Public Class P1PrescriptionTests
         Dim again = Reopen("P1R043", "20261216")
         Assert.Equal({"두통 3일", "어지러움", "두통 3일", "어지러움", ""}, {Cell(host, 0, "명칭"), Cell(host, 1, "명칭"), Cell(again, 0, "명칭"), Cell(again, 1, "명칭"), Cell(again, 2, "명칭")})
     End Sub
+
+    ''' <summary>An as-needed (PRN) line with a thirty-day total, taken from the PRN sheet for saving, keeps its total.</summary>
+    <Fact>
+    Public Sub PrnLine_WithAThirtyDayTotal_KeepsItForSaving()
+        Dim host = Open("P1R045", "20261218")
+        Dim p = CType(host.frmPrescription, ComPublic.frmPrescriptions), sv = p.PrescriptionSpread.Sheets("PRN")
+        If sv.RowCount = 0 Then sv.RowCount = 1
+        For Each c In {("코드", "T1A"), ("명칭", "시험정"), ("날짜", "20261218"), ("일투", "1"), ("D", "3"), ("총투", "30")}
+            sv.Cells(0, sv.Columns(c.Item1).Index).Value = c.Item2
+        Next
+        Dim args As Object() = {Nothing, "PRN", "01", "P1R045", "20261210", "20261218", "20261218090000", False}
+        GetType(ComPublic.frmPrescriptions).GetMethod("prnSpreadToType", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(p, args)
+        Dim prnR = CType(args(0), ComPublic.modEMRDurModule.prnRecord())
+        Assert.Equal({"T1A", "30"}, {prnR(1).ysCode, CStr(prnR(1).Chongto)})
+    End Sub
 End Class
