@@ -43,7 +43,7 @@ Partial Public Class frmPrescriptions
         Dim WBoyukJumsu As Double
         Dim WCHOJUNG As Double
         Dim msTime As Integer
-        Dim baseYmd As String = ""
+        Dim baseYmd As String = CurrentRecord.Ymd
         Dim GiCnt As Integer
         Dim Gi_data1 As String = ""
         Dim Ap3 As String = ""

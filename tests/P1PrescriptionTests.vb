@@ -135,6 +135,20 @@ Public Class P1PrescriptionTests
         Assert.Equal({"두통 3일", "어지러움", "두통 3일", "어지러움", ""}, {Cell(host, 0, "명칭"), Cell(host, 1, "명칭"), Cell(again, 0, "명칭"), Cell(again, 1, "명칭"), Cell(again, 2, "명칭")})
     End Sub
 
+    ''' <summary>A past visit's drug whose fee row marks its extra unit price as not applied (jk_etc1 1) beside one that does
+    ''' not: repeating the visit gives the first no extra price and keeps the other's.</summary>
+    <Fact>
+    Public Sub RepeatedVisit_ADrugWhoseExtraPriceIsMarkedOff_GetsNone()
+        Dim host = Open("P1R044", "20261217")
+        Db.Exec("DELETE FROM ys WHERE ys_code IN ('T1P', 'T1Q'); DELETE FROM jk WHERE jk_code IN ('T1P', 'T1Q');" &
+             "INSERT INTO ys (ys_code, ys_hmcode) VALUES ('T1P', '0310'), ('T1Q', '0310');" &
+             "INSERT INTO jk (jk_code, jk_ymd, jk_kormyung, jk_bodanga, jk_ycode, jk_bokdanga, jk_etc1) VALUES ('T1P', '20200101', '상한정', 100, 'Y1P', 500, '1'), ('T1Q', '20200101', '보통정', 100, 'Y1Q', 700, '');" &
+             "DELETE FROM dd WHERE dd_chart = 'P1R044'; INSERT INTO dd (dd_saup, dd_weibgu, dd_chart, dd_yuhyung, dd_jinchal, dd_ymd, dd_dup, dd_chojae, dd_gubun, dd_code, dd_myung, dd_ilto, dd_haesu, dd_chongto, dd_gupyeo, dd_seq, dd_mcseq) VALUES " &
+             "('01', '2', 'P1R044', '01', '01', '20261201', 1, '1', 'B', 'T1P', '상한정', 1, 3, 3, '1', 1, 0), ('01', '2', 'P1R044', '01', '01', '20261201', 2, '1', 'B', 'T1Q', '보통정', 1, 3, 3, '1', 2, 0)")
+        Assert.True(CType(host.frmPrescription, ComPublic.frmPrescriptions).HisYsRead("P1R044", "01", "2", "01", "01", "1", "20261201"))
+        Assert.Equal({"T1P", "0", "T1Q", "700"}, {Cell(host, 0, "코드"), Cell(host, 0, "상한단가"), Cell(host, 1, "코드"), Cell(host, 1, "상한단가")})
+    End Sub
+
     ''' <summary>An as-needed (PRN) line with a thirty-day total, taken from the PRN sheet for saving, keeps its total.</summary>
     <Fact>
     Public Sub PrnLine_WithAThirtyDayTotal_KeepsItForSaving()
