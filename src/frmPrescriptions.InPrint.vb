@@ -41,7 +41,7 @@ Partial Public Class frmPrescriptions
         Lengs = Widths + (HCnts * 37)
 
         modBixolon.StartLabel()
-        modBixolon.SetConfigOfPrinter(3, 20, Me.Bottom, True, 0, False)
+        modBixolon.SetConfigOfPrinter(3, 20, modBixolon.BOTTOM, True, 0, False)
         modBixolon.SetPaper(0, 0, 812, Lengs, 1, 0, 24)
         modBixolon.ClearBuffer()
 

@@ -29,7 +29,7 @@ Partial Public Class frmPrescriptions
         Dim rRecord As Integer = UBound(Roll) + 17
         Dim rLine As Integer = 20 + (rRecord * 35)
         StartLabel()
-        SetConfigOfPrinter(3, 20, Me.Bottom, True, 0, False)
+        SetConfigOfPrinter(3, 20, modBixolon.BOTTOM, True, 0, False)
         SetPaper(0, 0, 812, rLine, 1, 0, 24)
         ClearBuffer()
 

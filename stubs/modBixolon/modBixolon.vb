@@ -9,6 +9,9 @@ Public Module modBixolon
     Private ReadOnly _items As New List(Of Action(Of Graphics))
     Private _paper As New Size(812, 1200)
 
+    ''' <summary>The print orientation that SetConfigOfPrinter takes: the label printed from its bottom edge ('B').</summary>
+    Public Const BOTTOM As Integer = 66
+
     Private Function Hi(dots As Integer) As Single
         Return dots * 100.0F / Dpi
     End Function
