@@ -151,10 +151,10 @@ Partial Public Class InspectionForm
             sSql &= vbLf & "      , ns_indate, ns_update, ns_dcdate, ns_upuser, ns_dcuser, ns_insign, ns_upsign, ns_dcsign, ns_incert, ns_upcert, ns_dccert, ns_etc6, ns_etc7"
             sSql &= vbLf & "      , ns_etc8, ns_etc9, ns_etc10, ns_shift ) "
             sSql &= vbLf & " VALUES ( "
-            sSql &= vbLf & "        Null, '" & wsStd.Saup & "', '" & wsStd.Chart & "', '" & wsStd.Ibymd & "', '" & wsStd.Ymd & "', '" & wsStd.Dup & "', '" & wsStd.Time & "', '" & wsStd.Teymd & "'"
-            sSql &= vbLf & "      , '" & wsStd.Yuhyung & "', '" & wsStd.bsCode & "', '" & wsStd.Jinchal & "', '" & wsStd.Suname & "', '', '" & wsStd.Nurse & "', ' ', '" & wsStd.Neyong1 & "'"
-            sSql &= vbLf & "      , '" & wsStd.Neyong2 & "', '" & wsStd.USERNAME & "', 0, '', '', '', '', '', '0', '', '', DATE_FORMAT(Now(), '%Y%m%d%H%i%s'), '', '', '', ''"
-            sSql &= vbLf & "      , '" & Public_Main.EMRSignAuto & "', Null, Null, '', '', '', '', '', '', '', '', '" & wsStd.Shift & "' ) "
+            sSql &= vbLf & "        Null, '" & SqlText(wsStd.Saup) & "', '" & SqlText(wsStd.Chart) & "', '" & SqlText(wsStd.Ibymd) & "', '" & SqlText(wsStd.Ymd) & "', '" & wsStd.Dup & "', '" & SqlText(wsStd.Time) & "', '" & SqlText(wsStd.Teymd) & "'"
+            sSql &= vbLf & "      , '" & SqlText(wsStd.Yuhyung) & "', '" & SqlText(wsStd.bsCode) & "', '" & SqlText(wsStd.Jinchal) & "', '" & SqlText(wsStd.Suname) & "', '', '" & SqlText(wsStd.Nurse) & "', ' ', '" & SqlText(wsStd.Neyong1) & "'"
+            sSql &= vbLf & "      , '" & SqlText(wsStd.Neyong2) & "', '" & SqlText(wsStd.USERNAME) & "', 0, '', '', '', '', '', '0', '', '', DATE_FORMAT(Now(), '%Y%m%d%H%i%s'), '', '', '', ''"
+            sSql &= vbLf & "      , '" & SqlText(Public_Main.EMRSignAuto) & "', Null, Null, '', '', '', '', '', '', '', '', '" & SqlText(wsStd.Shift) & "' ) "
 
             Call My_EXECUTE(DbConnection, sSql, WSREC.DBDir)
             wsStd.Auto = nsAutoSeek(wsStd.Chart, wsStd.Ymd, wsStd.Time)
