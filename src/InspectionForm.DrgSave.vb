@@ -318,7 +318,7 @@ Partial Public Class InspectionForm
             sSql &= vbLf & "       , ns_etc6, ns_etc7, ns_etc8, ns_etc9, ns_etc10, ns_shift ) "
             sSql &= vbLf & " VALUES ( "
             sSql &= vbLf & "         Null, '" & wsStd.Saup & "', '" & wsStd.Chart & "', '" & wsStd.Ibymd & "', '" & wsStd.Ymd & "', '" & wsStd.Dup & "', '" & wsStd.Time & "', '" & wsStd.Teymd & "'"
-            sSql &= vbLf & "       , '" & wsStd.Yuhyung & "', '" & wsStd.bsCode & "', '" & wsStd.Jinchal & "', '" & wsStd.Suname & "', '', '" & wsStd.Nurse & "', ' ', '" & wsStd.Neyong1 & "'"
+            sSql &= vbLf & "       , '" & wsStd.Yuhyung & "', '" & wsStd.bsCode & "', '" & wsStd.Jinchal & "', '" & SqlText(wsStd.Suname) & "', '', '" & wsStd.Nurse & "', ' ', '" & wsStd.Neyong1 & "'"
             sSql &= vbLf & "       , '" & wsStd.Neyong2 & "', '" & wsStd.USERNAME & "', 0, '', '', '', '', '', '0', '', '', DATE_FORMAT(Now(), '%Y%m%d%H%i%s'), '', '', '', ''"
             sSql &= vbLf & "       , '" & Public_Main.EMRSignAuto & "', Null, Null, '', '', '', '', '', '', '', '', '" & wsStd.Shift & "' ) "
 
@@ -420,7 +420,7 @@ Partial Public Class InspectionForm
                         sSql &= vbLf & "     , nsd_bigo, nsd_dc, nsd_indate, nsd_update, nsd_dcdate, nsd_inuser, nsd_upuser, nsd_dcuser, nsd_insign, nsd_upsign, nsd_dcsign"
                         sSql &= vbLf & "     , nsd_incert, nsd_upcert, nsd_dccert, nsd_comname, nsd_etc1, nsd_etc2, nsd_etc3, nsd_etc4, nsd_etc5 ) "
                         sSql &= vbLf & " VALUES ("
-                        sSql &= vbLf & "        Null, " & .nsAuto & ", '" & Symd & "', '" & wsStd.Chart & "', '" & wsStd.Suname & "', '" & Gan.Sex & "', '" & Gan.Nai & "'"
+                        sSql &= vbLf & "        Null, " & .nsAuto & ", '" & Symd & "', '" & wsStd.Chart & "', '" & SqlText(wsStd.Suname) & "', '" & Gan.Sex & "', '" & Gan.Nai & "'"
                         sSql &= vbLf & "     , '" & wsStd.bsCode & "', '" & .Code & "', '" & .Neyong & "',  '" & .Chk & "', '" & .Value & "', '', '0'"
                         sSql &= vbLf & "     , DATE_FORMAT(Now(), '%Y%m%d%H%i%s'), '', '', '" & mUsrR.ID & "', '','', '" & Public_Main.EMRSignAuto & "', Null, Null, '', '', ''"
                         sSql &= vbLf & "     , '" & COMNAME & "', '', '', '', '', '' ) "

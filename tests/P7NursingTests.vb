@@ -64,6 +64,22 @@ Public Class P7NursingTests
     End Sub
 
     <Fact>
+    Public Sub InspectionForm_Save_APatientNameWithAnApostrophe_SavesTheNoteAndTheCheckedItems()
+        Exec("DELETE FROM ns WHERE ns_chart = 'T7INS04'; DELETE FROM nsdrg WHERE nsd_chart = 'T7INS04'")
+        Dim host As New P7Host With {.Gan = New GanhoRec With {.Saup = "01", .Chart = "T7INS04", .Ymd = "20261211", .Suname = "O'Neil", .Sex = "1", .Nai = "70"}}
+        Dim shift As New TextBox With {.Text = "D 데이"}
+        Dim f As New InspectionForm(shift) With {.Public_Main = host}
+        Dim w As New Form : w.Controls.Add(f) : w.Show()
+        Find(Of Control)(f, "txt_Problem").Text = "통증 호소"
+        Find(Of CheckBox)(f, "CriterionACheckBox").Checked = True
+
+        Assert.True(f.nsDRGSave("20261211", shift))
+        w.Close()
+        Assert.Equal({"O'Neil", "O'Neil"}, My_SELECT(DbConnection, "SELECT ns_suname FROM ns WHERE ns_chart = 'T7INS04' ORDER BY ns_auto", WSREC.DBDir).Rows.Cast(Of DataRow).Select(Function(r) r(0) & ""))
+        Assert.Equal("O'Neil", My_SELECT(DbConnection, "SELECT nsd_suname FROM nsdrg WHERE nsd_chart = 'T7INS04'", WSREC.DBDir).Rows(0)(0) & "")
+    End Sub
+
+    <Fact>
     Public Sub InspectionForm_Save_StoresThePatientsSexAndAgeWithTheCheckedItems()
         Exec("DELETE FROM ns WHERE ns_chart = 'T7INS03'; DELETE FROM nsdrg WHERE nsd_chart = 'T7INS03'")
         Dim host As New P7Host With {.Gan = New GanhoRec With {.Saup = "01", .Chart = "T7INS03", .Ymd = "20261211", .Suname = "검사환자", .Sex = "2", .Nai = "80"}}
