@@ -334,6 +334,8 @@ Public Class frmJinryoImage
         ’*이미지 저장.2015.08.07
         Dim Sqlstr, FimgPath As String
         FimgPath = ""
+        ' Before an image is opened or picked the record is empty, with no patient or folder to save to.
+        If Trim(ctR.imagePath) = "" Then Exit Sub
 
         With ctR
             If .Auto = 0 Then

@@ -207,6 +207,17 @@ Public Class P11DutyToolsTests
         End Using
     End Sub
 
+    ''' <summary>Save pressed on the chart-image screen before any picture is opened or picked writes no row.</summary>
+    <Fact>
+    Public Sub ChartImage_SaveBeforeAnyPictureIsOpened_WritesNoRow()
+        Exec("DELETE FROM ct WHERE ct_chart IN ('', 'P27C2')")
+        Dim jr As New cspCalculateStructure.clsCalculateStructure.jrRecord With {.Saup = "01", .Chart = "P27C2", .Ymd = "20261214", .Jinchal = "01"}
+        Using f As New ComPublic.frmJinryoImage With {.Public_Main = New SanhuHost With {.JR = jr, .mUsrR = New userRecord With {.aSelect = "1", .aInsert = "1"}}}
+            Run(f, "btnSaveFile_Click", Nothing, EventArgs.Empty)
+            Assert.Equal(0, Rows("SELECT 1 FROM ct WHERE ct_chart IN ('', 'P27C2')").Rows.Count)
+        End Using
+    End Sub
+
     ''' <summary>A picture opened on the chart-image screen is saved in the site's year folder of the chart-image folder (made
     ''' when missing), listed with the day's images and shown again on a double click.</summary>
     <Fact>
