@@ -154,7 +154,7 @@ Public Class frmJinryoChart
         End If
     End Sub
 
-    Public Function ctReadFromAuto(ctAuto As Double, tctR As ctRecord) As Boolean
+    Public Function ctReadFromAuto(ctAuto As Double, ByRef tctR As ctRecord) As Boolean
         Dim dt As New DataTable
         Dim sql As String
 
@@ -179,7 +179,7 @@ Public Class frmJinryoChart
         dt = Nothing
     End Function
 
-    Public Sub ctRecordClear(tctR As ctRecord)
+    Public Sub ctRecordClear(ByRef tctR As ctRecord)
         tctR.Auto = 0
         tctR.Saup = ""
         tctR.Jinchal = ""

@@ -250,4 +250,24 @@ Public Class P11DutyToolsTests
             Assert.True(shown.GetPixel(20, 15).R > 200)
         End Using
     End Sub
+
+    ''' <summary>The chart screen opened for a stored image's record number shows that image.</summary>
+    <Fact>
+    Public Sub ChartScreen_OpenedForARecordNumber_ShowsItsImage()
+        Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "p27chartimg2")
+        WSREC.ChartImgDir = dir
+        IO.Directory.CreateDirectory(IO.Path.Combine(dir, "012026"))
+        Using b As New Bitmap(40, 30)
+            b.Save(IO.Path.Combine(dir, "012026", "P27C32026120100001a.jpg"), Imaging.ImageFormat.Jpeg)
+        End Using
+        Exec("DELETE FROM ct WHERE ct_chart = 'P27C3'; INSERT INTO ct (ct_saup, ct_jinchal, ct_chart, ct_yuhyung, ct_ymd, ct_gubun, ct_dup, ct_path, ct_imagefile) " &
+             "VALUES ('01', '01', 'P27C3', '', '20261201', 'A', 1, 'P27C32026120100001a.jpg', 'a.jpg')")
+        Dim auto = CDbl(Rows("SELECT ct_auto FROM ct WHERE ct_chart = 'P27C3'").Rows(0)(0))
+        Dim jr As New cspCalculateStructure.clsCalculateStructure.jrRecord With {.Saup = "01", .Chart = "P27C3", .Ymd = "20261214", .Jinchal = "01"}
+        Using f As New ComPublic.frmJinryoChart With {.Public_Main = New SanhuHost With {.JR = jr}}
+            f.Show()
+            f.Environment_Setting(auto)
+            Assert.Equal(New Size(40, 30), Ctl(Of PictureBox)(f, "img_Chart").Image.Size)
+        End Using
+    End Sub
 End Class
