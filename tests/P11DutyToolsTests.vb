@@ -207,6 +207,17 @@ Public Class P11DutyToolsTests
         End Using
     End Sub
 
+    ''' <summary>Save pressed on the chart-image screen before any picture is opened or picked writes no row.</summary>
+    <Fact>
+    Public Sub ChartImage_SaveBeforeAnyPictureIsOpened_WritesNoRow()
+        Exec("DELETE FROM ct WHERE ct_chart IN ('', 'P27C2')")
+        Dim jr As New cspCalculateStructure.clsCalculateStructure.jrRecord With {.Saup = "01", .Chart = "P27C2", .Ymd = "20261214", .Jinchal = "01"}
+        Using f As New ComPublic.frmJinryoImage With {.Public_Main = New SanhuHost With {.JR = jr, .mUsrR = New userRecord With {.aSelect = "1", .aInsert = "1"}}}
+            Run(f, "btnSaveFile_Click", Nothing, EventArgs.Empty)
+            Assert.Equal(0, Rows("SELECT 1 FROM ct WHERE ct_chart IN ('', 'P27C2')").Rows.Count)
+        End Using
+    End Sub
+
     ''' <summary>A picture opened on the chart-image screen is saved in the site's year folder of the chart-image folder (made
     ''' when missing), listed with the day's images and shown again on a double click.</summary>
     <Fact>
@@ -237,6 +248,26 @@ Public Class P11DutyToolsTests
             Dim shown = CType(Ctl(Of PictureBox)(f, "img_Chart").Image, Bitmap)
             Assert.Equal(New Size(40, 30), shown.Size)
             Assert.True(shown.GetPixel(20, 15).R > 200)
+        End Using
+    End Sub
+
+    ''' <summary>The chart screen opened for a stored image's record number shows that image.</summary>
+    <Fact>
+    Public Sub ChartScreen_OpenedForARecordNumber_ShowsItsImage()
+        Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "p27chartimg2")
+        WSREC.ChartImgDir = dir
+        IO.Directory.CreateDirectory(IO.Path.Combine(dir, "012026"))
+        Using b As New Bitmap(40, 30)
+            b.Save(IO.Path.Combine(dir, "012026", "P27C32026120100001a.jpg"), Imaging.ImageFormat.Jpeg)
+        End Using
+        Exec("DELETE FROM ct WHERE ct_chart = 'P27C3'; INSERT INTO ct (ct_saup, ct_jinchal, ct_chart, ct_yuhyung, ct_ymd, ct_gubun, ct_dup, ct_path, ct_imagefile) " &
+             "VALUES ('01', '01', 'P27C3', '', '20261201', 'A', 1, 'P27C32026120100001a.jpg', 'a.jpg')")
+        Dim auto = CDbl(Rows("SELECT ct_auto FROM ct WHERE ct_chart = 'P27C3'").Rows(0)(0))
+        Dim jr As New cspCalculateStructure.clsCalculateStructure.jrRecord With {.Saup = "01", .Chart = "P27C3", .Ymd = "20261214", .Jinchal = "01"}
+        Using f As New ComPublic.frmJinryoChart With {.Public_Main = New SanhuHost With {.JR = jr}}
+            f.Show()
+            f.Environment_Setting(auto)
+            Assert.Equal(New Size(40, 30), Ctl(Of PictureBox)(f, "img_Chart").Image.Size)
         End Using
     End Sub
 End Class
