@@ -294,7 +294,7 @@ Public Class frmSanhu
             Dim k = 0
             While k <= nLastRow
                 If .IsBlockSelected = True And .SelectionCount > 0 Then
-                    If .IsSelected(k, .Columns("후유증상").Index) Then
+                    If .IsSelected(k, .Columns("후유증상").Index) OrElse .IsSelected(k, Col) Then
                         .Cells(k, 0).Value = Selecting    'k Row가 선택되었다면
                     End If
                 End If
@@ -315,7 +315,7 @@ Public Class frmSanhu
             Dim k = 0
             While k <= nLastRow
                 If .IsBlockSelected = True And .SelectionCount > 0 Then
-                    If .IsSelected(k, .Columns("산재구분").Index) Then
+                    If .IsSelected(k, .Columns("산재구분").Index) OrElse .IsSelected(k, Col) Then
                         Select Case sjGubun
                             Case 0
                                 .Cells(k, 1).Value = ""

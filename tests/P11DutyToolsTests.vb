@@ -207,6 +207,27 @@ Public Class P11DutyToolsTests
         End Using
     End Sub
 
+    ''' <summary>Visits chosen by their dates and right-clicked take the sequelae flag and the 산재 category the menu sets.</summary>
+    <Theory>
+    <InlineData("btnHuyu_1", 0, "True")>
+    <InlineData("btnGubun_3", 1, "2 정밀진단")>
+    Public Sub Sanhu_VisitsChosenByTheirDates_TakeWhatTheMenuSets(item As String, col As Integer, shown As String)
+        Connect()
+        Dim site = WSREC.JinryoDir & "01"
+        Exec($"CREATE TABLE IF NOT EXISTS {site}.jr202611 LIKE {site}.jr; DELETE FROM {site}.jr202611 WHERE jr_chart = 'P27S2';" &
+             $"INSERT INTO {site}.jr202611 (jr_saup, jr_chart, jr_ymd, jr_dd, jr_weibgu, jr_yuhyung, jr_dc, jr_time, jr_sjhuhyu, jr_sjgubun) VALUES " &
+             "('01', 'P27S2', '20261104', '04', '2', '08', '0', '0930', '0', '0'), ('01', 'P27S2', '20261105', '05', '2', '08', '0', '1000', '0', '0')")
+        Dim jr As New cspCalculateStructure.clsCalculateStructure.jrRecord With {.Saup = "01", .Chart = "P27S2", .Ymd = "20261104", .Weibgu = "2", .Yuhyung = "08"}
+        Using f As New ComPublic.frmSanhu With {.Public_Main = New SanhuHost With {.JR = jr}}
+            f.IljaLoad("20261101", "20261130")
+            Dim sh = Ctl(Of FarPoint.Win.Spread.FpSpread)(f, "sprSanHu").Sheets(0)
+            sh.AddSelection(0, 2, 2, 1)
+            Run(f, "sprSanHu_CellClick", Nothing, New FarPoint.Win.Spread.CellClickEventArgs(Nothing, 1, 2, 0, 0, MouseButtons.Right, False, False))
+            CType(f.GetType().GetProperty(item, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), DevComponents.DotNetBar.ButtonItem).RaiseClick()
+            Assert.Equal({shown, shown}, {sh.Cells(0, col).Value & "", sh.Cells(1, col).Value & ""})
+        End Using
+    End Sub
+
     ''' <summary>A picture opened on the chart-image screen is saved in the site's year folder of the chart-image folder (made
     ''' when missing), listed with the day's images and shown again on a double click.</summary>
     <Fact>
