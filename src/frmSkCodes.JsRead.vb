@@ -123,7 +123,7 @@ Partial Public Class frmSkCodes
                 ' The subquery takes the newest code-master row dated on or before the record's
                 ' date. The IFNULLs keep all five "||" fields even when columns are null. With no
                 ' matching row, skvalues is null and splits into a single element.
-                sb.AppendLine(String.Format(" Select js_jrauto, js_dup, js_symd, js_jinchal, js_skcode, js_kwamok, js_sanghae,
+                sb.AppendLine(String.Format(" Select js_auto, js_jrauto, js_dup, js_symd, js_jinchal, js_skcode, js_kwamok, js_sanghae,
                                             js_specialcode, js_result, js_part, js_dockind, js_docmeonheo,
                                             js_etc1, js_etc2, js_etc4, js_etc5, js_etc6, js_etc8, js_etc9, js_etc10, js_indate,
                                             (SELECT CONCAT(IFNULL(sk_kormyung, ''), '||', 
@@ -185,6 +185,7 @@ Partial Public Class frmSkCodes
                 With JS(jInt)
 
                     jrAuto = dr("js_jrauto")
+                    .jsAuto = dr("js_auto")
                     .Symd = Trim(dr("js_symd") & "")
                     .Jinchal = Trim(dr("js_jinchal") & "")
                     If Len(.Jinchal) < 1 Then .Jinchal = Format(.Jinchal, "00")
@@ -224,12 +225,13 @@ Partial Public Class frmSkCodes
                     .inDate = Trim(dr("js_indate") & "")
 
 
-                    ' These license fields come from JinchalCheck2, and jrAuto is cleared so the
-                    ' row is not tied to the old visit.
+                    ' These license fields come from JinchalCheck2, and jrAuto and jsAuto are
+                    ' cleared so the row is not tied to the old visit or its record.
                     If reLoad And Trim(.Symd) >= "20130701" Then
                         .Js3 = oYoyang1
                         .Js4 = oYoyang2
                         jrAuto = 0
+                        .jsAuto = 0
                     End If
                     jrAutos(jInt) = jrAuto
 

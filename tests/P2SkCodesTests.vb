@@ -149,6 +149,19 @@ Public Class P2SkCodesTests
         Assert.Equal("1", CStr(My_SELECT(DbConnection, $"SELECT COUNT(*) FROM {site}.js202612 WHERE js_chart = 'P2S0010'", WSREC.DBDir).Rows(0)(0)))
     End Sub
 
+    ''' <summary>A diagnosis read again carries the key of the record it was saved as.</summary>
+    <Fact>
+    Public Sub ADiagnosisReadAgainCarriesTheKeyOfItsSavedRecord()
+        Dim sk = Open("P2S0011")
+        sk.LookupSkCode("J209", 0, False)
+        Dim host As Host = sk.Public_Main
+        sk.JsSave(host.JR, host.IT, host.WJ, host.JS)
+        Dim again = Open("P2S0011", fresh:=False)
+        again.mSearch("20261201")
+        Dim site = $"`{WSREC.JinryoDir}01`"
+        Assert.Equal(CStr(My_SELECT(DbConnection, $"SELECT js_auto FROM {site}.js202612 WHERE js_chart = 'P2S0011'", WSREC.DBDir).Rows(0)(0)), Row(again, 0, "jsauto"))
+    End Sub
+
     <Theory>
     <InlineData("", 0)>
     <InlineData("Y", 1)>
