@@ -566,8 +566,8 @@ Partial Public Class frmSkCodes
     ''' </summary>
     ''' <param name="Row"></param>
     Private Sub NewSkRemoveRow(Row As Integer)
-        ' A row whose code has a js record is only hidden, so it stays in the sheet data. Any
-        ' other row is removed.
+        ' A row whose code has a js record of the patient on the row's date is only hidden, so
+        ' it stays in the sheet data. Any other row is removed.
         Dim sv As SheetView = SkSpread.Sheets(0)
 
         Dim jsYmd As String = CellX(sv, Row, "개시일자").Value
@@ -607,6 +607,7 @@ Partial Public Class frmSkCodes
         ' The database name is DBNAME plus the visit's Saup, so DBNAME must be set before this
         ' runs.
         SQL = $" SELECT 1 FROM js WHERE js_skcode = '{EscapeSqlValue(Replace(skCode, ".", ""))}' "
+        SQL &= $" AND js_chart = '{EscapeSqlValue(CurrentJrRecord.Chart)}' AND js_ymd = '{EscapeSqlValue(Replace(jsYmd, "-", ""))}' "
         If (My_SELECT(DbConnection, SQL, DBNAME & CurrentJrRecord.Saup).Rows.Count > 0) Then
             Return True '1건이상 있으면
         Else

@@ -162,6 +162,19 @@ Public Class P2SkCodesTests
         Assert.Equal(CStr(My_SELECT(DbConnection, $"SELECT js_auto FROM {site}.js202612 WHERE js_chart = 'P2S0011'", WSREC.DBDir).Rows(0)(0)), Row(again, 0, "jsauto"))
     End Sub
 
+    ''' <summary>A row removed whose code only another patient, or this patient on another day, has on record is taken out
+    ''' of the sheet.</summary>
+    <Fact>
+    Public Sub ARowWhoseCodeThePatientHasNoRecordOfThatDay_IsRemoved()
+        Dim sk = Open("P2S0012")
+        Dim site = $"`{WSREC.JinryoDir}01`"
+        Exec($"DELETE FROM {site}.js WHERE js_chart IN ('P2S0012', 'P2S9012'); INSERT INTO {site}.js (js_chart, js_ymd, js_skcode) VALUES " &
+             "('P2S9012', '20261201', 'J209'), ('P2S0012', '20261115', 'J209')")
+        sk.LookupSkCode("J209", 0, False)
+        GetType(ComPublic.frmSkCodes).GetMethod("NewSkRemoveRow", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(sk, {0})
+        Assert.Equal(-1, sk.SkSpread.Sheets(0).GetLastNonEmptyRow(NonEmptyItemFlag.Data))
+    End Sub
+
     <Theory>
     <InlineData("", 0)>
     <InlineData("Y", 1)>
